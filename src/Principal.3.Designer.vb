@@ -1,0 +1,49 @@
+Partial Class Principal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContasAReceberToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EstatisticasFinanceiraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExclusãoDeCreditoDeLançamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MensagensToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ProgramaçãoDeFériasEExâmesMédicosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VencimentoDeContratosDasLojasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PicEtique As System.Windows.Forms.PictureBox
+    Friend WithEvents CadastroDeNCMToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PicPosLoja As System.Windows.Forms.PictureBox
+    Friend WithEvents MapaDeVendasGradesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListaDeProdutosEmEstoqueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RegistroDoSistemaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvContratos As System.Windows.Forms.DataGridView
+    Friend WithEvents ComandosExternosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PADeVendedoresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnvioDeArquivosPeltebexUpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompactarDadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvSeguro As System.Windows.Forms.DataGridView
+    Friend WithEvents VerificaçãoDeVendasCaneladasRemotoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PedidoDeCompraDeFranquiasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents PicMinimizar As System.Windows.Forms.PictureBox
+    Friend WithEvents DesbloquearRecebimentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DebloquearTransferenciaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PicLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStilo As System.Windows.Forms.PictureBox
+    Friend WithEvents PicFra As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvPedFra As System.Windows.Forms.DataGridView
+    Friend WithEvents AutorizacoesDePagamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransportadorasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransmitirCopiasDeNFesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+End Class
