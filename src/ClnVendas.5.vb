@@ -84,15 +84,6 @@ Partial Public Class ClnVendas
     End Function
 
     ''' <summary>
-    ''' Doubles each single quote so the value stays inside one SQL string literal, for example a'b
-    ''' becomes a''b. Nothing is returned unchanged.
-    ''' </summary>
-    Private Shared Function TextoSql(ByVal valor As String) As String
-        If valor Is Nothing Then Return valor
-        Return valor.Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' True only when the trimmed text is not empty and every character is an ASCII 0 to 9. " 12 "
     ''' passes, while "1a", "", "-1" and digits from other scripts fail.
     ''' </summary>

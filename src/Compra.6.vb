@@ -4,8 +4,6 @@ Imports System.IO
 Partial Public Class Compra
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents m_PrintDocument2 As System.Drawing.Printing.PrintDocument
-
     ''' <summary>
     ''' Filters price keys: a single quote turns into a space, Enter acts as Tab, and at most one
     ''' decimal comma is allowed.

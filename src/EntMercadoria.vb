@@ -1,5 +1,4 @@
 Imports System
-Imports System.String
 Imports System.IO
 Imports System.Drawing.Font
 Imports System.Drawing.Drawing2D

@@ -282,20 +282,7 @@ Partial Public Class PedFranquias
     End Sub
 
     Public Function Crypt(ByVal Text As String) As String
-        Dim I As Integer
-        Dim Cripto As String = ""
-
-        For I = 1 To Len(Text)
-            If Asc(Mid(Text, I, 1)) < 128 Then
-                Cripto = Asc(Mid(Text, I, 1)) + 128
-            Else
-                If Asc(Mid(Text, I, 1)) > 128 Then
-                    Cripto = Asc(Mid(Text, I, 1)) - 128
-                End If
-            End If
-            Mid(Text, I, 1) = Chr(CInt(Cripto))
-        Next
-        Return Text
+        Return Login.Crypt(Text)
     End Function
 
 End Class

@@ -1,0 +1,3 @@
+Public Class AcerCaixa
+
+End Class

@@ -1,0 +1,3 @@
+Public Class AtivSoft
+
+End Class

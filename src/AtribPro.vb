@@ -1,0 +1,3 @@
+Public Class AtribPro
+
+End Class

@@ -1,0 +1,3 @@
+Public Class AtuFPgto
+
+End Class

@@ -1,0 +1,3 @@
+Public Class CadNCM
+
+End Class

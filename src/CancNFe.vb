@@ -1,0 +1,3 @@
+Public Class CancNFe
+
+End Class

@@ -1,0 +1,3 @@
+Public Class CancelarNFe
+
+End Class

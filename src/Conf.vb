@@ -1,0 +1,3 @@
+Public Class Conf
+
+End Class

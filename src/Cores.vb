@@ -1,0 +1,3 @@
+Public Class Cores
+
+End Class

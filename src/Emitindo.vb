@@ -1,0 +1,3 @@
+Public Class Emitindo
+
+End Class

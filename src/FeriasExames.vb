@@ -1,0 +1,3 @@
+Public Class FeriasExames
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FolhaCaixa
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FolhaPgto
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FormaPgto
+
+End Class

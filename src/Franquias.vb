@@ -1,0 +1,3 @@
+Public Class Franquias
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Funcionarios
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Grupos
+
+End Class

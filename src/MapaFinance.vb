@@ -1,0 +1,3 @@
+Public Class MapaFinance
+
+End Class

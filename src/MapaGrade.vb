@@ -1,0 +1,3 @@
+Public Class MapaGrade
+
+End Class

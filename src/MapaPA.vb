@@ -1,0 +1,3 @@
+Public Class MapaPA
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Municipios
+
+End Class

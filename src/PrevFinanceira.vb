@@ -1,0 +1,3 @@
+Public Class PrevFinanceira
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Recebimento
+
+End Class

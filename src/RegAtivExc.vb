@@ -1,0 +1,3 @@
+Public Class RegAtivExc
+
+End Class

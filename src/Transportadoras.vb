@@ -1,0 +1,3 @@
+Public Class Transportadoras
+
+End Class

@@ -1,0 +1,3 @@
+Public Class ValeTransporte
+
+End Class
