@@ -258,8 +258,8 @@ Partial Public Class Principal
             BackupLocalToolStripMenuItem.Enabled = False
             PADeVendedoresToolStripMenuItem.Enabled = False
             DebloquearTransferenciaToolStripMenuItem.Enabled = False
-            DebloquearTransferenciaToolStripMenuItem.Enabled = False
-            ZeraEstoque.Enabled = False
+            DesbloquearRecebimentoToolStripMenuItem.Enabled = False
+            ZerarEstoqueToolStripMenuItem.Enabled = False
             Login.wModulo = "Dpto Financeiro"
         End If
         If Login.wAcesso < 6 Then

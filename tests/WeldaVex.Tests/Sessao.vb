@@ -1,0 +1,92 @@
+Imports System.IO
+Imports System.Reflection
+Imports WeldaVex
+
+''' <summary>
+''' What every test shares: the settings file that points the program at the SQL Server
+''' stand-in started by tests/run, the login through the real Login form, and a timer that,
+''' inside the program's modal loops, answers its message boxes and runs the test's steps on the
+''' dialogs it opens.
+''' </summary>
+Friend Module Sessao
+
+    Public ReadOnly Mensagens As New List(Of String)
+    Private ReadOnly Respostas As New Queue(Of DialogResult)
+    Private ReadOnly Passos As New Dictionary(Of String, Action(Of Form))
+    Private WithEvents Relogio As Timer
+
+    Public ReadOnly Property Forms As Global.WeldaVex.My.MyProject.MyForms
+        Get
+            Return Global.WeldaVex.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Logs in through Login as a user does and returns the Principal it opens.</summary>
+    Public Function Entrar(Optional ByVal usuario As String = "admin", Optional ByVal senha As String = "admin") As Principal
+        Preparar()
+        Dim lg = Forms.Login
+        lg.Show()
+        lg.UsernameTextBox.Text = usuario
+        lg.PasswordTextBox.Text = senha
+        lg.OK.PerformClick()
+        Return If(lg.Visible, Nothing, Forms.Principal)
+    End Function
+
+    ''' <summary>Closes every form the program left open, so the next test starts from Login.</summary>
+    Public Sub Sair()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        Respostas.Clear() : Passos.Clear() : Mensagens.Clear()
+    End Sub
+
+    ''' <summary>The next message box is answered with this button.</summary>
+    Public Sub Responder(ByVal resposta As DialogResult)
+        Respostas.Enqueue(resposta)
+    End Sub
+
+    ''' <summary>When a form with this name opens, the step runs on it (inside its modal loop).</summary>
+    Public Sub AoAbrir(ByVal nome As String, ByVal passo As Action(Of Form))
+        Passos(nome) = passo
+    End Sub
+
+    Private Sub Preparar()
+        File.WriteAllLines(Path.Combine(Application.StartupPath, "WeldaVex.cfg"), {"01", "127.0.0.1," & Porta(),
+            Pasta("ACBr"), Pasta("FotoPro"), Pasta("Imp"), Pasta("NFe"), Pasta("NFeXML"), Pasta("NFePDF"), Pasta("NFeVali")})
+        If Relogio Is Nothing Then
+            Relogio = New Timer With {.Interval = 50}
+            Relogio.Start()
+        End If
+    End Sub
+
+    Public Function Porta() As String
+        Return If(Environment.GetEnvironmentVariable("WELDAVEX_SQL_PORT"), "14330")
+    End Function
+
+    Public Function Pasta(ByVal nome As String) As String
+        Dim p = Path.Combine(Path.GetTempPath, "weldavex-testes", nome)
+        Directory.CreateDirectory(p)
+        Return p
+    End Function
+
+    Private Sub Relogio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Relogio.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Name = "MessageBoxForm" Then
+                Mensagens.Add(Campo(f, "msgbox_text"))
+                Dim botoes() As Button = Campo(f, "buttons")
+                Dim quer = If(Respostas.Count > 0, Respostas.Dequeue, DialogResult.None)
+                Dim b = botoes.FirstOrDefault(Function(x) x IsNot Nothing AndAlso (quer = DialogResult.None OrElse x.DialogResult = quer))
+                b.PerformClick()
+            ElseIf Passos.ContainsKey(f.Name) AndAlso f.Visible Then
+                Dim passo = Passos(f.Name)
+                Passos.Remove(f.Name)
+                passo(f)
+            End If
+        Next
+    End Sub
+
+    Private Function Campo(ByVal o As Object, ByVal nome As String) As Object
+        Return o.GetType.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+End Module
