@@ -157,5 +157,28 @@ Public Class ClConBanco
 
     End Function
 
+    Public Function RetornaDataReader(ByVal strQuery As String, ByVal ParamArray parametros() As SqlParameter) As SqlDataReader
+
+        Dim Conn As New SqlConnection
+        Try
+            Conn = AbreBanco()
+            Dim cmd As New SqlCommand
+            With cmd
+                .CommandText = strQuery
+                .CommandType = CommandType.Text
+                .Connection = Conn
+                .Parameters.AddRange(parametros)
+            End With
+            ' The connection stays open while the reader is read and closes with the reader.
+            Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
+
+        Catch ex As Exception
+            ' No reader was returned, so nothing else would close the connection.
+            FechaBanco(Conn)
+            Throw ex
+        End Try
+
+    End Function
+
 
 End Class

@@ -12,61 +12,6 @@ Partial Public Class ClnProduto
 #Region "Parâmetros"
 
     ''' <summary>
-    ''' Text value; Nothing becomes an empty string (as in ClnAcerto).
-    ''' </summary>
-    Private Shared Function Par2(ByVal nome As String, ByVal valor As String) As SqlParameter
-        Dim p As New SqlParameter(nome, SqlDbType.VarChar)
-        p.Value = If(valor, "")
-        Return p
-    End Function
-
-    ''' <summary>
-    ''' Whole number (quantities, store codes). Empty or Nothing gives 0, so a size the form left
-    ''' blank adds nothing.
-    ''' </summary>
-    Private Shared Function ParInt2(ByVal nome As String, ByVal valor As String) As SqlParameter
-        Dim p As New SqlParameter(nome, SqlDbType.Int)
-        p.Value = CInt(Val(Trim(If(valor, ""))))
-        Return p
-    End Function
-
-    ''' <summary>
-    ''' Money value. The forms send either "12.50" or "12,50"; both become 12.5.
-    ''' </summary>
-    Private Shared Function ParDec2(ByVal nome As String, ByVal valor As String) As SqlParameter
-        Dim p As New SqlParameter(nome, SqlDbType.Decimal)
-        p.Precision = 18
-        p.Scale = 4
-        p.Value = CDec(Val(Replace(Trim(If(valor, "")), ",", ".")))
-        Return p
-    End Function
-
-    ''' <summary>
-    ''' ClConBanco has no reader overload with parameters, so this opens its own connection on
-    ''' Login.wcxbanco (read now, so the franchise base is used while the forms point there). The
-    ''' connection closes with the reader.
-    ''' </summary>
-    Private Shared Function Leitor2(ByVal strQuery As String, ByVal ParamArray parametros() As SqlParameter) As SqlDataReader
-        Dim Conn As New SqlConnection(Login.wcxbanco.ToString)
-        Try
-            Dim cmd As New SqlCommand
-            With cmd
-                .CommandText = strQuery
-                .CommandType = CommandType.Text
-                .Connection = Conn
-                .Parameters.AddRange(parametros)
-            End With
-            Conn.Open()
-            Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        Catch ex As Exception
-            If Conn.State = ConnectionState.Open Then
-                Conn.Close()
-            End If
-            Throw ex
-        End Try
-    End Function
-
-    ''' <summary>
     ''' @qtd01..@qtd10 from Qtd01..Qtd10, multiplied by sinal (1 or -1).
     ''' </summary>
     Private Function ParQtd2(ByVal sinal As Integer) As List(Of SqlParameter)
@@ -210,7 +155,7 @@ Partial Public Class ClnProduto
     Public Function PesqProd2(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM ProdLoja WHERE barras = @barras and cor = @cor and loja = @loja ")
-        Return Leitor2(SQL.ToString, Par2("@barras", Trim(nome)), Par2("@cor", Trim(_Cor)), ParInt2("@loja", _Desti))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@barras", Trim(nome)), Par2("@cor", Trim(_Cor)), ParInt2("@loja", _Desti))
     End Function
 
     ''' <summary>
@@ -219,7 +164,7 @@ Partial Public Class ClnProduto
     Public Function PesqProd5(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM ProdLoja WHERE barras = @barras and cor = @cor and loja = @loja ")
-        Return Leitor2(SQL.ToString, Par2("@barras", Trim(nome)), Par2("@cor", Trim(_Cor)), ParInt2("@loja", _Desti))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@barras", Trim(nome)), Par2("@cor", Trim(_Cor)), ParInt2("@loja", _Desti))
     End Function
 
     ''' <summary>
@@ -228,7 +173,7 @@ Partial Public Class ClnProduto
     Public Function PesqFOrige(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM ProdLoja WHERE barras = @barras and cor = @cor and loja = @loja ")
-        Return Leitor2(SQL.ToString, Par2("@barras", Trim(_CodigoBar)), Par2("@cor", Trim(nome)), ParInt2("@loja", _Orige))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@barras", Trim(_CodigoBar)), Par2("@cor", Trim(nome)), ParInt2("@loja", _Orige))
     End Function
 
     ''' <summary>
@@ -322,7 +267,7 @@ Partial Public Class ClnProduto
         pars.Add(Par2("@confirma", _estatus))
         pars.Add(Par2("@usuario", _Usuario))
         pars.Add(Par2("@usuconf", xUsuConf))
-        pars.Add(ParDec2("@custo", _Custo))
+        pars.Add(Num1("@custo", _Custo))
 
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString, pars.ToArray)
@@ -372,7 +317,7 @@ Partial Public Class ClnProduto
 
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString, Par2("@data", _Data), Par2("@codbarras", Trim(If(_Codigo, ""))), Par2("@referencia", _referencia),
-            ParInt2("@unidade", _Unidade), ParInt2("@qtd", _Qtd), ParDec2("@custo", _Custo), ParDec2("@venda", _Venda),
+            ParInt2("@unidade", _Unidade), ParInt2("@qtd", _Qtd), Num1("@custo", _Custo), Num1("@venda", _Venda),
             Par2("@observacao", _Observacao), Par2("@usuario", _Usuario))
     End Sub
 
@@ -416,7 +361,7 @@ Partial Public Class ClnProduto
     Public Function PesqAuxBarras(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT barras FROM AuxBarras WHERE codaux = @codaux ")
-        Return Leitor2(SQL.ToString, Par2("@codaux", Trim(nome)))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@codaux", Trim(nome)))
     End Function
 
 #End Region
@@ -431,7 +376,7 @@ Partial Public Class ClnProduto
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT sequencia, descricao FROM ProdutoFor ")
         SQL.Append(" WHERE cod_for = @codfor and COALESCE(estatus, 'A') <> 'I' ORDER BY descricao ")
-        Return Leitor2(SQL.ToString, ParInt2("@codfor", nome))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, ParInt2("@codfor", nome))
     End Function
 
     ''' <summary>
@@ -440,7 +385,7 @@ Partial Public Class ClnProduto
     Public Function PesquiPedFor(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM ProdutoFor WHERE sequencia = @sequencia ")
-        Return Leitor2(SQL.ToString, ParInt2("@sequencia", nome))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, ParInt2("@sequencia", nome))
     End Function
 
     ''' <summary>
@@ -449,7 +394,7 @@ Partial Public Class ClnProduto
     Public Function PesquiSeqProd(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM Produtos WHERE sequencia = @sequencia ")
-        Return Leitor2(SQL.ToString, ParInt2("@sequencia", nome))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, ParInt2("@sequencia", nome))
     End Function
 
     ''' <summary>
@@ -458,7 +403,7 @@ Partial Public Class ClnProduto
     Public Function PesqPedCompra(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM PedidoCompra WHERE numpedido = @numpedido ")
-        Return Leitor2(SQL.ToString, Par2("@numpedido", Trim(nome)))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@numpedido", Trim(nome)))
     End Function
 
     ''' <summary>
@@ -478,7 +423,7 @@ Partial Public Class ClnProduto
 
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString, Par2("@numpedido", Trim(If(_NumPedido, ""))), ParInt2("@cod_pro", _Codigo), Par2("@produto", Trim(If(_CodigoBar, ""))),
-            ParInt2("@qtd", _Qtd), ParDec2("@valor", _Custo), ParInt2("@fornecedor", _Fornecedor), Par2("@registro", _Data),
+            ParInt2("@qtd", _Qtd), Num1("@valor", _Custo), ParInt2("@fornecedor", _Fornecedor), Par2("@registro", _Data),
             Par2("@estatus", _estatus), Par2("@usuario", _Usuario))
     End Sub
 
@@ -517,7 +462,7 @@ Partial Public Class ClnProduto
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString, Par2("@pedido", Trim(If(_NumPedido, ""))), Par2("@data", _Data), Par2("@cnpjfra", Trim(If(_Filial, ""))),
             Par2("@empresa", _Nome), Par2("@produto", Trim(If(_CodigoBar, ""))), ParInt2("@seqprofor", _Codigo), Par2("@descripro", _Descricao),
-            ParInt2("@qtd", _Qtd), ParDec2("@valor", _Custo), ParDec2("@comissao", _Comissao), ParInt2("@fornecedor", _Fornecedor),
+            ParInt2("@qtd", _Qtd), Num1("@valor", _Custo), Num1("@comissao", _Comissao), ParInt2("@fornecedor", _Fornecedor),
             Par2("@estatus", _estatus), Par2("@registrofra", _Usuario), Par2("@observacao", _Observacao), Par2("@referencia", _referencia))
     End Sub
 

@@ -7,40 +7,6 @@ Imports System.Data.SqlClient
 ''' </summary>
 Partial Public Class ClnProduto
 
-    ''' <summary>
-    ''' Every value goes as VarChar and Nothing becomes an empty string, as in ClnAcerto; SQL Server
-    ''' converts to the column type ('' gives 0 in an int column and an error in a decimal one).
-    ''' </summary>
-    Private Shared Function Par3(ByVal nome As String, ByVal valor As String) As SqlParameter
-        Dim p As New SqlParameter(nome, SqlDbType.VarChar)
-        p.Value = If(valor, "")
-        Return p
-    End Function
-
-    ''' <summary>
-    ''' ClConBanco has no reader overload with parameters, so this opens its own connection on the
-    ''' same connection string. The connection closes when the caller closes the reader.
-    ''' </summary>
-    Private Shared Function Leitor3(ByVal strQuery As String, ByVal ParamArray parametros() As SqlParameter) As SqlDataReader
-        Dim Conn As New SqlConnection(Login.wcxbanco.ToString)
-        Try
-            Dim cmd As New SqlCommand
-            With cmd
-                .CommandText = strQuery
-                .CommandType = CommandType.Text
-                .Connection = Conn
-                .Parameters.AddRange(parametros)
-            End With
-            Conn.Open()
-            Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        Catch ex As Exception
-            If Conn.State = ConnectionState.Open Then
-                Conn.Close()
-            End If
-            Throw ex
-        End Try
-    End Function
-
 #Region "Familias e atributos"
 
     ''' <summary>
@@ -53,13 +19,13 @@ Partial Public Class ClnProduto
         SQL.Append(" WHERE descricao like @descricao order by descricao")
 
         Dim cnx As New ClConBanco
-        Return cnx.RetornaDataSet(SQL.ToString, Par3("@descricao", Trim(strDescricao) & "%"))
+        Return cnx.RetornaDataSet(SQL.ToString, Par2("@descricao", Trim(strDescricao) & "%"))
     End Function
 
     Public Function PesqFami(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM Familias WHERE sequencia = @sequencia")
-        Return Leitor3(SQL.ToString, Par3("@sequencia", Trim(nome)))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@sequencia", Trim(nome)))
     End Function
 
     ''' <summary>
@@ -104,7 +70,7 @@ Partial Public Class ClnProduto
         SQL.Append(" sequencia = @sequencia ")
 
         Dim parametros As New List(Of SqlParameter)(ParFamilia())
-        parametros.Add(Par3("@sequencia", _Sequencia))
+        parametros.Add(Par2("@sequencia", _Sequencia))
 
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString, parametros.ToArray)
@@ -113,12 +79,12 @@ Partial Public Class ClnProduto
     ' Fields of a family row shared by GravarFam and AlterarFamilias.
     Private Function ParFamilia() As SqlParameter()
         Return New SqlParameter() {
-            Par3("@codigo", _Codigo), Par3("@descricao", _Descricao),
-            Par3("@peso01", _Peso01), Par3("@peso02", _Peso02), Par3("@peso03", _Peso03),
-            Par3("@peso04", _Peso04), Par3("@peso05", _Peso05), Par3("@peso06", _Peso06),
-            Par3("@peso07", _Peso07), Par3("@peso08", _Peso08), Par3("@peso09", _Peso09),
-            Par3("@peso10", _Peso10),
-            Par3("@grade", _Grade), Par3("@tipo", _Tipo), Par3("@estatus", _estatus)}
+            Par2("@codigo", _Codigo), Par2("@descricao", _Descricao),
+            Par2("@peso01", _Peso01), Par2("@peso02", _Peso02), Par2("@peso03", _Peso03),
+            Par2("@peso04", _Peso04), Par2("@peso05", _Peso05), Par2("@peso06", _Peso06),
+            Par2("@peso07", _Peso07), Par2("@peso08", _Peso08), Par2("@peso09", _Peso09),
+            Par2("@peso10", _Peso10),
+            Par2("@grade", _Grade), Par2("@tipo", _Tipo), Par2("@estatus", _estatus)}
     End Function
 
     ''' <summary>
@@ -131,7 +97,7 @@ Partial Public Class ClnProduto
         SQL.Append(" WHERE sequencia = @sequencia")
 
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(SQL.ToString, Par3("@sequencia", Trim(Nome)))
+        cnx.ExecutaComando(SQL.ToString, Par2("@sequencia", Trim(Nome)))
     End Sub
 
     ''' <summary>
@@ -152,7 +118,7 @@ Partial Public Class ClnProduto
         SQL.Append(" ); ")
 
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(SQL.ToString, Par3("@familia", _Familia), Par3("@descricao", _Descricao), Par3("@atualizacao", _Atualiza))
+        cnx.ExecutaComando(SQL.ToString, Par2("@familia", _Familia), Par2("@descricao", _Descricao), Par2("@atualizacao", _Atualiza))
     End Sub
 
     ''' <summary>
@@ -160,8 +126,8 @@ Partial Public Class ClnProduto
     ''' </summary>
     Public Sub ExcAtriFamilia(ByVal Nome As String)
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(" DELETE FROM AtribPro WHERE SeqAtributo = @sequencia", Par3("@sequencia", Trim(Nome)))
-        cnx.ExecutaComando(" DELETE FROM AtribFam WHERE sequencia = @sequencia", Par3("@sequencia", Trim(Nome)))
+        cnx.ExecutaComando(" DELETE FROM AtribPro WHERE SeqAtributo = @sequencia", Par2("@sequencia", Trim(Nome)))
+        cnx.ExecutaComando(" DELETE FROM AtribFam WHERE sequencia = @sequencia", Par2("@sequencia", Trim(Nome)))
     End Sub
 
 #End Region
@@ -178,13 +144,13 @@ Partial Public Class ClnProduto
         SQL.Append(" WHERE codigo like @codigo order by codigo")
 
         Dim cnx As New ClConBanco
-        Return cnx.RetornaDataSet(SQL.ToString, Par3("@codigo", Trim(strDescricao) & "%"))
+        Return cnx.RetornaDataSet(SQL.ToString, Par2("@codigo", Trim(strDescricao) & "%"))
     End Function
 
     Public Function PesqGrade(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM Grades WHERE sequencia = @sequencia")
-        Return Leitor3(SQL.ToString, Par3("@sequencia", Trim(nome)))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@sequencia", Trim(nome)))
     End Function
 
     Public Sub GravarGra()
@@ -218,7 +184,7 @@ Partial Public Class ClnProduto
         SQL.Append(" sequencia = @sequencia ")
 
         Dim parametros As New List(Of SqlParameter)(ParGrade())
-        parametros.Add(Par3("@sequencia", _Sequencia))
+        parametros.Add(Par2("@sequencia", _Sequencia))
 
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString, parametros.ToArray)
@@ -227,15 +193,15 @@ Partial Public Class ClnProduto
     ' Fields of a grade row shared by GravarGra and AlterarGrades.
     Private Function ParGrade() As SqlParameter()
         Return New SqlParameter() {
-            Par3("@codigo", _Codigo),
-            Par3("@tam01", _Tam01), Par3("@tam02", _Tam02), Par3("@tam03", _Tam03),
-            Par3("@tam04", _Tam04), Par3("@tam05", _Tam05), Par3("@tam06", _Tam06),
-            Par3("@tam07", _Tam07), Par3("@tam08", _Tam08), Par3("@tam09", _Tam09),
-            Par3("@tam10", _Tam10),
-            Par3("@peso01", _Peso01), Par3("@peso02", _Peso02), Par3("@peso03", _Peso03),
-            Par3("@peso04", _Peso04), Par3("@peso05", _Peso05), Par3("@peso06", _Peso06),
-            Par3("@peso07", _Peso07), Par3("@peso08", _Peso08), Par3("@peso09", _Peso09),
-            Par3("@peso10", _Peso10)}
+            Par2("@codigo", _Codigo),
+            Par2("@tam01", _Tam01), Par2("@tam02", _Tam02), Par2("@tam03", _Tam03),
+            Par2("@tam04", _Tam04), Par2("@tam05", _Tam05), Par2("@tam06", _Tam06),
+            Par2("@tam07", _Tam07), Par2("@tam08", _Tam08), Par2("@tam09", _Tam09),
+            Par2("@tam10", _Tam10),
+            Par2("@peso01", _Peso01), Par2("@peso02", _Peso02), Par2("@peso03", _Peso03),
+            Par2("@peso04", _Peso04), Par2("@peso05", _Peso05), Par2("@peso06", _Peso06),
+            Par2("@peso07", _Peso07), Par2("@peso08", _Peso08), Par2("@peso09", _Peso09),
+            Par2("@peso10", _Peso10)}
     End Function
 
     Public Sub ExcluirGra(ByVal Nome As String)
@@ -244,7 +210,7 @@ Partial Public Class ClnProduto
         SQL.Append(" WHERE sequencia = @sequencia")
 
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(SQL.ToString, Par3("@sequencia", Trim(Nome)))
+        cnx.ExecutaComando(SQL.ToString, Par2("@sequencia", Trim(Nome)))
     End Sub
 
 #End Region
@@ -258,7 +224,7 @@ Partial Public Class ClnProduto
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT codbarras, descricao FROM Produtos ")
         SQL.Append(" WHERE fornecedor = @fornecedor order by descricao")
-        Return Leitor3(SQL.ToString, Par3("@fornecedor", Trim(nome)))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@fornecedor", Trim(nome)))
     End Function
 
     ''' <summary>
@@ -267,7 +233,7 @@ Partial Public Class ClnProduto
     Public Function PesquiABarra(ByVal nome As String) As SqlDataReader
         Dim SQL As New Text.StringBuilder
         SQL.Append(" SELECT * FROM AuxBarras WHERE codaux = @codaux")
-        Return Leitor3(SQL.ToString, Par3("@codaux", Trim(nome)))
+        Return New ClConBanco().RetornaDataReader(SQL.ToString, Par2("@codaux", Trim(nome)))
     End Function
 
     ''' <summary>
@@ -293,7 +259,7 @@ Partial Public Class ClnProduto
         SQL.Append(" ); ")
 
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(SQL.ToString, Par3("@codaux", _Codigo), Par3("@barras", _CodigoBar), Par3("@descricao", _Descricao), Par3("@fornecedor", _Fornecedor), Par3("@nomefor", _RefFor))
+        cnx.ExecutaComando(SQL.ToString, Par2("@codaux", _Codigo), Par2("@barras", _CodigoBar), Par2("@descricao", _Descricao), Par2("@fornecedor", _Fornecedor), Par2("@nomefor", _RefFor))
     End Sub
 
     ''' <summary>
@@ -316,7 +282,7 @@ Partial Public Class ClnProduto
         SQL.Append(" order by AuxBarras.barras, AuxBarras.codaux")
 
         Dim cnx As New ClConBanco
-        Return cnx.RetornaDataSet(SQL.ToString, Par3("@codigo", Trim(strDescricao) & "%"))
+        Return cnx.RetornaDataSet(SQL.ToString, Par2("@codigo", Trim(strDescricao) & "%"))
     End Function
 
     Public Sub ExcluirABarras(ByVal Nome As String)
@@ -325,7 +291,7 @@ Partial Public Class ClnProduto
         SQL.Append(" WHERE sequencia = @sequencia")
 
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(SQL.ToString, Par3("@sequencia", Trim(Nome)))
+        cnx.ExecutaComando(SQL.ToString, Par2("@sequencia", Trim(Nome)))
     End Sub
 
 #End Region
@@ -347,7 +313,7 @@ Partial Public Class ClnProduto
         SQL.Append(" order by Produtos.codbarras")
 
         Dim cnx As New ClConBanco
-        Return cnx.RetornaDataSet(SQL.ToString, Par3("@data", Trim(strDescricao)), Par3("@diaseguinte", DiaSeguinte(strDescricao)))
+        Return cnx.RetornaDataSet(SQL.ToString, Par2("@data", Trim(strDescricao)), Par2("@diaseguinte", DiaSeguinte(strDescricao)))
     End Function
 
     ' The day after a date typed in the current culture, in the same short format.
@@ -379,7 +345,7 @@ Partial Public Class ClnProduto
         SQL.Append(" order by Fornecedor, Familia, Barras")
 
         Dim cnx As New ClConBanco
-        Return cnx.RetornaDataSet(SQL.ToString, Par3("@data", Trim(strDescricao)), Par3("@diaseguinte", DiaSeguinte(strDescricao)))
+        Return cnx.RetornaDataSet(SQL.ToString, Par2("@data", Trim(strDescricao)), Par2("@diaseguinte", DiaSeguinte(strDescricao)))
     End Function
 
     ''' <summary>
@@ -422,33 +388,33 @@ Partial Public Class ClnProduto
         SQL.Append(", promocao = @promocao ")
         SQL.Append(", usuario = @usuario ")
         SQL.Append(", atualizacao = @atualizacao ")
-        parametros.Add(Par3("@venda", _Venda))
-        parametros.Add(Par3("@venda2", _Venda2))
-        parametros.Add(Par3("@venda3", _Venda3))
-        parametros.Add(Par3("@vendaant", _VendaAnt))
-        parametros.Add(Par3("@vendaant2", _VendaAnt2))
-        parametros.Add(Par3("@vendaant3", _VendaAnt3))
-        parametros.Add(Par3("@promocao", _Promocao))
-        parametros.Add(Par3("@usuario", _Usuario))
-        parametros.Add(Par3("@atualizacao", _Atualiza))
+        parametros.Add(Par2("@venda", _Venda))
+        parametros.Add(Par2("@venda2", _Venda2))
+        parametros.Add(Par2("@venda3", _Venda3))
+        parametros.Add(Par2("@vendaant", _VendaAnt))
+        parametros.Add(Par2("@vendaant2", _VendaAnt2))
+        parametros.Add(Par2("@vendaant3", _VendaAnt3))
+        parametros.Add(Par2("@promocao", _Promocao))
+        parametros.Add(Par2("@usuario", _Usuario))
+        parametros.Add(Par2("@atualizacao", _Atualiza))
         If comDados Then
             SQL.Append(", custo = @custo, descricao = @descricao ")
-            parametros.Add(Par3("@custo", _Custo))
-            parametros.Add(Par3("@descricao", _Descricao))
+            parametros.Add(Par2("@custo", _Custo))
+            parametros.Add(Par2("@descricao", _Descricao))
         End If
         If comFranquias Then
             SQL.Append(", PcFran1 = @pcfran1, PcFran2 = @pcfran2, PcFran3 = @pcfran3 ")
-            parametros.Add(Par3("@pcfran1", _VlFran1))
-            parametros.Add(Par3("@pcfran2", _VlFran2))
-            parametros.Add(Par3("@pcfran3", _VlFran3))
+            parametros.Add(Par2("@pcfran1", _VlFran1))
+            parametros.Add(Par2("@pcfran2", _VlFran2))
+            parametros.Add(Par2("@pcfran3", _VlFran3))
         End If
         SQL.Append(" WHERE codbarras = @codbarras ")
-        parametros.Add(Par3("@codbarras", Trim(nome)))
+        parametros.Add(Par2("@codbarras", Trim(nome)))
 
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString, parametros.ToArray)
 
-        Return Leitor3(" SELECT * FROM Produtos WHERE codbarras = @codbarras", Par3("@codbarras", Trim(nome)))
+        Return New ClConBanco().RetornaDataReader(" SELECT * FROM Produtos WHERE codbarras = @codbarras", Par2("@codbarras", Trim(nome)))
     End Function
 
 #End Region
@@ -465,7 +431,7 @@ Partial Public Class ClnProduto
         SQL.Append(" WHERE Sequencia = @sequencia ")
 
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(SQL.ToString, Par3("@cor", _Cor), Par3("@sequencia", _Sequencia))
+        cnx.ExecutaComando(SQL.ToString, Par2("@cor", _Cor), Par2("@sequencia", _Sequencia))
     End Sub
 
     ''' <summary>
@@ -480,9 +446,9 @@ Partial Public Class ClnProduto
 
         Dim cnx As New ClConBanco
         cnx.ExecutaComando(SQL.ToString,
-            Par3("@qtd01", _Qtd01), Par3("@qtd02", _Qtd02), Par3("@qtd03", _Qtd03), Par3("@qtd04", _Qtd04),
-            Par3("@qtd05", _Qtd05), Par3("@qtd06", _Qtd06), Par3("@qtd07", _Qtd07), Par3("@qtd08", _Qtd08),
-            Par3("@qtd09", _Qtd09), Par3("@qtd10", _Qtd10), Par3("@sequencia", _Sequencia))
+            Par2("@qtd01", _Qtd01), Par2("@qtd02", _Qtd02), Par2("@qtd03", _Qtd03), Par2("@qtd04", _Qtd04),
+            Par2("@qtd05", _Qtd05), Par2("@qtd06", _Qtd06), Par2("@qtd07", _Qtd07), Par2("@qtd08", _Qtd08),
+            Par2("@qtd09", _Qtd09), Par2("@qtd10", _Qtd10), Par2("@sequencia", _Sequencia))
     End Sub
 
     ''' <summary>
@@ -495,18 +461,18 @@ Partial Public Class ClnProduto
         Dim chave As String = Trim(Nome)
         Dim cnx As New ClConBanco
 
-        Dim dsLoja As DataSet = cnx.RetornaDataSet(" SELECT Sequencia FROM ProdLoja WHERE barras = @barras", Par3("@barras", chave))
+        Dim dsLoja As DataSet = cnx.RetornaDataSet(" SELECT Sequencia FROM ProdLoja WHERE barras = @barras", Par2("@barras", chave))
         If dsLoja.Tables(0).Rows.Count > 0 Then
-            Dim dsProd As DataSet = cnx.RetornaDataSet(" SELECT codbarras FROM Produtos WHERE codbarras = @barras", Par3("@barras", chave))
+            Dim dsProd As DataSet = cnx.RetornaDataSet(" SELECT codbarras FROM Produtos WHERE codbarras = @barras", Par2("@barras", chave))
             If dsProd.Tables(0).Rows.Count = 0 Then
-                cnx.ExecutaComando(" DELETE FROM ProdLoja WHERE barras = @barras", Par3("@barras", chave))
+                cnx.ExecutaComando(" DELETE FROM ProdLoja WHERE barras = @barras", Par2("@barras", chave))
                 Exit Sub
             End If
         End If
 
         Dim seq As Long
         If Long.TryParse(chave, seq) AndAlso seq.ToString = chave Then
-            cnx.ExecutaComando(" DELETE FROM ProdLoja WHERE Sequencia = @sequencia", Par3("@sequencia", chave))
+            cnx.ExecutaComando(" DELETE FROM ProdLoja WHERE Sequencia = @sequencia", Par2("@sequencia", chave))
         End If
     End Sub
 
