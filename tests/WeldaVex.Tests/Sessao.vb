@@ -50,6 +50,11 @@ Friend Module Sessao
         Passos(nome) = passo
     End Sub
 
+    ''' <summary>A click on a control that has no PerformClick, such as a PictureBox icon.</summary>
+    Public Sub Clicar(ByVal controle As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
+    End Sub
+
     Private Sub Preparar()
         File.WriteAllLines(Path.Combine(Application.StartupPath, "WeldaVex.cfg"), {"01", "127.0.0.1," & Porta(),
             Pasta("ACBr"), Pasta("FotoPro"), Pasta("Imp"), Pasta("NFe"), Pasta("NFeXML"), Pasta("NFePDF"), Pasta("NFeVali")})
