@@ -271,6 +271,9 @@ Public Class Translator
                     If b = a + 2 AndAlso t(a).IsName AndAlso t(a + 1).Is(".") AndAlso t(b).IsName Then
                         ' t.col gets its name as alias, so ORDER BY col finds it as SQL Server does
                         t.Insert(b + 1, New Token(TK.QIdent, t(b).Text)) : t.Insert(b + 1, Id("AS"))
+                    ElseIf b = a AndAlso t(a).IsName Then
+                        ' a bare column is named as written (SQLite would give the declared name)
+                        t.Insert(b + 1, New Token(TK.QIdent, t(a).Text)) : t.Insert(b + 1, Id("AS"))
                     ElseIf b >= a + 2 AndAlso (t(a).IsName OrElse t(a).Kind = TK.Str) AndAlso t(a + 1).Is("=") Then
                         Dim aliasTok = New Token(TK.QIdent, t(a).Text)
                         t.RemoveRange(a, 2)
@@ -469,6 +472,13 @@ Public Class Translator
     Private Sub Literals()
         For i = 0 To t.Count - 1
             Dim k = t(i)
+            ' text expression = number (SUBSTRING(nfe, 8, 2) = 12): SQL Server converts the text to a
+            ' number; here the number's digits, as written, are compared as text
+            If k.Kind = TK.Num AndAlso i > 1 AndAlso (t(i - 1).Is("=") OrElse t(i - 1).Is("<>")) AndAlso Not k.Text.StartsWith("X'") Then
+                Dim s = OperandStart(i - 2)
+                If s >= 0 AndAlso TypeOfSpan(s, i - 2) = VType.Text Then t(i) = New Token(TK.Str, k.Text)
+                Continue For
+            End If
             If (k.Kind <> TK.Str AndAlso k.Kind <> TK.Param) OrElse handled.Contains(k) Then Continue For
             If k.Kind = TK.Param AndAlso k.Text.StartsWith("@@") Then Continue For
             Dim ctx = VType.Unknown

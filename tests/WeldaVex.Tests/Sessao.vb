@@ -69,7 +69,7 @@ Friend Module Sessao
     End Function
 
     Public Function Pasta(ByVal nome As String) As String
-        Dim p = Path.Combine(Path.GetTempPath, "weldavex-testes", nome)
+        Dim p = Path.Combine(Application.StartupPath, "pastas", nome)
         Directory.CreateDirectory(p)
         Return p
     End Function
@@ -79,13 +79,14 @@ Friend Module Sessao
             If f.GetType.Name = "MessageBoxForm" Then
                 Mensagens.Add(Campo(f, "msgbox_text"))
                 Dim botoes() As Button = Campo(f, "buttons")
-                Dim quer = If(Respostas.Count > 0, Respostas.Dequeue, DialogResult.None)
-                Dim b = botoes.FirstOrDefault(Function(x) x IsNot Nothing AndAlso (quer = DialogResult.None OrElse x.DialogResult = quer))
-                b.PerformClick()
+                ' Mono's message-box buttons carry their answer in their text (Yes, No, OK, Cancel…).
+                Dim quer = If(Respostas.Count > 0, Respostas.Dequeue.ToString, botoes(0).Text)
+                botoes.First(Function(x) x IsNot Nothing AndAlso x.Text.Replace("&", "") = quer).PerformClick()
             ElseIf Passos.ContainsKey(f.Name) AndAlso f.Visible Then
                 Dim passo = Passos(f.Name)
                 Passos.Remove(f.Name)
-                passo(f)
+                ' Run outside this Tick, so the timer keeps answering what the step opens.
+                f.BeginInvoke(passo, f)
             End If
         Next
     End Sub
