@@ -7,11 +7,13 @@ cd "$(dirname "$0")"
 export LANG=pt_BR.UTF-8 MONO_IOMAP=all
 dotnet build -nologo -v q src/WeldaVex.vbproj
 dotnet build -nologo -v q stubs/SqlServer/SqlServer.vbproj
+dotnet build -nologo -v q stubs/Charting/Charting.vbproj
 for s in Smtp UniNFe ACBrMonitor; do dotnet build -nologo -v q stubs/$s/$s.vbproj; done
 mkdir -p dados
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll 14330 dados src/DB_Adm.sql > dados/sqlserver.log 2>&1 &
 servidor=$!
 exe=src/bin/Debug/net48
+cp stubs/Charting/bin/Debug/net48/System.Windows.Forms.DataVisualization.dll $exe/
 # stand-ins for the mail server (Empresa.smtp = 127.0.0.1:2525, messages in dados/email), UniNFe (the
 # head office's folders; the internet check on :2580) and ACBrMonitor, reading the settings file
 export XDG_CONFIG_HOME="$PWD/dados/config"

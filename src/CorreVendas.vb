@@ -38,7 +38,7 @@ Public Class CorreVendas
     ''' <summary>
     ''' Fires on every date change and reloads the grid for the new day.
     ''' </summary>
-    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid()
     End Sub
 

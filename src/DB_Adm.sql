@@ -159,7 +159,7 @@ CREATE TABLE cadfranquias (
     estatus varchar(30) NULL,
     Mark decimal(15,2) NULL,
     Nome varchar(100) NULL,
-    roildis int NULL,
+    roildis decimal(15,2) NULL,
     bairro varchar(60) NULL,
     cep varchar(10) NULL,
     cidade varchar(60) NULL,
@@ -601,7 +601,7 @@ CREATE TABLE formapgto (
     atualizacao datetime NULL,
     banco int NULL,
     codadm int NULL,
-    credito decimal(15,2) NULL,
+    credito varchar(40) NULL,
     datadisp datetime NULL,
     desconto decimal(15,2) NULL,
     descricao varchar(100) NULL,
@@ -704,7 +704,7 @@ CREATE TABLE Funcionario (
     pis varchar(20) NULL,
     qtddep int NULL,
     referencia varchar(60) NULL,
-    registro varchar(20) NULL,
+    registro datetime NULL,
     reservista varchar(20) NULL,
     rg varchar(30) NULL,
     salario decimal(15,2) NULL,
@@ -1319,4 +1319,9 @@ VALUES (GETDATE(), 'EMPRESA MATRIZ LTDA', 'MATRIZ', '11.222.333/0001-81', 'RUA P
     '', '', '', '', '3', '', '', 100, 'A',
     0, GETDATE(), GETDATE(), 0, GETDATE(), GETDATE(), 0, 'P',
     0, '', '3550308', '102', '49', 0, '49', 0)
+GO
+
+-- Days of the month 1 to 31: the rows of the sales calendar (ClnVendas.LstCalendario).
+INSERT INTO Calendario (dia) VALUES (1),(2),(3),(4),(5),(6),(7),(8),(9),(10),(11),(12),(13),(14),(15),(16),
+    (17),(18),(19),(20),(21),(22),(23),(24),(25),(26),(27),(28),(29),(30),(31)
 GO

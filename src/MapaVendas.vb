@@ -260,8 +260,9 @@ Public Class MapaVendas
 
     ''' <summary>
     ''' Each date change reloads the grid and recomputes every total and the cost/sale figures.
+    ''' Handles ValueChanged: Mono's DateTimePicker raises no TextChanged when a date is picked.
     ''' </summary>
-    Private Sub dtpIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpIni.TextChanged
+    Private Sub dtpIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpIni.ValueChanged
 
 
         CarregaGrid()
@@ -349,8 +350,9 @@ Public Class MapaVendas
 
     ''' <summary>
     ''' Same recompute as dtpIni_TextChanged, for a change of the end date.
+    ''' Handles ValueChanged: Mono's DateTimePicker raises no TextChanged when a date is picked.
     ''' </summary>
-    Private Sub dtpFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFin.TextChanged
+    Private Sub dtpFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFin.ValueChanged
 
 
         CarregaGrid()

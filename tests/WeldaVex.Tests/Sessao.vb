@@ -14,6 +14,7 @@ Friend Module Sessao
     Private ReadOnly Respostas As New Queue(Of DialogResult)
     Private ReadOnly Passos As New Dictionary(Of String, Action(Of Form))
     Private WithEvents Relogio As Timer
+    Private Falha As Exception
 
     Public ReadOnly Property Forms As Global.WeldaVex.My.MyProject.MyForms
         Get
@@ -38,6 +39,9 @@ Friend Module Sessao
             f.Dispose()
         Next
         Respostas.Clear() : Passos.Clear() : Mensagens.Clear()
+        Dim erro = Falha
+        Falha = Nothing
+        If erro IsNot Nothing Then Throw New Exception("Falhou um passo dado numa tela", erro)
     End Sub
 
     ''' <summary>The next message box is answered with this button.</summary>
@@ -86,7 +90,14 @@ Friend Module Sessao
                 Dim passo = Passos(f.Name)
                 Passos.Remove(f.Name)
                 ' Run outside this Tick, so the timer keeps answering what the step opens.
-                f.BeginInvoke(passo, f)
+                f.BeginInvoke(Sub()
+                                  Try
+                                      passo(f)
+                                  Catch ex As Exception
+                                      Falha = If(Falha, ex)
+                                      f.Close()
+                                  End Try
+                              End Sub)
             End If
         Next
     End Sub

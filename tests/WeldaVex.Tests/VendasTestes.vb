@@ -1,0 +1,375 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports WeldaVex
+
+''' <summary>
+''' Sales maps and statistics (issue 12). The sales tables (vendas, cadvenda, caixa, contasfun,
+''' det_venda) are written by the stores' point-of-sale program, which is not part of this project:
+''' each test inserts its own sales rows as that program would, in a period and family of its own,
+''' then runs the job from Principal's menu.
+''' </summary>
+<Collection("Programa")>
+Public Class VendasTestes
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sessao.Sair()
+    End Sub
+
+    ' ---- data as the point-of-sale program writes it ----
+
+    Private Shared Sub Sql(ByVal texto As String, ByVal ParamArray valores() As Object)
+        Dim pars As New List(Of SqlParameter)
+        For i = 0 To valores.Length - 1
+            pars.Add(New SqlParameter("@p" & i, valores(i)))
+        Next
+        Call New ClConBanco().ExecutaComando(texto, pars.ToArray)
+    End Sub
+
+    ''' <summary>Family fam with one product (barcode barras, colour 01) and 10 pieces in stock at unit 1.</summary>
+    Private Shared Sub Produto(ByVal fam As Integer, ByVal barras As String)
+        Sql("insert into familias (codigo, descricao, tipo, estatus) values (@p0, @p1, 'C', 'A')", fam, "FAM" & fam)
+        Sql("insert into cores (codigo, descricao) values ('01', 'AZUL')")
+        Sql("insert into fornecedor (nomefantasia, cod_aux) values (@p0, @p1)", "FORN" & fam, fam)
+        Sql("insert into produtos (codbarras, digcor, cor, grupo, fornecedor, descricao, referencia, custo, venda, cod_ncm, estatus) values (@p0, '01', '01', @p1, @p1, @p2, @p0, 20, 50, '61091000', 'A')",
+            barras, fam, "PRODUTO " & barras)
+        Sql("insert into prodloja (barras, cor, loja, qtd01, qtd02, qtd03, qtd04, qtd05, qtd06, qtd07, qtd08, qtd09, qtd10) values (@p0, '01', 1, 10, 0, 0, 0, 0, 0, 0, 0, 0, 0)", barras)
+    End Sub
+
+    ''' <summary>A sale at unit 1: its items (cadvenda and vendas), its payment (caixa) and the seller's entry (contasfun).</summary>
+    Private Shared Sub Venda(ByVal doc As Integer, ByVal data As Date, ByVal barras As String, ByVal tam As String, ByVal qtd As Integer, ByVal valor As Decimal, Optional ByVal vendedor As Integer = 0)
+        For Each tabela In {"cadvenda", "vendas"}
+            Sql("insert into " & tabela & " (codbarras, data, documento, loja, preco, qtd, referencia, venda, tiplan) values (@p0, @p1, @p2, 1, @p3, @p4, @p5, @p3, 'V')",
+                barras & tam & "01", data, doc, valor / qtd, qtd, barras)
+        Next
+        Sql("insert into caixa (codigo, controle, dataoper, descricao, documento, formapgt, unidade, usuario, valor, tiplan) values (0, 'V', @p0, 'VENDA', @p1, @p2, 1, 'caixa', @p3, 'V')",
+            data, doc.ToString, FormaSomaFec(), valor)
+        If vendedor > 0 Then
+            Sql("insert into contasfun (codigo, data, datapgto, descricao, documento, empresa, valor, valorpgto, tipo) values (@p0, @p1, @p1, 'VENDAS', @p2, 1, @p3, @p3, 'C')",
+                vendedor, data, doc.ToString, valor)
+        End If
+    End Sub
+
+    Private Shared Function FormaSomaFec() As Integer
+        Dim ds = New ClConBanco().RetornaDataSet("select codigo from formapgto where forma = 'DINHEIRO TESTE'")
+        If ds.Tables(0).Rows.Count = 0 Then
+            Sql("insert into formapgto (forma, descricao, somafec, estatus, tipoforma) values ('DINHEIRO TESTE', 'DINHEIRO', 'S', 'A', 'V')")
+            ds = New ClConBanco().RetornaDataSet("select codigo from formapgto where forma = 'DINHEIRO TESTE'")
+        End If
+        Return ds.Tables(0).Rows(0)(0)
+    End Function
+
+    Private Shared Function Linha(ByVal dgv As DataGridView, ByVal coluna As Integer, ByVal valor As Object) As DataGridViewRow
+        Return dgv.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(coluna).Value) = CStr(valor))
+    End Function
+
+    Private Shared Sub DuploClique(ByVal c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Runs acao in the form's modal loop once the current step has returned, so that the message
+    ''' boxes and dialogs it opens are served (Sessao's timer does not tick inside its own step).
+    ''' </summary>
+    Private Shared Sub Depois(ByVal f As Form, ByVal acao As Action)
+        f.BeginInvoke(Sub()
+                          Try
+                              acao()
+                          Catch ex As Exception
+                              Falha = ex
+                              f.Close()
+                          End Try
+                      End Sub)
+    End Sub
+
+    ' What went wrong in a Depois action (BeginInvoke keeps its exceptions to itself).
+    Private Shared Falha As Exception
+
+    Private Shared Sub Abrir(ByVal item As ToolStripMenuItem)
+        Falha = Nothing
+        item.PerformClick()
+        If Falha IsNot Nothing Then Throw New Exception("Depois", Falha)
+    End Sub
+
+    Private Shared Sub Clique(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' ---- one test per job ----
+
+    <Fact>
+    Public Sub MapaDeVendasMostraAsVendasDaFamiliaEDetalheEGrafico()
+        Dim p = Sessao.Entrar()
+        Produto(9101, "91010001")
+        Venda(910101, #3/10/2019#, "91010001", "01", 3, 150, 0)
+        Dim vendas = "", detalhe = "", fatia As Double = 0, rotulo = ""
+        Sessao.AoAbrir("MapaVendas",
+            Sub(f)
+                Dim m = DirectCast(f, MapaVendas)
+                m.cmbEmpresa.SelectedIndex = 1
+                m.dtpIni.Value = #3/1/2019#
+                m.dtpFin.Value = #3/31/2019#
+                Dim r = Linha(m.dgv1, 0, 9101)
+                vendas = CStr(r.Cells(2).Value)
+                m.dgv1.CurrentCell = r.Cells(0)
+                Sessao.AoAbrir("DetMapVendas",
+                    Sub(d)
+                        Dim dm = DirectCast(d, DetMapVendas)
+                        detalhe = CStr(Linha(dm.dgv, 0, "91010001").Cells("Vendas").Value)
+                        d.Close()
+                    End Sub)
+                Sessao.AoAbrir("GraficoMapa",
+                    Sub(g)
+                        DirectCast(g, GraficoMapa).btnGrafVenP.PerformClick()
+                        Dim grafico As Object = g.Controls("Chart1")
+                        For Each ponto In grafico.Series(0).Points
+                            If CStr(ponto.AxisLabel).StartsWith("FAM9101") Then rotulo = ponto.AxisLabel : fatia = ponto.YValues(0)
+                        Next
+                        g.Close()
+                    End Sub)
+                Depois(f, Sub()
+                              DuploClique(m.dgv1)
+                              DuploClique(m.PictureBox1)
+                              f.Close()
+                          End Sub)
+            End Sub)
+        Abrir(p.MapaDeVendasMovimentaçãoToolStripMenuItem)
+        Assert.Equal("3", vendas)
+        Assert.Equal("3", detalhe)
+        Assert.Equal("FAM9101...3", rotulo)
+        Assert.Equal(100.0, fatia)
+    End Sub
+
+    <Fact>
+    Public Sub MapaDeGradesMostraAsPecasPorTamanho()
+        Dim p = Sessao.Entrar()
+        Produto(9102, "91020001")
+        Venda(910201, #4/10/2019#, "91020001", "02", 2, 100)
+        Venda(910202, #4/11/2019#, "91020001", "05", 1, 50)
+        Dim q02 = "", q05 = "", per = ""
+        Sessao.AoAbrir("MapaGrade",
+            Sub(f)
+                Dim m = DirectCast(f, MapaGrade)
+                m.cmbEmpresa.SelectedIndex = 1
+                m.dtpIni.Value = #4/1/2019#
+                m.dtpFin.Value = #4/30/2019#
+                Dim r = Linha(m.dgv1, 0, 9102)
+                q02 = CStr(r.Cells("Q02").Value) : q05 = CStr(r.Cells("Q05").Value) : per = CStr(r.Cells("Per").Value)
+                f.Close()
+            End Sub)
+        Abrir(p.MapaDeVendasGradesToolStripMenuItem)
+        Assert.Equal("2", q02)
+        Assert.Equal("1", q05)
+        Assert.Equal("100,00", per)
+    End Sub
+
+    <Fact>
+    Public Sub PADeVendedoresMostraClientesPecasEPAPorUnidade()
+        Dim p = Sessao.Entrar()
+        Produto(9103, "91030001")
+        Venda(910301, #5/10/2019#, "91030001", "01", 3, 90)
+        Venda(910302, #5/11/2019#, "91030001", "01", 1, 30)
+        Venda(910303, #6/1/2019#, "91030001", "01", 5, 150)
+        Dim clientes = "", pecas = "", pa = "", total = ""
+        Sessao.AoAbrir("MapaPA",
+            Sub(f)
+                Dim m = DirectCast(f, MapaPA)
+                m.dtpIni.Value = #5/1/2019#
+                m.dtpFin.Value = #5/31/2019#
+                Dim r = Linha(m.dgv, 0, 1)
+                clientes = CStr(r.Cells("Clientes").Value) : pecas = CStr(r.Cells("Peças").Value) : pa = CStr(r.Cells("PA").Value)
+                total = m.lblTotal.Text
+                f.Close()
+            End Sub)
+        Abrir(p.PADeVendedoresToolStripMenuItem)
+        Assert.Equal("2", clientes)
+        Assert.Equal("4", pecas)
+        Assert.Equal("2,00", pa)
+        Assert.Equal(FormatCurrency(120), total)
+    End Sub
+
+    <Fact>
+    Public Sub CalendarioMostraOCaixaDoDiaNaUnidade()
+        Dim p = Sessao.Entrar()
+        Produto(9104, "91040001")
+        Venda(910401, #6/7/2012#, "91040001", "01", 1, 75)
+        Dim dia7 = "", totalUnidade = ""
+        Sessao.AoAbrir("CalendarioLoja",
+            Sub(f)
+                Dim c = DirectCast(f, CalendarioLoja)
+                c.txtAno.Text = "2012"
+                c.cmbMes.SelectedIndex = 5
+                Clique(c.PictureBox1)
+                dia7 = CStr(Linha(c.dgv, 0, 7).Cells(1).Value)
+                totalUnidade = c.Label1.Text
+                f.Close()
+            End Sub)
+        Abrir(p.CalendárioDeVendasToolStripMenuItem)
+        Assert.Equal("75", CDbl(dia7).ToString)
+        Assert.Equal(FormatCurrency(75), totalUnidade)
+    End Sub
+
+    <Fact>
+    Public Sub RankingDeFuncionariosSomaAsVendasDoVendedor()
+        Dim p = Sessao.Entrar()
+        Sql("insert into funcionario (nome, apelido, cargo, empresa, estatus) values ('VENDEDOR RANK', 'RANKTESTE', 'VENDEDOR', 1, 'A')")
+        Dim cod As Integer = New ClConBanco().RetornaDataSet("select max(cod_fun) from funcionario").Tables(0).Rows(0)(0)
+        Produto(9105, "91050001")
+        Venda(910501, #7/10/2019#, "91050001", "01", 1, 200, cod)
+        Venda(910502, #7/12/2019#, "91050001", "01", 1, 100, cod)
+        Abrir(p.RankingDeFuncionáriosToolStripMenuItem)
+        Dim rk = Sessao.Forms.RankFunc
+        rk.dtpData.Value = #7/1/2019#
+        rk.dtpData2.Value = #7/31/2019#
+        rk.btnAtualizar.PerformClick()
+        Dim r = Linha(rk.dgvVendedores, 0, cod)
+        Assert.Equal("RANKTESTE", CStr(r.Cells("Nome").Value))
+        Assert.Equal(300D, CDec(r.Cells("Vendas").Value))
+    End Sub
+
+    <Fact>
+    Public Sub EstatisticasAchaOProdutoVendidoNoPeriodoEMostraSuaFoto()
+        Dim p = Sessao.Entrar()
+        Produto(9106, "91060001")
+        Venda(910601, #8/10/2019#, "91060001", "03", 4, 200)
+        ' The product's photo, named after its reference, in the photo folder (Login.wLocalFPro).
+        Dim pasta = IO.Path.Combine(Sessao.Pasta("FotoPro"), "FotoPro")
+        IO.Directory.CreateDirectory(pasta)
+        ' libgdiplus gets the program's backslash path as written (MONO_IOMAP maps only managed file
+        ' calls), so the photo is also saved under that literal name, beside the photo folder.
+        Using bmp As New Drawing.Bitmap(8, 8)
+            bmp.Save(IO.Path.Combine(pasta, "91060001.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
+            bmp.Save(Sessao.Pasta("FotoPro") & "\FotoPro\91060001.jpg", Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim vendas = "", foto = False
+        Sessao.AoAbrir("Estatisticas",
+            Sub(f)
+                Dim es = DirectCast(f, Estatisticas)
+                es.dtpData.Value = #8/1/2019#
+                es.dtpData2.Value = #8/31/2019#
+                es.btnAtualizar.PerformClick()
+                es.cmbPesquisa.SelectedIndex = 0
+                es.txtProduto.Text = "91060001"
+                es.btnPesquisar.PerformClick()
+                vendas = CStr(es.dgvProdutos.CurrentRow.Cells("Vendas").Value)
+                Sessao.AoAbrir("FotoProduto",
+                    Sub(fp)
+                        foto = DirectCast(fp, FotoProduto).PicFoto.Image IsNot Nothing
+                        fp.Close()
+                    End Sub)
+                Depois(f, Sub()
+                              GetType(Control).GetMethod("OnMouseHover", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(es.picFoto, {EventArgs.Empty})
+                              f.Close()
+                          End Sub)
+            End Sub)
+        Abrir(p.EstatísticasDeVendasProdutosToolStripMenuItem)
+        Assert.Equal("4", vendas)
+        Assert.True(foto)
+    End Sub
+
+    <Fact>
+    Public Sub CorrecaoDeVendaMudaOValorDoFuncionario()
+        Dim p = Sessao.Entrar()
+        Sql("insert into funcionario (nome, apelido, cargo, empresa, estatus) values ('VENDEDOR CORRE', 'CORRE', 'VENDEDOR', 1, 'A')")
+        Dim cod As Integer = New ClConBanco().RetornaDataSet("select max(cod_fun) from funcionario").Tables(0).Rows(0)(0)
+        Produto(9107, "91070001")
+        Venda(910701, #9/10/2019#, "91070001", "01", 1, 80, cod)
+        Sessao.AoAbrir("CorreVendas",
+            Sub(f)
+                Dim c = DirectCast(f, CorreVendas)
+                c.dtpData.Value = #9/10/2019#
+                c.dgv.CurrentCell = Linha(c.dgv, 4, "910701").Cells(0)
+                DuploClique(c.dgv)
+                c.txtValor.Text = "65,50"
+                Depois(f, Sub()
+                              ' Yes is the first button of the question, the one Sessao presses.
+                              c.btnGravar.PerformClick()
+                              f.Close()
+                          End Sub)
+            End Sub)
+        Abrir(p.CorreçãoDeVendaDeFuncionariosToolStripMenuItem)
+        Dim v = New ClConBanco().RetornaDataSet("select valor, valorpgto from contasfun where documento = '910701'").Tables(0).Rows(0)
+        Assert.Equal(65.5D, CDec(v("valorpgto")))
+    End Sub
+
+    <Fact>
+    Public Sub CancelamentoDeCupomExcluiAVendaEDevolveOEstoque()
+        Dim p = Sessao.Entrar()
+        Produto(9108, "91080001")
+        Venda(910801, #10/10/2019#, "91080001", "01", 2, 100)
+        Dim itens = 0, total = ""
+        Sessao.AoAbrir("Cupom",
+            Sub(f)
+                Dim c = DirectCast(f, Cupom)
+                c.cmbEmpresa.SelectedIndex = 0
+                c.txtDocumento.Text = "910801"
+                c.btnMostrar.PerformClick()
+                itens = c.dgvItens.RowCount
+                total = c.lblTot.Text
+                Depois(f, Sub()
+                              ' Yes is the first button of the question, the one Sessao presses.
+                              c.btnExcluir.PerformClick()
+                              f.Close()
+                          End Sub)
+            End Sub)
+        Abrir(p.CancelamentoDeCupomDeVendaToolStripMenuItem)
+        Assert.Equal(1, itens)
+        Assert.Equal("100,00", total)
+        Assert.Contains("Venda Excluído com Sucesso", Sessao.Mensagens)
+        Dim b = New ClConBanco()
+        Assert.Equal(0, b.RetornaDataSet("select * from cadvenda where documento = 910801").Tables(0).Rows.Count)
+        Assert.Equal(0D, CDec(b.RetornaDataSet("select valor from caixa where documento = '910801'").Tables(0).Rows(0)(0)))
+        Assert.Equal(11, CInt(b.RetornaDataSet("select qtd01 from prodloja where barras = '91080001'").Tables(0).Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub MunicipiosPreencheOsDadosDoCupom()
+        Dim p = Sessao.Entrar()
+        Sql("insert into CMunicipios (cUF, cMunicipio, Municipio, UF) values ('35', '99991', 'TESTELANDIA DO SUL', 'SP')")
+        Dim uf = "", cmu = "", mun = ""
+        Sessao.AoAbrir("Cupom",
+            Sub(f)
+                Dim c = DirectCast(f, Cupom)
+                Sessao.AoAbrir("Municipios",
+                    Sub(m)
+                        Dim mu = DirectCast(m, Municipios)
+                        mu.txtNome.Text = "TESTELANDIA"
+                        mu.btnConfirmar.PerformClick()
+                    End Sub)
+                c.TabControl1.SelectedTab = c.TabPage1
+                Depois(f, Sub()
+                              c.btnMunicipio.PerformClick()
+                              uf = c.txtNFeUF.Text : cmu = c.txtNFeCMu.Text : mun = c.txtNFeMun.Text
+                              f.Close()
+                          End Sub)
+            End Sub)
+        Abrir(p.CancelamentoDeCupomDeVendaToolStripMenuItem)
+        Assert.Equal("SP", uf)
+        Assert.Equal("3599991", cmu)
+        Assert.Equal("TESTELANDIA DO SUL", mun)
+    End Sub
+
+    <Fact>
+    Public Sub VendasCanceladasRemotoListaOsItensDaLoja()
+        Dim p = Sessao.Entrar()
+        ' The store's POS database (DB_Frente) is reached through the same stand-in: the unit's IP
+        ' points at it, and the POS wrote a cancelled item there.
+        Sql("update filiais set numip = @p0 where cod_fil = 1", "127.0.0.1," & Sessao.Porta())
+        Using cn As New SqlConnection("Data Source=127.0.0.1," & Sessao.Porta() & ";Initial Catalog=DB_Frente;user id=sa;pwd=x")
+            cn.Open()
+            Dim cmd As New SqlCommand("insert into det_venda (cod_pro, data, estatus, horario, numvenda, qtd, valor) values ('910900010101', @d, '', 1015, 77, 2, 40)", cn)
+            cmd.Parameters.AddWithValue("@d", #11/10/2019#)
+            cmd.ExecuteNonQuery()
+        End Using
+        Abrir(p.VerificaçãoDeVendasCaneladasRemotoToolStripMenuItem)
+        Dim c = Sessao.Forms.ConsVendaCanceladaRemota
+        c.cmbEmpresa.SelectedIndex = 0
+        c.dtpIni.Value = #11/1/2019#
+        c.dtpFim.Value = #11/30/2019#
+        c.btnPesquisar.PerformClick()
+        Assert.Equal(1, c.dgv.RowCount)
+        Assert.Equal("2", c.lblQtd.Text)
+        Assert.Contains("DB_Adm", Sessao.Forms.Login.wcxbanco)
+    End Sub
+
+End Class
