@@ -27,7 +27,7 @@ Public Class Posicao
         ' catches its own errors, the switch back always runs.
         Login.wcxbanco = "workstation id=dbserver.example;packet size=4096;user id=<user>;pwd=<password>;data source=dbserver.example;persist security info=False;initial catalog=Licencas"
         CarregaGrid()
-        Login.wcxbanco = "Data Source=" & Login.wLinha2 & "user id=sa;pwd=<password>"
+        Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
     End Sub
 
     ''' <summary>
@@ -38,7 +38,7 @@ Public Class Posicao
         If AtuRank = 50 Then
             Login.wcxbanco = "workstation id=dbserver.example;packet size=4096;user id=<user>;pwd=<password>;data source=dbserver.example;persist security info=False;initial catalog=Licencas"
             CarregaGrid()
-            Login.wcxbanco = "Data Source=" & Login.wLinha2 & "user id=sa;pwd=<password>"
+            Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
             AtuRank = 0
         Else
             AtuRank = AtuRank + 1

@@ -34,13 +34,13 @@ Public Class PosicaoFra
             dgvMapa.Columns("Estoque").Width = 60
             dgvMapa.Columns("MCusto").DefaultCellStyle.Format = "C2"
             dgvMapa.Columns("MCusto").Width = 60
-            dgvMapa.Columns("Venda").Width = 60
+            dgvMapa.Columns("venda").Width = 60
             dgvMapa.Columns("TotCusto").DefaultCellStyle.Format = "C2"
             dgvMapa.Columns("TotCusto").Width = 60
             dgvMapa.Columns("TotVenda").DefaultCellStyle.Format = "C2"
             dgvMapa.Columns("TotVenda").Width = 60
             dgvMapa.Columns("Vendido").Width = 60
-            dgvMapa.Columns("atuest").Width = 30
+            dgvMapa.Columns("AtuEst").Width = 30
 
 
             With dgvMapa.Columns(0)
@@ -333,12 +333,12 @@ Public Class PosicaoFra
         Dim venda As New ClnVendas
         If lblStatusRec.Text = "Liberado" Then
             Try
-                venda.AtuaSitBal("N")
+                venda.AtuaSitRec("N")
             Catch ex As Exception
             End Try
         Else
             Try
-                venda.AtuaSitBal("S")
+                venda.AtuaSitRec("S")
             Catch ex As Exception
             End Try
         End If

@@ -23,10 +23,9 @@ Public Class ZeraEstoque
         ' 6 is the value of DialogResult.Yes, so only a Yes answer continues.
         If resultado = 6.0 Then
             Dim Produto As New ClnProduto
-            ' The branch code is taken from the first two characters of the item text, so it
-            ' relies on codes of at most two characters; Trim drops the padding after a
-            ' one-character code.
-            Produto.ZeraEstoque(Trim(Me.cmbEmpresa.Text.Substring(0, 2)))
+            ' The branch code is the first three characters of the item text, as in the other
+            ' forms; Trim drops the padding after a shorter code.
+            Produto.ZeraEstoque(Trim(Me.cmbEmpresa.Text.Substring(0, 3)))
 
             Dim objDados As New ClnAcerto
             With objDados

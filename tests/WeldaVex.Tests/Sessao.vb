@@ -65,6 +65,8 @@ Friend Module Sessao
         If Relogio Is Nothing Then
             Relogio = New Timer With {.Interval = 50}
             Relogio.Start()
+            ' An exception that escapes one of the program's event handlers fails the test.
+            AddHandler Application.ThreadException, Sub(s, e) Falha = If(Falha, e.Exception)
         End If
     End Sub
 
@@ -80,13 +82,14 @@ Friend Module Sessao
 
     Private Sub Relogio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Relogio.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f.GetType.Name = "MessageBoxForm" Then
+            If f.IsDisposed OrElse Not f.Visible Then
+            ElseIf f.GetType.Name = "MessageBoxForm" Then
                 Mensagens.Add(Campo(f, "msgbox_text"))
                 Dim botoes() As Button = Campo(f, "buttons")
                 ' Mono's message-box buttons carry their answer in their text (Yes, No, OK, Cancel…).
                 Dim quer = If(Respostas.Count > 0, Respostas.Dequeue.ToString, botoes(0).Text)
                 botoes.First(Function(x) x IsNot Nothing AndAlso x.Text.Replace("&", "") = quer).PerformClick()
-            ElseIf Passos.ContainsKey(f.Name) AndAlso f.Visible Then
+            ElseIf Passos.ContainsKey(f.Name) Then
                 Dim passo = Passos(f.Name)
                 Passos.Remove(f.Name)
                 ' Run outside this Tick, so the timer keeps answering what the step opens.
