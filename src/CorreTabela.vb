@@ -148,7 +148,7 @@ AntProdSeq:
             Qtd10 = dgv.Rows(wDados).Cells(13).Value
 
             wDados = wDados + 1
-            If wDados < dgv.RowCount - 1 Then
+            If wDados <= dgv.RowCount - 1 Then
                 Seq02 = Trim(dgv.Rows(wDados).Cells(0).Value) ' Sequencia para excluir caso tenha duplicidade
                 Barr01 = Trim(dgv.Rows(wDados).Cells(1).Value)
                 Cor02 = Trim(dgv.Rows(wDados).Cells(2).Value)

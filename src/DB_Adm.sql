@@ -198,7 +198,7 @@ CREATE TABLE caixa (
     Estatus varchar(30) NULL,
     formapgt int NULL,
     HorasLanc datetime NULL,
-    Imp varchar(30) NULL,
+    Imp varchar(30) NULL DEFAULT 'N',
     lanc varchar(30) NULL,
     seqven int NULL,
     tiplan varchar(10) NULL,

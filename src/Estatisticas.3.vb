@@ -231,7 +231,9 @@ Partial Public Class Estatisticas
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
         Me.Close()
     End Sub
-    Private Sub picFoto_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub picFoto_DoubleClick(sender As Object, e As EventArgs) Handles picFoto.DoubleClick
+        wArquivo = Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg"
+        wCaminhoFoto = Login.wLocalFPro & "\FotoPro\" & wArquivo
         CopiarFoto.ShowDialog()
     End Sub
 

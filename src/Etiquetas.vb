@@ -128,6 +128,7 @@ Public Class Etiquetas
             lblGra10.Text = ""
             lblRef.Text = txtReferencia.Text
             Dim DrREf As SqlDataReader
+            Dim wFoto As Object = Nothing
             ' The same search mode picks between the reference lookup and the barcode lookup here
             ' and in CarregaGrid.
             If cmbPesquisa.Text = "Referencia" Then
@@ -140,6 +141,7 @@ Public Class Etiquetas
                 lblPreco.Text = FormatCurrency(CStr(DrREf("venda")), 2)
                 wGrade = DrREf("grade")
                 wFornec = DrREf("fornecedor")
+                wFoto = DrREf("FotoProduto")
             End If
             ' If no product was found, wGrade stays empty and the size lookup runs with an empty
             ' key.
@@ -166,10 +168,10 @@ Public Class Etiquetas
             If DrFor1.Read Then
                 lblFornec.Text = DrFor1("nomefantasia")
             End If
-            ' The photo is read from the size-grid reader. A missing column, a null value or bytes
-            ' that are not an image all end in the placeholder icon.
+            ' The photo is the one read with the product. A null value or bytes that are not an
+            ' image end in the placeholder icon.
             Try
-                Dim data As Byte() = CType(DrREf("FotoProduto"), Byte())
+                Dim data As Byte() = CType(wFoto, Byte())
                 ' The stream is not closed, because an Image from FromStream needs its stream for
                 ' as long as the image is used.
                 Dim ms As New MemoryStream(data)
@@ -553,16 +555,14 @@ Public Class Etiquetas
                             streamW.Write(DesEti)
                             streamW.Close()
                         End If
-                        ' Windows file names are not case-sensitive, so "texto.txt" here is the
-                        ' file written above as "Texto.txt".
-                        If System.IO.File.Exists(Login.wLocalImp & "\texto.txt") Then
+                        If System.IO.File.Exists(Login.wLocalImp & "\Texto.txt") Then
                             ' PRN hands the job to impre.bat, found from the working directory.
                             ' Shell returns without waiting for it. Every other choice copies the
                             ' file to the path named by the port text, such as "LPT1".
                             If cmbPorta.Text = "PRN" Then
                                 Shell("impre.bat", AppWinStyle.MinimizedFocus)
                             Else
-                                System.IO.File.Copy(Login.wLocalImp & "\texto.txt", Trim(Me.cmbPorta.Text))
+                                System.IO.File.Copy(Login.wLocalImp & "\Texto.txt", Trim(Me.cmbPorta.Text), True)
                             End If
                         End If
                         Dim tempo As Integer = 0

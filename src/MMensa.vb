@@ -14,12 +14,13 @@ Public Class MMensa
         End If
         dgvSaida.AlternatingRowsDefaultCellStyle.BackColor = Color.Gainsboro 'muda cor alternativa do grid
         ' Each named column must exist in the returned table, otherwise Columns(name) yields
-        ' Nothing and setting the width fails.
+        ' Nothing and setting the width fails. Names are written as the query spells them:
+        ' Mono's grid matches them case-sensitively.
         dgvSaida.Columns("Data").Width = 90
-        dgvSaida.Columns("usuario").Width = 60
+        dgvSaida.Columns("Usuario").Width = 60
         dgvSaida.Columns("destino").Width = 20
         dgvSaida.Columns("Setor").Width = 60
-        dgvSaida.Columns("Mensagem").Width = 120
+        dgvSaida.Columns("mensagem").Width = 120
         With dgvSaida.Columns(0)
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
         End With
@@ -40,10 +41,10 @@ Public Class MMensa
         End If
         dgvRetorno.AlternatingRowsDefaultCellStyle.BackColor = Color.Gainsboro 'muda cor alternativa do grid
         dgvRetorno.Columns("Data").Width = 90
-        dgvRetorno.Columns("usuario").Width = 60
-        dgvRetorno.Columns("Origem").Width = 20
-        dgvRetorno.Columns("Setor").Width = 90
-        dgvRetorno.Columns("Mensagem").Width = 130
+        dgvRetorno.Columns("Usuario").Width = 60
+        dgvRetorno.Columns("origem").Width = 20
+        dgvRetorno.Columns("setor").Width = 90
+        dgvRetorno.Columns("mensagem").Width = 130
         dgvRetorno.Columns("sequencia").Width = 40
         dgvRetorno.Columns("estatus").Width = 20
         With dgvRetorno.Columns(0)

@@ -31,10 +31,10 @@ Public Class Solicitacao
         ' setting its width then throws. The handlers read cells by position: 2 is the request
         ' text, 5 the sequence and 6 the status.
         dgvRetorno.Columns("Data").Width = 90
-        dgvRetorno.Columns("usuario").Width = 60
-        dgvRetorno.Columns("Origem").Width = 20
-        dgvRetorno.Columns("Setor").Width = 90
-        dgvRetorno.Columns("Mensagem").Width = 130
+        dgvRetorno.Columns("Usuario").Width = 60
+        dgvRetorno.Columns("origem").Width = 20
+        dgvRetorno.Columns("setor").Width = 90
+        dgvRetorno.Columns("mensagem").Width = 130
         dgvRetorno.Columns("sequencia").Width = 40
         dgvRetorno.Columns("estatus").Width = 20
 
@@ -344,9 +344,7 @@ Public Class Solicitacao
                         ' writes out the text and releases the file. Every size rewrites the same
                         ' file, so each size's content is sent before the next size overwrites it.
                         gravar.Close()
-                        ' Windows file names ignore case, so "texto.txt" is the same file that was
-                        ' just written as "Texto.txt".
-                        If File.Exists(Login.wLocalImp + "\texto.txt") Then
+                        If File.Exists(Login.wLocalImp + "\Texto.txt") Then
                             If cmbPorta.Text = "PRN" Then
                                 ' Shell starts the batch file and returns without waiting for it
                                 ' to finish.
@@ -354,7 +352,7 @@ Public Class Solicitacao
                             Else
                                 ' For any port other than PRN, the file is copied straight to the
                                 ' device named in cmbPorta, such as LPT1 or COM1.
-                                File.Copy(Login.wLocalImp + "\texto.txt", Trim(cmbPorta.Text))
+                                File.Copy(Login.wLocalImp + "\Texto.txt", Trim(cmbPorta.Text), True)
                             End If
                         End If
                     End If
@@ -566,11 +564,11 @@ Public Class Solicitacao
                     gravar.Write(conteudo)
                     gravar.Close()
 
-                    If File.Exists(Login.wLocalImp + "\texto.txt") Then
+                    If File.Exists(Login.wLocalImp + "\Texto.txt") Then
                         If cmbPorta.Text = "PRN" Then
                             Shell("impre.bat")
                         Else
-                            File.Copy(Login.wLocalImp + "\texto.txt", Trim(cmbPorta.Text))
+                            File.Copy(Login.wLocalImp + "\Texto.txt", Trim(cmbPorta.Text), True)
                         End If
                     End If
 
