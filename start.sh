@@ -23,7 +23,12 @@ dotnet stubs/UniNFe/bin/Debug/net10.0/UniNFe.dll $exe/WeldaVex.cfg 2580 11222333
 uninfe=$!
 dotnet stubs/ACBrMonitor/bin/Debug/net10.0/ACBrMonitor.dll $exe/WeldaVex.cfg > dados/acbr.log 2>&1 &
 acbr=$!
-trap 'kill $servidor $smtp $uninfe $acbr 2>/dev/null || true' EXIT
+# Posição das Unidades reads the central base Licencas at the host the code names: /etc/hosts points
+# that name at this machine, where the stand-in answers on SQL Server's default port too.
+grep -q ' dbserver.example$' /etc/hosts || echo '127.0.0.1 dbserver.example' >> /etc/hosts
+dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll 1433 dados src/DB_Adm.sql > dados/licencas.log 2>&1 &
+licencas=$!
+trap 'kill $servidor $licencas $smtp $uninfe $acbr 2>/dev/null || true' EXIT
 for _ in $(seq 100); do [ -f dados/email/ca.crt ] && break; sleep 0.2; done
 cert-sync --quiet --user dados/email/ca.crt
 # printer: CUPS with the cups-pdf queue as the default printer (PDFs in ~/PDF)

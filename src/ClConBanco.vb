@@ -147,8 +147,8 @@ Public Class ClConBanco
                 .Connection = Conn
             End With
             ' There is no close in Finally here. The returned reader needs the connection open
-            ' while it is read.
-            Return cmd.ExecuteReader()
+            ' while it is read, and closing the reader closes it.
+            Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
 
         Catch ex As Exception
             Throw ex

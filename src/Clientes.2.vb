@@ -25,7 +25,7 @@ Partial Public Class Clientes
         dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
         ' The widths are set by column name with no Try, so the query result must contain every
         ' one of these columns.
-        dgv.Columns("nome").Width = 180
+        dgv.Columns("Nome").Width = 180
         dgv.Columns("Telefone").Width = 90
         dgv.Columns("cnpj").Width = 90
         dgv.Columns("cpf").Width = 90

@@ -48,6 +48,8 @@ Partial Public Class Clientes
                 mskTelefone.Text = rdrCliente("telefone").Replace(" ", "")
                 dtpData.Value = Format(rdrCliente("Data"), "dd/MM/yyyy")
                 txtCredito.Text = rdrCliente("credito")
+                txtSite.Text = rdrCliente("site").ToString
+                txtRG.Text = rdrCliente("ie").ToString
 
             End If
 
@@ -452,7 +454,7 @@ Partial Public Class Clientes
             End With
 
             Try
-
+                bcoDebito.GraLancFolhaCaixa()
             Catch ex As Exception
 
             End Try

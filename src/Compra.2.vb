@@ -13,8 +13,8 @@ Partial Public Class Compra
         dgvFornecedor.DataSource = CNFornecedor.Lista(txtNome.Text).Tables(0)
         dgvFornecedor.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
 
-        dgvFornecedor.Columns("razao").Width = 100
-        dgvFornecedor.Columns("telefone").Width = 90
+        dgvFornecedor.Columns("Razao").Width = 100
+        dgvFornecedor.Columns("Telefone").Width = 90
         dgvFornecedor.Columns("cnpj").Width = 100
         dgvFornecedor.Columns("email").Width = 100
         dgvFornecedor.Columns("codigo").Width = 40
@@ -39,20 +39,20 @@ Partial Public Class Compra
         dgvItens.DataSource = CNVenda.ListaItens(txtPedido.Text).Tables(0)
         dgvItens.AlternatingRowsDefaultCellStyle.BackColor = Color.Gainsboro
 
-        dgvItens.Columns("seq").Width = 50
-        dgvItens.Columns("referencia").Width = 70
-        dgvItens.Columns("descricao").Width = 190
-        dgvItens.Columns("cor").Width = 90
+        dgvItens.Columns("Seq").Width = 50
+        dgvItens.Columns("Referencia").Width = 70
+        dgvItens.Columns("Descricao").Width = 190
+        dgvItens.Columns("Cor").Width = 90
         dgvItens.Columns("qtd").Width = 50
-        dgvItens.Columns("valor").DefaultCellStyle.Format = "C2"
-        dgvItens.Columns("valor").Width = 70
-        dgvItens.Columns("desconto").DefaultCellStyle.Format = "C2"
-        dgvItens.Columns("desconto").Width = 60
+        dgvItens.Columns("Valor").DefaultCellStyle.Format = "C2"
+        dgvItens.Columns("Valor").Width = 70
+        dgvItens.Columns("Desconto").DefaultCellStyle.Format = "C2"
+        dgvItens.Columns("Desconto").Width = 60
 
-        dgvItens.Columns("total").DefaultCellStyle.Format = "C2"
-        dgvItens.Columns("total").Width = 80
-        dgvItens.Columns("entregue").Width = 60
-        dgvItens.Columns("sit").Width = 30
+        dgvItens.Columns("Total").DefaultCellStyle.Format = "C2"
+        dgvItens.Columns("Total").Width = 80
+        dgvItens.Columns("Entregue").Width = 60
+        dgvItens.Columns("Sit").Width = 30
 
         dgvItens.Columns("dis01").Width = 40
         dgvItens.Columns("dis02").Width = 40
@@ -118,9 +118,9 @@ Partial Public Class Compra
         ' Rows whose situation cell reads "E" are painted in tomato. On an empty grid the loop
         ' does not run.
         Do Until wdados > dgvItens.RowCount - 1
-            msit = dgvItens.Rows(wdados).Cells(8).Value
-            If CStr(dgvItens.Rows(wdados).Cells(8).Value) = "E" Then
-                dgvItens.Rows(wdados).Cells(8).Style.ForeColor = Color.Tomato
+            msit = dgvItens.Rows(wdados).Cells(9).Value
+            If CStr(dgvItens.Rows(wdados).Cells(9).Value) = "E" Then
+                dgvItens.Rows(wdados).Cells(9).Style.ForeColor = Color.Tomato
             End If
             wdados = wdados + 1
         Loop

@@ -111,7 +111,7 @@ Public Class ContasP
         Me.Close()
     End Sub
 
-    Private Sub ContasR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ContasP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim clsPlano As New ClnContas
         Dim drPlan As SqlClient.SqlDataReader
 
@@ -223,7 +223,7 @@ Public Class ContasP
     ''' banks were loaded.
     ''' </summary>
     Private Sub btnReceber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReceber.Click
-        dtpRecebe.Text = Date.Now
+        dtpRecebe.Value = Date.Now
         dtpRecebe.Enabled = True
         txtValRec.Enabled = True
         cmbBanco.Enabled = True
@@ -420,7 +420,7 @@ Public Class ContasP
         End If
     End Sub
 
-    Private Sub txtValor_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtValor_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValor.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             e.Handled = True
             btnGravar.Focus()
@@ -436,7 +436,7 @@ Public Class ContasP
         End If
     End Sub
 
-    Private Sub txtValRec_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtValRec_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValRec.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             e.Handled = True
         End If
@@ -463,35 +463,35 @@ Public Class ContasP
         Call CarregaGrid2()
     End Sub
 
-    Private Sub cmbTipoDoc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbTipoDoc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbTipoDoc.KeyPress
         If Char.IsNumber(e.KeyChar) = False Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub txtDocumento_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDocumento_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDocumento.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub dtpData_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dtpData_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtpData.KeyPress
         If Char.IsNumber(e.KeyChar) = False Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub txtCodigo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCodigo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigo.KeyPress
         If Char.IsNumber(e.KeyChar) = False Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub txtDescricao_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDescricao_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescricao.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
@@ -505,7 +505,7 @@ Public Class ContasP
         End If
     End Sub
 
-    Private Sub dtpRecebe_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dtpRecebe_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtpRecebe.KeyPress
         If Char.IsNumber(e.KeyChar) = False Then
             e.Handled = True
             SendKeys.Send("{TAB}")

@@ -188,7 +188,7 @@ Public Class ContasR
     End Sub
 
     Private Sub btnReceber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReceber.Click
-        dtpRecebe.Text = Date.Now
+        dtpRecebe.Value = Date.Now
         dtpRecebe.Enabled = True
         txtValRec.Enabled = True
         cmbBanco.Enabled = True
@@ -296,6 +296,7 @@ Public Class ContasR
                     .Tipo = "$"
                 End With
                 Try
+                    objLancBanco.GraLancFolhaCaixa()
                 Catch ex As Exception
                 End Try
             End If
@@ -312,6 +313,7 @@ Public Class ContasR
                     .Saldo = wValRec
                     .Codigo = bnc
                 End With
+                objBanco.AlterarSaldo()
                 ' A remainder is offered only for a partial payment. For example, a value of
                 ' 100.00 with 60.00 paid can create a new open entry of 40.00 for the same client,
                 ' sequence and document. If the paid value equals or exceeds the document value,
@@ -376,7 +378,7 @@ Public Class ContasR
         CarregaGrid2()
     End Sub
 
-    Private Sub txtValor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtValor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValor.KeyPress
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
             e.Handled = True
             btnGravar.Focus()
@@ -390,7 +392,7 @@ Public Class ContasR
 
     End Sub
 
-    Private Sub txtValRec_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtValRec_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValRec.KeyPress
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
             e.Handled = True
         End If
@@ -659,35 +661,35 @@ Public Class ContasR
         CarregaGrid2()
     End Sub
 
-    Private Sub cmbTipoDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbTipoDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbTipoDoc.KeyPress
         If Not Char.IsNumber(e.KeyChar) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub txtDocumento_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDocumento_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDocumento.KeyPress
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub dtpData_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dtpData_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtpData.KeyPress
         If Not Char.IsNumber(e.KeyChar) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub txtCodigo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCodigo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigo.KeyPress
         If Not Char.IsNumber(e.KeyChar) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub txtDescricao_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDescricao_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescricao.KeyPress
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
@@ -701,7 +703,7 @@ Public Class ContasR
         End If
     End Sub
 
-    Private Sub dtpRecebe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dtpRecebe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtpRecebe.KeyPress
         If Not Char.IsNumber(e.KeyChar) Then
             e.Handled = True
             SendKeys.Send("{TAB}")

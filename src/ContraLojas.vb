@@ -16,7 +16,7 @@ Public Class ContraLojas
             dgvContratos.DefaultCellStyle.BackColor = Color.Gainsboro
 
             dgvContratos.Columns("Contrato").Width = 80
-            dgvContratos.Columns("Razao").Width = 260
+            dgvContratos.Columns("razao").Width = 260
             dgvContratos.Columns("Vencimento").Width = 80
             dgvContratos.Columns("Negociar").Width = 80
 
@@ -51,10 +51,10 @@ Public Class ContraLojas
             dgvSeguro.DataSource = Cln.ListaVencSegu(Trim(Format(Date.Now, "dd/MM/yyyy"))).Tables(0)
             dgvSeguro.DefaultCellStyle.BackColor = Color.Gainsboro
 
-            dgvSeguro.Columns("Contrato").Width = 70
-            dgvSeguro.Columns("Seguro").Width = 60
+            dgvSeguro.Columns("Data").Width = 70
+            dgvSeguro.Columns("Produto").Width = 60
             dgvSeguro.Columns("Vencimento").Width = 70
-            dgvSeguro.Columns("Negociar").Width = 70
+            dgvSeguro.Columns("Renovar").Width = 70
 
 
             With dgvSeguro.Columns(0)

@@ -1256,8 +1256,8 @@ GO
 -- vPrevVendas: items sold per year / month / store (ClnVendas.4 sums qtd by
 -- LEFT(codbarras,8), mes, ano and loja).
 CREATE VIEW vPrevVendas AS
-SELECT YEAR(cadvenda.data) AS ano,
-       MONTH(cadvenda.data) AS mes,
+SELECT CONVERT(varchar(4), YEAR(cadvenda.data)) AS ano,
+       CONVERT(varchar(2), MONTH(cadvenda.data)) AS mes,
        cadvenda.loja AS loja,
        cadvenda.codbarras AS codbarras,
        cadvenda.qtd AS qtd

@@ -593,6 +593,7 @@ Public Class FecCaixa
         ' Editing a payment form needs at least one row and chain-wide access.
         If dgv6.RowCount - 1 >= 0 And Login.wUnidadeAcesso = "" Then
             AtuFPgto.ShowDialog()
+            dtpData2_TextChanged(sender, e)
         End If
 
     End Sub
@@ -867,6 +868,7 @@ Public Class FecCaixa
 
     Private Sub btnIncVal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIncVal.Click
         AcerCaixa.ShowDialog()
+        dtpData2_TextChanged(sender, e)
     End Sub
 
     Private Sub dgv5_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv5.DoubleClick

@@ -18,8 +18,8 @@ Partial Public Class Fornecedor
 
         dgv.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.Silver
 
-        dgv.Columns("razao").Width = 240
-        dgv.Columns("telefone").Width = 100
+        dgv.Columns(0).Width = 240
+        dgv.Columns("Telefone").Width = 100
         dgv.Columns("cnpj").Width = 120
         dgv.Columns("email").Width = 170
         dgv.Columns("codigo").Width = 50
@@ -332,6 +332,7 @@ Partial Public Class Fornecedor
             .cidade = Trim(txtCidade.Text)
             .cpf_cnpj = Trim(mskCPF_CNPJ.Text).Replace(".", "").Replace("-", "").Replace("/", "")
             .telefone = Trim(mskTelefone.Text)
+            .fax = Trim(mskFax.Text)
             .email = Trim(txtEmail.Text)
             .site = Trim(txtSite.Text)
             .contato = Trim(txtcontato.Text)

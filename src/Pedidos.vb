@@ -128,11 +128,11 @@ Public Class Pedidos
         Me.Close()
     End Sub
 
-    Private Sub dtpDatFin_TextChanged(sender As Object, e As EventArgs) Handles dtpDatFin.TextChanged
+    Private Sub dtpDatFin_TextChanged(sender As Object, e As EventArgs) Handles dtpDatFin.ValueChanged
         CarregaGrid()
     End Sub
 
-    Private Sub dtpDatIni_TextChanged(sender As Object, e As EventArgs) Handles dtpDatIni.TextChanged
+    Private Sub dtpDatIni_TextChanged(sender As Object, e As EventArgs) Handles dtpDatIni.ValueChanged
         CarregaGrid()
     End Sub
 

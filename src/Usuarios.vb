@@ -10,7 +10,7 @@ Public Class Usuarios
 
         dgv.Columns("login").Width = 100
         dgv.Columns("data").Width = 130
-        dgv.Columns("codigo").Width = 50
+        dgv.Columns("Codigo").Width = 50
         dgv.Columns("estatus").Width = 50
         dgv.Columns("acesso").Width = 30
         dgv.Columns("Und").Width = 30

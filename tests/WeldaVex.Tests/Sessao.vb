@@ -15,6 +15,7 @@ Friend Module Sessao
     Private ReadOnly Passos As New Dictionary(Of String, Action(Of Form))
     Private WithEvents Relogio As Timer
     Private Falha As Exception
+    Private ReadOnly Vistas As New Dictionary(Of Form, Date)
 
     Public ReadOnly Property Forms As Global.WeldaVex.My.MyProject.MyForms
         Get
@@ -38,7 +39,7 @@ Friend Module Sessao
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
-        Respostas.Clear() : Passos.Clear() : Mensagens.Clear()
+        Respostas.Clear() : Passos.Clear() : Mensagens.Clear() : Vistas.Clear()
         Dim erro = Falha
         Falha = Nothing
         If erro IsNot Nothing Then Throw New Exception("Falhou um passo dado numa tela", erro)
@@ -82,20 +83,28 @@ Friend Module Sessao
 
     Private Sub Relogio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Relogio.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f.IsDisposed OrElse Not f.Visible Then
+            If f.IsDisposed OrElse Not f.Visible OrElse Not f.IsHandleCreated Then
             ElseIf f.GetType.Name = "MessageBoxForm" Then
                 Mensagens.Add(Campo(f, "msgbox_text"))
                 Dim botoes() As Button = Campo(f, "buttons")
                 ' Mono's message-box buttons carry their answer in their text (Yes, No, OK, Cancel…).
                 Dim quer = If(Respostas.Count > 0, Respostas.Dequeue.ToString, botoes(0).Text)
                 botoes.First(Function(x) x IsNot Nothing AndAlso x.Text.Replace("&", "") = quer).PerformClick()
-            ElseIf Passos.ContainsKey(f.Name) Then
+            ElseIf Not Passos.ContainsKey(f.Name) Then
+                ' A dialog no step answers would hang the run: after 15 s it fails the test and is closed.
+                If Not Vistas.ContainsKey(f) Then Vistas(f) = Date.Now
+                If f.Modal AndAlso Date.Now - Vistas(f) > TimeSpan.FromSeconds(15) Then
+                    Falha = If(Falha, New TimeoutException("Tela sem resposta: " & f.Name & " " & f.Text))
+                    f.Close()
+                End If
+            Else
                 Dim passo = Passos(f.Name)
                 Passos.Remove(f.Name)
                 ' Run outside this Tick, so the timer keeps answering what the step opens.
                 f.BeginInvoke(Sub()
                                   Try
                                       passo(f)
+                                      If Not f.IsDisposed AndAlso f.Visible AndAlso f.Modal Then f.Close()
                                   Catch ex As Exception
                                       Falha = If(Falha, ex)
                                       f.Close()

@@ -67,22 +67,17 @@ Public Class VendasTestes
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>
-    ''' Runs acao in the form's modal loop once the current step has returned, so that the message
-    ''' boxes and dialogs it opens are served (Sessao's timer does not tick inside its own step).
-    ''' </summary>
+    ''' <summary>The rest of a step (Sessao already runs steps outside its timer's tick).</summary>
     Private Shared Sub Depois(ByVal f As Form, ByVal acao As Action)
-        f.BeginInvoke(Sub()
-                          Try
-                              acao()
-                          Catch ex As Exception
-                              Falha = ex
-                              f.Close()
-                          End Try
-                      End Sub)
+        Try
+            acao()
+        Catch ex As Exception
+            Falha = ex
+            f.Close()
+        End Try
     End Sub
 
-    ' What went wrong in a Depois action (BeginInvoke keeps its exceptions to itself).
+    ' What went wrong in a Depois action.
     Private Shared Falha As Exception
 
     Private Shared Sub Abrir(ByVal item As ToolStripMenuItem)

@@ -1,0 +1,464 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports WeldaVex
+
+''' <summary>
+''' Finance jobs from Principal's Financeiro menu: payables, receivables, cash closing and its
+''' credits, the cash sheet, the credit forecast and the yearly map. Payment forms and the stores'
+''' cash lines (written by FormaPgto and the point-of-sale program) are inserted with SQL here.
+''' </summary>
+<Collection("Programa")>
+Public Class FinanceiroTestes
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sessao.Sair()
+    End Sub
+
+    Private Shared ReadOnly Sorteio As New Random
+
+    Private Shared Function Unico() As String
+        Return CStr(Sorteio.Next(100000, 999999))
+    End Function
+
+
+
+    Private Shared Function Consulta(ByVal sql As String, ByVal ParamArray ps() As SqlParameter) As DataTable
+        Return New ClConBanco().RetornaDataSet(sql, ps).Tables(0)
+    End Function
+
+    Private Shared Sub DuploClique(ByVal c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A date picked as a user picks it: Mono raises no TextChanged when Value is set in code.</summary>
+    Private Shared Sub MudaData(ByVal dtp As DateTimePicker, ByVal d As Date)
+        dtp.Value = d
+        TextoMudou(dtp)
+    End Sub
+
+    ''' <summary>TextChanged, which Mono does not raise when a DropDownList combo's index is set in code.</summary>
+    Private Shared Sub TextoMudou(ByVal c As Control)
+        GetType(Control).GetMethod("OnTextChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Linha(ByVal g As DataGridView, ByVal coluna As String, ByVal valor As String) As DataGridViewRow
+        Return g.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(coluna).Value).Trim = valor)
+    End Function
+
+    Private Shared Sub Escolher(ByVal cmb As ComboBox, ByVal texto As String)
+        cmb.SelectedIndex = cmb.Items.Cast(Of Object).ToList.FindIndex(Function(i) CStr(i).Contains(texto))
+    End Sub
+
+    ''' <summary>A bank through ClnBancos (no form keeps table Bancos); returns its code.</summary>
+    Private Shared Function NovoBanco(ByVal nome As String) As String
+        Dim b As New ClnBancos With {.Banco = nome, .Agencia = "0001", .Conta = "C" & nome, .Contato = "", .Saldo = "1000"}
+        b.Gravar()
+        Return CStr(Consulta("select codigo from bancos where banco = @b", New SqlParameter("@b", nome)).Rows(0)(0))
+    End Function
+
+    ''' <summary>A sales payment form, as FormaPgto (issue 9) would write it (credit days in a 39-character mask); returns its code.</summary>
+    Private Shared Function NovaForma(ByVal nome As String, ByVal banco As String, ByVal credito As String) As String
+        Call New ClConBanco().ExecutaComando("insert into formapgto (forma, descricao, tipoforma, estatus, credito, taxa, banco, disporc, somafec, gercred, opccupom) values (@f, 'CARTAO', 'V', 'A', @c, 2, @b, 'S', 'S', 'N', '03')",
+            New SqlParameter("@f", nome), New SqlParameter("@c", credito.PadRight(39)), New SqlParameter("@b", banco))
+        Return CStr(Consulta("select codigo from formapgto where forma = @f", New SqlParameter("@f", nome)).Rows(0)(0))
+    End Function
+
+    ''' <summary>A cash line of unit 1, as the stores' point-of-sale program writes it.</summary>
+    Private Shared Sub NovoCaixa(ByVal forma As String, ByVal valor As Decimal, ByVal dia As Date, ByVal doc As String)
+        Call New ClConBanco().ExecutaComando("insert into caixa (formapgt, dataoper, valor, valorsaida, troco, documento, controle, usuario, descricao, tiplan, lanc, codigo, unidade, seqven, Imp) values (@f, @d, @v, 0, 0, @doc, 'P', 'loja', 'VENDA', 'V', 'V', 0, 1, 0, 'S')",
+            New SqlParameter("@f", forma), New SqlParameter("@d", dia), New SqlParameter("@v", valor), New SqlParameter("@doc", doc))
+    End Sub
+
+    Private Shared Sub NovoPlano(ByVal grupo As String, ByVal referencia As String, ByVal condicao As String)
+        Dim c As New ClnContas With {.Grupo = grupo, .Nome = grupo, .Classifica = "CLASSE " & referencia, .Referencia = referencia, .Tipo = "F", .Condicao = condicao, .Modelo = "1"}
+        c.GravarPlanCta()
+    End Sub
+
+    <Fact>
+    Public Sub ContaAPagarLancadaPagaEListada()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), banco = NovoBanco("BANCO P" & u)
+        NovoPlano("DESPESAS " & u, "9." & u, "D")
+        Dim forn As New clnFornecedor With {.nome = "FORNEC " & u, .nomefantasia = "F" & u, .data = Date.Today}
+        forn.Gravar()
+        Dim pagos As DataGridViewRow = Nothing
+        Sessao.AoAbrir("ContasP", Sub(f)
+                                      Dim c = CType(f, ContasP)
+                                      c.txtNome.Text = "FORNEC " & u
+                                      DuploClique(c.dgvFornecedor)
+                                      c.txtDescricao.Text = "ALUGUEL " & u
+                                      c.txtValor.Text = "150,00"
+                                      c.txtDocumento.Text = u
+                                      c.btnGravar.PerformClick()
+                                      c.dgvCp.CurrentCell = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u).Cells(0)
+                                      DuploClique(c.dgvCp)
+                                      c.btnReceber.PerformClick()
+                                      Escolher(c.cmbBanco, "BANCO P" & u)
+                                      c.cmbTDoc.SelectedItem = "DESPESAS " & u : TextoMudou(c.cmbTDoc)
+                                      Escolher(c.cmbPlanCta, "9." & u)
+                                      c.txtValRec.Text = "150,00"
+                                      c.btnGravar.PerformClick()
+                                      c.ChkBaixada.Checked = True
+                                      pagos = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u)
+                                  End Sub)
+        p.ContasAPagarToolStripMenuItem.PerformClick()
+        Assert.NotNull(pagos)
+        Assert.Equal(150D, CDec(pagos.Cells("Recebido").Value))
+        ' The payment reaches the cash sheet of the bank (installation "01").
+        Dim folha = Consulta("select debito, banco from FolhaCaixa where descricao like @d", New SqlParameter("@d", "%" & u))
+        Assert.Equal(150D, CDec(folha.Rows(0)("debito")))
+        Assert.Equal(banco, CStr(folha.Rows(0)("banco")))
+    End Sub
+
+    <Fact>
+    Public Sub ContaAReceberLancadaRecebidaChegaNaFolhaCaixa()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), banco = NovoBanco("BANCO R" & u)
+        NovoPlano("RECEITAS " & u, "8." & u, "C")
+        Dim cli As New clnClientes With {.nome = "CLIENTE " & u, .data = Date.Today}
+        cli.Gravar()
+        Dim recebidos As DataGridViewRow = Nothing
+        Sessao.AoAbrir("ContasR", Sub(f)
+                                      Dim c = CType(f, ContasR)
+                                      c.txtNome.Text = "CLIENTE " & u
+                                      DuploClique(c.dgvClientes)
+                                      c.txtDescricao.Text = "MENSALIDADE " & u
+                                      c.txtValor.Text = "80,00"
+                                      c.txtDocumento.Text = u
+                                      c.btnGravar.PerformClick()
+                                      c.dgvCr.CurrentCell = Linha(c.dgvCr, "Descricao", "MENSALIDADE " & u).Cells(0)
+                                      DuploClique(c.dgvCr)
+                                      c.btnReceber.PerformClick()
+                                      Escolher(c.cmbBanco, "BANCO R" & u)
+                                      c.cmbTDoc.SelectedItem = "RECEITAS " & u : TextoMudou(c.cmbTDoc)
+                                      Escolher(c.cmbPlanCta, "8." & u)
+                                      c.txtValRec.Text = "80,00"
+                                      c.btnGravar.PerformClick()
+                                      c.ChkBaixada.Checked = True
+                                      recebidos = Linha(c.dgvCr, "Descricao", "MENSALIDADE " & u)
+                                  End Sub)
+        p.ContasAReceberToolStripMenuItem.PerformClick()
+        Assert.NotNull(recebidos)
+        Assert.Equal(80D, CDec(recebidos.Cells("Recebido").Value))
+        Dim folha = Consulta("select credito, banco from FolhaCaixa where descricao like @d", New SqlParameter("@d", "%" & u))
+        Assert.Equal(80D, CDec(folha.Rows(0)("credito")))
+        Assert.Equal(banco, CStr(folha.Rows(0)("banco")))
+    End Sub
+
+    <Fact>
+    Public Sub ContasFiltramAsTeclasDoValor()
+        Dim p = Sessao.Entrar()
+        Dim teclas As New List(Of Char)
+        For Each nome In {"ContasP", "ContasR"}
+            Sessao.AoAbrir(nome, Sub(f)
+                            Dim valor = CType(f.Controls.Find("txtValor", True)(0), TextBox)
+                            For Each t In {"."c, "a"c, "5"c}
+                                Dim ev As New KeyPressEventArgs(t)
+                                GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(valor, {ev})
+                                teclas.Add(ev.KeyChar)
+                            Next
+                        End Sub)
+        Next
+        p.ContasAPagarToolStripMenuItem.PerformClick()
+        p.ContasAReceberToolStripMenuItem.PerformClick()
+        ' A dot becomes the decimal comma, a letter is dropped, a digit passes.
+        Assert.Equal({","c, ChrW(0), "5"c, ","c, ChrW(0), "5"c}, teclas.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub FechamentoDeCaixaGeraOsCreditosDoDia()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), dia = New Date(2025, 3, 11)
+        Dim forma = NovaForma("CRED FEC " & u, NovoBanco("BANCO F" & u), "030 060")
+        NovoCaixa(forma, 100D, dia, u)
+        Dim total As String = ""
+        Sessao.AoAbrir("FecCaixa", Sub(f)
+                                       Dim c = CType(f, FecCaixa)
+                                       MudaData(c.dtpIni, dia)
+                                       MudaData(c.dtpData2, dia)
+                                       total = c.lblTotCxF.Text
+                                       Sessao.Clicar(c.btnCredito)
+                                   End Sub)
+        p.FechamentoDeCaixaToolStripMenuItem.PerformClick()
+        Assert.Contains("Processo Finalizado", Sessao.Mensagens)
+        ' 100 less the 2 % fee, in two instalments.
+        Dim cred = Consulta("select valor from creditos where formapgt = @f", New SqlParameter("@f", forma))
+        Assert.Equal(2, cred.Rows.Count)
+        Assert.Equal(98D, cred.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r("valor"))))
+    End Sub
+
+    <Fact>
+    Public Sub FechamentoRecusaCreditosJaGerados()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), dia = New Date(2025, 3, 12)
+        Dim forma = NovaForma("CRED DUP " & u, NovoBanco("BANCO D" & u), "030")
+        NovoCaixa(forma, 50D, dia, u)
+        Sessao.AoAbrir("FecCaixa", Sub(f)
+                                       Dim c = CType(f, FecCaixa)
+                                       MudaData(c.dtpIni, dia)
+                                       MudaData(c.dtpData2, dia)
+                                       Sessao.Clicar(c.btnCredito)
+                                       Sessao.Clicar(c.btnCredito)
+                                   End Sub)
+        p.FechamentoDeCaixaToolStripMenuItem.PerformClick()
+        Assert.Contains("Não é possivel Realizar o Procedimento, pois ja existem Registros desta Data", Sessao.Mensagens)
+        Assert.Equal(1, Consulta("select valor from creditos where formapgt = @f", New SqlParameter("@f", forma)).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AcertoIncluiFormaDePagamentoNoCaixaDoDia()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), dia = New Date(2025, 3, 13)
+        Dim forma = NovaForma("ACERTO " & u, NovoBanco("BANCO A" & u), "030")
+        Dim detalhe As DataGridViewRow = Nothing
+        Sessao.AoAbrir("FecCaixa", Sub(f)
+                                       Dim c = CType(f, FecCaixa)
+                                       MudaData(c.dtpIni, dia)
+                                       MudaData(c.dtpData2, dia)
+                                       Sessao.AoAbrir("AcerCaixa", Sub(a)
+                                                                       Dim x = CType(a, AcerCaixa)
+                                                                       Escolher(x.cmbForma, "ACERTO " & u)
+                                                                       x.txtValor.Text = "25,50"
+                                                                       x.txtDocumento.Text = u
+                                                                       x.btnGravar.PerformClick()
+                                                                   End Sub)
+                                       Sessao.Clicar(c.btnIncVal)
+                                       detalhe = Linha(c.dgv6, "Doc", u)
+                                   End Sub)
+        p.FechamentoDeCaixaToolStripMenuItem.PerformClick()
+        ' FecCaixa shows the new line as soon as AcerCaixa closes.
+        Assert.NotNull(detalhe)
+        Assert.Equal(forma, CStr(detalhe.Cells("Cod").Value))
+        Assert.Equal(25.5D, CDec(detalhe.Cells("Valor").Value))
+    End Sub
+
+    <Fact>
+    Public Sub AtuFPgtoTrocaAFormaDaLinhaDoCaixa()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), dia = New Date(2025, 3, 14), banco = NovoBanco("BANCO T" & u)
+        Dim antiga = NovaForma("ANTIGA " & u, banco, "030"), nova = NovaForma("NOVA " & u, banco, "030")
+        NovoCaixa(antiga, 40D, dia, u)
+        Dim detalhe As DataGridViewRow = Nothing
+        Sessao.AoAbrir("FecCaixa", Sub(f)
+                                       Dim c = CType(f, FecCaixa)
+                                       MudaData(c.dtpIni, dia)
+                                       MudaData(c.dtpData2, dia)
+                                       c.TabControl1.SelectedTab = c.TabPage2
+                                       c.dgv6.CurrentCell = Linha(c.dgv6, "Doc", u).Cells(0)
+                                       Sessao.AoAbrir("AtuFPgto", Sub(a)
+                                                                      Dim x = CType(a, AtuFPgto)
+                                                                      Escolher(x.cmbForma, "NOVA " & u)
+                                                                      x.btnGravar.PerformClick()
+                                                                  End Sub)
+                                       DuploClique(c.dgv6)
+                                       detalhe = Linha(c.dgv6, "Doc", u)
+                                   End Sub)
+        p.FechamentoDeCaixaToolStripMenuItem.PerformClick()
+        Assert.Equal(nova, CStr(detalhe.Cells("Cod").Value))
+        Dim cx = Consulta("select formapgt, valor from caixa where documento = @d", New SqlParameter("@d", u))
+        Assert.Equal(nova, CStr(cx.Rows(0)("formapgt")))
+        Assert.Equal(40D, CDec(cx.Rows(0)("valor")))
+    End Sub
+
+    <Fact>
+    Public Sub LancCreditosGeraOsCreditosDoPeriodo()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), dia = New Date(2025, 4, 8)
+        Dim forma = NovaForma("LANC " & u, NovoBanco("BANCO L" & u), "030")
+        NovoCaixa(forma, 60D, dia, u)
+        NovoCaixa(forma, 40D, dia, u & "1")
+        Sessao.AoAbrir("LancCreditos", Sub(f)
+                                           Dim c = CType(f, LancCreditos)
+                                           MudaData(c.dtpInicio, dia)
+                                           MudaData(c.dtpFinal, dia)
+                                           c.btnGerar.PerformClick()
+                                       End Sub)
+        p.CreditoDeFechamentoDeCaixaToolStripMenuItem.PerformClick()
+        Assert.Contains("Processo Finalizado", Sessao.Mensagens)
+        Dim cred = Consulta("select valor from creditos where formapgt = @f", New SqlParameter("@f", forma))
+        Assert.Equal(98D, cred.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r("valor"))))
+    End Sub
+
+    <Fact>
+    Public Sub CreditosExcluiUmCreditoDoDia()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), dia = New Date(2025, 4, 9)
+        Dim forma = NovaForma("EXC " & u, NovoBanco("BANCO E" & u), "030")
+        Dim v As New ClnVendas With {.Data = "09/04/2025", .DataCred = "09/05/2025", .ValorCred = "33", .NumPedido = u, .formapgto = forma, .valor = "33", .Empresa = "1"}
+        v.GravarCredito()
+        Sessao.AoAbrir("Creditos", Sub(f)
+                                       Dim c = CType(f, Creditos)
+                                       MudaData(c.dtpData, dia)
+                                       c.dgv.CurrentCell = Linha(c.dgv, "Documento", u).Cells(0)
+                                       c.btnExcluir.PerformClick()
+                                   End Sub)
+        p.ExclusãoDeCreditoDeLançamentoToolStripMenuItem.PerformClick()
+        Assert.Contains("Registro excluído com sucesso", Sessao.Mensagens)
+        Assert.Equal(0, Consulta("select sequencia from creditos where documento = @d", New SqlParameter("@d", u)).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PrevFinanceiraMostraOsCreditosFuturosDoBanco()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), banco = "BANCO V" & u
+        Dim forma = NovaForma("PREV " & u, NovoBanco(banco), "030")
+        For Each v In {"70", "30"}
+            Dim c As New ClnVendas With {.Data = "10/06/2025", .DataCred = "10/07/2025", .ValorCred = v, .NumPedido = u, .formapgto = forma, .valor = v, .Empresa = "1"}
+            c.GravarCredito()
+        Next
+        Dim futuro As String = "", mes As String = ""
+        Sessao.AoAbrir("PrevFinanceira", Sub(f)
+                                             Dim c = CType(f, PrevFinanceira)
+                                             Escolher(c.cmbBanco, banco)
+                                             MudaData(c.dtpData, New Date(2025, 6, 30))
+                                             futuro = c.lblTotal1.Text
+                                             c.cmbMes.SelectedIndex = 6 : Escolher(c.cmbAno, "2025")
+                                             c.cmbTipo.SelectedIndex = 1
+                                             Escolher(c.cmbForma, "PREV " & u)
+                                             mes = c.lblTotal2.Text
+                                         End Sub)
+        p.RelatorioDeCreditosFuturosCartõesToolStripMenuItem.PerformClick()
+        Assert.Equal("100,00", futuro)
+        Assert.Equal("100,00", mes)
+    End Sub
+
+    <Fact>
+    Public Sub FolhaCaixaAbreOMesLancaECalculaOSaldo()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), banco = "BANCO S" & u
+        NovoBanco(banco)
+        Dim saldos As New List(Of Decimal), saldo As String = ""
+        Sessao.AoAbrir("FolhaCaixa", Sub(f)
+                                         Dim c = CType(f, FolhaCaixa)
+                                         Escolher(c.cmbBanco, banco)
+                                         c.btnAbrir.PerformClick()
+                                         c.txtDescricao.Text = "DEPOSITO" : c.txtCredito.Text = "100,00"
+                                         c.btnLancar.PerformClick()
+                                         c.txtDescricao.Text = "TARIFA" : c.txtDebito.Text = "30,00"
+                                         c.btnLancar.PerformClick()
+                                         saldos.AddRange(c.dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDec(r.Cells("Saldo").Value)))
+                                         saldo = c.lblSaldo.Text
+                                     End Sub)
+        p.FolhaCaixaToolStripMenuItem.PerformClick()
+        Assert.Equal({0D, 100D, 70D}, saldos.ToArray)
+        Assert.Equal("70,00", saldo)
+    End Sub
+
+    <Fact>
+    Public Sub FolhaCaixaAlteraEExcluiLancamento()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), banco = "BANCO X" & u
+        NovoBanco(banco)
+        Dim depois As String = "", fim As String = "", linhas As Integer
+        Sessao.AoAbrir("FolhaCaixa", Sub(f)
+                                         Dim c = CType(f, FolhaCaixa)
+                                         Escolher(c.cmbBanco, banco)
+                                         c.txtDescricao.Text = "DEPOSITO" : c.txtCredito.Text = "100,00"
+                                         c.btnLancar.PerformClick()
+                                         c.txtDescricao.Text = "SAQUE" : c.txtDebito.Text = "10,00"
+                                         c.btnLancar.PerformClick()
+                                         c.dgv.CurrentCell = Linha(c.dgv, "Descricao", "DEPOSITO").Cells(0)
+                                         DuploClique(c.dgv)
+                                         c.txtCredito.Text = "120,00"
+                                         c.btnAlterar.PerformClick()
+                                         depois = c.lblSaldo.Text
+                                         c.dgv.CurrentCell = Linha(c.dgv, "Descricao", "SAQUE").Cells(0)
+                                         DuploClique(c.dgv)
+                                         c.btnExcluir.PerformClick()
+                                         fim = c.lblSaldo.Text
+                                         linhas = c.dgv.RowCount
+                                     End Sub)
+        p.FolhaCaixaToolStripMenuItem.PerformClick()
+        Assert.Equal("110,00", depois)
+        Assert.Equal("120,00", fim)
+        Assert.Equal(1, linhas)
+    End Sub
+
+    <Fact>
+    Public Sub FolhaCaixaTrazOsTotaisDoDia()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), banco = "BANCO Y" & u
+        Dim forma = NovaForma("TOT " & u, NovoBanco(banco), "002")
+        Dim v As New ClnVendas With {.Data = Format(Date.Today.AddDays(-2), "dd/MM/yyyy"), .DataCred = Format(Date.Today, "dd/MM/yyyy"), .ValorCred = "45", .NumPedido = u, .formapgto = forma, .valor = "45", .Empresa = "1"}
+        v.GravarCredito()
+        Dim credito As String = ""
+        Sessao.AoAbrir("FolhaCaixa", Sub(f)
+                                         Dim c = CType(f, FolhaCaixa)
+                                         Escolher(c.cmbBanco, banco)
+                                         c.btnTotDia.PerformClick()
+                                         credito = c.txtCredito.Text
+                                     End Sub)
+        p.FolhaCaixaToolStripMenuItem.PerformClick()
+        Assert.Equal("45,00", credito)
+    End Sub
+
+    <Fact>
+    Public Sub MapaFinanceMostraOMesDoAno()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico(), dia = New Date(2021, 3, 10)
+        Dim forma = NovaForma("MAPA " & u, NovoBanco("BANCO M" & u), "030")
+        NovoCaixa(forma, 300D, dia, u)
+        Dim v As New ClnVendas With {.Data = "10/03/2021", .DataCred = "15/03/2021", .ValorCred = "120", .NumPedido = u, .formapgto = forma, .valor = "120", .Empresa = "1"}
+        v.GravarCredito()
+        For Each cp In {New ClnContas With {.Data = "05/03/2021", .Valor = "80", .Controle = "A", .ValorPg = "0", .DataPg = "05/03/2021"},
+                       New ClnContas With {.Data = "01/03/2021", .Valor = "50", .Controle = "A", .ValorPg = "0", .DataPg = "01/03/2021"}}
+            cp.Sequencia = "0" : cp.Descricao = "MAPA " & u : cp.Codigo = "0" : cp.Obs = "" : cp.Documento = u : cp.TipoDoc = "NF" : cp.Empresa = "1" : cp.Referencia = ""
+            cp.GravarPg()
+        Next
+        ' The second one paid, as ContasP's Pagar saves it.
+        Dim pago As New ClnContas With {.Data = "01/03/2021", .Valor = "50", .Controle = "P", .ValorPg = "50", .DataPg = "20/03/2021", .Descricao = "MAPA " & u, .Obs = "", .Documento = u, .TipoDoc = "NF", .Empresa = "1", .Referencia = ""}
+        pago.Sequencia = CStr(Consulta("select sequencia from contasp where descricao = @d and valor = 50", New SqlParameter("@d", "MAPA " & u)).Rows(0)(0))
+        pago.AlterarPg()
+        Dim marco As DataGridViewRow = Nothing
+        Sessao.AoAbrir("MapaFinance", Sub(f)
+                                          Dim c = CType(f, MapaFinance)
+                                          Escolher(c.cmbAno, "2021")
+                                          Escolher(c.cmbEmpresa, "MATRIZ")
+                                          marco = c.dgv.Rows(2)
+                                      End Sub)
+        p.MapaDeContasToolStripMenuItem.PerformClick()
+        Assert.Equal("Março", CStr(marco.Cells(0).Value))
+        Assert.Equal({300D, 120D, 80D, 50D}, Enumerable.Range(1, 4).Select(Function(i) CDec(marco.Cells(i).Value)).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub PlanoDeContasIncluiUmaConta()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico()
+        Dim conta As DataGridViewRow = Nothing
+        Sessao.AoAbrir("PlanCta", Sub(f)
+                                      Dim c = CType(f, PlanCta)
+                                      c.btnIncluir.PerformClick()
+                                      c.cmbTDoc.Text = "GRUPO " & u
+                                      c.txtReferencia.Text = "7." & u
+                                      c.txtClassifica.Text = "CONTA " & u
+                                      c.cmbTImp2.SelectedIndex = 0
+                                      c.btnGravar.PerformClick()
+                                      conta = c.dgv2.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(x) CStr(x.Value) = "CONTA " & u))
+                                  End Sub)
+        p.PlanoDeContasToolStripMenuItem.PerformClick()
+        Assert.NotNull(conta)
+        Assert.Equal(1, Consulta("select sequencia from CentrodeCusto where classificacao = @c", New SqlParameter("@c", "CONTA " & u)).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EstatisticaFinanceiraProjetaOMes()
+        Dim p = Sessao.Entrar()
+        Dim u = Unico()
+        Dim forma = NovaForma("ESTA " & u, NovoBanco("BANCO Z" & u), "030")
+        NovoCaixa(forma, 500D, New Date(Date.Today.Year, Date.Today.Month, 1), u)
+        Dim valor, previsao, dias, total As Double
+        Sessao.AoAbrir("EstaFinanc", Sub(f)
+                                         Dim c = CType(f, EstaFinanc)
+                                         c.btnAtualizar.PerformClick()
+                                         Dim r = Linha(c.dgv, "Loja", "MATRIZ")
+                                         valor = CDbl(r.Cells(2).Value) : previsao = CDbl(r.Cells(3).Value)
+                                         dias = CDbl(c.lblDiasEfet.Text) : total = CDbl(c.lblTotDias.Text)
+                                     End Sub)
+        p.EstatisticasFinanceiraToolStripMenuItem.PerformClick()
+        Assert.True(valor >= 500)
+        Assert.Equal(valor / dias * total, previsao, 2)
+    End Sub
+
+End Class
