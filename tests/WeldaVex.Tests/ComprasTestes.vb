@@ -42,7 +42,7 @@ Public Class ComprasTestes
                                            ap.btnConfirmar.PerformClick()
                                        End Sub)
                          c.dgvItens.CurrentCell = c.dgvItens.Rows(0).Cells(0)
-                         Duplo(c.dgvItens)
+                         Sessao.Clicar(c.dgvItens, True)
                          qtd = CStr(c.dgvItens.Rows(0).Cells(4).Value)
                      End Sub)
         p.PedidoDeComprasToolStripMenuItem.PerformClick()
@@ -124,7 +124,7 @@ Public Class ComprasTestes
                              Ao("FechaFranqEst", Sub(e)
                                                      produtos.AddRange(CType(e.Controls.Find("dgv", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & " " & r.Cells(2).Value & " " & r.Cells(3).Value)))
                                                  End Sub)
-                             Duplo(ff.dgvfraEstoque)
+                             Sessao.Clicar(ff.dgvfraEstoque, True)
                          End Sub)
         p.FechamentoFranquiasToolStripMenuItem.PerformClick()
         Assert.Null(Falha)
@@ -268,7 +268,7 @@ Public Class ComprasTestes
     Private Sub EscolheFornecedor(ByVal c As Compra, ByVal nome As String)
         c.txtNome.Text = nome
         c.dgvFornecedor.CurrentCell = c.dgvFornecedor.Rows(0).Cells(0)
-        Duplo(c.dgvFornecedor)
+        Sessao.Clicar(c.dgvFornecedor, True)
     End Sub
 
     Private Sub NovoItem(ByVal c As Compra, ByVal referencia As String, ByVal qtd As String, ByVal custo As String)
@@ -295,10 +295,6 @@ Public Class ComprasTestes
 
     Private Shared Sub Tecla(ByVal c As Control, Optional ByVal k As Char = ChrW(13))
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(k)})
-    End Sub
-
-    Private Shared Sub Duplo(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Lets the program run until the condition holds, at most 8 s.</summary>

@@ -27,10 +27,6 @@ Public Class FinanceiroTestes
         Return New ClConBanco().RetornaDataSet(sql, ps).Tables(0)
     End Function
 
-    Private Shared Sub DuploClique(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>A date picked as a user picks it: Mono raises no TextChanged when Value is set in code.</summary>
     Private Shared Sub MudaData(ByVal dtp As DateTimePicker, ByVal d As Date)
         dtp.Value = d
@@ -86,13 +82,13 @@ Public Class FinanceiroTestes
         Sessao.AoAbrir("ContasP", Sub(f)
                                       Dim c = CType(f, ContasP)
                                       c.txtNome.Text = "FORNEC " & u
-                                      DuploClique(c.dgvFornecedor)
+                                      Sessao.Clicar(c.dgvFornecedor, True)
                                       c.txtDescricao.Text = "ALUGUEL " & u
                                       c.txtValor.Text = "150,00"
                                       c.txtDocumento.Text = u
                                       c.btnGravar.PerformClick()
                                       c.dgvCp.CurrentCell = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u).Cells(0)
-                                      DuploClique(c.dgvCp)
+                                      Sessao.Clicar(c.dgvCp, True)
                                       c.btnReceber.PerformClick()
                                       Escolher(c.cmbBanco, "BANCO P" & u)
                                       c.cmbTDoc.SelectedItem = "DESPESAS " & u : TextoMudou(c.cmbTDoc)
@@ -122,13 +118,13 @@ Public Class FinanceiroTestes
         Sessao.AoAbrir("ContasR", Sub(f)
                                       Dim c = CType(f, ContasR)
                                       c.txtNome.Text = "CLIENTE " & u
-                                      DuploClique(c.dgvClientes)
+                                      Sessao.Clicar(c.dgvClientes, True)
                                       c.txtDescricao.Text = "MENSALIDADE " & u
                                       c.txtValor.Text = "80,00"
                                       c.txtDocumento.Text = u
                                       c.btnGravar.PerformClick()
                                       c.dgvCr.CurrentCell = Linha(c.dgvCr, "Descricao", "MENSALIDADE " & u).Cells(0)
-                                      DuploClique(c.dgvCr)
+                                      Sessao.Clicar(c.dgvCr, True)
                                       c.btnReceber.PerformClick()
                                       Escolher(c.cmbBanco, "BANCO R" & u)
                                       c.cmbTDoc.SelectedItem = "RECEITAS " & u : TextoMudou(c.cmbTDoc)
@@ -251,7 +247,7 @@ Public Class FinanceiroTestes
                                                                       Escolher(x.cmbForma, "NOVA " & u)
                                                                       x.btnGravar.PerformClick()
                                                                   End Sub)
-                                       DuploClique(c.dgv6)
+                                       Sessao.Clicar(c.dgv6, True)
                                        detalhe = Linha(c.dgv6, "Doc", u)
                                    End Sub)
         p.FechamentoDeCaixaToolStripMenuItem.PerformClick()
@@ -359,12 +355,12 @@ Public Class FinanceiroTestes
                                          c.txtDescricao.Text = "SAQUE" : c.txtDebito.Text = "10,00"
                                          c.btnLancar.PerformClick()
                                          c.dgv.CurrentCell = Linha(c.dgv, "Descricao", "DEPOSITO").Cells(0)
-                                         DuploClique(c.dgv)
+                                         Sessao.Clicar(c.dgv, True)
                                          c.txtCredito.Text = "120,00"
                                          c.btnAlterar.PerformClick()
                                          depois = c.lblSaldo.Text
                                          c.dgv.CurrentCell = Linha(c.dgv, "Descricao", "SAQUE").Cells(0)
-                                         DuploClique(c.dgv)
+                                         Sessao.Clicar(c.dgv, True)
                                          c.btnExcluir.PerformClick()
                                          fim = c.lblSaldo.Text
                                          linhas = c.dgv.RowCount

@@ -37,7 +37,8 @@ Public Class NFeTestes
                                chave = n.txtChavNFe.Text
                                Esperar(Function() n.Label35.Text = "NF Autorizada.")
                                autorizada = n.Label35.Text
-                               ' the DANFE print command is taken by ACBr before the PDF one replaces it
+                               ' the authorised XML is whole and the DANFE print command taken by ACBr before the PDF one replaces it
+                               Esperar(Function() File.Exists(Autorizado(chave)) AndAlso New FileInfo(Autorizado(chave)).Length > 0)
                                Esperar(Function() Not File.Exists(Path.Combine(Sessao.Pasta("ACBr"), "ENT.Txt")))
                                n.btnGerPDF.PerformClick()
                                Esperar(Function() n.Label36.Text = "PDF Gerado.")
@@ -48,7 +49,7 @@ Public Class NFeTestes
         Assert.DoesNotContain("Sem Acesso a Internet", Sessao.Mensagens)
         Assert.Equal("NF Autorizada.", autorizada)
         Assert.Equal("PDF Gerado.", pdf)
-        Dim xml = File.ReadAllText(Path.Combine(Sessao.Pasta("NFeXML"), "44555666000100", "Enviado", "Autorizados", "20" & chave.Substring(5, 4), chave & "-procNFe.xml"))
+        Dim xml = File.ReadAllText(Autorizado(chave))
         Assert.Contains("<cStat>100</cStat>", xml)
         Assert.Contains("<xNome>FRANQUIA DE TESTE NFE LTDA</xNome>", xml)
         Assert.Equal(chave, Sql("select NFe from PedidoFranquia where pedido = @p", "@p", pedido))
@@ -228,6 +229,11 @@ Public Class NFeTestes
                                End Sub)
         p.PedidoDeCompraDeFranquiasToolStripMenuItem.PerformClick()
     End Sub
+
+    ''' <summary>Where UniNFe leaves the authorised XML of the key.</summary>
+    Private Shared Function Autorizado(ByVal chave As String) As String
+        Return Path.Combine(Sessao.Pasta("NFeXML"), "44555666000100", "Enviado", "Autorizados", "20" & chave.Substring(5, 4), chave & "-procNFe.xml")
+    End Function
 
     ''' <summary>The emitting branch picked in a branch combo ("cod   name").</summary>
     Private Sub EscolheEmitente(ByVal empresas As ComboBox)

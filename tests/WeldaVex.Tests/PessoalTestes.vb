@@ -16,12 +16,6 @@ Public Class PessoalTestes
 
     Private Shared ReadOnly Unico As String = (DateTime.Now.Ticks Mod 1000000).ToString
 
-    ''' <summary>A mouse click (or double click) on a grid: raises its Click event.</summary>
-    Private Shared Sub Clicar(ByVal c As Control, Optional ByVal duplo As Boolean = False)
-        Dim m = GetType(Control).GetMethod(If(duplo, "OnDoubleClick", "OnClick"), BindingFlags.NonPublic Or BindingFlags.Instance)
-        m.Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Makes the row whose column holds the value the current row; Nothing when absent.</summary>
     Private Shared Function Linha(ByVal dgv As DataGridView, ByVal coluna As String, ByVal valor As String) As DataGridViewRow
         For Each r As DataGridViewRow In dgv.Rows
@@ -80,7 +74,7 @@ Public Class PessoalTestes
         ' Edit: the grid click loads the whole record, so Alterar keeps the fields not touched.
         f.txtNomes.Text = nome
         Assert.NotNull(Linha(f.dgv, "Nome", nome))
-        Clicar(f.dgv)
+        Sessao.Clicar(f.dgv)
         f.btnAlterar.PerformClick()
         f.txtCargo.Text = "Gerente"
         f.btnGravar.PerformClick()
@@ -127,7 +121,7 @@ Public Class PessoalTestes
         Dim func = "BETO VALE " & Unico
         NovoFuncionario(func, Today, Today, Today, cod("cod_vt").ToString)
         Assert.NotNull(Linha(f.dgv, "Nome", nome))
-        Clicar(f.dgv)
+        Sessao.Clicar(f.dgv)
         Assert.Equal(nome, f.txtNome.Text)
         Assert.Equal(func, f.dgvFunc.Rows(0).Cells("Nome").Value.ToString)
 
@@ -172,7 +166,7 @@ Public Class PessoalTestes
                                         f.dtpIni.Value = New Date(2026, 3, 1)
                                         f.dtpFin.Value = New Date(2026, 3, 31)
                                         Linha(f.dgvFunc, "Nome", nome)
-                                        Clicar(f.dgvFunc)
+                                        Sessao.Clicar(f.dgvFunc)
                                         For Each r As DataGridViewRow In f.dgvCalc.Rows
                                             linhas.Add(r.Cells(0).Value & "|" & r.Cells(1).Value & "|" & r.Cells(3).Value)
                                         Next
@@ -237,7 +231,7 @@ Public Class PessoalTestes
         Dim r = Linha(f.dgvBcoH, "Seq", seq)
         Assert.Equal("08:00", r.Cells("Entrada").Value.ToString)
         Assert.Equal("12:00 as 13:00", r.Cells("Intervalo").Value.ToString)
-        Clicar(f.dgvBcoH, True)
+        Sessao.Clicar(f.dgvBcoH, True)
         Dim b = Consulta("select estatus, usuario from BcoHoras where Sequencia = @s", New SqlParameter("@s", CInt(seq))).Rows(0)
         Assert.Equal("A", b("estatus").ToString)
         Assert.Equal("admin", b("usuario").ToString)
@@ -251,7 +245,7 @@ Public Class PessoalTestes
         p.BcoDeHorasToolStripMenuItem.PerformClick()
         Dim f = Sessao.Forms.ConfBcoHoras
         Linha(f.dgvBcoH, "Seq", seq)
-        Clicar(f.dgvBcoH)
+        Sessao.Clicar(f.dgvBcoH)
         Assert.Equal("17", f.txtHSai.Text)
         f.txtHSai.Text = "18"
         f.txtMotivo.Text = "HORA EXTRA"

@@ -55,9 +55,9 @@ Friend Module Sessao
         Passos(nome) = passo
     End Sub
 
-    ''' <summary>A click on a control that has no PerformClick, such as a PictureBox icon.</summary>
-    Public Sub Clicar(ByVal controle As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
+    ''' <summary>A click (or double click) on a control that has no PerformClick, such as a PictureBox icon.</summary>
+    Public Sub Clicar(ByVal controle As Control, Optional ByVal duplo As Boolean = False)
+        GetType(Control).GetMethod(If(duplo, "OnDoubleClick", "OnClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
     End Sub
 
     Private Sub Preparar()

@@ -63,10 +63,6 @@ Public Class VendasTestes
         Return dgv.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(coluna).Value) = CStr(valor))
     End Function
 
-    Private Shared Sub DuploClique(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>The rest of a step (Sessao already runs steps outside its timer's tick).</summary>
     Private Shared Sub Depois(ByVal f As Form, ByVal acao As Action)
         Try
@@ -84,10 +80,6 @@ Public Class VendasTestes
         Falha = Nothing
         item.PerformClick()
         If Falha IsNot Nothing Then Throw New Exception("Depois", Falha)
-    End Sub
-
-    Private Shared Sub Clique(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ' ---- one test per job ----
@@ -123,8 +115,8 @@ Public Class VendasTestes
                         g.Close()
                     End Sub)
                 Depois(f, Sub()
-                              DuploClique(m.dgv1)
-                              DuploClique(m.PictureBox1)
+                              Sessao.Clicar(m.dgv1, True)
+                              Sessao.Clicar(m.PictureBox1, True)
                               f.Close()
                           End Sub)
             End Sub)
@@ -194,7 +186,7 @@ Public Class VendasTestes
                 Dim c = DirectCast(f, CalendarioLoja)
                 c.txtAno.Text = "2012"
                 c.cmbMes.SelectedIndex = 5
-                Clique(c.PictureBox1)
+                Sessao.Clicar(c.PictureBox1)
                 dia7 = CStr(Linha(c.dgv, 0, 7).Cells(1).Value)
                 totalUnidade = c.Label1.Text
                 f.Close()
@@ -274,7 +266,7 @@ Public Class VendasTestes
                 Dim c = DirectCast(f, CorreVendas)
                 c.dtpData.Value = #9/10/2019#
                 c.dgv.CurrentCell = Linha(c.dgv, 4, "910701").Cells(0)
-                DuploClique(c.dgv)
+                Sessao.Clicar(c.dgv, True)
                 c.txtValor.Text = "65,50"
                 Depois(f, Sub()
                               ' Yes is the first button of the question, the one Sessao presses.
