@@ -443,10 +443,10 @@ CREATE TABLE Documentos (
     DataAutorizacao datetime NULL,
     documento int NULL,
     Nome varchar(100) NULL,
-    numautorizacao int NULL,
+    numautorizacao varchar(30) NULL,
     numbanco int NULL,
-    numboleto int NULL,
-    parcela int NULL,
+    numboleto varchar(60) NULL,
+    parcela decimal(15,2) NULL,
     proposta varchar(30) NULL,
     qtdpar int NULL,
     registro datetime NULL,
@@ -1014,10 +1014,10 @@ CREATE TABLE RegFiscal (
     Desconto decimal(15,2) NULL,
     Documento varchar(30) NULL,
     Nome varchar(100) NULL,
-    NumNFe int NULL,
+    NumNFe varchar(60) NULL,
     NumNota int NULL,
     usuario varchar(60) NULL,
-    Valor decimal(15,2) NULL
+    Valor varchar(30) NULL
 )
 GO
 

@@ -313,8 +313,8 @@ Public Class CadastrosTestes
     Public Sub VencimentoDeContratosMostraQuandoNegociar()
         Dim p = Sessao.Entrar()
         Dim nome = "LOJA CONTRATO " & Unico()
-        Call New ClConBanco().ExecutaComando("insert into filiais (Pro_Fra, razao, nomefantasia, estatus, DataIniCont, DataTerCont, AvisoCont, DataIniSegu, DataTerSegu, AvisoSegu) " &
-            "values ('P', @n, @n, 'A', '01/03/2025', '01/03/2027', 30, '01/06/2026', '01/06/2027', 15)", New SqlParameter("@n", nome))
+        Call New ClConBanco().ExecutaComando("insert into filiais (Pro_Fra, percente, razao, nomefantasia, estatus, DataIniCont, DataTerCont, AvisoCont, DataIniSegu, DataTerSegu, AvisoSegu) " &
+            "values ('P', 0, @n, @n, 'A', '01/03/2025', '01/03/2027', 30, '01/06/2026', '01/06/2027', 15)", New SqlParameter("@n", nome))
         p.VencimentoDeContratosDasLojasToolStripMenuItem.PerformClick()
         Dim f = Sessao.Forms.ContraLojas
         Assert.True(f.dgvContratos.Visible)

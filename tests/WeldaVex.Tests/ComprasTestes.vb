@@ -25,6 +25,38 @@ Public Class ComprasTestes
     End Sub
 
     <Fact>
+    Public Sub PedidoDeCompraECriadoFechadoPagoEImpresso()
+        Dim p = Sessao.Entrar()
+        Cadastros("FORNEC COMPRA")
+        Dim antes = PDFs()
+        Dim pedido = "", itens = 0, total = ""
+        Ao("Compra", Sub(f)
+                         Dim c = DirectCast(f, Compra)
+                         Tecla(c.txtPedido)
+                         pedido = c.txtPedido.Text
+                         EscolheFornecedor(c, "FORNEC COMPRA")
+                         NovoItem(c, "REFCPR1", "10", "12,50")
+                         itens = c.dgvItens.RowCount
+                         total = c.lblTotalNota.Text
+                         c.btnFechar.PerformClick()
+                         c.cmbForma.SelectedIndex = c.cmbForma.Items.Cast(Of String).ToList.FindIndex(Function(x) x.EndsWith("  DINHEIRO"))
+                         c.txtValPago.Text = "125,00"
+                         GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.txtValPago, {New System.ComponentModel.CancelEventArgs})
+                         ConfirmaPagina()
+                         c.btnImpPEnt.PerformClick()
+                     End Sub)
+        p.PedidoDeComprasToolStripMenuItem.PerformClick()
+        Assert.Null(Falha)
+        Assert.Equal(1, itens)
+        Assert.Equal("125,00", total)
+        Assert.Equal("D", Sql("select disponivel from compra where numpedido = @p", "@p", pedido))
+        Assert.Equal(10, CInt(Sql("select sum(qtd) from entregas where numpedido = @p and motorista = 'Programado'", "@p", pedido)))
+        Assert.Equal(125D, CDec(Sql("select sum(valor) from ContasP where documento = @d", "@d", "CPR:" & pedido)))
+        Esperar(Function() PDFs().Count > antes.Count)
+        Assert.True(PDFs().Count > antes.Count, "order not printed")
+    End Sub
+
+    <Fact>
     Public Sub ItemDoPedidoAlteradoNoAltProd()
         Dim p = Sessao.Entrar()
         Cadastros("FORNEC ALTPROD")

@@ -457,4 +457,35 @@ Public Class FinanceiroTestes
         Assert.Equal(valor / dias * total, previsao, 2)
     End Sub
 
+    <Fact>
+    Public Sub AutorizacaoDePagamentoRegistradaEDesfeita()
+        Dim p = Sessao.Entrar()
+        ' A document registered by the stores' program, on a day later than any other test uses.
+        Dim u = Unico(), dia = New Date(2031, 1, 2)
+        Call New ClConBanco().ExecutaComando("insert into Documentos (Nome, registro, documento, proposta, valororig, valorcalc, parcela, qtdpar, usuarioreg, usuarioaut, numautorizacao) values (@n, @d, @u, @u, 300, 310, 155.5, 2, 'loja', '', '')",
+            New SqlParameter("@n", "CLIENTE " & u), New SqlParameter("@d", dia), New SqlParameter("@u", u))
+        Dim seq = CStr(Consulta("select sequencia from Documentos where documento = @u", New SqlParameter("@u", u)).Rows(0)(0))
+        Dim parcela = "", autorizacao = "", depois = 0
+        Sessao.AoAbrir("AutPagmentos", Sub(f)
+                                           Dim c = CType(f, AutPagmentos)
+                                           MudaData(c.dtpData, dia)
+                                           c.dgvProposta.CurrentCell = Linha(c.dgvProposta, "Nome", "CLIENTE " & u).Cells(0)
+                                           Sessao.Clicar(c.dgvProposta)
+                                           parcela = c.lblParcela.Text
+                                           c.btnAutoriza.PerformClick()
+                                           autorizacao = c.lblNAut.Text
+                                           c.btnDesautorizar.PerformClick()
+                                           depois = c.dgvProposta.RowCount
+                                       End Sub)
+        p.AutorizacoesDePagamentoToolStripMenuItem.PerformClick()
+        Assert.Equal("Num Parcelas.. 2 no Valor de 155,50", parcela)
+        ' The number starts with the document's sequence and ends with today's date and time.
+        Assert.StartsWith("Autorização.." & seq & Date.Now.Day & Date.Now.Month & Date.Now.Year, autorizacao)
+        Assert.Equal(1, depois)
+        Dim d = Consulta("select numautorizacao, usuarioaut from Documentos where sequencia = @s", New SqlParameter("@s", seq)).Rows(0)
+        Assert.Equal("", CStr(d("numautorizacao")))
+        Assert.Equal("admin", CStr(d("usuarioaut")))
+        Assert.Equal(1, Consulta("select data from TabExc where observacao = @o", New SqlParameter("@o", "Cancelado Autorização de Pgto " & seq)).Rows.Count)
+    End Sub
+
 End Class

@@ -183,8 +183,8 @@ Public Class NFeTestes
         ' UniNFe's folders of the emitting company, made when the company is set up in UniNFe
         Sessao.Pasta(Path.Combine("NFe", "44555666000100", "Envio"))
         If CInt(Sql("select count(*) from filiais where cnpj = @c", "@c", CnpjEmitente)) = 0 Then
-            Sql("insert into filiais (Data, razao, nomefantasia, cnpj, endereco, bairro, cidade, estado, cep, telefone, inscest, inscmun, estatus, NumNotaE, Pro_Fra, cnae, codcidade, icms, pis, aliqpis, cofins, aliqcofins) " &
-                "values (GETDATE(), 'EMITENTE NFE TESTE LTDA', 'EMITENTE NFE', @c, 'RUA DO TESTE, 10', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '(11) 3333-4444', '110.042.490.114', '', 'A', 0, 'P', '', '3550308', '102', '49', 0, '49', 0)", "@c", CnpjEmitente)
+            Sql("insert into filiais (Data, razao, nomefantasia, cnpj, endereco, bairro, cidade, estado, cep, telefone, inscest, inscmun, estatus, NumNotaE, Pro_Fra, cnae, codcidade, icms, pis, aliqpis, cofins, aliqcofins, percente) " &
+                "values (GETDATE(), 'EMITENTE NFE TESTE LTDA', 'EMITENTE NFE', @c, 'RUA DO TESTE, 10', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '(11) 3333-4444', '110.042.490.114', '', 'A', 0, 'P', '', '3550308', '102', '49', 0, '49', 0, 0)", "@c", CnpjEmitente)
             Sql("insert into cadfranquias (cnpj, estatus, Nome, razao, ie, endereco, endereconf, bairro, cidade, uf, cep, telefone, email, codcidade) " &
                 "values (@c, 'A', 'FRANQUIA NFE', 'FRANQUIA DE TESTE NFE LTDA', '114.814.878.119', 'AV TESTE, 200', 'AV TESTE, 200', 'JARDIM', 'CAMPINAS', 'SP', '13010-000', '(19) 3333-4444', 'franquia@weldavex.local', '3509502')", "@c", CnpjFranquia)
             Sql("insert into Fornecedor (nome, nomefantasia, razao, estatus) values ('FORNECEDOR NFE', 'FORNECEDOR NFE', 'FORNECEDOR NFE LTDA', 'A')")

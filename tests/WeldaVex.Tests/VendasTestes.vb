@@ -310,6 +310,45 @@ Public Class VendasTestes
     End Sub
 
     <Fact>
+    Public Sub NFeDoCupomRecusaCpfComDigitoErradoEGeraComOCerto()
+        Dim p = Sessao.Entrar()
+        Produto(9111, "91110001")
+        Venda(911101, Date.Today, "91110001", "01", 1, 80)
+        ' An NF-e needs the unit's state registration, which the first rows leave empty.
+        Sql("update filiais set inscest = '111.222.333.444' where cod_fil = 1")
+        Dim chave = ""
+        For Each cpf In {"52998224724", "52998224725"}
+            Sessao.AoAbrir("Cupom",
+                Sub(f)
+                    Dim c = DirectCast(f, Cupom)
+                    c.cmbEmpresa.SelectedIndex = 0
+                    c.txtDocumento.Text = "911101"
+                    c.btnMostrar.PerformClick()
+                    c.txtNome.Text = "CLIENTE DO CUPOM"
+                    c.txtNFeEnd.Text = "RUA DO CLIENTE, 10"
+                    c.txtNFeMun.Text = "SAO PAULO" : c.txtNFeCMu.Text = "3550308" : c.txtNFeUF.Text = "SP"
+                    c.txtNFeCEP.Text = "01001-000"
+                    c.mskCliCNPJ.Text = cpf
+                    c.TabControl1.SelectedTab = c.TabPage4
+                    Depois(f, Sub()
+                                  c.btnGerNFe.PerformClick()
+                                  chave = c.lblNFe.Text
+                                  f.Close()
+                              End Sub)
+                End Sub)
+            Abrir(p.CancelamentoDeCupomDeVendaToolStripMenuItem)
+        Next
+        Sql("update filiais set inscest = '' where cod_fil = 1")
+        ' the wrong check digit refused, the right one let through
+        Assert.Single(Sessao.Mensagens, "Documento Inválido")
+        Assert.Matches("^NFe35\d{4}11222333000181550010+\d+100911101\d$", chave)
+        Dim xml = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, chave & ".xml"))
+        Assert.Contains("<CPF>52998224725</CPF>", xml)
+        Assert.Contains("<vProd>80.00</vProd>", xml)
+        Assert.Equal(1, New ClConBanco().RetornaDataSet("select * from RegFiscal where nome = 'CLIENTE DO CUPOM'").Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub MunicipiosPreencheOsDadosDoCupom()
         Dim p = Sessao.Entrar()
         Sql("insert into CMunicipios (cUF, cMunicipio, Municipio, UF) values ('35', '99991', 'TESTELANDIA DO SUL', 'SP')")
