@@ -165,7 +165,7 @@ Public Class AuxBarras
 
     End Sub
 
-    Private Sub cmbProduto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProduto.TextChanged
+    Private Sub cmbProduto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProduto.SelectedIndexChanged
 
         Dim Produtos As ClnProduto
         Dim dr As SqlDataReader

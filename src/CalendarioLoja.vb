@@ -12,7 +12,7 @@ Public Class CalendarioLoja
 
             ' Columns are looked up by name. If one is missing, the Catch below skips all
             ' formatting after it and gives no message.
-            dgv.Columns("Dia").Width = 30
+            dgv.Columns("dia").Width = 30
 
             dgv.Columns("1").DefaultCellStyle.Format = "C2"
             dgv.Columns("1").Width = 80

@@ -46,9 +46,9 @@ Partial Public Class Clientes
             dgvContasR.DataSource = L.ListaR(dgv.CurrentRow.Cells(5).Value).Tables(0)
 
             dgvContasR.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
-            dgvContasR.Columns("chkcoluna").Width = 50
+            dgvContasR.Columns("chkColuna").Width = 50
             dgvContasR.Columns("Documento").Width = 80
-            dgvContasR.Columns("Descricao").Width = 170
+            dgvContasR.Columns("descricao").Width = 170
             dgvContasR.Columns("Data").Width = 70
             dgvContasR.Columns("Meses").Width = 40
             dgvContasR.Columns("valor").DefaultCellStyle.Format = "C2"
@@ -100,7 +100,7 @@ Partial Public Class Clientes
             dgvCtaPagas.DataSource = L.ListaR2(dgv.CurrentRow.Cells(5).Value).Tables(0)
             dgvCtaPagas.AlternatingRowsDefaultCellStyle.BackColor = Color.LightSkyBlue
             dgvCtaPagas.Columns("Documento").Width = 80
-            dgvCtaPagas.Columns("Descricao").Width = 205
+            dgvCtaPagas.Columns("descricao").Width = 205
             dgvCtaPagas.Columns("Data").Width = 70
             dgvCtaPagas.Columns("valor").DefaultCellStyle.Format = "C2"
             dgvCtaPagas.Columns("valor").Width = 90

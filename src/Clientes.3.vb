@@ -397,7 +397,7 @@ Partial Public Class Clientes
 
                     ' The client code comes from the selected row of the client grid, not from the
                     ' instalment grid.
-                    .Codigo = dgv.CurrentRow.Cells(4).Value
+                    .Codigo = dgv.CurrentRow.Cells(5).Value
 
                     .Controle = wstatus
                     .Obs = cmbForma.Text
@@ -490,7 +490,7 @@ Partial Public Class Clientes
                         .Valor = wvlr
                         .Descricao = Label27.Text
 
-                        .Codigo = dgv.CurrentRow.Cells(4).Value
+                        .Codigo = dgv.CurrentRow.Cells(5).Value
 
                         .Controle = "A"
                         .Obs = ""

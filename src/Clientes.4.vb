@@ -102,8 +102,8 @@ Partial Public Class Clientes
         e.Graphics.DrawString("Banco:", FontLinha2, Brushes.Black, (leftMargin + 10), 45, New StringFormat)
         e.Graphics.DrawString("Banco:", FontLinha2, Brushes.Black, (leftMargin + 410), 45, New StringFormat)
 
-        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(8).Value, FontLinhaNegrito, Brushes.Black, (leftMargin + 70), 45, New StringFormat)
-        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(8).Value, FontLinhaNegrito, Brushes.Black, (leftMargin + 470), 45, New StringFormat)
+        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(8).FormattedValue, FontLinhaNegrito, Brushes.Black, (leftMargin + 70), 45, New StringFormat)
+        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(8).FormattedValue, FontLinhaNegrito, Brushes.Black, (leftMargin + 470), 45, New StringFormat)
 
         e.Graphics.DrawString("Numero do Cheque:", FontLinha2, Brushes.Black, (leftMargin + 10), 65, New StringFormat)
         e.Graphics.DrawString("Numero do Cheque:", FontLinha2, Brushes.Black, (leftMargin + 410), 65, New StringFormat)
@@ -125,8 +125,8 @@ Partial Public Class Clientes
 
         e.Graphics.DrawString("Loja/Unidade:", FontLinha2, Brushes.Black, (leftMargin + 10), 125, New StringFormat)
         e.Graphics.DrawString("Loja/Unidade:", FontLinha2, Brushes.Black, (leftMargin + 410), 125, New StringFormat)
-        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(9).Value, FontLinhaNegrito, Brushes.Black, (leftMargin + 110), 125, New StringFormat)
-        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(9).Value, FontLinhaNegrito, Brushes.Black, (leftMargin + 510), 125, New StringFormat)
+        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(9).FormattedValue, FontLinhaNegrito, Brushes.Black, (leftMargin + 110), 125, New StringFormat)
+        e.Graphics.DrawString(dgvContasR.CurrentRow.Cells(9).FormattedValue, FontLinhaNegrito, Brushes.Black, (leftMargin + 510), 125, New StringFormat)
 
 
         e.Graphics.DrawString("Observação:", FontLinha2, Brushes.Black, (leftMargin + 10), 145, New StringFormat)

@@ -48,6 +48,11 @@ Public Class ClnFiliais
         Return valor.Replace("'", "''")
     End Function
 
+    ''' <summary>The unit's ICMS, PIS and COFINS codes, written by Gravar and Alterar.</summary>
+    Private Function Impostos() As SqlClient.SqlParameter()
+        Return {New SqlClient.SqlParameter("@icms", If(_ICMS, "")), New SqlClient.SqlParameter("@pis", If(_PIS, "")), New SqlClient.SqlParameter("@cofins", If(_COFINS, ""))}
+    End Function
+
     Public Property ICMS() As String
         Get
 
@@ -661,6 +666,7 @@ Public Class ClnFiliais
         strSql.Append(", DataTerSegu ")
         strSql.Append(", NumNotaE ")
         strSql.Append(", Pro_Fra ")
+        strSql.Append(", vendas, icms, pis, cofins ")
         strSql.Append(" ) ")
         strSql.Append(" VALUES ( ")
         strSql.Append(" '" & TrataAspas(_data) & "' ")
@@ -694,12 +700,13 @@ Public Class ClnFiliais
         ' New rows always start with NumNotaE = '0'. NumNFe is written only by Alterar.
         strSql.Append(", '0' ")
         strSql.Append(", '" & TrataAspas(_Pro_Fra) & "' ")
+        strSql.Append(", 0, @icms, @pis, @cofins ")
         strSql.Append(" ); ")
 
 
 
         banco = New ClConBanco
-        banco.ExecutaComando(strSql.ToString)
+        banco.ExecutaComando(strSql.ToString, Impostos())
 
 
     End Sub
@@ -742,11 +749,12 @@ Public Class ClnFiliais
         strSql.Append(", DataTerSegu = '" & TrataAspas(_TerSegu) & "' ")
         strSql.Append(", NumNotaE = '" & TrataAspas(_NFe) & "' ")
         strSql.Append(", Pro_Fra = '" & TrataAspas(_Pro_Fra) & "' ")
+        strSql.Append(", icms = @icms, pis = @pis, cofins = @cofins ")
         strSql.Append(" WHERE ")
         strSql.Append(" cod_fil = '" & TrataAspas(_codigo) & "' ")
 
         banco = New ClConBanco
-        banco.ExecutaComando(strSql.ToString)
+        banco.ExecutaComando(strSql.ToString, Impostos())
 
 
     End Sub

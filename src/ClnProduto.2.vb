@@ -409,20 +409,30 @@ Partial Public Class ClnProduto
     ''' <summary>
     ''' One order line in PedidoCompra (franchise base, Controle 'E' = ordered from the central):
     ''' NumPedido, Codigo (ProdutoFor.sequencia), CodigoBar, Qtd, Custo (unit price), Fornecedor,
-    ''' Data, estatus, Usuario.
+    ''' Data, estatus, Usuario. Its sequencia is the central line's (PedidoFranquia in DB_Adm), by
+    ''' which Ajustar Qtd and the cost change update the copy: for a new item (novo) the line
+    ''' GravCopiaPedido writes next, for an order sent again the line already there.
     ''' </summary>
-    Private Sub GravaPedidoCompra2()
+    Private Sub GravaPedidoCompra2(ByVal novo As Boolean)
+        Dim franquia = Login.wcxbanco
+        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+        Dim central As New ClConBanco
+        Login.wcxbanco = franquia
+        Dim seq = central.RetornaDataSet(If(novo, "SELECT IDENT_CURRENT('PedidoFranquia') + 1",
+            "SELECT max(sequencia) FROM PedidoFranquia WHERE Pedido = @numpedido and CNPJFra = @cnpjfra and Produto = @produto and SeqProFor = @cod_pro"),
+            Par2("@numpedido", Trim(If(_NumPedido, ""))), Par2("@cnpjfra", Trim(If(_Filial, ""))), Par2("@produto", Trim(If(_CodigoBar, ""))), ParInt2("@cod_pro", _Codigo)).Tables(0).Rows(0)(0)
+
         Dim SQL As New Text.StringBuilder
         SQL.Append(" INSERT INTO PedidoCompra ")
         SQL.Append(" ( ")
-        SQL.Append(" numpedido, cod_pro, Produto, Qtd, QtdEntre, valor, Fornecedor, Registro, Estatus, Controle, usuario ")
+        SQL.Append(" sequencia, numpedido, cod_pro, Produto, Qtd, QtdEntre, valor, Fornecedor, Registro, Estatus, Controle, usuario ")
         SQL.Append(" ) ")
         SQL.Append(" VALUES ( ")
-        SQL.Append(" @numpedido, @cod_pro, @produto, @qtd, 0, @valor, @fornecedor, @registro, @estatus, 'E', @usuario ")
+        SQL.Append(" @sequencia, @numpedido, @cod_pro, @produto, @qtd, 0, @valor, @fornecedor, @registro, @estatus, 'E', @usuario ")
         SQL.Append(" ); ")
 
         Dim cnx As New ClConBanco
-        cnx.ExecutaComando(SQL.ToString, Par2("@numpedido", Trim(If(_NumPedido, ""))), ParInt2("@cod_pro", _Codigo), Par2("@produto", Trim(If(_CodigoBar, ""))),
+        cnx.ExecutaComando(SQL.ToString, ParInt2("@sequencia", CStr(seq)), Par2("@numpedido", Trim(If(_NumPedido, ""))), ParInt2("@cod_pro", _Codigo), Par2("@produto", Trim(If(_CodigoBar, ""))),
             ParInt2("@qtd", _Qtd), Num1("@valor", _Custo), ParInt2("@fornecedor", _Fornecedor), Par2("@registro", _Data),
             Par2("@estatus", _estatus), Par2("@usuario", _Usuario))
     End Sub
@@ -431,7 +441,7 @@ Partial Public Class ClnProduto
     ''' New item of a franchise order, written in the franchise base (PedFranquias).
     ''' </summary>
     Public Sub GravarCompra()
-        GravaPedidoCompra2()
+        GravaPedidoCompra2(True)
     End Sub
 
     ''' <summary>
@@ -439,7 +449,7 @@ Partial Public Class ClnProduto
     ''' lines were deleted).
     ''' </summary>
     Public Sub GraComp()
-        GravaPedidoCompra2()
+        GravaPedidoCompra2(False)
     End Sub
 
     ''' <summary>

@@ -15,13 +15,13 @@ Partial Public Class Compra
             dgvEntrega.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
 
 
-            dgvEntrega.Columns("Data").Width = 70
-            dgvEntrega.Columns("pedido").Width = 50
-            dgvEntrega.Columns("descricao").Width = 180
+            dgvEntrega.Columns("data").Width = 70
+            dgvEntrega.Columns("Pedido").Width = 50
+            dgvEntrega.Columns("Descricao").Width = 180
             dgvEntrega.Columns("cor").Width = 100
             dgvEntrega.Columns("qtd").Width = 60
             dgvEntrega.Columns("Estatus").Width = 100
-            dgvEntrega.Columns("st").Width = 30
+            dgvEntrega.Columns("ST").Width = 30
 
             ' Columns 3, 4 and 6 are positions in the returned table, so changing the column order
             ' in the query moves these alignments to other columns.
@@ -52,11 +52,11 @@ Partial Public Class Compra
             dgvFiliais.DataSource = vController.ListaGra2("").Tables(0)
 
 
-            dgvFiliais.Columns("nome").Width = 240
+            dgvFiliais.Columns("Nome").Width = 240
             dgvFiliais.Columns("codigo").Width = 50
             dgvFiliais.Columns("socio").Width = 180
-            dgvFiliais.Columns("cnpj").Width = 120
-            dgvFiliais.Columns("per").Width = 50
+            dgvFiliais.Columns("Cnpj").Width = 120
+            dgvFiliais.Columns("Per").Width = 50
 
             ' As in CarregaGrid4, the alignments depend on the column positions of the returned
             ' table.
@@ -282,7 +282,7 @@ Partial Public Class Compra
                     ' Status P is a closed order. Item entry is hidden and deleting is off, but
                     ' both print buttons stay available.
                     If CStr(dt2("estatus")) = "P" Then
-                        DtpData.Text = dt2("data")
+                        DtpData.Value = dt2("data")
                         lblEstatus.Text = "Pedido Fechado"
                         btnFechar.Enabled = False
                         txtReferencia.Visible = False

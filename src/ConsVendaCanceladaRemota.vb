@@ -105,7 +105,7 @@ Public Class ConsVendaCanceladaRemota
 
     End Sub
 
-    Private Sub cmbEmpresa_TextChanged(sender As Object, e As EventArgs) Handles cmbEmpresa.TextChanged
+    Private Sub cmbEmpresa_TextChanged(sender As Object, e As EventArgs) Handles cmbEmpresa.SelectedIndexChanged
 
         Try
             Dim qFil As New ClnFiliais

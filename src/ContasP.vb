@@ -48,7 +48,7 @@ Public Class ContasP
             Else
                 dgvCp.AlternatingRowsDefaultCellStyle.BackColor = Drawing.Color.LightCyan
             End If
-            dgvCp.Columns("seq").Width = 50
+            dgvCp.Columns("Seq").Width = 50
             dgvCp.Columns("Tipo").Width = 70
             dgvCp.Columns("Documento").Width = 80
             dgvCp.Columns("Data").Width = 70
@@ -56,10 +56,10 @@ Public Class ContasP
 
             ' valor holds the bill amount and recebido holds the paid amount. The reports print
             ' column 5 for paid lists and column 4 for open ones.
-            dgvCp.Columns("valor").DefaultCellStyle.Format = "C2"
-            dgvCp.Columns("valor").Width = 80
-            dgvCp.Columns("recebido").DefaultCellStyle.Format = "C2"
-            dgvCp.Columns("recebido").Width = 80
+            dgvCp.Columns("Valor").DefaultCellStyle.Format = "C2"
+            dgvCp.Columns("Valor").Width = 80
+            dgvCp.Columns("Recebido").DefaultCellStyle.Format = "C2"
+            dgvCp.Columns("Recebido").Width = 80
             dgvCp.Columns("razao").Width = 240
             With dgvCp.Columns(0)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
@@ -89,11 +89,11 @@ Public Class ContasP
             Dim clnFornec As New clnFornecedor
             dgvFornecedor.DataSource = clnFornec.ListaFornec(txtNome.Text).Tables(0)
             dgvFornecedor.AlternatingRowsDefaultCellStyle.BackColor = Drawing.Color.Silver
-            dgvFornecedor.Columns("Razao").Width = 260
-            dgvFornecedor.Columns("NomeFantasia").Width = 250
-            dgvFornecedor.Columns("Telefone").Width = 120
-            dgvFornecedor.Columns("CNPJ").Width = 120
-            dgvFornecedor.Columns("Cod_for").Width = 60
+            dgvFornecedor.Columns("razao").Width = 260
+            dgvFornecedor.Columns("nomefantasia").Width = 250
+            dgvFornecedor.Columns("telefone").Width = 120
+            dgvFornecedor.Columns("cnpj").Width = 120
+            dgvFornecedor.Columns("cod_for").Width = 60
             With dgvFornecedor.Columns(0)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
@@ -337,13 +337,12 @@ Public Class ContasP
                 End If
                 If cmbBanco.Text.Length > 0 Then 'Fazendo retirada de caixa ou Banco
                     Dim wbanco As String = ""
-                    Dim clsForma As New ClnFormaPgt
                     Dim drforma As SqlClient.SqlDataReader
                     ' Bank entries are built in Load as codigo followed by two spaces. If no row
                     ' matches, wbanco stays "".
-                    drforma = clsForma.PesqForma(cmbBanco.Text.Substring(0, 3))
+                    drforma = New ClnBancos().PesqBanco(cmbBanco.Text.Substring(0, 3))
                     If drforma.Read Then
-                        wbanco = drforma.Item("banco")
+                        wbanco = drforma.Item("codigo")
                     End If
 
                     Dim clBanco As New ClnBancos
@@ -910,7 +909,7 @@ Public Class ContasP
                 wEncoding = vDocto
             End If
             e.Graphics.DrawString(vlote, printerFont3, Brushes.Black, leftMargin + 70, currentPrintHeight, New StringFormat())
-            e.Graphics.DrawString(vDocto, printerFont3, Brushes.Black, leftMargin + 160, currentPrintHeight, New StringFormat())
+            e.Graphics.DrawString(vTipo, printerFont3, Brushes.Black, leftMargin + 160, currentPrintHeight, New StringFormat())
             e.Graphics.DrawString(vDescri, printerFont3, Brushes.Black, leftMargin + 250, currentPrintHeight, New StringFormat())
             e.Graphics.DrawString(FormatCurrency(vValor), printerFont3, Brushes.Black, leftMargin + 710, currentPrintHeight, New StringFormat())
             e.Graphics.DrawString(vNomeFor, printerFont3, Brushes.Black, leftMargin + 800, currentPrintHeight, New StringFormat())

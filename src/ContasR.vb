@@ -32,7 +32,7 @@ Public Class ContasR
             ' The alternating row colour shows which list is on screen.
             If ChkBaixada.Checked = False Then dgvCr.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver _
             Else dgvCr.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
-            dgvCr.Columns("seq").Width = 50
+            dgvCr.Columns("Seq").Width = 50
             dgvCr.Columns("Tipo").Width = 70
             dgvCr.Columns("Documento").Width = 80
             dgvCr.Columns("Data").Width = 70
@@ -40,10 +40,10 @@ Public Class ContasR
             ' Columns are looked up by these names and, below and in the other handlers, by
             ' position. Both depend on the column names and order returned by ListaCr. Any
             ' exception leaves the remaining formatting undone without a message.
-            dgvCr.Columns("valor").DefaultCellStyle.Format = "C2"
-            dgvCr.Columns("valor").Width = 80
-            dgvCr.Columns("recebido").DefaultCellStyle.Format = "C2"
-            dgvCr.Columns("recebido").Width = 80
+            dgvCr.Columns("Valor").DefaultCellStyle.Format = "C2"
+            dgvCr.Columns("Valor").Width = 80
+            dgvCr.Columns("Recebido").DefaultCellStyle.Format = "C2"
+            dgvCr.Columns("Recebido").Width = 80
             dgvCr.Columns("nome").Width = 240
             With dgvCr.Columns(0)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
@@ -71,11 +71,11 @@ Public Class ContasR
             Dim objUsuario As New clnClientes
             dgvClientes.DataSource = objUsuario.ListaCli(txtNome.Text).Tables(0)
             dgvClientes.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgvClientes.Columns("nome").Width = 250
+            dgvClientes.Columns("Nome").Width = 250
             dgvClientes.Columns("Bairro").Width = 250
             dgvClientes.Columns("Telefone").Width = 120
             dgvClientes.Columns("Email").Width = 120
-            dgvClientes.Columns("codigo").Width = 60
+            dgvClientes.Columns("Codigo").Width = 60
             With dgvClientes.Columns(4)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
@@ -303,10 +303,9 @@ Public Class ContasR
 
             If cmbBanco.Text.Length > 0 Then
                 Dim bnc As String = ""
-                Dim objForma As New ClnFormaPgt
-                Dim fpg As SqlDataReader = objForma.PesqForma(cmbBanco.Text.Substring(0, 3))
+                Dim fpg As SqlDataReader = New ClnBancos().PesqBanco(cmbBanco.Text.Substring(0, 3))
                 If fpg.Read() Then
-                    bnc = fpg("banco")
+                    bnc = fpg("codigo")
                 End If
                 Dim objBanco As New ClnBancos
                 With objBanco
@@ -614,7 +613,7 @@ Public Class ContasR
                 refer = documento
             End If
             e.Graphics.DrawString(Data, fonte, Brushes.Black, esquerda + 70, ypos, New StringFormat)
-            e.Graphics.DrawString(documento, fonte, Brushes.Black, esquerda + 160, ypos, New StringFormat)
+            e.Graphics.DrawString(Tipo, fonte, Brushes.Black, esquerda + 160, ypos, New StringFormat)
             e.Graphics.DrawString(descricao, fonte, Brushes.Black, esquerda + 250, ypos, New StringFormat)
             e.Graphics.DrawString(FormatCurrency(CDbl(Valor)), fonte, Brushes.Black, esquerda + 710, ypos, New StringFormat)
             e.Graphics.DrawString(cli, fonte, Brushes.Black, esquerda + 800, ypos, New StringFormat)

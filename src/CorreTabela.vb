@@ -14,16 +14,16 @@ Public Class CorreTabela
             dgv.Columns("Barras").Width = 60
             dgv.Columns("Cor").Width = 50
             dgv.Columns("Loja").Width = 40
-            dgv.Columns("qtd01").Width = 40
-            dgv.Columns("qtd02").Width = 40
-            dgv.Columns("qtd03").Width = 40
-            dgv.Columns("qtd04").Width = 40
-            dgv.Columns("qtd05").Width = 40
-            dgv.Columns("qtd06").Width = 40
-            dgv.Columns("qtd07").Width = 40
-            dgv.Columns("qtd08").Width = 40
-            dgv.Columns("qtd09").Width = 40
-            dgv.Columns("qtd10").Width = 40
+            dgv.Columns("Qtd01").Width = 40
+            dgv.Columns("Qtd02").Width = 40
+            dgv.Columns("Qtd03").Width = 40
+            dgv.Columns("Qtd04").Width = 40
+            dgv.Columns("Qtd05").Width = 40
+            dgv.Columns("Qtd06").Width = 40
+            dgv.Columns("Qtd07").Width = 40
+            dgv.Columns("Qtd08").Width = 40
+            dgv.Columns("Qtd09").Width = 40
+            dgv.Columns("Qtd10").Width = 40
 
             With dgv.Columns(0)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter

@@ -8,10 +8,10 @@ Public Class CorreVendas
             dgv.DataSource = obj.LVendaFunGer(dtpData.Text).Tables(0)
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.SeaShell
 
-            dgv.Columns.Item("Seq").Width = 60
-            dgv.Columns.Item("Codigo").Width = 50
-            dgv.Columns.Item("Nome").Width = 180
-            dgv.Columns.Item("Descricao").Width = 140
+            dgv.Columns.Item("seq").Width = 60
+            dgv.Columns.Item("codigo").Width = 50
+            dgv.Columns.Item("nome").Width = 180
+            dgv.Columns.Item("descricao").Width = 140
             dgv.Columns.Item("Doc").Width = 60
             dgv.Columns.Item("Valor").DefaultCellStyle.Format = "C2"
             dgv.Columns.Item("Valor").Width = 80

@@ -27,9 +27,9 @@ Public Class Creditos
 
             ' These names must match the columns ListaCredito returns. If one is missing, styling
             ' stops here without any message.
-            dgv.Columns("Sequencia").Width = 60
+            dgv.Columns("sequencia").Width = 60
             dgv.Columns("forma").Width = 220
-            dgv.Columns("Credito").Width = 70
+            dgv.Columns("credito").Width = 70
             dgv.Columns("valor").DefaultCellStyle.Format = "C2"
             dgv.Columns("valor").Width = 90
             dgv.Columns("Documento").Width = 85

@@ -35,7 +35,7 @@ Partial Public Class Cupom
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
             ' These names must match the result columns exactly. A missing name leaves the widths
             ' and alignments after it unapplied.
-            dgv.Columns("Forma").Width = 80
+            dgv.Columns("forma").Width = 80
             dgv.Columns("Data").Width = 60
             ' "C2" shows currency with two decimals in the current culture's format.
             dgv.Columns("Valor").DefaultCellStyle.Format = "C2"

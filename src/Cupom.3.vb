@@ -67,13 +67,13 @@ Partial Public Class Cupom
         Dim vColuna As SqlClient.SqlDataReader
         If Data2.Read Then
             ' Each field has its own Try, so a missing or null column leaves only that box with
-            ' its previous value.
+            ' its previous value; a sale without an NF-e key empties txtNFe.
             Try
                 Me.txtCFe.Text = Data2("nfce_sat")
             Catch ex As Exception
             End Try
             Try
-                Me.txtNFe.Text = Data2("Nfe")
+                Me.txtNFe.Text = Data2("Nfe").ToString
             Catch ex As Exception
             End Try
             Try

@@ -36,6 +36,7 @@ Partial Public Class Cupom
             ' A valid CPF, a valid CNPJ, or a blank CPF mask (with either "." or "," separators)
             ' is accepted. Anything else is rejected as an invalid document.
             If ValidarCPF.isCpfValido = True Or (mskCliCNPJ.Text = "   .   .   -") Or (mskCliCNPJ.Text = "   ,   ,   -") Or ValidarCNPJ.isCnpjValido = True Then
+                Emitindo.Show()
                 Dim wGrava As New ClnVendas
                 Dim vTotalBaseICMS As String = 0
                 wTotTrib = 0
@@ -51,11 +52,11 @@ Partial Public Class Cupom
                 arq.Close()
 
                 If wGrava.ExiteConexaoInternet("http://www.google.com") = True Then
-                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & Login.wEmpreCnpj.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & ".xml")
+                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & ".xml")
                 Else
                     ' When the connection check returns False, the file gets the "-env-dpec.xml"
                     ' suffix instead of plain ".xml".
-                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & Login.wEmpreCnpj.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & "-env-dpec.xml")
+                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & "-env-dpec.xml")
                 End If
 
                 xmldepois += "<?xml version='1.0' encoding='UTF-8' ?>" & vbCrLf
@@ -338,7 +339,7 @@ Partial Public Class Cupom
                             xmldepois += "               </COFINSNT>" & vbCrLf
                         Else
                             xmldepois += "               <COFINSOutr>" & vbCrLf
-                            xmldepois += "                  <CST>" & lblPIS.Text & "</CST> " & vbCrLf
+                            xmldepois += "                  <CST>" & lblCOFINS.Text & "</CST> " & vbCrLf
                             xmldepois += "                  <vBC>" & Format(dgvItens.Rows(wdados).Cells(5).Value * dgvItens.Rows(wdados).Cells(6).Value, "##,##0.00").Replace(".", "").Replace(",", ".") & "</vBC> " & vbCrLf
                             xmldepois += "                  <pCOFINS>" & Format(CDbl(lblAliqCOFINS.Text), "####0.0000").Replace(",", ".") & "</pCOFINS> " & vbCrLf
                             xmldepois += "                  <vCOFINS>" & Format(dgvItens.Rows(wdados).Cells(5).Value * dgvItens.Rows(wdados).Cells(6).Value * (lblAliqCOFINS.Text / 100), "##,##0.00").Replace(".", "").Replace(",", ".") & "</vCOFINS> " & vbCrLf

@@ -180,7 +180,7 @@ CREATE TABLE cadvenda (
     documento int NULL,
     loja int NULL,
     preco decimal(15,2) NULL,
-    qtd int NULL,
+    qtd decimal(15,2) NULL,
     referencia varchar(60) NULL,
     seqcad int NULL,
     tiplan varchar(10) NULL,
@@ -221,10 +221,10 @@ CREATE TABLE CentrodeCusto (
     sequencia int identity(1,1) primary key,
     Classificacao varchar(60) NULL,
     Condicao varchar(60) NULL,
-    Grupo int NULL,
+    Grupo varchar(60) NULL,
     Modelo varchar(60) NULL,
     Nome varchar(100) NULL,
-    Referencia varchar(60) NULL,
+    Referencia char(6) NULL,
     Tipo varchar(30) NULL
 )
 GO
@@ -548,7 +548,6 @@ CREATE TABLE filiais (
     DataIniSegu datetime NULL,
     datatercont datetime NULL,
     datatersegu datetime NULL,
-    destino int NULL,
     endereco varchar(100) NULL,
     estado varchar(30) NULL,
     estatus varchar(30) NULL,
@@ -558,7 +557,6 @@ CREATE TABLE filiais (
     nomefantasia varchar(100) NULL,
     numip varchar(60) NULL,
     NumNotaE int NULL,
-    origem int NULL,
     percente decimal(15,2) NULL,
     Pro_Fra varchar(30) NULL,
     razao varchar(100) NULL,
@@ -833,7 +831,7 @@ CREATE TABLE pedido (
 GO
 
 CREATE TABLE PedidoCompra (
-    sequencia int identity(1,1) primary key,
+    sequencia int NULL,
     cod_pro int NULL,
     Controle varchar(30) NULL,
     DataEntre datetime NULL,
@@ -870,7 +868,7 @@ CREATE TABLE PedidoFranquia (
     pedido int NULL,
     Preparando varchar(30) NULL,
     Produto varchar(30) NULL,
-    Qtd int NULL,
+    Qtd decimal(15,2) NULL,
     Referencia varchar(60) NULL,
     RefFornecedor varchar(60) NULL,
     RegistroFra varchar(60) NULL,
@@ -1317,7 +1315,7 @@ INSERT INTO filiais (Data, razao, nomefantasia, cnpj, endereco, bairro, cidade, 
     vendas, cnae, codcidade, icms, pis, aliqpis, cofins, aliqcofins)
 VALUES (GETDATE(), 'EMPRESA MATRIZ LTDA', 'MATRIZ', '11.222.333/0001-81', 'RUA PRINCIPAL, 100', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '', '(11) 0000-0000',
     '', '', '', '', '3', '', '', 100, 'A',
-    0, GETDATE(), GETDATE(), 0, GETDATE(), GETDATE(), 0, 'P',
+    0, CAST(GETDATE() AS date), CAST(GETDATE() AS date), 0, CAST(GETDATE() AS date), CAST(GETDATE() AS date), 0, 'P',
     0, '', '3550308', '102', '49', 0, '49', 0)
 GO
 

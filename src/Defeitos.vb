@@ -24,9 +24,9 @@ Public Class Defeitos
             dgv.Columns("Seq").Width = 60
             dgv.Columns("qtd").Width = 40
             dgv.Columns("Barras").Width = 90
-            dgv.Columns("Descricao").Width = 240
+            dgv.Columns("descricao").Width = 240
             dgv.Columns("Data").Width = 70
-            dgv.Columns("Controle").Width = 50
+            dgv.Columns("controle").Width = 50
 
             dgv.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             dgv.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
@@ -77,8 +77,8 @@ Public Class Defeitos
             dgv3.Columns("Fornecedor").Width = 240
             dgv3.Columns("Data").Width = 70
             dgv3.Columns("Qtd").Width = 50
-            dgv3.Columns("Custo").Width = 90
-            dgv3.Columns("Custo").DefaultCellStyle.Format = "C2"
+            dgv3.Columns("custo").Width = 90
+            dgv3.Columns("custo").DefaultCellStyle.Format = "C2"
             dgv3.Columns("Valor").Width = 90
             dgv3.Columns("Valor").DefaultCellStyle.Format = "C2"
 

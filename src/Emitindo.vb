@@ -1,7 +1,6 @@
 ''' <summary>
-''' "Emitindo NF-e, aguarde..." notice that Cupom and NFe close when their NF-e is done. Nothing
-''' shows it before, so Close may come without a Show: the form then is only disposed, and the
-''' default instance is made again on its next use.
+''' "Emitindo NF-e, aguarde..." notice that Cupom and NFe show while they emit an NF-e and close
+''' when it is done; the default instance is made again on its next use.
 ''' </summary>
 Public Class Emitindo
 

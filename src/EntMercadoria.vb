@@ -99,7 +99,7 @@ Public Class EntMercadoria
             dgv2.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
             dgv2.Columns("Nota").Width = 70
             dgv2.Columns("Nume").Width = 40
-            dgv2.Columns("Unidade").Width = 180
+            dgv2.Columns("unidade").Width = 180
             dgv2.Columns("Data").Width = 80
             dgv2.Columns("Qtd").Width = 50
             dgv2.Columns("St").Width = 30
@@ -145,8 +145,8 @@ Public Class EntMercadoria
                 dgv3.DataSource = vendas.LTransfDet2(Trim(Format(dtpData.Value, "dd/MM/yyyy"))).Tables(0)
                 dgv3.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
                 dgv3.Columns("Barras").Width = 70
-                dgv3.Columns("Destino").Width = 40
-                dgv3.Columns("Descricao").Width = 370
+                dgv3.Columns("destino").Width = 40
+                dgv3.Columns("descricao").Width = 370
                 dgv3.Columns("nomefantasia").Width = 150
                 dgv3.Columns("Data").Width = 80
                 dgv3.Columns("Refer").Width = 80
@@ -187,23 +187,23 @@ Public Class EntMercadoria
 
             dgv4.DataSource = vendas.LTransfDet(Trim(Format(dtpData.Value, "dd/MM/yyyy"))).Tables(0)
             dgv4.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgv4.Columns("Pedido").Width = 80
-            dgv4.Columns("Origem").Width = 40
-            dgv4.Columns("Destino").Width = 40
-            dgv4.Columns("Descricao").Width = 220
+            dgv4.Columns("pedido").Width = 80
+            dgv4.Columns("origem").Width = 40
+            dgv4.Columns("destino").Width = 40
+            dgv4.Columns("descricao").Width = 220
             dgv4.Columns("Data").Width = 80
             dgv4.Columns("Refer").Width = 70
 
-            dgv4.Columns("Qtd01").Width = 30
-            dgv4.Columns("Qtd02").Width = 30
-            dgv4.Columns("Qtd03").Width = 30
-            dgv4.Columns("Qtd04").Width = 30
-            dgv4.Columns("Qtd05").Width = 30
-            dgv4.Columns("Qtd06").Width = 30
-            dgv4.Columns("Qtd07").Width = 30
-            dgv4.Columns("Qtd08").Width = 30
-            dgv4.Columns("Qtd09").Width = 30
-            dgv4.Columns("Qtd10").Width = 30
+            dgv4.Columns("qtd01").Width = 30
+            dgv4.Columns("qtd02").Width = 30
+            dgv4.Columns("qtd03").Width = 30
+            dgv4.Columns("qtd04").Width = 30
+            dgv4.Columns("qtd05").Width = 30
+            dgv4.Columns("qtd06").Width = 30
+            dgv4.Columns("qtd07").Width = 30
+            dgv4.Columns("qtd08").Width = 30
+            dgv4.Columns("qtd09").Width = 30
+            dgv4.Columns("qtd10").Width = 30
 
             With dgv4.Columns(1)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter

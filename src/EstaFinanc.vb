@@ -14,11 +14,11 @@ Public Class EstaFinanc
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
 
 
-            dgv.Columns("chkcoluna").Width = 30
+            dgv.Columns("chkColuna").Width = 30
             dgv.Columns("Loja").Width = 230
 
-            dgv.Columns("Valor").DefaultCellStyle.Format = "C2"
-            dgv.Columns("Valor").Width = 110
+            dgv.Columns("valor").DefaultCellStyle.Format = "C2"
+            dgv.Columns("valor").Width = 110
             dgv.Columns("Previsao").DefaultCellStyle.Format = "C2"
             dgv.Columns("Previsao").Width = 110
 

@@ -51,16 +51,16 @@ Partial Public Class Estatisticas
             dgvProdutos.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
             ' Widths are set by column name, so each name must come back from every query variant;
             ' the first missing name ends the rest of the formatting.
-            dgvProdutos.Columns("Codigo").Width = 70
+            dgvProdutos.Columns("codigo").Width = 70
             dgvProdutos.Columns("Descricao").Width = 180
             dgvProdutos.Columns("Fornecedor").Width = 90
             dgvProdutos.Columns("Vendas").Width = 50
             dgvProdutos.Columns("Estoq").Width = 60
             ' "C2" shows currency with two decimals in the current culture.
-            dgvProdutos.Columns("Custo").DefaultCellStyle.Format = "C2"
-            dgvProdutos.Columns("Custo").Width = 70
-            dgvProdutos.Columns("Venda").DefaultCellStyle.Format = "C2"
-            dgvProdutos.Columns("Venda").Width = 70
+            dgvProdutos.Columns("custo").DefaultCellStyle.Format = "C2"
+            dgvProdutos.Columns("custo").Width = 70
+            dgvProdutos.Columns("venda").DefaultCellStyle.Format = "C2"
+            dgvProdutos.Columns("venda").Width = 70
             dgvProdutos.Columns("Tot_Venda_Liq").DefaultCellStyle.Format = "C2"
             dgvProdutos.Columns("Tot_Venda_Liq").Width = 90
             ' "P2" multiplies by 100, so a stored 0.35 shows as 35.00% (separator per culture).
@@ -109,14 +109,14 @@ Partial Public Class Estatisticas
 
             dgvEntradas.DataSource = CL.LEstProd2(dtpData.Text).Tables(0)
             dgvEntradas.AlternatingRowsDefaultCellStyle.BackColor = Color.Beige
-            dgvEntradas.Columns("Codigo").Width = 50
+            dgvEntradas.Columns("codigo").Width = 50
             dgvEntradas.Columns("Descricao").Width = 210
             dgvEntradas.Columns("Unid").Width = 40
-            dgvEntradas.Columns("qtd").Width = 60
-            dgvEntradas.Columns("loc").Width = 60
-            dgvEntradas.Columns("soma").Width = 60
-            dgvEntradas.Columns("Total").DefaultCellStyle.Format = "C2"
-            dgvEntradas.Columns("Total").Width = 90
+            dgvEntradas.Columns("Qtd").Width = 60
+            dgvEntradas.Columns("Loc").Width = 60
+            dgvEntradas.Columns("Soma").Width = 60
+            dgvEntradas.Columns("total").DefaultCellStyle.Format = "C2"
+            dgvEntradas.Columns("total").Width = 90
 
             ' Positions 2 to 6 are meant to line up with Unid through soma only while the query
             ' keeps its current column order.
@@ -291,7 +291,7 @@ Partial Public Class Estatisticas
             dgvRankFor.AlternatingRowsDefaultCellStyle.BackColor = Color.Beige
             dgvRankFor.Columns("Cod_for").Width = 50
             dgvRankFor.Columns("Fornecedor").Width = 150
-            dgvRankFor.Columns("Qtd").Width = 60
+            dgvRankFor.Columns("qtd").Width = 60
             dgvRankFor.Columns("Est").Width = 60
             ' Profitability is a fraction shown as a percentage: 0.125 appears as 12.50%.
             dgvRankFor.Columns("Lucratividade").DefaultCellStyle.Format = "P2"

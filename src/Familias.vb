@@ -362,7 +362,7 @@ Public Class Familias
         btnExcluir.Enabled = True
     End Sub
 
-    Private Sub cmbGrade_TextChanged(sender As Object, e As System.EventArgs) Handles cmbGrade.TextChanged
+    Private Sub cmbGrade_TextChanged(sender As Object, e As System.EventArgs) Handles cmbGrade.SelectedIndexChanged
         Dim clnp2 As New ClnProduto
         Dim rs As SqlClient.SqlDataReader = clnp2.ListarGrade(Trim(cmbGrade.Text.Substring(0, 3)))
         ' Only the last row read is left in the labels.

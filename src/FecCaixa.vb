@@ -21,7 +21,7 @@ Public Class FecCaixa
             End With
             dgv.DataSource = aln.ListaFCxRes(dtpIni.Text).Tables(0)
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgv.Columns("Descricao").Width = 250
+            dgv.Columns("descricao").Width = 250
             dgv.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgv.Columns("Valor").Width = 110
             dgv.Columns("T").Width = 20
@@ -50,8 +50,8 @@ Public Class FecCaixa
             dgv3.DataSource = aln.ListaTotLoja(dtpIni.Text).Tables(0)
             dgv3.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
             dgv3.Columns("Loja").Width = 230
-            dgv3.Columns("Valor").DefaultCellStyle.Format = "C2"
-            dgv3.Columns("Valor").Width = 110
+            dgv3.Columns("valor").DefaultCellStyle.Format = "C2"
+            dgv3.Columns("valor").Width = 110
             With dgv3.Columns(1)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             End With
@@ -115,8 +115,8 @@ Public Class FecCaixa
 
             dgv4.DataSource = aln.ListaVendaFun(dtpIni.Text).Tables(0)
             dgv4.AlternatingRowsDefaultCellStyle.BackColor = Color.SeaShell
-            dgv4.Columns("Codigo").Width = 50
-            dgv4.Columns("Nome").Width = 200
+            dgv4.Columns("codigo").Width = 50
+            dgv4.Columns("nome").Width = 200
             dgv4.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgv4.Columns("Valor").Width = 90
             With dgv4.Columns(2)
@@ -139,10 +139,10 @@ Public Class FecCaixa
 
             dgv6.DataSource = aln.ListaFCaixa(dtpIni.Text).Tables(0)
             dgv6.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgv6.Columns("Seq").Width = 60
+            dgv6.Columns("seq").Width = 60
             dgv6.Columns("Cod").Width = 30
-            dgv6.Columns("Forma").Width = 80
-            dgv6.Columns("Usuario").Width = 70
+            dgv6.Columns("forma").Width = 80
+            dgv6.Columns("usuario").Width = 70
             dgv6.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgv6.Columns("Valor").Width = 80
             dgv6.Columns("Doc").Width = 50
@@ -185,7 +185,7 @@ Public Class FecCaixa
             dgv7.DataSource = aln.ListaFCaixa2(dtpIni.Text).Tables(0)
             dgv7.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
             dgv7.Columns("Cod").Width = 60
-            dgv7.Columns("Forma").Width = 120
+            dgv7.Columns("forma").Width = 120
             dgv7.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgv7.Columns("Valor").Width = 100
             With dgv7.Columns(0)
@@ -215,10 +215,10 @@ Public Class FecCaixa
             dgv8.DataSource = eal.ListaCalcu(CStr(dgv4.CurrentRow.Cells(0).Value)).Tables(0)
             dgv8.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
             dgv8.Columns("Descricao").Width = 160
-            dgv8.Columns("t").Width = 20
-            dgv8.Columns("perc").Width = 40
-            dgv8.Columns("total").DefaultCellStyle.Format = "C2"
-            dgv8.Columns("total").Width = 90
+            dgv8.Columns("T").Width = 20
+            dgv8.Columns("Perc").Width = 40
+            dgv8.Columns("Total").DefaultCellStyle.Format = "C2"
+            dgv8.Columns("Total").Width = 90
             With dgv8.Columns(2)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
 
@@ -245,7 +245,7 @@ Public Class FecCaixa
 
             dgv9.DataSource = aln.ListaFCxGlo(dtpIni.Text).Tables(0)
             dgv9.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgv9.Columns("Descricao").Width = 210
+            dgv9.Columns("descricao").Width = 210
             dgv9.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgv9.Columns("Valor").Width = 100
             dgv9.Columns("T").Width = 20
@@ -298,7 +298,7 @@ Public Class FecCaixa
 
             dgv5.DataSource = aln.ListaDespLoja(dtpIni.Text).Tables(0)
             dgv5.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgv5.Columns("Descricao").Width = 170
+            dgv5.Columns("descricao").Width = 170
             dgv5.Columns("Saida").DefaultCellStyle.Format = "C2"
             dgv5.Columns("Saida").Width = 80
             dgv5.Columns("Entrada").DefaultCellStyle.Format = "C2"
@@ -331,7 +331,7 @@ Public Class FecCaixa
             dgv10.DataSource = aln.LtValeFun(dtpIni.Text).Tables(0)
             dgv10.AlternatingRowsDefaultCellStyle.BackColor = Color.SeaShell
             dgv10.Columns("Descricao").Width = 90
-            dgv10.Columns("Nome").Width = 170
+            dgv10.Columns("nome").Width = 170
             dgv10.Columns("Total").DefaultCellStyle.Format = "C2"
             dgv10.Columns("Total").Width = 90
             With dgv10.Columns(2)

@@ -25,7 +25,7 @@ Public Class FechaFranq
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
 
 
-            dgv.Columns("Cnpj").Width = 110
+            dgv.Columns("cnpj").Width = 110
             dgv.Columns("Nome").Width = 115
             dgv.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgv.Columns("Valor").Width = 85

@@ -11,13 +11,14 @@ Public Class FeriasExames
         dgv.Columns("Nome").Width = 250
         dgv.Columns("cargo").Width = 130
         dgv.Columns("Codigo").Width = 50
-        ' Every column after cargo is a date or the code.
+        ' Every column after cargo is a date or the code; the code keeps no date format.
         For i As Integer = 2 To dgv.Columns.Count - 1
             With dgv.Columns(i)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
                 .DefaultCellStyle.Format = "dd/MM/yyyy"
             End With
         Next
+        dgv.Columns("Codigo").DefaultCellStyle.Format = ""
     End Sub
 
     Private Sub CarregaGrid()

@@ -18,12 +18,12 @@ Partial Public Class Filiais
             dgv.DataSource = objCliente.Lista(txtNomes.Text).Tables(0)
 
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
-            dgv.Columns("nome").Width = 240
+            dgv.Columns("Nome").Width = 240
 
             dgv.Columns("codigo").Width = 30
             dgv.Columns("socio").Width = 160
-            dgv.Columns("cnpj").Width = 120
-            dgv.Columns("per").Width = 50
+            dgv.Columns("Cnpj").Width = 120
+            dgv.Columns("Per").Width = 50
 
             ' Column 4 is picked by position, so it follows the column order returned by Lista.
             With dgv.Columns(4)
@@ -48,9 +48,9 @@ Partial Public Class Filiais
             dgvFunc.DataSource = objCliente.ListaFunc(CStr(dgv.CurrentRow.Cells(3).Value)).Tables(0)
 
             dgvFunc.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
-            dgvFunc.Columns("nome").Width = 200
+            dgvFunc.Columns("Nome").Width = 200
             dgvFunc.Columns("Cargo").Width = 120
-            dgvFunc.Columns("Registro").Width = 90
+            dgvFunc.Columns("registro").Width = 90
             dgvFunc.Columns("codigo").Width = 50
             dgvFunc.Columns("controle").Width = 30
 

@@ -48,7 +48,7 @@ Partial Public Class Fornecedor
 
             dgvCompras.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.Silver
 
-            dgvCompras.Columns("Pedido").Width = 50
+            dgvCompras.Columns("pedido").Width = 50
             dgvCompras.Columns("Data").Width = 80
             dgvCompras.Columns("Representante").Width = 150
             dgvCompras.Columns("Valor").DefaultCellStyle.Format = "C2"
@@ -78,7 +78,7 @@ Partial Public Class Fornecedor
 
             dgvContasP.Columns("Pedido").Width = 50
             dgvContasP.Columns("Data").Width = 70
-            dgvContasP.Columns("Descricao").Width = 150
+            dgvContasP.Columns("descricao").Width = 150
             dgvContasP.Columns("valor").DefaultCellStyle.Format = "C2"
             dgvContasP.Columns("valor").Width = 90
 
@@ -109,8 +109,8 @@ Partial Public Class Fornecedor
             dgvProdutos.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGreen
             With dgvProdutos
                 .Columns("Descricao").Width = 160
-                .Columns("valor").DefaultCellStyle.Format = "C2"
-                .Columns("valor").Width = 80
+                .Columns("Valor").DefaultCellStyle.Format = "C2"
+                .Columns("Valor").Width = 80
                 .Columns("Fator").DefaultCellStyle.Format = "C2"
                 .Columns("Fator").Width = 70
                 .Columns("Custo").DefaultCellStyle.Format = "C2"
@@ -146,8 +146,8 @@ Partial Public Class Fornecedor
             dgvProIna.AlternatingRowsDefaultCellStyle.BackColor = Color.LightSkyBlue
             With dgvProIna
                 .Columns("Descricao").Width = 160
-                .Columns("valor").DefaultCellStyle.Format = "C2"
-                .Columns("valor").Width = 80
+                .Columns("Valor").DefaultCellStyle.Format = "C2"
+                .Columns("Valor").Width = 80
                 .Columns("Fator").DefaultCellStyle.Format = "C2"
                 .Columns("Fator").Width = 70
                 .Columns("Custo").DefaultCellStyle.Format = "C2"

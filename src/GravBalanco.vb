@@ -32,7 +32,7 @@ Public Class GravBalanco
 
             Dgv.Columns.Item("Venda").DefaultCellStyle.Format = "C2"
             Dgv.Columns.Item("Venda").Width = 90
-            Dgv.Columns.Item("custo").DefaultCellStyle.Format = "C2"
+            Dgv.Columns.Item("Custo").DefaultCellStyle.Format = "C2"
             Dgv.Columns.Item("Custo").Width = 90
             Dgv.Columns.Item("Diferenca").DefaultCellStyle.Format = "C2"
             Dgv.Columns.Item("Diferenca").Width = 80

@@ -18,7 +18,7 @@ Public Class LancCreditos
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
             dgv.Columns("Data").Width = 80
             dgv.Columns("Cod").Width = 50
-            dgv.Columns("Forma").Width = 100
+            dgv.Columns("forma").Width = 100
             dgv.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgv.Columns("Valor").Width = 100
             dgv.Columns("Filial").Width = 150
@@ -47,9 +47,9 @@ Public Class LancCreditos
             End With
             dgv2.DataSource = Cx.ListaCredFut(Me.dtpInicio.Text).Tables(0)
             dgv2.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
-            dgv2.Columns("Sequencia").Width = 60
+            dgv2.Columns("sequencia").Width = 60
             dgv2.Columns("forma").Width = 220
-            dgv2.Columns("Credito").Width = 80
+            dgv2.Columns("credito").Width = 80
             dgv2.Columns("valor").DefaultCellStyle.Format = "C2"
             dgv2.Columns("valor").Width = 90
             dgv2.Columns("Documento").Width = 85
@@ -82,9 +82,9 @@ Public Class LancCreditos
             End With
             dgv3.DataSource = Cx.ListaCredFutFpgt(Me.dtpInicio.Text).Tables(0)
             dgv3.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGreen
-            dgv3.Columns("Sequencia").Width = 60
+            dgv3.Columns("sequencia").Width = 60
             dgv3.Columns("forma").Width = 220
-            dgv3.Columns("Credito").Width = 80
+            dgv3.Columns("credito").Width = 80
             dgv3.Columns("valor").DefaultCellStyle.Format = "C2"
             dgv3.Columns("valor").Width = 90
             dgv3.Columns("Documento").Width = 85
@@ -168,11 +168,10 @@ Public Class LancCreditos
     End Sub
 
     Private Sub btnGerar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGerar.Click
-        ' With AllowUserToAddRows off, RowCount - 1 > 0 holds only when there are two or more
-        ' rows.
-        If dgv2.RowCount - 1 > 0 Then
+        ' The grids have no new-row line (AllowUserToAddRows off): RowCount is the number of rows.
+        If dgv2.RowCount > 0 Then
             MessageBox.Show("Ja existem Créditos para este período", "Esta operação não pode ser Realizada")
-        ElseIf dgv.RowCount - 1 <= 0 Then
+        ElseIf dgv.RowCount <= 0 Then
             MessageBox.Show("Perído sem Movimentação", "Impossivel")
         Else
             Dim mretorno As Integer = CStr(MessageBox.Show("Deseja Gerar os Creditos? ", "Créditos do Periodo de :" & dtpInicio.Text & " a " & dtpFinal.Text, MessageBoxButtons.YesNo))

@@ -48,14 +48,14 @@ Public Class ListaProdutos
             ' and stops the formatting below.
             dgv.Columns("Barras").Width = 60
             dgv.Columns("Ref").Width = 80
-            dgv.Columns("Descricao").Width = 160
+            dgv.Columns("descricao").Width = 160
             dgv.Columns("Familia").Width = 90
             dgv.Columns("Fornecedor").Width = 110
             dgv.Columns("Estoque").Width = 60
             dgv.Columns("EstoquePer").DefaultCellStyle.Format = "N0"
             dgv.Columns("EstoquePer").Width = 60
-            dgv.Columns("Custo").DefaultCellStyle.Format = "C2"
-            dgv.Columns("Custo").Width = 80
+            dgv.Columns("custo").DefaultCellStyle.Format = "C2"
+            dgv.Columns("custo").Width = 80
             dgv.Columns("CustoPer").DefaultCellStyle.Format = "C2"
             dgv.Columns("CustoPer").Width = 80
             dgv.Columns("TotCusto").DefaultCellStyle.Format = "C2"

@@ -116,7 +116,7 @@ Public Class Login
             wFranquias = Trim(rd("franquias").ToString)
             wMostraContr = Trim(rd("mostracontr").ToString)
             wwGrupo = Trim(rd("grupo").ToString)
-            If IsDate(rd("atualizacao")) Then wVerSistema = rd("atualizacao")
+            If IsDate(rd("atualizacao")) Then wVerSistema = CDate(rd("atualizacao")).Date
         End If
         rd.Close()
 

@@ -147,7 +147,7 @@ Public Class MMensa
         txtMensagem.Focus()
     End Sub
 
-    Private Sub dtpDatMensa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDatMensa.TextChanged
+    Private Sub dtpDatMensa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDatMensa.ValueChanged
         CarregaGrid()
         CarregaGrid2()
     End Sub

@@ -18,7 +18,7 @@ Public Class MapaGrade
             dgv1.DataSource = cln.LstVGrade(cmbEmpresa.Text.Substring(0, 3)).Tables(0)
             dgv1.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
             dgv1.Columns("codigo").Width = 40
-            dgv1.Columns("Descricao").Width = 100
+            dgv1.Columns("descricao").Width = 100
             With dgv1.Columns(0)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With

@@ -61,7 +61,7 @@ Public Class MapaVendas
             ' These column names must exist in the returned table. A missing name throws, and the
             ' empty Catch skips all the width and alignment settings below it.
             dgv1.Columns("codigo").Width = 40
-            dgv1.Columns("Descricao").Width = 100
+            dgv1.Columns("descricao").Width = 100
             dgv1.Columns("Vendas").Width = 60
             dgv1.Columns("Defeitos").Width = 50
             dgv1.Columns("Entradas").Width = 60

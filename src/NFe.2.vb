@@ -19,15 +19,15 @@ Partial Public Class NFe
             dgvItens.Columns("Barras").Width = 60
             dgvItens.Columns("Descricao").Width = 150
 
-            dgvItens.Columns("Qtd").Width = 50
-            dgvItens.Columns("Valor").Width = 60
-            dgvItens.Columns("Valor").DefaultCellStyle.Format = "C2"
+            dgvItens.Columns("qtd").Width = 50
+            dgvItens.Columns("valor").Width = 60
+            dgvItens.Columns("valor").DefaultCellStyle.Format = "C2"
 
             dgvItens.Columns("Total").Width = 80
             dgvItens.Columns("Total").DefaultCellStyle.Format = "C2"
 
             dgvItens.Columns("NCM").Width = 60
-            dgvItens.Columns("ICM").Width = 40
+            dgvItens.Columns("icm").Width = 40
             dgvItens.Columns("CFOP").Width = 40
 
             dgvItens.Columns("Referencia").Width = 90
@@ -56,12 +56,12 @@ Partial Public Class NFe
             dgvTransportadora.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGreen
 
             dgvTransportadora.Columns("Seq").Width = 50
-            dgvTransportadora.Columns("Razao").Width = 150
-            dgvTransportadora.Columns("CNPJ").Width = 120
+            dgvTransportadora.Columns("razao").Width = 150
+            dgvTransportadora.Columns("cnpj").Width = 120
             dgvTransportadora.Columns("Insc_Est").Width = 100
             dgvTransportadora.Columns("Insc_Muni").Width = 100
-            dgvTransportadora.Columns("Telefone").Width = 90
-            dgvTransportadora.Columns("Contato").Width = 100
+            dgvTransportadora.Columns("telefone").Width = 90
+            dgvTransportadora.Columns("contato").Width = 100
 
             dgvTransportadora.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
 
@@ -227,12 +227,11 @@ Partial Public Class NFe
         ' set from that earlier key.
         If dgvItens.RowCount - 1 > 0 Then
             Try
-                ' The key comes from the current item row's twelfth column. The first three
-                ' characters are skipped and the next 44 are kept, so the value must be at least
-                ' 47 characters long. A shorter or null value throws, and the catch then clears
+                ' The key comes from the current item row's twelfth column, "NFe" and the 44 digits, as
+                ' the correction letter takes it. A null value throws, and the catch then clears
                 ' both key boxes.
                 txtChavNFe.Text = dgvItens.CurrentRow.Cells(11).Value '******************************* chave da NFe
-                txtChvNFe.Text = CStr(dgvItens.CurrentRow.Cells(11).Value).Substring(3, 44)
+                txtChvNFe.Text = CStr(dgvItens.CurrentRow.Cells(11).Value)
             Catch ex As Exception
                 txtChavNFe.Text = ""
                 txtChvNFe.Text = ""

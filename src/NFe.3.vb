@@ -49,6 +49,7 @@ Partial Public Class NFe
                 ' does an empty mask in either separator style. An empty document later yields an
                 ' empty dest element.
                 If cpf.isCpfValido Or mskCliCNPJ.Text = "   .   .   -" Or mskCliCNPJ.Text = "   ,   ,   -" Or cnpj.isCnpjValido Then
+                    Emitindo.Show()
 
                     Dim vend As New ClnVendas
 
@@ -401,7 +402,7 @@ Partial Public Class NFe
                                 Wxml = Wxml & "               </COFINSNT>" & vbCrLf
                             Else
                                 Wxml = Wxml & "               <COFINSOutr>" & vbCrLf
-                                Wxml = Wxml & "                  <CST>" & lblPIS.Text & "</CST> " & vbCrLf
+                                Wxml = Wxml & "                  <CST>" & lblCOFINS.Text & "</CST> " & vbCrLf
                                 Wxml = Wxml & "                  <vBC>" & Format(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value, "##,##0.00").Replace(".", "").Replace(",", ".") & "</vBC> " & vbCrLf
                                 'Resolução 5 de 22/07/2015
                                 Wxml = Wxml & "                  <pCOFINS>" & Format(CDbl(lblAliqCOFINS.Text), "####0.0000").Replace(",", ".") & "</pCOFINS> " & vbCrLf

@@ -36,10 +36,10 @@ Public Class Pedidos
             dgv.Columns.Item("ValorRec").DefaultCellStyle.Format = "C2"
             dgv.Columns.Item("St").Width = 30
             dgv.Columns.Item("NF").Width = 30
-            dgv.Columns.Item("Sep").Width = 30
+            dgv.Columns.Item("SeP").Width = 30
             dgv.Columns.Item("Pgto").Width = 30
             dgv.Columns.Item("Par").Width = 30
-            dgv.Columns.Item("SeqNFe").Width = 50
+            dgv.Columns.Item("SeqNfe").Width = 50
             dgv.Columns.Item("DtNFe").Width = 100
             dgv.Columns.Item("NFe").Width = 180
             ' Alignment is set by column position, so these indexes depend on the column order

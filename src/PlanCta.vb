@@ -83,9 +83,9 @@ Public Class PlanCta
             Dim Lst As New ClnFiliais
             dgv2.DataSource = Lst.ListaFunc(CStr(dgv.CurrentRow.Cells(3).Value)).Tables(0)
             dgv2.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
-            dgv2.Columns("nome").Width = 200
+            dgv2.Columns("Nome").Width = 200
             dgv2.Columns("Cargo").Width = 120
-            dgv2.Columns("Registro").Width = 90
+            dgv2.Columns("registro").Width = 90
             dgv2.Columns("codigo").Width = 50
             dgv2.Columns("controle").Width = 30
         Catch ex As Exception

@@ -104,7 +104,7 @@ Public Class PosicaoFra
             ' The end date is passed in Data and the start date as the argument.
             dgvCaixa.DataSource = vproduto.ListaFCxResFra(dtpDatIni.Text).Tables(0)
             dgvCaixa.AlternatingRowsDefaultCellStyle.BackColor = Color.SkyBlue
-            dgvCaixa.Columns("Descricao").Width = 210
+            dgvCaixa.Columns("descricao").Width = 210
             dgvCaixa.Columns("Valor").DefaultCellStyle.Format = "C2"
             dgvCaixa.Columns("Valor").Width = 110
             dgvCaixa.Columns("T").Width = 20

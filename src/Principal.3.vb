@@ -14,7 +14,7 @@ Partial Public Class Principal
             dgvContratos.DataSource = sql.ListaVencCont(Trim(Format(Date.Now, "dd/MM/yyyy"))).Tables(0)
             dgvContratos.DefaultCellStyle.BackColor = Color.Gainsboro
             dgvContratos.Columns("Contrato").Width = 80
-            dgvContratos.Columns("Razao").Width = 260
+            dgvContratos.Columns("razao").Width = 260
             dgvContratos.Columns("Vencimento").Width = 80
             dgvContratos.Columns("Negociar").Width = 80
             ' Alignment by position follows the column order of the ListaVencCont result.
@@ -277,6 +277,7 @@ Partial Public Class Principal
         ' Level 5 keeps only the financial area and has its purchase, receiving and statistics
         ' shortcuts hidden.
         If Login.wAcesso = 5 Then
+            FinanceiroToolStripMenuItem.Enabled = True
             DptoPessoalToolStripMenuItem.Enabled = False
             OperacionalToolStripMenuItem.Enabled = False
             ComprasToolStripMenuItem.Enabled = False
@@ -357,7 +358,7 @@ Partial Public Class Principal
 
 
         'VERIFICA ATUALIZAÇÂO DO PROGRAMA
-        If CDate(Trim(Format(DataAtualizacaoPrograma, "dd/MM/yyyy"))) < CDate(Trim(Format(Date.Now.AddMonths(-3), "dd/MM/yyyy"))) Or Format(Login.wVerSistema, "dd/MM/yyyy") < Trim(Format(Date.Now.AddMonths(-3), "dd/MM/yyyy")) Then
+        If CDate(Trim(Format(DataAtualizacaoPrograma, "dd/MM/yyyy"))) < CDate(Trim(Format(Date.Now.AddMonths(-3), "dd/MM/yyyy"))) Or CDate(Format(Login.wVerSistema, "dd/MM/yyyy")) < CDate(Trim(Format(Date.Now.AddMonths(-3), "dd/MM/yyyy"))) Then
             ' Warns when the program date or Login.wVerSistema is more than three months old, for
             ' example before 15/03 when today is 15/06.
             ToolStripStatusLabel6.Text = "Sistema Pendente de várias Atualizações "

@@ -89,6 +89,10 @@ Partial Public Class Principal
         ToolStripStatusLabel5.Text = "Registro de Suporte"
     End Sub
 
+    Private Sub PicCtaPgar_Click(sender As Object, e As EventArgs) Handles PicCtaPgar.Click
+        ContasP.ShowDialog()
+    End Sub
+
     Private Sub PicCompra_Click(sender As Object, e As EventArgs) Handles PicCompra.Click
         Compra.ShowDialog()
     End Sub

@@ -234,17 +234,17 @@ Partial Public Class Produto
             dgvCompra.AlternatingRowsDefaultCellStyle().BackColor = Color.Silver
             dgvCompra.Columns("Pedido").Width = 50
             dgvCompra.Columns("Data").Width = 70
-            dgvCompra.Columns("Cor").Width = 60
-            dgvCompra.Columns("qtd01").Width = 25
-            dgvCompra.Columns("qtd02").Width = 25
-            dgvCompra.Columns("qtd03").Width = 25
-            dgvCompra.Columns("qtd04").Width = 25
-            dgvCompra.Columns("qtd05").Width = 25
-            dgvCompra.Columns("qtd06").Width = 25
-            dgvCompra.Columns("qtd07").Width = 25
-            dgvCompra.Columns("qtd08").Width = 25
-            dgvCompra.Columns("qtd09").Width = 25
-            dgvCompra.Columns("qtd10").Width = 25
+            dgvCompra.Columns("cor").Width = 60
+            dgvCompra.Columns("Qtd01").Width = 25
+            dgvCompra.Columns("Qtd02").Width = 25
+            dgvCompra.Columns("Qtd03").Width = 25
+            dgvCompra.Columns("Qtd04").Width = 25
+            dgvCompra.Columns("Qtd05").Width = 25
+            dgvCompra.Columns("Qtd06").Width = 25
+            dgvCompra.Columns("Qtd07").Width = 25
+            dgvCompra.Columns("Qtd08").Width = 25
+            dgvCompra.Columns("Qtd09").Width = 25
+            dgvCompra.Columns("Qtd10").Width = 25
             With dgvCompra.Columns(0)
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomLeft
             End With

@@ -27,10 +27,10 @@ Public Class RankFunc
                 With .Columns("Loja")
                     .Width = 105
                 End With
-                With .Columns("Nome")
+                With .Columns("nome")
                     .Width = 110
                 End With
-                With .Columns("Cargo")
+                With .Columns("cargo")
                     .Width = 110
                 End With
                 With .Columns("Vendas")

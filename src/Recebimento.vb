@@ -49,14 +49,14 @@ Public Class Recebimento
             End With
             Me.dgv3.DataSource = xCli.ListaRecebeP2(Trim(dgv2.CurrentRow.Cells(0).Value)).Tables(0)
             Me.dgv3.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            Me.dgv3.Columns("Pedido").Width = 70
+            Me.dgv3.Columns("pedido").Width = 70
             Me.dgv3.Columns("codbarras").Width = 70
             Me.dgv3.Columns("nomefantasia").Width = 100
             Me.dgv3.Columns("referencia").Width = 90
-            Me.dgv3.Columns("Descricao").Width = 250
-            Me.dgv3.Columns("fornecedor").Width = 100
-            Me.dgv3.Columns("Data").Width = 80
-            Me.dgv3.Columns("Total").Width = 60
+            Me.dgv3.Columns("descricao").Width = 250
+            Me.dgv3.Columns("Fornecedor").Width = 100
+            Me.dgv3.Columns("data").Width = 80
+            Me.dgv3.Columns("total").Width = 60
 
             Me.dgv3.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             Me.dgv3.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
@@ -81,10 +81,10 @@ Public Class Recebimento
             End With
             Me.dgv4.DataSource = xCli.ListaRecebeP3(Trim(dgv2.CurrentRow.Cells(0).Value)).Tables(0)
             Me.dgv4.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            Me.dgv4.Columns("Pedido").Width = 70
-            Me.dgv4.Columns("DESTINO").Width = 30
+            Me.dgv4.Columns("pedido").Width = 70
+            Me.dgv4.Columns("destino").Width = 30
             Me.dgv4.Columns("referencia").Width = 90
-            Me.dgv4.Columns("barras").Width = 60
+            Me.dgv4.Columns("Barras").Width = 60
             Me.dgv4.Columns("descricao").Width = 100
             Me.dgv4.Columns("qtd01").Width = 30
             Me.dgv4.Columns("qtd02").Width = 30

@@ -64,7 +64,7 @@ Public Class Transferencia
             dgv3.Columns("Barras").Width() = 70
             dgv3.Columns("referencia").Width() = 60
             dgv3.Columns("cor").Width() = 50
-            dgv3.Columns("descricao").Width() = 90
+            dgv3.Columns("Descricao").Width() = 90
             dgv3.Columns("qtd01").Width() = 40
             dgv3.Columns("qtd02").Width() = 40
             dgv3.Columns("qtd03").Width() = 40
@@ -97,13 +97,13 @@ Public Class Transferencia
             ' The date is passed as dd/MM/yyyy text, not as a DateTime.
             dgv2.DataSource = dt2.LTransf02(Trim(Format(dtpData.Value, "dd/MM/yyyy"))).Tables(0)
             dgv2.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgv2.Columns("Pedido").Width() = 80
+            dgv2.Columns("pedido").Width() = 80
             dgv2.Columns("Origem").Width() = 110
             dgv2.Columns("Destino").Width() = 110
             dgv2.Columns("Qtd").Width() = 80
             dgv2.Columns("St").Width() = 30
             dgv2.Columns("Confirmado").Width() = 70
-            dgv2.Columns("Data").Width() = 70
+            dgv2.Columns("data").Width() = 70
             dgv2.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             dgv2.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             dgv2.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
@@ -120,7 +120,7 @@ Public Class Transferencia
             dt3.NumPedido = Trim(dgv2.CurrentRow.Cells(0).Value)
             dgv4.DataSource = dt3.LTransf03(Trim(dgv2.CurrentRow.Cells(6).Value)).Tables(0)
             dgv4.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
-            dgv4.Columns("Pedido").Width() = 80
+            dgv4.Columns("pedido").Width() = 80
             dgv4.Columns("Origem").Width() = 110
             dgv4.Columns("Destino").Width() = 110
             dgv4.Columns("Referencia").Width() = 90

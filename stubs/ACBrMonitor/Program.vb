@@ -5,8 +5,8 @@
 '   NFE.ImprimirDanfePDF(<procNFe.xml>)    DANFE as PDF in <wLocalNFePDF>/<CNPJ>/NFe/20YYMM/NFe/<key>-nfe.pdf
 '   NFE.ImprimirDanfe(<procNFe.xml>, ...)  DANFE printed on the default printer (lp)
 '   NFE.ImprimirEvento(<procEventoNFe.xml>, ...)  event printed on the default printer
-'   BOLETO.LimparLista / ConfigurarDados(ini / IncluirTitulos(ini / Imprimir   bank slips: the titles of
-'                                          the ini files printed as a list
+'   BOLETO.LimparLista / ConfigurarDados(cedente.ini / IncluirTitulos(titulos.ini / Imprimir   bank slips:
+'                                          one page with a slip a title, from the values of the ini files
 ' The DANFE is a plain text page made from the XML, not the official layout.
 ' Usage: dotnet ACBrMonitor.dll PATH/WeldaVex.cfg
 Imports System.IO
@@ -17,7 +17,9 @@ Imports System.Xml.Linq
 
 Module Program
 
-    Private ReadOnly Titulos As New List(Of String)
+    ' bank slips: the issuing company and its account (ConfigurarDados) and the titles (IncluirTitulos)
+    Private Cedente As New Dictionary(Of String, Dictionary(Of String, String))
+    Private ReadOnly Titulos As New List(Of Dictionary(Of String, String))
 
     Function Main(args As String()) As Integer
         If args.Length < 1 Then
@@ -74,15 +76,41 @@ Module Program
             Case "BOLETO.LIMPARLISTA"
                 Titulos.Clear()
                 Return "Lista limpa"
-            Case "BOLETO.CONFIGURARDADOS", "BOLETO.INCLUIRTITULOS"
-                Dim ini = Existe(args(0))
-                Titulos.Add("--- " & Path.GetFileName(ini))
-                Titulos.AddRange(File.ReadAllLines(ini, Encoding.Latin1))
-                Return "Dados lidos de " & ini
+            Case "BOLETO.CONFIGURARDADOS"
+                Cedente = Ini(args(0))
+                Return "Dados lidos de " & args(0)
+            Case "BOLETO.INCLUIRTITULOS"
+                Titulos.AddRange(Ini(args(0)).Where(Function(s) s.Key.StartsWith("Titulo", StringComparison.OrdinalIgnoreCase)).Select(Function(s) s.Value))
+                Return Titulos.Count & " titulo(s) na lista"
             Case "BOLETO.IMPRIMIR"
-                Return Imprime(Titulos, "Boletos")
+                If Titulos.Count = 0 Then Throw New InvalidOperationException("Nenhum titulo na lista")
+                Dim c = Function(secao As String, campo As String) If(Cedente.ContainsKey(secao), Cedente(secao).GetValueOrDefault(campo, ""), "")
+                Dim l As New List(Of String)
+                For Each t In Titulos
+                    l.AddRange({"Banco " & c("Banco", "Numero") & "   Agencia " & c("Conta", "Agencia") & "-" & c("Conta", "DigitoAgencia") & "   Conta " & c("Conta", "Conta") & "-" & c("Conta", "DigitoConta"),
+                                "Cedente " & c("Cedente", "Nome") & "   CNPJ/CPF " & c("Cedente", "CNPJCPF"),
+                                "Sacado " & t.GetValueOrDefault("Sacado.NomeSacado", "") & "   CNPJ/CPF " & t.GetValueOrDefault("Sacado.CNPJCPF", ""),
+                                "Documento " & t.GetValueOrDefault("NumeroDocumento", "") & "   Nosso numero " & t.GetValueOrDefault("NossoNumero", "") & "   Carteira " & t.GetValueOrDefault("Carteira", ""),
+                                "Emissao " & t.GetValueOrDefault("DataDocumento", "") & "   Vencimento " & t.GetValueOrDefault("Vencimento", "") & "   Valor " & t.GetValueOrDefault("ValorDocumento", ""), ""})
+                Next
+                Return Imprime(l, "Boletos")
         End Select
         Throw New InvalidOperationException("Comando não reconhecido: " & nome)
+    End Function
+
+    ''' <summary>The sections of an ini file, each with its keys.</summary>
+    Private Function Ini(arquivo As String) As Dictionary(Of String, Dictionary(Of String, String))
+        Dim r As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
+        Dim secao As Dictionary(Of String, String) = Nothing
+        For Each linha In File.ReadAllLines(Existe(arquivo), Encoding.Latin1).Select(Function(x) x.Trim())
+            If linha.StartsWith("[") AndAlso linha.EndsWith("]") Then
+                secao = New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                r(linha.Trim("["c, "]"c)) = secao
+            ElseIf secao IsNot Nothing AndAlso linha.Contains("="c) Then
+                secao(linha.Substring(0, linha.IndexOf("="c)).Trim()) = linha.Substring(linha.IndexOf("="c) + 1).Trim()
+            End If
+        Next
+        Return r
     End Function
 
     Private Function Existe(arquivo As String) As String

@@ -256,7 +256,7 @@ Public Class Session
             Case StmtKind.Query
                 Dim total As Long = -1
                 For Each sql In x.Sqls
-                    Dim one = RunQuery(sql, params, tr.ParamContext, x.Hints, x.HintDecls)
+                    Dim one = RunQuery(sql, params, tr.ParamContext, x.Hints, x.HintDecls, x.Aliases)
                     If one.Columns IsNot Nothing Then r.Columns = one.Columns : r.Rows = one.Rows
                     If one.Count >= 0 Then total = Math.Max(total, 0) + one.Count
                 Next
@@ -265,7 +265,7 @@ Public Class Session
         Return r
     End Function
 
-    Private Function RunQuery(sql As String, params As List(Of RpcParam), ctx As Dictionary(Of String, VType), hints As List(Of VType), hintDecls As List(Of String)) As StmtResult
+    Private Function RunQuery(sql As String, params As List(Of RpcParam), ctx As Dictionary(Of String, VType), hints As List(Of VType), hintDecls As List(Of String), aliases As HashSet(Of String)) As StmtResult
         Dim r As New StmtResult
         Using cmd = Conn.CreateCommand()
             cmd.CommandText = sql
@@ -299,7 +299,7 @@ Public Class Session
                         Dim hint = If(hints IsNot Nothing AndAlso hints.Count = n, hints(i), VType.Unknown)
                         Dim decl = decls(i)
                         If (decl = "" OrElse decl = "INTEGER" OrElse decl = "REAL" OrElse decl = "TEXT" OrElse decl = "BLOB") AndAlso hintDecls IsNot Nothing AndAlso hintDecls.Count = n AndAlso hintDecls(i) IsNot Nothing Then decl = hintDecls(i)
-                        r.Columns.Add(DecideColumn(ColumnName(rd.GetName(i)), decl, r.Rows, i, hint))
+                        r.Columns.Add(DecideColumn(If(aliases.Contains(rd.GetName(i)), rd.GetName(i), ColumnName(rd.GetName(i))), decl, r.Rows, i, hint))
                     Next
                 End If
                 r.Count = rd.RecordsAffected

@@ -325,6 +325,14 @@ Public Module SqlFunctions
         c.CreateFunction(Of Object, Object, Object)("tleft", Function(s, n) If(IsNull(s) OrElse IsNull(n), DBNull.Value, CObj(Left(ToStr(s), CInt(ToDbl(n))))), True)
         c.CreateFunction(Of Object, Object, Object)("tright", Function(s, n) If(IsNull(s) OrElse IsNull(n), DBNull.Value, CObj(Right(ToStr(s), CInt(ToDbl(n))))), True)
         c.CreateFunction(Of Object, Object, Object, Object)("tsubstring", Function(s, i, n) If(IsNull(s) OrElse IsNull(i) OrElse IsNull(n), DBNull.Value, CObj(Substring(ToStr(s), CInt(ToDbl(i)), CInt(ToDbl(n))))), True)
+        c.CreateFunction(Of Object, Object, Object)("tone", Function(v, n)
+                                                               If ToDbl(n) > 1 Then Throw New SqliteException("Subquery returned more than 1 value. This is not permitted when the subquery follows =, !=, <, <= , >, >= or when the subquery is used as an expression.", 1)
+                                                               Return v
+                                                           End Function, True)
+        c.CreateFunction(Of Object, Object)("tnz", Function(v)
+                                                      If IsNumber(v) AndAlso ToDbl(v) = 0 Then Throw New SqliteException("Divide by zero error encountered.", 1)
+                                                      Return v
+                                                  End Function, True)
         c.CreateFunction(Of Object, Object)("tlen", Function(s) If(IsNull(s), DBNull.Value, CObj(CLng(ToStr(s).TrimEnd(" "c).Length))), True)
         c.CreateFunction(Of Object, Object)("tdatalength", Function(s) If(IsNull(s), DBNull.Value, CObj(CLng(If(TypeOf s Is Byte(), CType(s, Byte()).Length, ToStr(s).Length)))), True)
         c.CreateFunction(Of Object, Object)("tltrim", Function(s) If(IsNull(s), DBNull.Value, CObj(ToStr(s).TrimStart(" "c))), True)

@@ -419,6 +419,8 @@ Public Class TdsConnection
         If g.Success Then number = 2705 : msg = "Column names in each table must be unique. Column name '" & g.Groups(1).Value & "' is specified more than once." : Return
         g = Regex.Match(s, "Must add values for the following parameters: (\S+)")
         If g.Success Then number = 137 : msg = "Must declare the scalar variable """ & g.Groups(1).Value.TrimEnd("."c, ","c) & """." : Return
+        If s.StartsWith("Subquery returned more than 1 value") Then number = 512 : Return
+        If s.StartsWith("Divide by zero") Then number = 8134 : Return
         If s.Contains("Conversion failed") OrElse s.Contains("converting") Then number = 245 : Return
         If s.Contains("syntax error") OrElse s.Contains("incomplete input") Then number = 102
     End Sub

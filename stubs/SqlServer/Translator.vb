@@ -31,6 +31,7 @@ Public Class Translated
     Public NoCount As Integer = -1   ' 1 = SET NOCOUNT ON, 0 = OFF
     Public Hints As List(Of VType)   ' types of the top-level select items (used when values say nothing)
     Public HintDecls As List(Of String)  ' declared-type equivalents of those items (decimal scale), or Nothing
+    Public Aliases As New HashSet(Of String)  ' names given with AS to those items ('1' included, which SQL Server keeps)
 End Class
 
 ' Table -> ordered columns with declared (SQLite) types.
@@ -127,7 +128,7 @@ Public Class Translator
             Case "SELECT", "INSERT", "UPDATE", "DELETE", "WITH", "("
                 r.CurCmd = If(t(0).Is("INSERT"), &HC3, If(t(0).Is("UPDATE"), &HC5, If(t(0).Is("DELETE"), &HC4, &HC1)))
                 r.Sqls.Add(TranslateDml())
-                If t(0).Is("SELECT") Then r.Hints = SelectHints(r.HintDecls)
+                If t(0).Is("SELECT") Then r.Hints = SelectHints(r.HintDecls, r.Aliases)
             Case "GO", "DECLARE", "IF", "GRANT", "DBCC", "RESTORE"
                 If t(0).U = "GO" Then r.Kind = StmtKind.Noop Else Throw Unsupported(t)
             Case Else
@@ -166,6 +167,7 @@ Public Class Translator
         CollectTables()
         If t(0).Is("DELETE") AndAlso Not At(1).Is("FROM") Then t.Insert(1, Id("FROM"))
         If t(0).Is("INSERT") AndAlso Not At(1).Is("INTO") Then t.Insert(1, Id("INTO"))
+        ScalarSubqueries()
         SelectLists()
         Functions()
         IntegerAverages()
@@ -175,7 +177,7 @@ Public Class Translator
         Return Lexer.Render(t)
     End Function
 
-    Private Function SelectHints(ByRef decls As List(Of String)) As List(Of VType)
+    Private Function SelectHints(ByRef decls As List(Of String), aliases As HashSet(Of String)) As List(Of VType)
         Dim hints As New List(Of VType)
         decls = New List(Of String)
         Dim j = 1
@@ -188,7 +190,7 @@ Public Class Translator
             If x = t.Count OrElse (d = 0 AndAlso (k.Is(",") OrElse k.Is("FROM") OrElse k.Is("INTO") OrElse k.Is("WHERE") OrElse k.Is("ORDER") OrElse k.Is("GROUP") OrElse k.Is("UNION") OrElse k.Is("LIMIT"))) Then
                 Dim e = x - 1
                 If e >= s AndAlso t(e).Is("*") Then Return Nothing
-                If e - 1 >= s AndAlso t(e - 1).Is("AS") Then e -= 2
+                If e - 1 >= s AndAlso t(e - 1).Is("AS") Then aliases.Add(t(e).Text) : e -= 2
                 hints.Add(TypeOfSpan(s, e))
                 decls.Add(DeclOfSpan(s, e))
                 s = x + 1
@@ -289,6 +291,42 @@ Public Class Translator
         End While
     End Sub
 
+    ' (SELECT x FROM ...) used as a value -> (SELECT tone(x, count(*) OVER ()) FROM ...): SQL Server
+    ' refuses such a subquery when it returns more than one row (error 512), where SQLite takes the first.
+    Private Sub ScalarSubqueries()
+        For i = t.Count - 2 To 1 Step -1
+            If Not (t(i).Is("(") AndAlso t(i + 1).Is("SELECT")) Then Continue For
+            Dim p = t(i - 1)
+            If Not (p.Kind = TK.Op OrElse p.Is("SELECT") OrElse p.Is("THEN") OrElse p.Is("ELSE") OrElse p.Is("WHEN") OrElse p.Is("AND") OrElse p.Is("OR")) Then Continue For
+            If (p.Is("(") AndAlso At(i - 2).Is("IN")) OrElse p.Is(")") Then Continue For
+            If p.Is(",") Then
+                ' a derived table in a FROM list is not a value
+                Dim d = 0, j = i - 1
+                While j >= 0 AndAlso Not (d = 0 AndAlso (t(j).Is("FROM") OrElse t(j).Is("SELECT") OrElse t(j).Is("VALUES") OrElse t(j).Is("SET") OrElse t(j).Is("WHERE") OrElse t(j).Is("BY")))
+                    If t(j).Is(")") Then d += 1
+                    If t(j).Is("(") Then d -= 1
+                    If d < 0 Then Exit While
+                    j -= 1
+                End While
+                If j >= 0 AndAlso d = 0 AndAlso t(j).Is("FROM") Then Continue For
+            End If
+            If At(i + 2).Is("DISTINCT") OrElse At(i + 2).Is("TOP") Then Continue For
+            Dim e = Match(i), x = i + 2, depth = 0, fromAt = -1, scalar = True
+            While x < e
+                If t(x).Is("(") Then depth += 1
+                If t(x).Is(")") Then depth -= 1
+                If depth = 0 AndAlso fromAt < 0 AndAlso t(x).Is(",") Then scalar = False
+                If depth = 0 AndAlso fromAt < 0 AndAlso t(x).Is("FROM") Then fromAt = x
+                If depth = 0 AndAlso (t(x).Is("UNION") OrElse t(x).Is("EXCEPT") OrElse t(x).Is("INTERSECT")) Then scalar = False
+                x += 1
+            End While
+            If Not scalar OrElse fromAt < 0 OrElse At(fromAt - 1).Is("*") Then Continue For
+            Dim last = If(At(fromAt - 2).Is("AS"), fromAt - 3, fromAt - 1)
+            t.InsertRange(last + 1, {Op(","), Id("count"), Op("("), Op("*"), Op(")"), Id("OVER"), Op("("), Op(")"), Op(")")})
+            t.InsertRange(i + 2, {Id("tone"), Op("(")})
+        Next
+    End Sub
+
     ' Index of the ')' closing the group that contains i, or t.Count.
     Private Function ScopeEnd(i As Integer) As Integer
         Dim d = 0
@@ -345,6 +383,11 @@ Public Class Translator
                                 t.Insert(i + 2, New Token(TK.Str, typ))
                             End If
                             t(i) = Id("tconvert")
+                        Case "IDENT_CURRENT"
+                            ' the last identity value of the table, which SQLite keeps in sqlite_sequence
+                            t.RemoveRange(i, 2)
+                            t.InsertRange(i, {Op("("), Id("SELECT"), Id("seq"), Id("FROM"), Id("sqlite_sequence"), Id("WHERE"), Id("name"), Op("=")})
+                            t.InsertRange(i + 9, {Id("COLLATE"), Id("NOCASE")})
                         Case "CAST", "TRY_CAST"
                             Dim close = Match(i + 1)
                             Dim a = -1, d = 0
@@ -407,6 +450,13 @@ Public Class Translator
                         t.Insert(ls, Op("(")) : t.Insert(ls, Id(If(k.Text = "+", "tplus", "tminus")))
                         i += 2
                     End If
+                End If
+            ElseIf k.Kind = TK.Op AndAlso k.Text = "/" AndAlso IsBinary(i) Then
+                ' a divisor of zero is an error in SQL Server (8134), where SQLite gives NULL
+                Dim re = OperandEnd(i + 1)
+                If re >= 0 Then
+                    t.Insert(re + 1, Op(")")) : t.Insert(i + 1, Op("(")) : t.Insert(i + 1, Id("tnz"))
+                    i += 2
                 End If
             End If
             i += 1
@@ -762,7 +812,7 @@ Public Class Translator
         Select Case name.ToLowerInvariant()
             Case "tconvert"
                 If args.Count > 0 AndAlso t(args(0)(0)).Kind = TK.Str Then Return SchemaMap.Classify(MapType(t(args(0)(0)).Text).Decl)
-            Case "ifnull", "coalesce", "min", "max", "nullif"
+            Case "ifnull", "coalesce", "min", "max", "nullif", "tone", "tnz"
                 For Each a In args
                     Dim v = TypeOfSpan(a(0), a(1))
                     If v <> VType.Unknown Then Return v
@@ -873,7 +923,7 @@ Public Class Translator
             Next
             Dim arg0 = If(args.Count > 0, DeclOfSpan(args(0)(0), args(0)(1)), Nothing)
             Select Case k.Text.ToLowerInvariant()
-                Case "sum", "min", "max", "tabs", "tceiling", "tfloor", "tround" : Return arg0
+                Case "sum", "min", "max", "tabs", "tceiling", "tfloor", "tround", "tone", "tnz" : Return arg0
                 Case "avg"
                     If arg0 IsNot Nothing AndAlso arg0.StartsWith("real_decimal") Then Return "real_decimal_38_6"
                     Return arg0

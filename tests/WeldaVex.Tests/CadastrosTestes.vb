@@ -47,20 +47,28 @@ Public Class CadastrosTestes
         f.txtNomFant.Text = "FANT " & nome
         f.mskcnpj.Text = "11222333000181"
         f.txtCidade.Text = "CAMPINAS"
-        f.txtICMS.Text = "102" : f.txtPIS.Text = "49" : f.txtCOFINS.Text = "49"
+        f.txtICMS.Text = "102" : f.txtPIS.Text = "49" : f.txtCOFINS.Text = "99"
         f.txtNumNFe.Text = "0"
         f.btnGravar.PerformClick()
 
-        Dim t = Consulta("select cod_fil, cidade, estatus from filiais where razao = @r", New SqlParameter("@r", nome))
+        Dim t = Consulta("select cod_fil, cidade, estatus, icms, pis, cofins from filiais where razao = @r", New SqlParameter("@r", nome))
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal("A", t.Rows(0)("estatus").ToString)
+        Assert.Equal("102 49 99", t.Rows(0)("icms") & " " & t.Rows(0)("pis") & " " & t.Rows(0)("cofins"))
 
+        ' opened again in a new window, with all its fields, and edited there
+        f.btnSair.PerformClick()
+        p.LojasToolStripMenuItem.PerformClick()
+        f = Sessao.Forms.Filiais
         ClicaLinha(f.dgv, 0, "FANT " & nome)
         Assert.Equal(t.Rows(0)("cod_fil").ToString, f.txtCodigo.Text)
+        Assert.Equal("99", f.txtCOFINS.Text)
+        Assert.Equal("Ativo", f.cmbEstatus.Text)
         f.btnAlterar.PerformClick()
         f.txtCidade.Text = "SANTOS"
         f.btnGravar.PerformClick()
         Assert.Equal("SANTOS", Consulta("select cidade from filiais where razao = @r", New SqlParameter("@r", nome)).Rows(0)(0).ToString)
+        Assert.Equal("99", Consulta("select cofins from filiais where razao = @r", New SqlParameter("@r", nome)).Rows(0)(0).ToString)
 
         Sessao.Responder(DialogResult.Yes)
         f.btnExcluir.PerformClick()
@@ -150,12 +158,12 @@ Public Class CadastrosTestes
         Dim banco = Consulta("select codigo from bancos where banco = @b", New SqlParameter("@b", "BANCO C" & u)).Rows(0)(0).ToString
         Dim forma = NovaFormaVenda("PIX " & u, banco)
         ' An account of the blank group, the one the screen starts on.
-        Call New ClConBanco().ExecutaComando("insert into CentrodeCusto (grupo, referencia, classificacao, condicao) values ('', @r, 'RECEBIMENTOS', 'C')", New SqlParameter("@r", "R" & u))
+        Call New ClConBanco().ExecutaComando("insert into CentrodeCusto (grupo, referencia, classificacao, condicao) values ('', @r, 'RECEBIMENTOS', 'C')", New SqlParameter("@r", "R" & Right(u, 5)))
         p.ClientesToolStripMenuItem.PerformClick()
         Dim f = Sessao.Forms.Clientes
         Dim cod = NovoCliente(f, nome, "52998224725")
         With New ClnContas
-            .Data = "10/12/2026" : .Codigo = cod : .Valor = "100" : .Descricao = "PARCELA " & u : .Controle = "A"
+            .Data = "10/12/2026" : .Codigo = cod : .Valor = "250" : .Descricao = "PARCELA " & u : .Controle = "A"
             .DataPg = "10/12/2026" : .Documento = u.Substring(4) : .TipoDoc = ""
             .GravarCr()
         End With
@@ -166,14 +174,30 @@ Public Class CadastrosTestes
         f.btnPgtoPar.PerformClick()
         f.txtValRec.Text = "100"
         f.cmbForma.SelectedIndex = f.cmbForma.FindString(forma & "  ")
-        f.cmbPlanCta.SelectedIndex = f.cmbPlanCta.FindString("R" & u)
+        f.cmbPlanCta.SelectedIndex = f.cmbPlanCta.FindString("R" & Right(u, 5))
+        ' 100 of 250: the difference stays open for the same customer
+        Sessao.Responder(DialogResult.Yes)
         f.btnConfirma.PerformClick()
 
-        Assert.Equal("P", Consulta("select controle from contasr where codigo = @c", New SqlParameter("@c", cod)).Rows(0)(0).ToString)
+        Assert.Equal("P", Consulta("select controle from contasr where codigo = @c and valor = 250", New SqlParameter("@c", cod)).Rows(0)(0).ToString)
+        Assert.Equal(150D, CDec(Consulta("select valor from contasr where codigo = @c and controle = 'A'", New SqlParameter("@c", cod)).Rows(0)(0)))
         Dim folha = Consulta("select credito, banco from FolhaCaixa where descricao = @d", New SqlParameter("@d", nome))
         Assert.Equal(1, folha.Rows.Count)
         Assert.Equal(100D, CDec(folha.Rows(0)("credito")))
         Assert.Equal(banco, folha.Rows(0)("banco").ToString)
+
+        ' the slip of the open receivable, for the value typed in the InputBox (a plain form without a name)
+        Sessao.AoAbrir("", Sub(i)
+                               i.Controls.OfType(Of TextBox).First.Text = "150,00"
+                               DirectCast(i.AcceptButton, Button).PerformClick()
+                           End Sub)
+        Sessao.Responder(DialogResult.Yes)
+        Sessao.ConfirmaPagina()
+        Dim antes = Sessao.PDFs()
+        f.btnRecibo.PerformClick()
+        Dim recibo = Sessao.Impresso(antes)
+        Assert.Contains(nome, recibo)
+        Assert.Contains("150,00", recibo)
     End Sub
 
     <Fact>

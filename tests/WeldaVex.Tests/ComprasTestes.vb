@@ -13,7 +13,6 @@ Imports WeldaVex
 Public Class ComprasTestes
     Implements IDisposable
 
-    Private ReadOnly Impressos As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' the dialogs closed by the steps, owned by the form that opened them: disposed here, the
@@ -28,7 +27,7 @@ Public Class ComprasTestes
     Public Sub PedidoDeCompraECriadoFechadoPagoEImpresso()
         Dim p = Sessao.Entrar()
         Cadastros("FORNEC COMPRA")
-        Dim antes = PDFs()
+        Dim antes = Sessao.PDFs()
         Dim pedido = "", itens = 0, total = ""
         Ao("Compra", Sub(f)
                          Dim c = DirectCast(f, Compra)
@@ -42,18 +41,42 @@ Public Class ComprasTestes
                          c.cmbForma.SelectedIndex = c.cmbForma.Items.Cast(Of String).ToList.FindIndex(Function(x) x.EndsWith("  DINHEIRO"))
                          c.txtValPago.Text = "125,00"
                          GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.txtValPago, {New System.ComponentModel.CancelEventArgs})
-                         ConfirmaPagina()
+                         Sessao.ConfirmaPagina()
                          c.btnImpPEnt.PerformClick()
                      End Sub)
         p.PedidoDeComprasToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         Assert.Equal(1, itens)
         Assert.Equal("125,00", total)
         Assert.Equal("D", Sql("select disponivel from compra where numpedido = @p", "@p", pedido))
         Assert.Equal(10, CInt(Sql("select sum(qtd) from entregas where numpedido = @p and motorista = 'Programado'", "@p", pedido)))
         Assert.Equal(125D, CDec(Sql("select sum(valor) from ContasP where documento = @d", "@d", "CPR:" & pedido)))
-        Esperar(Function() PDFs().Count > antes.Count)
-        Assert.True(PDFs().Count > antes.Count, "order not printed")
+        Esperar(Function() Sessao.PDFs().Count > antes.Count)
+        Assert.True(Sessao.PDFs().Count > antes.Count, "order not printed")
+        ' reopened by its number in a new window, with its dates and its item; its payments
+        ' cancelled and its item deleted there
+        Dim entrega = "", emissao As Date, reaberto = 0, cancelado = ""
+        Ao("Compra", Sub(f)
+                         Dim c = DirectCast(f, Compra)
+                         c.txtPedido.Text = pedido
+                         Tecla(c.txtPedido)
+                         entrega = c.dtpDatEntrega.Text
+                         emissao = c.DtpData.Value.Date
+                         reaberto = c.dgvItens.RowCount
+                         Sessao.Responder(DialogResult.Yes) : Sessao.Responder(DialogResult.OK)
+                         c.btnPgto.PerformClick()
+                         cancelado = Sql("select estatus from compra where numpedido = @p", "@p", pedido)
+                         Sessao.Responder(DialogResult.Yes) : Sessao.Responder(DialogResult.OK)
+                         c.btnExcluir.PerformClick()
+                     End Sub)
+        p.PedidoDeComprasToolStripMenuItem.PerformClick()
+        Assert.True(Falha Is Nothing, Falha)
+        Assert.Equal(Date.Today.ToString("dd/MM/yyyy"), entrega)
+        Assert.Equal(CDate(Sql("select data from compra where numpedido = @p", "@p", pedido)), emissao)
+        Assert.Equal(1, reaberto)
+        Assert.Equal("O", cancelado)
+        Assert.Equal(0, CInt(Sql("select count(*) from ContasP where documento = @d", "@d", "CPR:" & pedido)))
+        Assert.Equal(0, CInt(Sql("select count(*) from det_compra where numpedido = @p", "@p", pedido)))
     End Sub
 
     <Fact>
@@ -78,7 +101,7 @@ Public Class ComprasTestes
                          qtd = CStr(c.dgvItens.Rows(0).Cells(4).Value)
                      End Sub)
         p.PedidoDeComprasToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         Assert.Equal("6", qtd)
         Assert.Equal(6, CInt(Sql("select qtd from det_compra where numpedido = @p", "@p", pedido)))
         Assert.Equal(11.5D, CDec(Sql("select valor from det_compra where numpedido = @p", "@p", pedido)))
@@ -101,7 +124,7 @@ Public Class ComprasTestes
                                 linha = m.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Barras").Value) = "77100001").Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value).ToArray
                             End Sub)
         p.MapaDeProjeçãoDeVendasToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         ' sold 20 this month: ideal stock 20 + 50% = 30, forecast 20 + 10% = 22; stock 5 is below the forecast, so the whole ideal stock is to buy
         Assert.Equal(20D, CDec(linha(3)))
         Assert.Equal(30D, CDec(linha(4)))
@@ -130,7 +153,7 @@ Public Class ComprasTestes
                           pedidos.AddRange(r.dgv.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells("Pedido").Value)))
                       End Sub)
         p.RelatorioDePedidosToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         Assert.Equal({"8801"}, pedidos.ToArray)
     End Sub
 
@@ -159,7 +182,7 @@ Public Class ComprasTestes
                              Sessao.Clicar(ff.dgvfraEstoque, True)
                          End Sub)
         p.FechamentoFranquiasToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         Assert.Equal(1500D, valor)
         Assert.Equal(75D, royalties)
         Assert.Equal(30D, marketing)
@@ -184,7 +207,7 @@ Public Class ComprasTestes
                                DirectCast(f, PedFranquias).btnCriarPedido.PerformClick()
                            End Sub)
         p.PedidoDeCompraDeFranquiasToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         Assert.Contains("Deseja Realmente Criar um novo Pedido?", Sessao.Mensagens)
         Assert.Equal(numero, CInt(Sql("select NumPedCompra from Empresa")))
         Assert.Equal("FRANQUIA NOVO PEDIDO LTDA", Sql("select Empresa from PedidoFranquia where pedido = @p and CNPJFra = '77888999000111'", "@p", numero))
@@ -206,7 +229,7 @@ Public Class ComprasTestes
                                DirectCast(f, PedFranquias).btnCriarPedido.PerformClick()
                            End Sub)
         p.PedidoDeCompraDeFranquiasToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         Assert.Contains("Este CNPJ não esta Registrado", Sessao.Mensagens)
         Assert.DoesNotContain("Deseja Realmente Criar um novo Pedido?", Sessao.Mensagens)
         Assert.Equal(antes, CInt(Sql("select NumPedCompra from Empresa")))
@@ -231,20 +254,27 @@ Public Class ComprasTestes
                                pf.Button1.PerformClick()
                                itens = pf.dgv2.RowCount
                                pf.btnAtualiza.PerformClick()
+                               ' Ajustar Qtd: 3 -> 5, typed in the InputBox (a plain form without a name)
+                               pf.dgv2.CurrentCell = pf.dgv2.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "77300001").Cells(0)
+                               Sessao.AoAbrir("", Sub(i)
+                                                      i.Controls.OfType(Of TextBox).First.Text = "5"
+                                                      DirectCast(i.AcceptButton, Button).PerformClick()
+                                                  End Sub)
+                               pf.btnAjuste.PerformClick()
                            End Sub)
         p.PedidoDeCompraDeFranquiasToolStripMenuItem.PerformClick()
-        Assert.Null(Falha)
+        Assert.True(Falha Is Nothing, Falha)
         Assert.Contains("Confirma a inclusão de Itens no Pedido: 9301", Sessao.Mensagens)
         Assert.Contains("Processo Realizado", Sessao.Mensagens)
-        Assert.Equal(3, CInt(Sql("select Qtd from PedidoFranquia where pedido = 9301 and Produto = '77300001'")))
+        Assert.Equal(5, CInt(Sql("select Qtd from PedidoFranquia where pedido = 9301 and Produto = '77300001'")))
         Assert.Equal(1, itens)
-        ' the franchise's own database got the order's lines, sent again by Atualiza
+        ' the franchise's own database got the order's line, sent again by Atualiza, and its new quantity
         Using cn As New SqlConnection("Data Source=127.0.0.1," & Sessao.Porta() & ";Initial Catalog=DB_Frente;user id=sa;pwd=x")
             cn.Open()
             Dim q = New SqlCommand("select count(*), sum(qtd) from PedidoCompra where numpedido = 9301", cn).ExecuteReader
             q.Read()
             Assert.Equal(1, CInt(q(0)))
-            Assert.Equal(3, CInt(q(1)))
+            Assert.Equal(5, CInt(q(1)))
         End Using
     End Sub
 
@@ -312,18 +342,7 @@ Public Class ComprasTestes
         c.Button1.PerformClick()
     End Sub
 
-    ''' <summary>Mono's page setup dialog, shown before printing, answered OK (Mono names it FormN, so not by name).</summary>
-    Private Sub ConfirmaPagina()
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType.Name = "DialogForm")
-                               If d IsNot Nothing Then
-                                   t.Stop()
-                                   d.DialogResult = DialogResult.OK
-                               End If
-                           End Sub
-        t.Start()
-    End Sub
+
 
     Private Shared Sub Tecla(ByVal c As Control, Optional ByVal k As Char = ChrW(13))
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(k)})
@@ -337,10 +356,6 @@ Public Class ComprasTestes
             Thread.Sleep(50)
         End While
     End Sub
-
-    Private Function PDFs() As List(Of String)
-        Return If(Directory.Exists(Impressos), Directory.GetFiles(Impressos, "*.pdf").ToList, New List(Of String))
-    End Function
 
     Private Function Sql(ByVal texto As String, ByVal ParamArray nomesValores() As Object) As Object
         Dim ps As New List(Of SqlParameter)

@@ -75,71 +75,110 @@ Public Class FinanceiroTestes
     Public Sub ContaAPagarLancadaPagaEListada()
         Dim p = Sessao.Entrar()
         Dim u = Unico(), banco = NovoBanco("BANCO P" & u)
-        NovoPlano("DESPESAS " & u, "9." & u, "D")
+        ' a reference shorter than the plan's 6 characters
+        Dim ref = "9." & u.Substring(0, 3), doc = CStr(CLng(u) + 1)
+        NovoPlano("DESPESAS " & u, ref, "D")
         Dim forn As New clnFornecedor With {.nome = "FORNEC " & u, .nomefantasia = "F" & u, .data = Date.Today}
         forn.Gravar()
-        Dim pagos As DataGridViewRow = Nothing
+        Dim pagos As DataGridViewRow = Nothing, impresso = ""
         Sessao.AoAbrir("ContasP", Sub(f)
                                       Dim c = CType(f, ContasP)
                                       c.txtNome.Text = "FORNEC " & u
                                       Sessao.Clicar(c.dgvFornecedor, True)
                                       c.txtDescricao.Text = "ALUGUEL " & u
                                       c.txtValor.Text = "150,00"
-                                      c.txtDocumento.Text = u
+                                      c.txtDocumento.Text = doc
                                       c.btnGravar.PerformClick()
                                       c.dgvCp.CurrentCell = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u).Cells(0)
                                       Sessao.Clicar(c.dgvCp, True)
                                       c.btnReceber.PerformClick()
                                       Escolher(c.cmbBanco, "BANCO P" & u)
                                       c.cmbTDoc.SelectedItem = "DESPESAS " & u : TextoMudou(c.cmbTDoc)
-                                      Escolher(c.cmbPlanCta, "9." & u)
+                                      Escolher(c.cmbPlanCta, ref & " ")
                                       c.txtValRec.Text = "150,00"
                                       c.btnGravar.PerformClick()
                                       c.ChkBaixada.Checked = True
                                       pagos = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u)
+                                      ' the paid list printed on the graphic printer
+                                      Sessao.Responder(DialogResult.Yes) : Sessao.Responder(DialogResult.No)
+                                      Dim antes = Sessao.PDFs()
+                                      c.btnRelatorio.PerformClick()
+                                      impresso = Sessao.Impresso(antes)
                                   End Sub)
-        p.ContasAPagarToolStripMenuItem.PerformClick()
+        ' opened by its side icon
+        Sessao.Clicar(p.PicCtaPgar)
         Assert.NotNull(pagos)
         Assert.Equal(150D, CDec(pagos.Cells("Recebido").Value))
-        ' The payment reaches the cash sheet of the bank (installation "01").
-        Dim folha = Consulta("select debito, banco from FolhaCaixa where descricao like @d", New SqlParameter("@d", "%" & u))
+        Assert.Matches("ALUGUEL " & u, impresso)
+        Assert.Contains(doc, impresso)
+        ' The payment reaches the cash sheet of the bank (installation "01"), and leaves the bank.
+        Dim folha = Consulta("select debito, banco from FolhaCaixa where descricao like @d", New SqlParameter("@d", "%" & doc))
         Assert.Equal(150D, CDec(folha.Rows(0)("debito")))
         Assert.Equal(banco, CStr(folha.Rows(0)("banco")))
+        Assert.Equal(850D, CDec(Consulta("select saldo from bancos where codigo = @c", New SqlParameter("@c", banco)).Rows(0)(0)))
+        ' The plan keeps the group as typed, and its results sheet has the payment at unit 1.
+        Assert.Equal("DESPESAS " & u, CStr(Consulta("select grupo from CentrodeCusto where referencia = @r", New SqlParameter("@r", ref)).Rows(0)(0)))
+        Dim planilha As Object = Nothing
+        Sessao.AoAbrir("PlanCta", Sub(f) planilha = Linha(CType(f, PlanCta).dgv, "Referencia", ref).Cells("1").Value)
+        p.PlanoDeContasToolStripMenuItem.PerformClick()
+        Assert.Equal(150D, CDec(planilha))
     End Sub
 
     <Fact>
     Public Sub ContaAReceberLancadaRecebidaChegaNaFolhaCaixa()
         Dim p = Sessao.Entrar()
         Dim u = Unico(), banco = NovoBanco("BANCO R" & u)
-        NovoPlano("RECEITAS " & u, "8." & u, "C")
+        Dim ref = "8." & u.Substring(0, 3), doc = CStr(CLng(u) + 1)
+        NovoPlano("RECEITAS " & u, ref, "C")
         Dim cli As New clnClientes With {.nome = "CLIENTE " & u, .data = Date.Today}
         cli.Gravar()
-        Dim recebidos As DataGridViewRow = Nothing
+        Dim recebidos As DataGridViewRow = Nothing, impresso = "", boleto = ""
         Sessao.AoAbrir("ContasR", Sub(f)
                                       Dim c = CType(f, ContasR)
                                       c.txtNome.Text = "CLIENTE " & u
                                       Sessao.Clicar(c.dgvClientes, True)
                                       c.txtDescricao.Text = "MENSALIDADE " & u
                                       c.txtValor.Text = "80,00"
-                                      c.txtDocumento.Text = u
+                                      c.txtDocumento.Text = doc
                                       c.btnGravar.PerformClick()
                                       c.dgvCr.CurrentCell = Linha(c.dgvCr, "Descricao", "MENSALIDADE " & u).Cells(0)
                                       Sessao.Clicar(c.dgvCr, True)
                                       c.btnReceber.PerformClick()
                                       Escolher(c.cmbBanco, "BANCO R" & u)
                                       c.cmbTDoc.SelectedItem = "RECEITAS " & u : TextoMudou(c.cmbTDoc)
-                                      Escolher(c.cmbPlanCta, "8." & u)
+                                      Escolher(c.cmbPlanCta, ref & " ")
                                       c.txtValRec.Text = "80,00"
                                       c.btnGravar.PerformClick()
                                       c.ChkBaixada.Checked = True
                                       recebidos = Linha(c.dgvCr, "Descricao", "MENSALIDADE " & u)
+                                      ' the received list printed on the graphic printer
+                                      Sessao.Responder(DialogResult.Yes) : Sessao.Responder(DialogResult.No)
+                                      Dim antes = Sessao.PDFs()
+                                      c.btnRecibo.PerformClick()
+                                      impresso = Sessao.Impresso(antes)
+                                      ' the bank slip: each command taken by ACBrMonitor before the next one
+                                      Dim ent = IO.Path.Combine(Sessao.Pasta("ACBr"), "ENT.Txt")
+                                      Sessao.Aguardar = Function() Not IO.File.Exists(ent)
+                                      antes = Sessao.PDFs()
+                                      c.btnGerarBoleto.PerformClick()
+                                      boleto = Sessao.Impresso(antes)
                                   End Sub)
         p.ContasAReceberToolStripMenuItem.PerformClick()
         Assert.NotNull(recebidos)
         Assert.Equal(80D, CDec(recebidos.Cells("Recebido").Value))
-        Dim folha = Consulta("select credito, banco from FolhaCaixa where descricao like @d", New SqlParameter("@d", "%" & u))
+        Assert.Matches("MENSALIDADE " & u, impresso)
+        Assert.Contains(doc, impresso)
+        Dim folha = Consulta("select credito, banco from FolhaCaixa where descricao like @d", New SqlParameter("@d", "%" & doc))
         Assert.Equal(80D, CDec(folha.Rows(0)("credito")))
         Assert.Equal(banco, CStr(folha.Rows(0)("banco")))
+        Assert.Equal(1080D, CDec(Consulta("select saldo from bancos where codigo = @c", New SqlParameter("@c", banco)).Rows(0)(0)))
+        ' the slip printed from the issuing company, its account and the title of the ini files
+        Dim cedente = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "cedente.ini"))
+        Dim titulos = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "titulos.ini"))
+        For Each campo In {"Nome", "Conta", "NumeroDocumento", "Sacado.NomeSacado", "ValorDocumento"}
+            Dim valor = Text.RegularExpressions.Regex.Match(cedente & titulos, "(?m)^" & campo.Replace(".", "\.") & "=(.+?)\r?$").Groups(1).Value
+            Assert.Contains(valor, boleto)
+        Next
     End Sub
 
     <Fact>
@@ -262,16 +301,18 @@ Public Class FinanceiroTestes
         Dim p = Sessao.Entrar()
         Dim u = Unico(), dia = New Date(2025, 4, 8)
         Dim forma = NovaForma("LANC " & u, NovoBanco("BANCO L" & u), "030")
-        NovoCaixa(forma, 60D, dia, u)
-        NovoCaixa(forma, 40D, dia, u & "1")
+        ' one cash line; generating again for the period, which now has its credit, is refused
+        NovoCaixa(forma, 100D, dia, u)
         Sessao.AoAbrir("LancCreditos", Sub(f)
                                            Dim c = CType(f, LancCreditos)
                                            MudaData(c.dtpInicio, dia)
                                            MudaData(c.dtpFinal, dia)
                                            c.btnGerar.PerformClick()
+                                           c.btnGerar.PerformClick()
                                        End Sub)
         p.CreditoDeFechamentoDeCaixaToolStripMenuItem.PerformClick()
         Assert.Contains("Processo Finalizado", Sessao.Mensagens)
+        Assert.Contains("Ja existem Créditos para este período", Sessao.Mensagens)
         Dim cred = Consulta("select valor from creditos where formapgt = @f", New SqlParameter("@f", forma))
         Assert.Equal(98D, cred.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r("valor"))))
     End Sub
@@ -422,16 +463,18 @@ Public Class FinanceiroTestes
     Public Sub PlanoDeContasIncluiUmaConta()
         Dim p = Sessao.Entrar()
         Dim u = Unico()
+        ' a new account in a group the plan already has (the list offers only those)
+        NovoPlano("GRUPO " & u, "6." & u.Substring(0, 4), "D")
         Dim conta As DataGridViewRow = Nothing
         Sessao.AoAbrir("PlanCta", Sub(f)
                                       Dim c = CType(f, PlanCta)
                                       c.btnIncluir.PerformClick()
-                                      c.cmbTDoc.Text = "GRUPO " & u
-                                      c.txtReferencia.Text = "7." & u
+                                      c.cmbTDoc.SelectedIndex = c.cmbTDoc.FindStringExact("GRUPO " & u)
+                                      c.txtReferencia.Text = "7." & u.Substring(0, 4)
                                       c.txtClassifica.Text = "CONTA " & u
                                       c.cmbTImp2.SelectedIndex = 0
                                       c.btnGravar.PerformClick()
-                                      conta = c.dgv2.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(x) CStr(x.Value) = "CONTA " & u))
+                                      conta = c.dgv2.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(x) CStr(x.FormattedValue) = "CONTA " & u))
                                   End Sub)
         p.PlanoDeContasToolStripMenuItem.PerformClick()
         Assert.NotNull(conta)
@@ -444,16 +487,18 @@ Public Class FinanceiroTestes
         Dim u = Unico()
         Dim forma = NovaForma("ESTA " & u, NovoBanco("BANCO Z" & u), "030")
         NovoCaixa(forma, 500D, New Date(Date.Today.Year, Date.Today.Month, 1), u)
-        Dim valor, previsao, dias, total As Double
+        Dim valor, previsao, dias, total As Double, formatado = ""
         Sessao.AoAbrir("EstaFinanc", Sub(f)
                                          Dim c = CType(f, EstaFinanc)
                                          c.btnAtualizar.PerformClick()
                                          Dim r = Linha(c.dgv, "Loja", "MATRIZ")
                                          valor = CDbl(r.Cells(2).Value) : previsao = CDbl(r.Cells(3).Value)
+                                         formatado = CStr(r.Cells(2).FormattedValue)
                                          dias = CDbl(c.lblDiasEfet.Text) : total = CDbl(c.lblTotDias.Text)
                                      End Sub)
         p.EstatisticasFinanceiraToolStripMenuItem.PerformClick()
         Assert.True(valor >= 500)
+        Assert.Equal(FormatCurrency(valor, 2), formatado)
         Assert.Equal(valor / dias * total, previsao, 2)
     End Sub
 

@@ -16,7 +16,6 @@ Public Class NFeTestes
     ' Emitting branch and franchise (valid CNPJ) of these tests
     Private Const CnpjEmitente As String = "44.555.666/0001-00"
     Private Const CnpjFranquia As String = "11.444.777/0001-61"
-    Private ReadOnly Impressos As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Sql("update Empresa set modonfe = @m", "@m", "2 - Homologação")
@@ -28,18 +27,20 @@ Public Class NFeTestes
         Dim p = Sessao.Entrar()
         Sql("update Empresa set modonfe = @m", "@m", "1 - Produção")
         Dim pedido = CriaPedido("")
-        Dim chave = "", autorizada = "", pdf = ""
+        Dim chave = "", autorizada = "", pdf = "", emitindo = False, fechado = False
         AbreNFe(p, pedido, Sub(n)
                                EscolheEmitente(n.cmbEmpresa)
                                n.dgvTransportadora.CurrentCell = n.dgvTransportadora.Rows(0).Cells(0)
                                Sessao.Clicar(n.dgvTransportadora)
+                               Sessao.AoAbrir("Emitindo", Sub(e) emitindo = e.Visible)
                                n.btnGerar.PerformClick()
+                               fechado = Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Name = "Emitindo" AndAlso f.Visible)
                                chave = n.txtChavNFe.Text
                                Esperar(Function() n.Label35.Text = "NF Autorizada.")
                                autorizada = n.Label35.Text
-                               ' the authorised XML is whole and the DANFE print command taken by ACBr before the PDF one replaces it
+                               ' the authorised XML is whole and the DANFE printed by ACBr before the PDF command could replace its print command
                                Esperar(Function() File.Exists(Autorizado(chave)) AndAlso New FileInfo(Autorizado(chave)).Length > 0)
-                               Esperar(Function() Not File.Exists(Path.Combine(Sessao.Pasta("ACBr"), "ENT.Txt")))
+                               Esperar(Function() Sessao.PDFs().Any(Function(f) f.Contains("DANFE_" & chave.Substring(3))))
                                n.btnGerPDF.PerformClick()
                                Esperar(Function() n.Label36.Text = "PDF Gerado.")
                                pdf = n.Label36.Text
@@ -49,8 +50,12 @@ Public Class NFeTestes
         Assert.DoesNotContain("Sem Acesso a Internet", Sessao.Mensagens)
         Assert.Equal("NF Autorizada.", autorizada)
         Assert.Equal("PDF Gerado.", pdf)
+        Assert.True(emitindo And fechado, "Emitindo shown while the NF-e is emitted, then closed")
         Dim xml = File.ReadAllText(Autorizado(chave))
         Assert.Contains("<cStat>100</cStat>", xml)
+        ' 2 pieces a line; the unit's COFINS code (99), not its PIS code (49)
+        Assert.Contains("<qCom>2.0000</qCom>", xml)
+        Assert.Matches("<COFINSOutr>\s*<CST>99</CST>", xml)
         Assert.Contains("<xNome>FRANQUIA DE TESTE NFE LTDA</xNome>", xml)
         Assert.Equal(chave, Sql("select NFe from PedidoFranquia where pedido = @p", "@p", pedido))
         ' Enviar NF-e: the XML and the DANFE PDF mailed to the franchise
@@ -59,8 +64,7 @@ Public Class NFeTestes
         Assert.True(File.Exists(Path.Combine(mensagem, chave.Substring(3) & "-nfe.pdf")))
         Assert.Contains("franquia@weldavex.local", File.ReadAllText(Path.Combine(mensagem, "message.eml")))
         ' the DANFE printed by ACBr on the default printer (cups-pdf names the file after the job)
-        Esperar(Function() PDFs().Any(Function(f) f.Contains("DANFE_" & chave.Substring(3))))
-        Assert.Contains(PDFs(), Function(f) f.Contains("DANFE_" & chave.Substring(3)))
+        Assert.Contains(Sessao.PDFs(), Function(f) f.Contains("DANFE_" & chave.Substring(3)))
     End Sub
 
     <Fact>
@@ -99,6 +103,30 @@ Public Class NFeTestes
     End Sub
 
     <Fact>
+    Public Sub CartaDeCorrecaoSaiComAChaveDaNFe()
+        Dim p = Sessao.Entrar()
+        Dim pedido = ProximoPedido()
+        Dim chave = "NFe" & NFe.digito("35" & Date.Now.ToString("yyMM") & "44555666000100" & "55001" & "000009903" & "1" & pedido.ToString("00000000"))
+        CriaPedido(chave)
+        Autoriza(chave)
+        AbreNFe(p, pedido, Sub(n)
+                               EscolheEmitente(n.cmbEmpresa)
+                               Dim aba = n.TabControl1.SelectedTab
+                               n.TabControl1.SelectedTab = n.TabPage5
+                               n.txtMotCorr.Text = "Complemento do endereco: fundos"
+                               Sessao.Responder(DialogResult.Yes)
+                               n.btnCC.PerformClick()
+                               n.TabControl1.SelectedTab = aba
+                           End Sub)
+        Dim pedidoTxt = File.ReadAllText(Path.Combine(Application.StartupPath, chave & "-01-env-cce.txt"))
+        Assert.Contains("chNFe|" & chave.Substring(3), pedidoTxt)
+        Assert.Contains("xCorrecao|Complemento do endereco: fundos", pedidoTxt)
+        Dim evento = Path.Combine(Sessao.Pasta("NFeXML"), "44555666000100", "Enviado", "Autorizados", Date.Now.ToString("yyyyMM"), chave.Substring(3) & "_01-procEventoNFe.xml")
+        Esperar(Function() File.Exists(evento))
+        Assert.Contains("<cStat>135</cStat>", File.ReadAllText(evento))
+    End Sub
+
+    <Fact>
     Public Sub CancNFeInutilizaUmaFaixaDeNumeros()
         Dim p = Sessao.Entrar()
         Dim pedido = CriaPedido("")
@@ -126,12 +154,12 @@ Public Class NFeTestes
     <Fact>
     Public Sub RelatorioImpressoVaiParaOPDF()
         Dim p = Sessao.Entrar()
-        Dim antes = PDFs()
+        Dim antes = Sessao.PDFs()
         p.LojasToolStripMenuItem.PerformClick()
         Sessao.Forms.Filiais.btnRelacao.PerformClick()
-        Esperar(Function() PDFs().Count > antes.Count)
+        Esperar(Function() Sessao.PDFs().Count > antes.Count)
         Assert.Contains(Sessao.Mensagens, Function(m) m.StartsWith("Deseja Imprimir a Relação com Horário?"))
-        Assert.True(PDFs().Count > antes.Count, "report not printed")
+        Assert.True(Sessao.PDFs().Count > antes.Count, "report not printed")
     End Sub
 
     <Fact>
@@ -184,7 +212,7 @@ Public Class NFeTestes
         Sessao.Pasta(Path.Combine("NFe", "44555666000100", "Envio"))
         If CInt(Sql("select count(*) from filiais where cnpj = @c", "@c", CnpjEmitente)) = 0 Then
             Sql("insert into filiais (Data, razao, nomefantasia, cnpj, endereco, bairro, cidade, estado, cep, telefone, inscest, inscmun, estatus, NumNotaE, Pro_Fra, cnae, codcidade, icms, pis, aliqpis, cofins, aliqcofins, percente) " &
-                "values (GETDATE(), 'EMITENTE NFE TESTE LTDA', 'EMITENTE NFE', @c, 'RUA DO TESTE, 10', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '(11) 3333-4444', '110.042.490.114', '', 'A', 0, 'P', '', '3550308', '102', '49', 0, '49', 0, 0)", "@c", CnpjEmitente)
+                "values (GETDATE(), 'EMITENTE NFE TESTE LTDA', 'EMITENTE NFE', @c, 'RUA DO TESTE, 10', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '(11) 3333-4444', '110.042.490.114', '', 'A', 0, 'P', '', '3550308', '102', '49', 0, '99', 0, 0)", "@c", CnpjEmitente)
             Sql("insert into cadfranquias (cnpj, estatus, Nome, razao, ie, endereco, endereconf, bairro, cidade, uf, cep, telefone, email, codcidade) " &
                 "values (@c, 'A', 'FRANQUIA NFE', 'FRANQUIA DE TESTE NFE LTDA', '114.814.878.119', 'AV TESTE, 200', 'AV TESTE, 200', 'JARDIM', 'CAMPINAS', 'SP', '13010-000', '(19) 3333-4444', 'franquia@weldavex.local', '3509502')", "@c", CnpjFranquia)
             Sql("insert into Fornecedor (nome, nomefantasia, razao, estatus) values ('FORNECEDOR NFE', 'FORNECEDOR NFE', 'FORNECEDOR NFE LTDA', 'A')")
@@ -249,10 +277,6 @@ Public Class NFeTestes
             Thread.Sleep(50)
         End While
     End Sub
-
-    Private Function PDFs() As List(Of String)
-        Return If(Directory.Exists(Impressos), Directory.GetFiles(Impressos, "*.pdf").ToList, New List(Of String))
-    End Function
 
     Private Function Sql(ByVal texto As String, ByVal ParamArray nomesValores() As Object) As Object
         Dim ps As New List(Of SqlParameter)

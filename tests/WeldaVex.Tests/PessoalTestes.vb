@@ -195,7 +195,7 @@ Public Class PessoalTestes
         Dim p = Sessao.Entrar()
         Dim nome = "DORA AGENDA " & Unico
         NovoFuncionario(nome, Today.AddDays(-30), Today.AddDays(-360), Today.AddDays(-350))
-        Dim exp As DataGridViewRow = Nothing, fer As DataGridViewRow = Nothing, exa As DataGridViewRow = Nothing, bienal = -1
+        Dim exp As DataGridViewRow = Nothing, fer As DataGridViewRow = Nothing, exa As DataGridViewRow = Nothing, bienal = -1, codigo = ""
         Sessao.AoAbrir("FeriasExames", Sub(x)
                                            Dim f = DirectCast(x, FeriasExames)
                                            f.txtNome.Text = nome
@@ -203,12 +203,15 @@ Public Class PessoalTestes
                                            fer = Linha(f.dgvFerias, "Nome", nome)
                                            exa = Linha(f.dgvExame, "Nome", nome)
                                            bienal = f.dgvExame2.Rows.Count
+                                           codigo = CStr(fer.Cells("Codigo").FormattedValue)
                                            f.Close()
                                        End Sub)
         p.ProgramaçãoDeFériasEExâmesMédicosToolStripMenuItem.PerformClick()
         Assert.Equal(Today.AddDays(14), CDate(exp.Cells("_1_Exp").Value))
         Assert.Equal(Today.AddDays(59), CDate(exp.Cells("_2_Exp").Value))
         Assert.Equal(Today.AddDays(5), CDate(fer.Cells("Ferias").Value))
+        ' the employee's code shows as the code
+        Assert.Equal(CStr(fer.Cells("Codigo").Value), codigo)
         Assert.Equal(Today.AddDays(15), CDate(exa.Cells("Prox").Value))
         ' The two-yearly exam is not due yet.
         Assert.Equal(0, bienal)

@@ -17,7 +17,14 @@ Public Class PrincipalTestes
 
     <Fact>
     Public Sub AdministradorAbrePrincipalComTodosOsMenus()
+        ' with the units' contracts shown on the main window
+        Sessao.Entrar()
+        Call New ClConBanco().ExecutaComando("update Empresa set mostracontr = 'S'")
+        Sessao.Sair()
         Dim p = Sessao.Entrar()
+        Call New ClConBanco().ExecutaComando("update Empresa set mostracontr = 'N'")
+        Assert.True(p.GroupBox1.Visible)
+        Assert.Equal(DataGridViewContentAlignment.BottomCenter, p.dgvContratos.Columns(0).DefaultCellStyle.Alignment)
         Assert.True(p.Visible)
         Assert.False(Sessao.Forms.Login.Visible)
         Assert.Equal("admin", p.ToolStripStatusLabel2.Text)
@@ -45,6 +52,37 @@ Public Class PrincipalTestes
         Assert.False(p.UsuáriosToolStripMenuItem.Enabled)
         Assert.False(p.DesbloquearRecebimentoToolStripMenuItem.Enabled)
         Assert.False(p.ZerarEstoqueToolStripMenuItem.Enabled)
+        Sessao.Sair()
+        ' level 5, the financial operator: the Financeiro menu and not the staff one
+        Sessao.Entrar()
+        With New ClnLogin
+            .Usuario = "financeiro" : .Senha = Sessao.Forms.Login.Crypt("123") : .Acesso = "5" : .Unidade = "" : .Estatus = "A"
+            .Gravar()
+        End With
+        Sessao.Sair()
+        p = Sessao.Entrar("financeiro", "123")
+        Assert.Equal("Dpto Financeiro", Sessao.Forms.Login.wModulo)
+        Assert.True(p.FinanceiroToolStripMenuItem.Enabled)
+        Assert.False(p.DptoPessoalToolStripMenuItem.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub AvisoDeAtualizacaoSegueAsDatas()
+        ' the program's folder holds WeldaVex.exe, built today
+        Dim exe = IO.Path.Combine(Application.StartupPath, "WeldaVex.exe")
+        IO.File.Copy(GetType(Principal).Assembly.Location, exe, True)
+        IO.File.SetLastWriteTime(exe, Date.Now)
+        Dim recente = New Date(Date.Today.AddMonths(-1).Year, Date.Today.AddMonths(-1).Month, 1)
+        Dim antiga = Date.Today.AddMonths(-4).AddDays(28 - Date.Today.AddMonths(-4).Day)
+        For Each caso In {New With {.Data = Date.Now, .Aviso = "Ult. Atualização Disponibilizada.. " & Date.Today},
+                          New With {.Data = recente, .Aviso = "Ult. Atualização Disponibilizada.. " & recente},
+                          New With {.Data = antiga, .Aviso = "Sistema Pendente de várias Atualizações "}}
+            Sessao.Entrar()
+            Call New ClConBanco().ExecutaComando("update Empresa set atualizacao = @d", New SqlClient.SqlParameter("@d", caso.Data))
+            Sessao.Sair()
+            Assert.Equal(caso.Aviso, Sessao.Entrar().ToolStripStatusLabel6.Text)
+            Sessao.Sair()
+        Next
     End Sub
 
     <Fact>

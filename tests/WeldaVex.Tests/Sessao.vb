@@ -16,6 +16,9 @@ Friend Module Sessao
     Private WithEvents Relogio As Timer
     Private Falha As Exception
     Private ReadOnly Vistas As New Dictionary(Of Form, Date)
+    ''' <summary>While it is set and false, message boxes wait (e.g. for ACBrMonitor to take a command).</summary>
+    Public Aguardar As Func(Of Boolean)
+    Private ReadOnly Impressos As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
     Public ReadOnly Property Forms As Global.WeldaVex.My.MyProject.MyForms
         Get
@@ -39,7 +42,7 @@ Friend Module Sessao
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
-        Respostas.Clear() : Passos.Clear() : Mensagens.Clear() : Vistas.Clear()
+        Respostas.Clear() : Passos.Clear() : Mensagens.Clear() : Vistas.Clear() : Aguardar = Nothing
         Dim erro = Falha
         Falha = Nothing
         If erro IsNot Nothing Then Throw New Exception("Falhou um passo dado numa tela", erro)
@@ -83,7 +86,7 @@ Friend Module Sessao
 
     Private Sub Relogio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Relogio.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f.IsDisposed OrElse Not f.Visible OrElse Not f.IsHandleCreated Then
+            If f.IsDisposed OrElse Not f.Visible OrElse Not f.IsHandleCreated OrElse (f.GetType.Name = "MessageBoxForm" AndAlso Aguardar IsNot Nothing AndAlso Not Aguardar()) Then
             ElseIf f.GetType.Name = "MessageBoxForm" Then
                 Mensagens.Add(Campo(f, "msgbox_text"))
                 Dim botoes() As Button = Campo(f, "buttons")
@@ -113,6 +116,41 @@ Friend Module Sessao
             End If
         Next
     End Sub
+
+    ''' <summary>Mono's page setup dialog, shown before printing, answered OK (Mono names it FormN, so not by name).</summary>
+    Public Sub ConfirmaPagina()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType.Name = "DialogForm")
+                               If d IsNot Nothing Then
+                                   t.Stop()
+                                   d.DialogResult = DialogResult.OK
+                               End If
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>The PDFs the default printer (CUPS-PDF) has written.</summary>
+    Public Function PDFs() As List(Of String)
+        Return If(Directory.Exists(Impressos), Directory.GetFiles(Impressos, "*.pdf").ToList, New List(Of String))
+    End Function
+
+    ''' <summary>The text (pdftotext) of the pages printed since antes, waiting for them at most 10 s.</summary>
+    Public Function Impresso(ByVal antes As List(Of String)) As String
+        Dim fim = Date.Now.AddSeconds(10)
+        While PDFs().Except(antes).Count = 0 AndAlso Date.Now < fim
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        End While
+        Threading.Thread.Sleep(500)
+        Dim texto = ""
+        For Each pdf In PDFs().Except(antes)
+            Using p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                texto &= p.StandardOutput.ReadToEnd
+            End Using
+        Next
+        Return texto
+    End Function
 
     Private Function Campo(ByVal o As Object, ByVal nome As String) As Object
         Return o.GetType.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)

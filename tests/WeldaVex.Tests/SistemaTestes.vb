@@ -150,9 +150,17 @@ Public Class SistemaTestes
         Sessao.Clicar(p.PicMensa)
         Dim m = Sessao.Forms.MMensa
         Assert.Contains(texto, Coluna(m.dgvRetorno, "mensagem"))
+        ' the unit it came from, looked up in filiais
+        Assert.Equal("MATRIZ", Coluna(m.dgvRetorno, "setor")(Coluna(m.dgvRetorno, "mensagem").IndexOf(texto)))
         m.txtMensagem.Text = resposta
         Enter(m.txtMensagem)
         Assert.Contains(resposta, Coluna(m.dgvSaida, "mensagem"))
+        Assert.Equal("MATRIZ", Coluna(m.dgvSaida, "Setor")(Coluna(m.dgvSaida, "mensagem").IndexOf(resposta)))
+        ' the lists follow the date they start from
+        m.dtpDatMensa.Value = Date.Today.AddDays(1)
+        Assert.DoesNotContain(texto, Coluna(m.dgvRetorno, "mensagem"))
+        m.dtpDatMensa.Value = Date.Today
+        Assert.Contains(texto, Coluna(m.dgvRetorno, "mensagem"))
     End Sub
 
     <Fact>

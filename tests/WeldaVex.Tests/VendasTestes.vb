@@ -121,9 +121,9 @@ Public Class VendasTestes
                           End Sub)
             End Sub)
         Abrir(p.MapaDeVendasMovimentaçãoToolStripMenuItem)
-        Assert.Equal("3", vendas)
-        Assert.Equal("3", detalhe)
-        Assert.Equal("FAM9101...3", rotulo)
+        Assert.Equal(3D, CDec(vendas))
+        Assert.Equal(3D, CDec(detalhe))
+        Assert.Equal(3D, CDec(rotulo.Substring(10)))
         Assert.Equal(100.0, fatia)
     End Sub
 
@@ -145,8 +145,8 @@ Public Class VendasTestes
                 f.Close()
             End Sub)
         Abrir(p.MapaDeVendasGradesToolStripMenuItem)
-        Assert.Equal("2", q02)
-        Assert.Equal("1", q05)
+        Assert.Equal(2D, CDec(q02))
+        Assert.Equal(1D, CDec(q05))
         Assert.Equal("100,00", per)
     End Sub
 
@@ -170,7 +170,7 @@ Public Class VendasTestes
             End Sub)
         Abrir(p.PADeVendedoresToolStripMenuItem)
         Assert.Equal("2", clientes)
-        Assert.Equal("4", pecas)
+        Assert.Equal(4D, CDec(pecas))
         Assert.Equal("2,00", pa)
         Assert.Equal(FormatCurrency(120), total)
     End Sub
@@ -211,7 +211,7 @@ Public Class VendasTestes
         rk.btnAtualizar.PerformClick()
         Dim r = Linha(rk.dgvVendedores, 0, cod)
         Assert.Equal("RANKTESTE", CStr(r.Cells("Nome").Value))
-        Assert.Equal(300D, CDec(r.Cells("Vendas").Value))
+        Assert.Equal(FormatCurrency(300, 2), CStr(r.Cells("Vendas").FormattedValue))
     End Sub
 
     <Fact>
@@ -250,7 +250,7 @@ Public Class VendasTestes
                           End Sub)
             End Sub)
         Abrir(p.EstatísticasDeVendasProdutosToolStripMenuItem)
-        Assert.Equal("4", vendas)
+        Assert.Equal(4D, CDec(vendas))
         Assert.True(foto)
     End Sub
 
@@ -261,10 +261,12 @@ Public Class VendasTestes
         Dim cod As Integer = New ClConBanco().RetornaDataSet("select max(cod_fun) from funcionario").Tables(0).Rows(0)(0)
         Produto(9107, "91070001")
         Venda(910701, #9/10/2019#, "91070001", "01", 1, 80, cod)
+        Dim valor = ""
         Sessao.AoAbrir("CorreVendas",
             Sub(f)
                 Dim c = DirectCast(f, CorreVendas)
                 c.dtpData.Value = #9/10/2019#
+                valor = CStr(Linha(c.dgv, 4, "910701").Cells("Valor").FormattedValue)
                 c.dgv.CurrentCell = Linha(c.dgv, 4, "910701").Cells(0)
                 Sessao.Clicar(c.dgv, True)
                 c.txtValor.Text = "65,50"
@@ -277,6 +279,7 @@ Public Class VendasTestes
         Abrir(p.CorreçãoDeVendaDeFuncionariosToolStripMenuItem)
         Dim v = New ClConBanco().RetornaDataSet("select valor, valorpgto from contasfun where documento = '910701'").Tables(0).Rows(0)
         Assert.Equal(65.5D, CDec(v("valorpgto")))
+        Assert.Equal(FormatCurrency(80, 2), valor)
     End Sub
 
     <Fact>
@@ -313,39 +316,55 @@ Public Class VendasTestes
     Public Sub NFeDoCupomRecusaCpfComDigitoErradoEGeraComOCerto()
         Dim p = Sessao.Entrar()
         Produto(9111, "91110001")
-        Venda(911101, Date.Today, "91110001", "01", 1, 80)
-        ' An NF-e needs the unit's state registration, which the first rows leave empty.
-        Sql("update filiais set inscest = '111.222.333.444' where cod_fil = 1")
-        Dim chave = ""
-        For Each cpf In {"52998224724", "52998224725"}
-            Sessao.AoAbrir("Cupom",
-                Sub(f)
-                    Dim c = DirectCast(f, Cupom)
-                    c.cmbEmpresa.SelectedIndex = 0
-                    c.txtDocumento.Text = "911101"
-                    c.btnMostrar.PerformClick()
-                    c.txtNome.Text = "CLIENTE DO CUPOM"
-                    c.txtNFeEnd.Text = "RUA DO CLIENTE, 10"
-                    c.txtNFeMun.Text = "SAO PAULO" : c.txtNFeCMu.Text = "3550308" : c.txtNFeUF.Text = "SP"
-                    c.txtNFeCEP.Text = "01001-000"
-                    c.mskCliCNPJ.Text = cpf
-                    c.TabControl1.SelectedTab = c.TabPage4
-                    Depois(f, Sub()
-                                  c.btnGerNFe.PerformClick()
-                                  chave = c.lblNFe.Text
-                                  f.Close()
-                              End Sub)
-                End Sub)
-            Abrir(p.CancelamentoDeCupomDeVendaToolStripMenuItem)
-        Next
-        Sql("update filiais set inscest = '' where cod_fil = 1")
-        ' the wrong check digit refused, the right one let through
+        Venda(911101, Date.Today, "91110001", "01", 2, 80)
+        Venda(911102, Date.Today, "91110001", "01", 1, 30)
+        ' An NF-e needs the unit's state registration, which the first rows leave empty; the unit
+        ' has a CNPJ of its own and a COFINS code other than its PIS code; NF-e in production.
+        Sql("update filiais set inscest = '111.222.333.444', cnpj = '12.345.678/0001-95', cofins = '99' where cod_fil = 1")
+        Sql("update Empresa set modonfe = '1 - Produção'")
+        Dim chaves As New List(Of String), emitindo = False
+        Try
+            For Each caso In {"911101:52998224724", "911101:52998224725", "911102:52998224725"}
+                Sessao.AoAbrir("Cupom",
+                    Sub(f)
+                        Dim c = DirectCast(f, Cupom)
+                        c.cmbEmpresa.SelectedIndex = 0
+                        c.txtDocumento.Text = caso.Split(":"c)(0)
+                        c.btnMostrar.PerformClick()
+                        c.txtNome.Text = "CLIENTE DO CUPOM"
+                        c.txtNFeEnd.Text = "RUA DO CLIENTE, 10"
+                        c.txtNFeMun.Text = "SAO PAULO" : c.txtNFeCMu.Text = "3550308" : c.txtNFeUF.Text = "SP"
+                        c.txtNFeCEP.Text = "01001-000"
+                        c.mskCliCNPJ.Text = caso.Split(":"c)(1)
+                        c.TabControl1.SelectedTab = c.TabPage4
+                        Sessao.AoAbrir("Emitindo", Sub(e) emitindo = e.Visible)
+                        Depois(f, Sub()
+                                      c.btnGerNFe.PerformClick()
+                                      If c.lblNFe.Text.StartsWith("NFe") AndAlso Not chaves.Contains(c.lblNFe.Text) Then chaves.Add(c.lblNFe.Text)
+                                      f.Close()
+                                  End Sub)
+                    End Sub)
+                Abrir(p.CancelamentoDeCupomDeVendaToolStripMenuItem)
+            Next
+        Finally
+            Sql("update filiais set inscest = '', cnpj = '11.222.333/0001-81', cofins = '49' where cod_fil = 1")
+            Sql("update Empresa set modonfe = '2 - Homologação'")
+        End Try
+        ' the wrong check digit refused, the right one let through; the next sale of the session too
         Assert.Single(Sessao.Mensagens, "Documento Inválido")
-        Assert.Matches("^NFe35\d{4}11222333000181550010+\d+100911101\d$", chave)
-        Dim xml = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, chave & ".xml"))
+        Assert.DoesNotContain("Não será possível gerar esta NFe, pois consta sua existência", Sessao.Mensagens)
+        Assert.Equal(2, chaves.Count)
+        Assert.Matches("^NFe35\d{4}12345678000195550010+\d+100911101\d$", chaves(0))
+        Assert.Matches("^NFe35\d{4}12345678000195550010+\d+100911102\d$", chaves(1))
+        Assert.True(emitindo, "Emitindo shown while the NF-e is emitted")
+        Dim xml = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, chaves(0) & ".xml"))
         Assert.Contains("<CPF>52998224725</CPF>", xml)
         Assert.Contains("<vProd>80.00</vProd>", xml)
-        Assert.Equal(1, New ClConBanco().RetornaDataSet("select * from RegFiscal where nome = 'CLIENTE DO CUPOM'").Tables(0).Rows.Count)
+        Assert.Contains("<qCom>2.0000</qCom>", xml)
+        Assert.Matches("<COFINSOutr>\s*<CST>99</CST>", xml)
+        ' authorised under the unit's CNPJ
+        Assert.True(IO.File.Exists(IO.Path.Combine(Sessao.Pasta("NFeXML"), "12345678000195", "Enviado", "Autorizados", "20" & chaves(0).Substring(5, 4), chaves(0) & "-procNFe.xml")))
+        Assert.Equal(2, New ClConBanco().RetornaDataSet("select * from RegFiscal where nome = 'CLIENTE DO CUPOM'").Tables(0).Rows.Count)
     End Sub
 
     <Fact>
@@ -378,9 +397,9 @@ Public Class VendasTestes
     <Fact>
     Public Sub VendasCanceladasRemotoListaOsItensDaLoja()
         Dim p = Sessao.Entrar()
-        ' The store's POS database (DB_Frente) is reached through the same stand-in: the unit's IP
-        ' points at it, and the POS wrote a cancelled item there.
-        Sql("update filiais set numip = @p0 where cod_fil = 1", "127.0.0.1," & Sessao.Porta())
+        ' The store's POS database (DB_Frente) is reached through the same stand-in: the IP of a unit
+        ' other than the first points at it, and the POS wrote a cancelled item there.
+        Sql("insert into filiais (nomefantasia, razao, estatus, numip, percente) values ('LOJA REMOTA', 'LOJA REMOTA LTDA', 'A', @p0, 0)", "127.0.0.1," & Sessao.Porta())
         Using cn As New SqlConnection("Data Source=127.0.0.1," & Sessao.Porta() & ";Initial Catalog=DB_Frente;user id=sa;pwd=x")
             cn.Open()
             Dim cmd As New SqlCommand("insert into det_venda (cod_pro, data, estatus, horario, numvenda, qtd, valor) values ('910900010101', @d, '', 1015, 77, 2, 40)", cn)
@@ -389,7 +408,7 @@ Public Class VendasTestes
         End Using
         Abrir(p.VerificaçãoDeVendasCaneladasRemotoToolStripMenuItem)
         Dim c = Sessao.Forms.ConsVendaCanceladaRemota
-        c.cmbEmpresa.SelectedIndex = 0
+        c.cmbEmpresa.SelectedIndex = c.cmbEmpresa.Items.Cast(Of String).ToList.FindLastIndex(Function(i) i.EndsWith("LOJA REMOTA"))
         c.dtpIni.Value = #11/1/2019#
         c.dtpFim.Value = #11/30/2019#
         c.btnPesquisar.PerformClick()
