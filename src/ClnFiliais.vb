@@ -624,7 +624,7 @@ Public Class ClnFiliais
     End Sub
     ''' <summary>
     ''' cod_fil is not in the column list, so the table supplies it, and UltimoRegistro reads the
-    ''' highest one. Every value goes in as a quoted literal, so numeric and date columns rely on
+    ''' highest one. Every value but the tax codes goes in as a quoted literal, so numeric and date columns rely on
     ''' SQL Server converting the text, and dates follow the server's date format setting.
     ''' </summary>
     Public Sub Gravar()

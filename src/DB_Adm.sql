@@ -1315,7 +1315,7 @@ INSERT INTO filiais (Data, razao, nomefantasia, cnpj, endereco, bairro, cidade, 
     vendas, cnae, codcidade, icms, pis, aliqpis, cofins, aliqcofins)
 VALUES (GETDATE(), 'EMPRESA MATRIZ LTDA', 'MATRIZ', '11.222.333/0001-81', 'RUA PRINCIPAL, 100', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '', '(11) 0000-0000',
     '', '', '', '', '3', '', '', 100, 'A',
-    0, CAST(GETDATE() AS date), CAST(GETDATE() AS date), 0, CAST(GETDATE() AS date), CAST(GETDATE() AS date), 0, 'P',
+    0, GETDATE(), GETDATE(), 0, GETDATE(), GETDATE(), 0, 'P',
     0, '', '3550308', '102', '49', 0, '49', 0)
 GO
 

@@ -613,6 +613,8 @@ Public Class Translator
                     t(i) = New Token(TK.Num, If(v.Trim().Length = 4, "1", "0"))
                 ElseIf CommaNumber.IsMatch(v) Then
                     Throw New TsqlException(8114, "Error converting data type varchar to numeric.")
+                Else
+                    Throw New TsqlException(245, "Conversion failed when converting the varchar value '" & v & "' to data type int.")
                 End If
             Case VType.Unknown
                 If DateText.IsDmy(v) Then

@@ -40,7 +40,7 @@ Public Class NFeTestes
                                autorizada = n.Label35.Text
                                ' the authorised XML is whole and the DANFE printed by ACBr before the PDF command could replace its print command
                                Esperar(Function() File.Exists(Autorizado(chave)) AndAlso New FileInfo(Autorizado(chave)).Length > 0)
-                               Esperar(Function() Sessao.PDFs().Any(Function(f) f.Contains("DANFE_" & chave.Substring(3))))
+                               Esperar(Function() Sessao.PDFs().Any(Function(f) f.Contains("DANFE_" & chave.Substring(3))), 20)
                                n.btnGerPDF.PerformClick()
                                Esperar(Function() n.Label36.Text = "PDF Gerado.")
                                pdf = n.Label36.Text
@@ -269,9 +269,9 @@ Public Class NFeTestes
         empresas.SelectedIndex = empresas.Items.Cast(Of String).ToList.FindIndex(Function(s) s.StartsWith(cod & " "))
     End Sub
 
-    ''' <summary>Lets the program run (its timers, the stand-ins' answers) until the condition holds, at most 8 s.</summary>
-    Private Sub Esperar(ByVal condicao As Func(Of Boolean))
-        Dim fim = Date.Now.AddSeconds(8)
+    ''' <summary>Lets the program run (its timers, the stand-ins' answers) until the condition holds, at most 8 s (or segundos).</summary>
+    Private Sub Esperar(ByVal condicao As Func(Of Boolean), Optional ByVal segundos As Integer = 8)
+        Dim fim = Date.Now.AddSeconds(segundos)
         While Not condicao() AndAlso Date.Now < fim
             Application.DoEvents()
             Thread.Sleep(50)

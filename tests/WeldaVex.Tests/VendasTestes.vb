@@ -399,7 +399,7 @@ Public Class VendasTestes
         Dim p = Sessao.Entrar()
         ' The store's POS database (DB_Frente) is reached through the same stand-in: the IP of a unit
         ' other than the first points at it, and the POS wrote a cancelled item there.
-        Sql("insert into filiais (nomefantasia, razao, estatus, numip, percente) values ('LOJA REMOTA', 'LOJA REMOTA LTDA', 'A', @p0, 0)", "127.0.0.1," & Sessao.Porta())
+        Sql("insert into filiais (nomefantasia, razao, estatus, numip, percente) values ('LOJA REMOTA', 'LOJA REMOTA LTDA', 'A', @p0, 0)", "localhost," & Sessao.Porta())
         Using cn As New SqlConnection("Data Source=127.0.0.1," & Sessao.Porta() & ";Initial Catalog=DB_Frente;user id=sa;pwd=x")
             cn.Open()
             Dim cmd As New SqlCommand("insert into det_venda (cod_pro, data, estatus, horario, numvenda, qtd, valor) values ('910900010101', @d, '', 1015, 77, 2, 40)", cn)
@@ -412,6 +412,7 @@ Public Class VendasTestes
         c.dtpIni.Value = #11/1/2019#
         c.dtpFim.Value = #11/30/2019#
         c.btnPesquisar.PerformClick()
+        Assert.Equal("localhost," & Sessao.Porta(), c.lblIP.Text)
         Assert.Equal(1, c.dgv.RowCount)
         Assert.Equal("2", c.lblQtd.Text)
         Assert.Contains("DB_Adm", Sessao.Forms.Login.wcxbanco)
