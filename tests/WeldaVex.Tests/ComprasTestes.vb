@@ -165,7 +165,7 @@ Public Class ComprasTestes
         Sql("insert into FechaFranq (cnpj, data, opccupom, valor) values ('66777888000199', @d, '01', 1000), ('66777888000199', @d, '03', 500)", "@d", Date.Today)
         Sql("insert into Produtos (codbarras, descricao, grupo, cor, estatus) values ('77200001', 'SAIA FECHAMENTO', 10, '01', 'A')")
         Sql("insert into FechaFranqEst (Barras, cnpj, data, Grupo, Recebimento, Venda) values ('77200001', '66777888000199', @d, 10, 3, 7)", "@d", Date.Today)
-        Dim valor = 0D, royalties = 0D, marketing = 0D, dias = 0, familia = "", produtos As New List(Of String)
+        Dim valor = 0D, royalties = 0D, marketing = 0D, dias = 0, familia = "", produtos As New List(Of String), boleto = ""
         Ao("FechaFranq", Sub(f)
                              Dim ff = DirectCast(f, FechaFranq)
                              ff.btnAtualizar.PerformClick()
@@ -180,6 +180,11 @@ Public Class ComprasTestes
                                                      produtos.AddRange(CType(e.Controls.Find("dgv", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & " " & r.Cells(2).Value & " " & r.Cells(3).Value)))
                                                  End Sub)
                              Sessao.Clicar(ff.dgvfraEstoque, True)
+                             ' the bank slip, each command taken by ACBrMonitor before the next one
+                             Sessao.Aguardar = Function() Not File.Exists(Path.Combine(Sessao.Pasta("ACBr"), "ENT.Txt"))
+                             Dim antes = Sessao.PDFs()
+                             ff.btnGerarBoleto.PerformClick()
+                             boleto = Sessao.Impresso(antes)
                          End Sub)
         p.FechamentoFranquiasToolStripMenuItem.PerformClick()
         Assert.True(Falha Is Nothing, Falha)
@@ -189,6 +194,8 @@ Public Class ComprasTestes
         Assert.Equal(2, dias)
         Assert.Equal("CAMISAS", familia)
         Assert.Equal({"77200001 7,00 3"}, produtos.ToArray)
+        ' the slip printed from the titles of titulos.ini
+        Assert.Matches("Sacado .+Vencimento .+Valor ", boleto.Replace(vbLf, " "))
     End Sub
 
     <Fact>
