@@ -27,12 +27,13 @@ Public Class NFeTestes
         Dim p = Sessao.Entrar()
         Sql("update Empresa set modonfe = @m", "@m", "1 - Produção")
         Dim pedido = CriaPedido("")
-        Dim chave = "", autorizada = "", pdf = "", emitindo = False, fechado = False
+        Dim chave = "", autorizada = "", pdf = "", emitindo = False, fechado = False, antes As List(Of String) = Nothing
         AbreNFe(p, pedido, Sub(n)
                                EscolheEmitente(n.cmbEmpresa)
                                n.dgvTransportadora.CurrentCell = n.dgvTransportadora.Rows(0).Cells(0)
                                Sessao.Clicar(n.dgvTransportadora)
                                Sessao.AoAbrir("Emitindo", Sub(e) emitindo = e.Visible)
+                               antes = Sessao.PDFs()
                                n.btnGerar.PerformClick()
                                fechado = Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Name = "Emitindo" AndAlso f.Visible)
                                chave = n.txtChavNFe.Text
@@ -40,7 +41,7 @@ Public Class NFeTestes
                                autorizada = n.Label35.Text
                                ' the authorised XML is whole and the DANFE printed by ACBr before the PDF command could replace its print command
                                Esperar(Function() File.Exists(Autorizado(chave)) AndAlso New FileInfo(Autorizado(chave)).Length > 0)
-                               Esperar(Function() Sessao.PDFs().Any(Function(f) f.Contains("DANFE_" & chave.Substring(3))), 20)
+                               Esperar(Function() Sessao.PDFs().Except(antes).Any(Function(f) f.Contains("DANFE_" & chave.Substring(3))), 20)
                                n.btnGerPDF.PerformClick()
                                Esperar(Function() n.Label36.Text = "PDF Gerado.")
                                pdf = n.Label36.Text
@@ -64,7 +65,7 @@ Public Class NFeTestes
         Assert.True(File.Exists(Path.Combine(mensagem, chave.Substring(3) & "-nfe.pdf")))
         Assert.Contains("franquia@weldavex.local", File.ReadAllText(Path.Combine(mensagem, "message.eml")))
         ' the DANFE printed by ACBr on the default printer (cups-pdf names the file after the job)
-        Assert.Contains(Sessao.PDFs(), Function(f) f.Contains("DANFE_" & chave.Substring(3)))
+        Assert.Contains(Sessao.PDFs().Except(antes), Function(f) f.Contains("DANFE_" & chave.Substring(3)))
     End Sub
 
     <Fact>
