@@ -180,11 +180,7 @@ Public Class ComprasTestes
                                                      produtos.AddRange(CType(e.Controls.Find("dgv", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & " " & r.Cells(2).Value & " " & r.Cells(3).Value)))
                                                  End Sub)
                              Sessao.Clicar(ff.dgvfraEstoque, True)
-                             ' the bank slip, each command taken by ACBrMonitor before the next one
-                             Sessao.Aguardar = Function() Not File.Exists(Path.Combine(Sessao.Pasta("ACBr"), "ENT.Txt"))
-                             Dim antes = Sessao.PDFs()
-                             ff.btnGerarBoleto.PerformClick()
-                             boleto = Sessao.Impresso(antes)
+                             boleto = Sessao.Boleto(ff.btnGerarBoleto)
                          End Sub)
         p.FechamentoFranquiasToolStripMenuItem.PerformClick()
         Assert.True(Falha Is Nothing, Falha)

@@ -156,12 +156,7 @@ Public Class FinanceiroTestes
                                       Dim antes = Sessao.PDFs()
                                       c.btnRecibo.PerformClick()
                                       impresso = Sessao.Impresso(antes)
-                                      ' the bank slip: each command taken by ACBrMonitor before the next one
-                                      Dim ent = IO.Path.Combine(Sessao.Pasta("ACBr"), "ENT.Txt")
-                                      Sessao.Aguardar = Function() Not IO.File.Exists(ent)
-                                      antes = Sessao.PDFs()
-                                      c.btnGerarBoleto.PerformClick()
-                                      boleto = Sessao.Impresso(antes)
+                                      boleto = Sessao.Boleto(c.btnGerarBoleto)
                                   End Sub)
         p.ContasAReceberToolStripMenuItem.PerformClick()
         Assert.NotNull(recebidos)

@@ -152,6 +152,14 @@ Friend Module Sessao
         Return texto
     End Function
 
+    ''' <summary>The text of the bank slips a Gerar Boleto button prints, each of its commands taken by ACBrMonitor before the next one.</summary>
+    Public Function Boleto(ByVal botao As Button) As String
+        Aguardar = Function() Not File.Exists(Path.Combine(Pasta("ACBr"), "ENT.Txt"))
+        Dim antes = PDFs()
+        botao.PerformClick()
+        Return Impresso(antes)
+    End Function
+
     Private Function Campo(ByVal o As Object, ByVal nome As String) As Object
         Return o.GetType.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
     End Function
