@@ -210,7 +210,7 @@ Public Class AtuPrecos
     ''' <summary>
     ''' Changing the date reloads both grids and recomputes the totals with the same steps as Load.
     ''' </summary>
-    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
 
         CarregaGrid()
         CarregaGrid2()

@@ -56,7 +56,7 @@ Public Class AutPagmentos
     ''' This runs on every date change. It reloads the grid and then shows images taken directly
     ''' from the current grid row.
     ''' </summary>
-    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
 
         CarregaGrid()
 

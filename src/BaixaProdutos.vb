@@ -247,7 +247,7 @@ Public Class BaixaProdutos
         CarregaGrid2()
     End Sub
 
-    Private Sub dtpData_TextChanged(sender As Object, e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(sender As Object, e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid2()
     End Sub
 

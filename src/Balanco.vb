@@ -254,7 +254,7 @@ Public Class Balanco
 
         End While
 
-        ' Setting the index raises TextChanged before CarregaGrid runs and before the file is
+        ' Setting the index raises SelectedIndexChanged before CarregaGrid runs and before the file is
         ' read. The matching below therefore runs over an empty dgvNCol and dgv, so nothing is
         ' counted at load. Counts appear once a unit is picked after loading.
         cmbOrigem.SelectedIndex = 0
@@ -1186,7 +1186,7 @@ Public Class Balanco
 
     End Sub
 
-    Private Sub cmbOrigem_TextChanged(sender As System.Object, e As System.EventArgs) Handles cmbOrigem.TextChanged
+    Private Sub cmbOrigem_TextChanged(sender As System.Object, e As System.EventArgs) Handles cmbOrigem.SelectedIndexChanged
         '' Carrega Grid..
 
         CarregaGrid5()

@@ -185,7 +185,7 @@ Partial Public Class Clientes
     End Sub
 
 
-    Private Sub cmbTDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTDoc.TextChanged
+    Private Sub cmbTDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTDoc.SelectedIndexChanged
         Dim RSql As SqlDataReader
         Dim Cln As ClnContas
         Cln = New ClnContas

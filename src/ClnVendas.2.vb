@@ -342,7 +342,7 @@ Partial Public Class ClnVendas
 
     End Function
 
-    Public Function ListaFCxResFra(ByRef strDescricao As String) As DataSet
+    Public Function ListaFCxResFra(ByVal strDescricao As String) As DataSet
 
         Dim SQL As New StringBuilder
         SQL.Append(" select formapgto.descricao,  sum(caixa.valor - caixa.troco) as Valor, formapgto.somafec as T")

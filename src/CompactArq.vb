@@ -248,11 +248,11 @@ Public Class CompactArq
     ''' <summary>
     ''' Every change of month or year reloads the grid.
     ''' </summary>
-    Private Sub cmbMes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMes.TextChanged
+    Private Sub cmbMes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMes.SelectedIndexChanged
         CarregaGrid()
     End Sub
 
-    Private Sub cmbAno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAno.TextChanged
+    Private Sub cmbAno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAno.SelectedIndexChanged
         CarregaGrid()
     End Sub
 

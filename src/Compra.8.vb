@@ -225,7 +225,7 @@ Partial Public Class Compra
 
     Private Sub dtpDatEntrega_TextChanged(
           sender As Object,
-          e As System.EventArgs) Handles dtpDatEntrega.TextChanged
+          e As System.EventArgs) Handles dtpDatEntrega.ValueChanged
 
         Dim zRegra2 As New ClnVendas
         Dim Zcons2 As SqlDataReader

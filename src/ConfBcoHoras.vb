@@ -65,7 +65,7 @@ Public Class ConfBcoHoras
         While lista.Read
             cmbEmpresa.Items.Add(lista.Item("cod_fil") & "   " & lista.Item("nomefantasia"))
         End While
-        ' This raises cmbEmpresa.TextChanged, so the grid loads here and again below. If a
+        ' This raises cmbEmpresa.SelectedIndexChanged, so the grid loads here and again below. If a
         ' restricted user's query returns no rows, the list is empty and this throws.
         cmbEmpresa.SelectedIndex = 0
 
@@ -73,11 +73,11 @@ Public Class ConfBcoHoras
 
     End Sub
 
-    Private Sub dtpDatIni_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDatIni.TextChanged
+    Private Sub dtpDatIni_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDatIni.ValueChanged
         CarregaGrid()
     End Sub
 
-    Private Sub dtpDatFin_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDatFin.TextChanged
+    Private Sub dtpDatFin_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDatFin.ValueChanged
         CarregaGrid()
     End Sub
 
@@ -169,7 +169,7 @@ Public Class ConfBcoHoras
 
     End Sub
 
-    Private Sub cmbEmpresa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbEmpresa.TextChanged
+    Private Sub cmbEmpresa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbEmpresa.SelectedIndexChanged
         CarregaGrid()
     End Sub
 End Class

@@ -1024,7 +1024,7 @@ Public Class ContasP
     ''' This refills plan accounts for the chosen group and resets to the blank entry, so an account
     ''' from a previous group cannot stay selected.
     ''' </summary>
-    Private Sub cmbTDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTDoc.TextChanged
+    Private Sub cmbTDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTDoc.SelectedIndexChanged
 
         Dim clsPlano As New ClnContas
         Dim drPlan As SqlClient.SqlDataReader
@@ -1040,11 +1040,11 @@ Public Class ContasP
         End Try
     End Sub
 
-    Private Sub dtpDataIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDataIni.TextChanged
+    Private Sub dtpDataIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDataIni.ValueChanged
         Call CarregaGrid()
     End Sub
 
-    Private Sub dtpDataFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDataFin.TextChanged
+    Private Sub dtpDataFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDataFin.ValueChanged
         Call CarregaGrid()
     End Sub
 End Class

@@ -818,7 +818,7 @@ Public Class ContasR
         Loop
     End Sub
 
-    Private Sub cmbTDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTDoc.TextChanged
+    Private Sub cmbTDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTDoc.SelectedIndexChanged
         Dim objPlanoContas As New ClnContas
         Dim rst4 As SqlDataReader
         rst4 = objPlanoContas.FPlanCta(cmbTDoc.Text)

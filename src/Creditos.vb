@@ -69,7 +69,7 @@ Public Class Creditos
 
         Loop
         ' Needs at least one branch, since this line is outside the Try. Changing the index raises
-        ' TextChanged, which already loads the grid once.
+        ' SelectedIndexChanged, which already loads the grid once.
         cmbEmpresa.SelectedIndex = 0
         CarregaGrid()
         Dim Credito As SqlDataReader
@@ -152,11 +152,11 @@ Public Class Creditos
         CarregaGrid()
     End Sub
 
-    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid()
     End Sub
 
-    Private Sub cmbEmpresa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbEmpresa.TextChanged
+    Private Sub cmbEmpresa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbEmpresa.SelectedIndexChanged
         CarregaGrid()
     End Sub
 End Class

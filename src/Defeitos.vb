@@ -122,7 +122,7 @@ Public Class Defeitos
     ''' <summary>
     ''' A new date reloads all three grids in the same order as Load and recomputes the total.
     ''' </summary>
-    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid2()
         CarregaGrid()
         CarregaGrid3()

@@ -587,7 +587,7 @@ Public Class EntMercadoria
         lblTot.Text = "Total: " & lblTot.Text
     End Sub
 
-    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid2()
         CarregaGrid3()
         CarregaGrid4()

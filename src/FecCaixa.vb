@@ -458,7 +458,7 @@ Public Class FecCaixa
 
     End Sub
 
-    Private Sub dtpIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpIni.TextChanged
+    Private Sub dtpIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpIni.ValueChanged
         ' Users with access level 3 or below cannot start 15 or more days back. Example: on the
         ' 20th, a start of the 5th is reset to today, but the 6th is kept. The day-first format
         ' must match the culture CDate parses with.
@@ -598,7 +598,7 @@ Public Class FecCaixa
 
     End Sub
 
-    Private Sub dtpData2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData2.TextChanged
+    Private Sub dtpData2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData2.ValueChanged
         CarregaGrid()
         CarregaGrid1()
         CarregaGrid2()

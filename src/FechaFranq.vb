@@ -198,7 +198,7 @@ Public Class FechaFranq
     ''' <summary>
     ''' This fires on every date change and reruns all four queries and the total.
     ''' </summary>
-    Private Sub dtpInicio_TextChanged(sender As System.Object, e As System.EventArgs) Handles dtpInicio.TextChanged
+    Private Sub dtpInicio_TextChanged(sender As System.Object, e As System.EventArgs) Handles dtpInicio.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         wdados = 0
@@ -212,7 +212,7 @@ Public Class FechaFranq
         CarregaGrid4()
     End Sub
 
-    Private Sub dtpFinal_TextChanged(sender As System.Object, e As System.EventArgs) Handles dtpFinal.TextChanged
+    Private Sub dtpFinal_TextChanged(sender As System.Object, e As System.EventArgs) Handles dtpFinal.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         wdados = 0

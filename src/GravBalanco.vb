@@ -68,7 +68,7 @@ Public Class GravBalanco
         While oDr.Read()
             cmbEmpresa.Items.Add(oDr("cod_fil") & "   " & oDr("nomefantasia"))
         End While
-        ' Setting the index already fires SelectedIndexChanged and TextChanged, and each of them
+        ' Setting the index already fires SelectedIndexChanged, and each of its two handlers
         ' reloads the grid.
         cmbEmpresa.SelectedIndex = 0
         CarregaGrid()
@@ -113,7 +113,7 @@ Public Class GravBalanco
         CarregaGrid()
     End Sub
 
-    Private Sub cmbEmpresa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbEmpresa.TextChanged
+    Private Sub cmbEmpresa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbEmpresa.SelectedIndexChanged
         CarregaGrid()
     End Sub
 

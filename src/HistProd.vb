@@ -198,7 +198,7 @@ Public Class HistProd
 
     End Sub
 
-    Private Sub cmbOrigem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrigem.TextChanged
+    Private Sub cmbOrigem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrigem.SelectedIndexChanged
         CarregaGrid()
         CarregaGrid2()
         CarregaGrid3()
@@ -207,7 +207,7 @@ Public Class HistProd
         CarregaGrid6()
     End Sub
 
-    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         CarregaGrid3()
@@ -216,7 +216,7 @@ Public Class HistProd
         CarregaGrid6()
     End Sub
 
-    Private Sub dtpData2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData2.TextChanged
+    Private Sub dtpData2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData2.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         CarregaGrid3()

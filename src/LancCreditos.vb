@@ -133,13 +133,13 @@ Public Class LancCreditos
     ''' A change in either picker reloads all three grids, so the credit grids always match the
     ''' range shown.
     ''' </summary>
-    Private Sub dtpFinal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFinal.TextChanged
+    Private Sub dtpFinal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFinal.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         CarregaGrid3()
     End Sub
 
-    Private Sub dtpInicio_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpInicio.TextChanged
+    Private Sub dtpInicio_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpInicio.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         CarregaGrid3()

@@ -200,7 +200,7 @@ Public Class MMensa
         End If
     End Sub
 
-    Private Sub cmbDestino_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDestino.TextChanged
+    Private Sub cmbDestino_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDestino.SelectedIndexChanged
         ' Only the sent grid depends on cmbDestino, so CarregaGrid2 is not reloaded.
         CarregaGrid()
     End Sub

@@ -7,7 +7,7 @@ Partial Public Class PedFranquias
     ''' Reloads both grids for the new range, then rebuilds the totals and the details of the
     ''' current order.
     ''' </summary>
-    Private Sub dtpDatIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatIni.TextChanged
+    Private Sub dtpDatIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatIni.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         'Contador
@@ -82,7 +82,7 @@ Partial Public Class PedFranquias
     ''' <summary>
     ''' Same refresh as the start-date handler; keep the two in step.
     ''' </summary>
-    Private Sub dtpDatFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatFin.TextChanged
+    Private Sub dtpDatFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatFin.ValueChanged
         CarregaGrid()
         CarregaGrid2()
         'Contador

@@ -117,7 +117,7 @@ Partial Public Class PedFranquias
             e.HasMorePages = True
         End If
     End Sub
-    Private Sub cmbFranquia_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFranquia.TextChanged
+    Private Sub cmbFranquia_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFranquia.SelectedIndexChanged
         Dim reader As SqlDataReader
         Dim produto As ClnVendas
         CarregaGrid()

@@ -136,7 +136,7 @@ Public Class Pedidos
         CarregaGrid()
     End Sub
 
-    Private Sub cmbFranquia_TextChanged(sender As Object, e As EventArgs) Handles cmbFranquia.TextChanged
+    Private Sub cmbFranquia_TextChanged(sender As Object, e As EventArgs) Handles cmbFranquia.SelectedIndexChanged
         CarregaGrid()
     End Sub
 End Class

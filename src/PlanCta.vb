@@ -764,7 +764,7 @@ Public Class PlanCta
     ''' Runs on every change of the start date. It reloads dgv for the new range, then rebuilds the
     ''' totals and the VENDAS row.
     ''' </summary>
-    Private Sub dtpDataIn_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDataIn.TextChanged
+    Private Sub dtpDataIn_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDataIn.ValueChanged
         Call CarregaGrid3()
         Dim PlaCta As New ClnVendas
         With PlaCta
@@ -798,7 +798,7 @@ Public Class PlanCta
     ''' Same reload as dtpDataIn_TextChanged, run when the end date changes. Both handlers must stay
     ''' in step.
     ''' </summary>
-    Private Sub dtpDataFi_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDataFi.TextChanged
+    Private Sub dtpDataFi_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDataFi.ValueChanged
         Call CarregaGrid3()
         Dim PlaCta As New ClnVendas
         With PlaCta

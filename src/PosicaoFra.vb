@@ -264,7 +264,7 @@ Public Class PosicaoFra
     ''' A new start date hides the grids, zeroes the totals and disables the toggles, so figures
     ''' from the old range are not shown against it.
     ''' </summary>
-    Private Sub dtpDatIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatIni.TextChanged
+    Private Sub dtpDatIni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatIni.ValueChanged
         dgvMapa.Visible = False
         dgvCaixa.Visible = False
         lblVestCusto.Text = 0
@@ -280,7 +280,7 @@ Public Class PosicaoFra
 
     End Sub
 
-    Private Sub dtpDatFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatFin.TextChanged
+    Private Sub dtpDatFin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatFin.ValueChanged
         dgvMapa.Visible = False
         dgvCaixa.Visible = False
         lblVestCusto.Text = 0

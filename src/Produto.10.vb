@@ -285,7 +285,7 @@ Partial Public Class Produto
     End Sub
 
 
-    Private Sub cmbProd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProd.TextChanged
+    Private Sub cmbProd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProd.SelectedIndexChanged
         ' Starting at 0 means an NCM with no match shows 0.
         lblIndNCM.Text = 0
 

@@ -436,7 +436,7 @@ Partial Public Class Produto
     ''' Takes the grade code as the first three characters, trimmed. For example, "7   2    " gives
     ''' "7". Text shorter than three characters makes Substring throw, and nothing here catches it.
     ''' </summary>
-    Private Sub cmbGrade_TextChanged(sender As System.Object, e As System.EventArgs) Handles cmbGrade.TextChanged
+    Private Sub cmbGrade_TextChanged(sender As System.Object, e As System.EventArgs) Handles cmbGrade.SelectedIndexChanged
         Dim prods As New ClnProduto
         Dim reg1 As SqlDataReader
         reg1 = prods.ListarGrade(Trim(cmbGrade.Text.Substring(0, 3)))

@@ -214,7 +214,7 @@ Partial Public Class Produto
     ''' A change to the start date reloads grids 2, 4 and 5, but not grid 7 as a product click does.
     ''' It then refreshes the tab caption and the totals.
     ''' </summary>
-    Private Sub dtpData1_TextChanged(sender As Object, e As EventArgs) Handles dtpData1.TextChanged
+    Private Sub dtpData1_TextChanged(sender As Object, e As EventArgs) Handles dtpData1.ValueChanged
         CarregaGrid2()
         CarregaGrid4()
         CarregaGrid5()
@@ -244,7 +244,7 @@ Partial Public Class Produto
     ''' <summary>
     ''' The end date triggers exactly the same reload as the start date.
     ''' </summary>
-    Private Sub dtpData2_TextChanged(sender As Object, e As EventArgs) Handles dtpData2.TextChanged
+    Private Sub dtpData2_TextChanged(sender As Object, e As EventArgs) Handles dtpData2.ValueChanged
         CarregaGrid2()
         CarregaGrid4()
         CarregaGrid5()

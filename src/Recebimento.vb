@@ -164,7 +164,7 @@ Public Class Recebimento
         PintaRecusados()
     End Sub
 
-    Private Sub dtpData_TextChanged(sender As System.Object, e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(sender As System.Object, e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid2()
         CarregaGrid3()
         CarregaGrid4()

@@ -74,7 +74,7 @@ Public Class Solicitacao
         cmbTipSol.SelectedIndex = 0
         CarregaGrid()
     End Sub
-    Private Sub cmbOrigem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrigem.TextChanged
+    Private Sub cmbOrigem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOrigem.SelectedIndexChanged
         CarregaGrid()
     End Sub
     Private Sub btnNImp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNImp.Click
@@ -598,7 +598,7 @@ Public Class Solicitacao
 
         End If
     End Sub
-    Private Sub dtpDatMensa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatMensa.TextChanged
+    Private Sub dtpDatMensa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatMensa.ValueChanged
         CarregaGrid()
     End Sub
     Private Sub cmbTipSol_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTipSol.SelectedValueChanged

@@ -347,7 +347,7 @@ Public Class Transferencia
         BipaTransp.ShowDialog()
     End Sub
 
-    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.TextChanged
+    Private Sub dtpData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
         CarregaGrid2()
         CarregaGrid3()
 

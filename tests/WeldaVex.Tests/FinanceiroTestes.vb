@@ -27,17 +27,6 @@ Public Class FinanceiroTestes
         Return New ClConBanco().RetornaDataSet(sql, ps).Tables(0)
     End Function
 
-    ''' <summary>A date picked as a user picks it: Mono raises no TextChanged when Value is set in code.</summary>
-    Private Shared Sub MudaData(ByVal dtp As DateTimePicker, ByVal d As Date)
-        dtp.Value = d
-        TextoMudou(dtp)
-    End Sub
-
-    ''' <summary>TextChanged, which Mono does not raise when a DropDownList combo's index is set in code.</summary>
-    Private Shared Sub TextoMudou(ByVal c As Control)
-        GetType(Control).GetMethod("OnTextChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function Linha(ByVal g As DataGridView, ByVal coluna As String, ByVal valor As String) As DataGridViewRow
         Return g.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(coluna).Value).Trim = valor)
     End Function
@@ -93,7 +82,7 @@ Public Class FinanceiroTestes
                                       Sessao.Clicar(c.dgvCp, True)
                                       c.btnReceber.PerformClick()
                                       Escolher(c.cmbBanco, "BANCO P" & u)
-                                      c.cmbTDoc.SelectedItem = "DESPESAS " & u : TextoMudou(c.cmbTDoc)
+                                      c.cmbTDoc.SelectedItem = "DESPESAS " & u
                                       Escolher(c.cmbPlanCta, ref & " ")
                                       c.txtValRec.Text = "150,00"
                                       c.btnGravar.PerformClick()
@@ -145,7 +134,7 @@ Public Class FinanceiroTestes
                                       Sessao.Clicar(c.dgvCr, True)
                                       c.btnReceber.PerformClick()
                                       Escolher(c.cmbBanco, "BANCO R" & u)
-                                      c.cmbTDoc.SelectedItem = "RECEITAS " & u : TextoMudou(c.cmbTDoc)
+                                      c.cmbTDoc.SelectedItem = "RECEITAS " & u
                                       Escolher(c.cmbPlanCta, ref & " ")
                                       c.txtValRec.Text = "80,00"
                                       c.btnGravar.PerformClick()
@@ -205,8 +194,8 @@ Public Class FinanceiroTestes
         Dim total As String = ""
         Sessao.AoAbrir("FecCaixa", Sub(f)
                                        Dim c = CType(f, FecCaixa)
-                                       MudaData(c.dtpIni, dia)
-                                       MudaData(c.dtpData2, dia)
+                                       c.dtpIni.Value = dia
+                                       c.dtpData2.Value = dia
                                        total = c.lblTotCxF.Text
                                        Sessao.Clicar(c.btnCredito)
                                    End Sub)
@@ -226,8 +215,8 @@ Public Class FinanceiroTestes
         NovoCaixa(forma, 50D, dia, u)
         Sessao.AoAbrir("FecCaixa", Sub(f)
                                        Dim c = CType(f, FecCaixa)
-                                       MudaData(c.dtpIni, dia)
-                                       MudaData(c.dtpData2, dia)
+                                       c.dtpIni.Value = dia
+                                       c.dtpData2.Value = dia
                                        Sessao.Clicar(c.btnCredito)
                                        Sessao.Clicar(c.btnCredito)
                                    End Sub)
@@ -244,8 +233,8 @@ Public Class FinanceiroTestes
         Dim detalhe As DataGridViewRow = Nothing
         Sessao.AoAbrir("FecCaixa", Sub(f)
                                        Dim c = CType(f, FecCaixa)
-                                       MudaData(c.dtpIni, dia)
-                                       MudaData(c.dtpData2, dia)
+                                       c.dtpIni.Value = dia
+                                       c.dtpData2.Value = dia
                                        Sessao.AoAbrir("AcerCaixa", Sub(a)
                                                                        Dim x = CType(a, AcerCaixa)
                                                                        Escolher(x.cmbForma, "ACERTO " & u)
@@ -272,8 +261,8 @@ Public Class FinanceiroTestes
         Dim detalhe As DataGridViewRow = Nothing
         Sessao.AoAbrir("FecCaixa", Sub(f)
                                        Dim c = CType(f, FecCaixa)
-                                       MudaData(c.dtpIni, dia)
-                                       MudaData(c.dtpData2, dia)
+                                       c.dtpIni.Value = dia
+                                       c.dtpData2.Value = dia
                                        c.TabControl1.SelectedTab = c.TabPage2
                                        c.dgv6.CurrentCell = Linha(c.dgv6, "Doc", u).Cells(0)
                                        Sessao.AoAbrir("AtuFPgto", Sub(a)
@@ -300,8 +289,8 @@ Public Class FinanceiroTestes
         NovoCaixa(forma, 100D, dia, u)
         Sessao.AoAbrir("LancCreditos", Sub(f)
                                            Dim c = CType(f, LancCreditos)
-                                           MudaData(c.dtpInicio, dia)
-                                           MudaData(c.dtpFinal, dia)
+                                           c.dtpInicio.Value = dia
+                                           c.dtpFinal.Value = dia
                                            c.btnGerar.PerformClick()
                                            c.btnGerar.PerformClick()
                                        End Sub)
@@ -321,7 +310,7 @@ Public Class FinanceiroTestes
         v.GravarCredito()
         Sessao.AoAbrir("Creditos", Sub(f)
                                        Dim c = CType(f, Creditos)
-                                       MudaData(c.dtpData, dia)
+                                       c.dtpData.Value = dia
                                        c.dgv.CurrentCell = Linha(c.dgv, "Documento", u).Cells(0)
                                        c.btnExcluir.PerformClick()
                                    End Sub)
@@ -343,7 +332,7 @@ Public Class FinanceiroTestes
         Sessao.AoAbrir("PrevFinanceira", Sub(f)
                                              Dim c = CType(f, PrevFinanceira)
                                              Escolher(c.cmbBanco, banco)
-                                             MudaData(c.dtpData, New Date(2025, 6, 30))
+                                             c.dtpData.Value = New Date(2025, 6, 30)
                                              futuro = c.lblTotal1.Text
                                              c.cmbMes.SelectedIndex = 6 : Escolher(c.cmbAno, "2025")
                                              c.cmbTipo.SelectedIndex = 1
@@ -508,7 +497,7 @@ Public Class FinanceiroTestes
         Dim parcela = "", autorizacao = "", depois = 0
         Sessao.AoAbrir("AutPagmentos", Sub(f)
                                            Dim c = CType(f, AutPagmentos)
-                                           MudaData(c.dtpData, dia)
+                                           c.dtpData.Value = dia
                                            c.dgvProposta.CurrentCell = Linha(c.dgvProposta, "Nome", "CLIENTE " & u).Cells(0)
                                            Sessao.Clicar(c.dgvProposta)
                                            parcela = c.lblParcela.Text
