@@ -157,8 +157,9 @@ Public Class CadastrosTestes
         End With
         Dim banco = Consulta("select codigo from bancos where banco = @b", New SqlParameter("@b", "BANCO C" & u)).Rows(0)(0).ToString
         Dim forma = NovaFormaVenda("PIX " & u, banco)
-        ' An account of the blank group, the one the screen starts on.
-        Call New ClConBanco().ExecutaComando("insert into CentrodeCusto (grupo, referencia, classificacao, condicao) values ('', @r, 'RECEBIMENTOS', 'C')", New SqlParameter("@r", "R" & Right(u, 5)))
+        ' An account of a group of its own, listed once that group is picked (the screen starts on the blank one).
+        Dim grupo = "GRUPO " & u
+        Call New ClConBanco().ExecutaComando("insert into CentrodeCusto (grupo, referencia, classificacao, condicao) values (@g, @r, 'RECEBIMENTOS', 'C')", New SqlParameter("@g", grupo), New SqlParameter("@r", "R" & Right(u, 5)))
         p.ClientesToolStripMenuItem.PerformClick()
         Dim f = Sessao.Forms.Clientes
         Dim cod = NovoCliente(f, nome, "52998224725")
@@ -174,7 +175,9 @@ Public Class CadastrosTestes
         f.btnPgtoPar.PerformClick()
         f.txtValRec.Text = "100"
         f.cmbForma.SelectedIndex = f.cmbForma.FindString(forma & "  ")
+        f.cmbTDoc.SelectedItem = grupo
         f.cmbPlanCta.SelectedIndex = f.cmbPlanCta.FindString("R" & Right(u, 5))
+        Assert.NotEqual(-1, f.cmbPlanCta.SelectedIndex)
         ' 100 of 250: the difference stays open for the same customer
         Sessao.Responder(DialogResult.Yes)
         f.btnConfirma.PerformClick()

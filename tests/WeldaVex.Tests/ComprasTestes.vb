@@ -27,12 +27,18 @@ Public Class ComprasTestes
     Public Sub PedidoDeCompraECriadoFechadoPagoEImpresso()
         Dim p = Sessao.Entrar()
         Cadastros("FORNEC COMPRA")
+        ' three orders to be delivered in 45 days
+        Sql("insert into entregas (numpedido, data, estatus, qtd) values (99001, @d, ' ', 1), (99002, @d, ' ', 1), (99003, @d, ' ', 1)", "@d", Date.Today.AddDays(45))
         Dim antes = Sessao.PDFs()
-        Dim pedido = "", itens = 0, total = ""
+        Dim pedido = "", itens = 0, total = "", aEntregar = ""
         Ao("Compra", Sub(f)
                          Dim c = DirectCast(f, Compra)
                          Tecla(c.txtPedido)
                          pedido = c.txtPedido.Text
+                         ' that day picked shows its orders to deliver; the delivery back to today
+                         c.dtpDatEntrega.Value = Date.Today.AddDays(45)
+                         aEntregar = c.lblPedEntre.Text
+                         c.dtpDatEntrega.Value = Date.Today
                          EscolheFornecedor(c, "FORNEC COMPRA")
                          NovoItem(c, "REFCPR1", "10", "12,50")
                          itens = c.dgvItens.RowCount
@@ -46,6 +52,7 @@ Public Class ComprasTestes
                      End Sub)
         p.PedidoDeComprasToolStripMenuItem.PerformClick()
         Assert.True(Falha Is Nothing, Falha)
+        Assert.Equal("3", aEntregar)
         Assert.Equal(1, itens)
         Assert.Equal("125,00", total)
         Assert.Equal("D", Sql("select disponivel from compra where numpedido = @p", "@p", pedido))
@@ -145,11 +152,13 @@ Public Class ComprasTestes
             .estatus = "A" : .Usuario = "admin" : .Observacao = "" : .referencia = "REF8801"
             .GravCopiaPedido()
         End With
+        ' another franchise's order of the same day, left out once the franchise is picked
+        Sql("insert into PedidoFranquia (pedido, Data, CNPJFra, Empresa, Produto, Qtd, Ent, valor, Comissao, custo, Fornecedor, Estatus) values (8802, @d, '00222333000144', 'OUTRA FRANQUIA', '00008801', 2, 0, 20, 1, 19, @f, 'A')", "@d", Date.Today, "@f", fornecedor)
         Dim pedidos As New List(Of String)
         Ao("Pedidos", Sub(f)
                           Dim r = DirectCast(f, Pedidos)
-                          r.cmbFranquia.SelectedIndex = r.cmbFranquia.Items.Cast(Of String).ToList.FindIndex(Function(s) s.StartsWith("55666777000188"))
                           r.dtpDatIni.Value = Date.Today.AddDays(-1)
+                          r.cmbFranquia.SelectedIndex = r.cmbFranquia.Items.Cast(Of String).ToList.FindIndex(Function(s) s.StartsWith("55666777000188"))
                           pedidos.AddRange(r.dgv.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells("Pedido").Value)))
                       End Sub)
         p.RelatorioDePedidosToolStripMenuItem.PerformClick()
@@ -162,12 +171,16 @@ Public Class ComprasTestes
         Dim p = Sessao.Entrar()
         Cadastros("FORNEC FECHA")
         Sql("insert into cadfranquias (cnpj, estatus, Nome, roildis, Mark, endereco) values ('66777888000199', 'A', 'FRANQUIA FECHAMENTO', 5, 2, '')")
-        Sql("insert into FechaFranq (cnpj, data, opccupom, valor) values ('66777888000199', @d, '01', 1000), ('66777888000199', @d, '03', 500)", "@d", Date.Today)
+        Sql("insert into FechaFranq (cnpj, data, opccupom, valor) values ('66777888000199', @i, '01', 1000), ('66777888000199', @f, '03', 500)", "@i", Date.Today.AddDays(-40), "@f", Date.Today.AddDays(40))
         Sql("insert into Produtos (codbarras, descricao, grupo, cor, estatus) values ('77200001', 'SAIA FECHAMENTO', 10, '01', 'A')")
         Sql("insert into FechaFranqEst (Barras, cnpj, data, Grupo, Recebimento, Venda) values ('77200001', '66777888000199', @d, 10, 3, 7)", "@d", Date.Today)
-        Dim valor = 0D, royalties = 0D, marketing = 0D, dias = 0, familia = "", produtos As New List(Of String), boleto = ""
+        Dim valor = 0D, royalties = 0D, marketing = 0D, dias = 0, familia = "", produtos As New List(Of String), boleto = "", periodo As New List(Of Decimal)
         Ao("FechaFranq", Sub(f)
                              Dim ff = DirectCast(f, FechaFranq)
+                             ' the takings 40 days ago counted from the start date picked, those in 40 days from the end date
+                             Dim ValorNoPeriodo = Function() CDec(ff.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "66777888000199").Cells("Valor").Value)
+                             ff.dtpInicio.Value = Date.Today.AddDays(-40) : periodo.Add(ValorNoPeriodo())
+                             ff.dtpFinal.Value = Date.Today.AddDays(40) : periodo.Add(ValorNoPeriodo())
                              ff.btnAtualizar.PerformClick()
                              Dim linha = ff.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "66777888000199")
                              valor = linha.Cells("Valor").Value : royalties = linha.Cells("Royalties").Value : marketing = linha.Cells("Marketing").Value
@@ -184,6 +197,7 @@ Public Class ComprasTestes
                          End Sub)
         p.FechamentoFranquiasToolStripMenuItem.PerformClick()
         Assert.True(Falha Is Nothing, Falha)
+        Assert.Equal({1000D, 1500D}, periodo.ToArray)
         Assert.Equal(1500D, valor)
         Assert.Equal(75D, royalties)
         Assert.Equal(30D, marketing)
@@ -243,14 +257,23 @@ Public Class ComprasTestes
         Dim p = Sessao.Entrar()
         Dim fornecedor = Franquia("88999000000122", "FRANQUIA ENVIO", "FORNEC ENVIO")
         With New ClnProduto
-            .NumPedido = "9301" : .Data = Format(Date.Today, "dd/MM/yyyy") : .Filial = "88999000000122" : .Nome = "FRANQUIA ENVIO"
+            .NumPedido = "9301" : .Data = Format(Date.Today.AddDays(-20), "dd/MM/yyyy") : .Filial = "88999000000122" : .Nome = "FRANQUIA ENVIO"
             .CodigoBar = "10000000" : .Codigo = "0" : .Descricao = "Definir" : .Qtd = "0" : .Custo = "0" : .Comissao = "0" : .Fornecedor = fornecedor
             .estatus = "A" : .Usuario = "admin" : .Observacao = "" : .referencia = ""
             .GravCopiaPedido()
         End With
-        Dim itens = 0
+        ' another franchise's order of the same day
+        Sql("insert into PedidoFranquia (pedido, Data, CNPJFra, Empresa, Produto, Qtd, Ent, valor, Comissao, custo, Fornecedor, Estatus) values (9302, @d, '00111222000133', 'OUTRA FRANQUIA', '77300001', 1, 0, 50, 20, 30, @f, 'A')", "@d", Date.Today.AddDays(-20), "@f", fornecedor)
+        Dim itens = 0, vistos As New List(Of String)
         Ao("PedFranquias", Sub(f)
                                Dim pf = DirectCast(f, PedFranquias)
+                               ' the orders of 20 days ago shown from the start date picked, only the franchise's once it is
+                               ' picked, none up to an end date before them; then the end date back to today
+                               Dim Ver = Sub() vistos.Add(String.Join(" ", pf.dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).Where(Function(n) n = "9301" OrElse n = "9302").OrderBy(Function(n) n)))
+                               pf.dtpDatIni.Value = Date.Today.AddDays(-20) : Ver()
+                               pf.cmbFranquia.SelectedIndex = pf.cmbFranquia.Items.Cast(Of String).ToList.FindIndex(Function(s) s.StartsWith("88999000000122")) : Ver()
+                               pf.dtpDatFin.Value = Date.Today.AddDays(-21) : Ver()
+                               pf.dtpDatFin.Value = Date.Today
                                pf.dgv.CurrentCell = pf.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9301").Cells(0)
                                Sessao.Clicar(pf.dgv)
                                pf.txtQtd.Text = "3"
@@ -267,6 +290,7 @@ Public Class ComprasTestes
                            End Sub)
         p.PedidoDeCompraDeFranquiasToolStripMenuItem.PerformClick()
         Assert.True(Falha Is Nothing, Falha)
+        Assert.Equal({"9301 9302", "9301", ""}, vistos.ToArray)
         Assert.Contains("Confirma a inclusão de Itens no Pedido: 9301", Sessao.Mensagens)
         Assert.Contains("Processo Realizado", Sessao.Mensagens)
         Assert.Equal(5, CInt(Sql("select Qtd from PedidoFranquia where pedido = 9301 and Produto = '77300001'")))

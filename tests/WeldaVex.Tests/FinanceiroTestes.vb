@@ -69,7 +69,7 @@ Public Class FinanceiroTestes
         NovoPlano("DESPESAS " & u, ref, "D")
         Dim forn As New clnFornecedor With {.nome = "FORNEC " & u, .nomefantasia = "F" & u, .data = Date.Today}
         forn.Gravar()
-        Dim pagos As DataGridViewRow = Nothing, impresso = ""
+        Dim pago As Object = Nothing, impresso = ""
         Sessao.AoAbrir("ContasP", Sub(f)
                                       Dim c = CType(f, ContasP)
                                       c.txtNome.Text = "FORNEC " & u
@@ -77,27 +77,34 @@ Public Class FinanceiroTestes
                                       c.txtDescricao.Text = "ALUGUEL " & u
                                       c.txtValor.Text = "150,00"
                                       c.txtDocumento.Text = doc
+                                      ' a bill of 40 days back: listed once the period starting 60 days back is picked
+                                      c.dtpData.Value = Date.Today.AddDays(-40)
                                       c.btnGravar.PerformClick()
+                                      Assert.Null(Linha(c.dgvCp, "Descricao", "ALUGUEL " & u))
+                                      c.dtpDataIni.Value = Date.Today.AddDays(-60)
                                       c.dgvCp.CurrentCell = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u).Cells(0)
                                       Sessao.Clicar(c.dgvCp, True)
                                       c.btnReceber.PerformClick()
+                                      c.dtpRecebe.Value = Date.Today.AddDays(-40)
                                       Escolher(c.cmbBanco, "BANCO P" & u)
                                       c.cmbTDoc.SelectedItem = "DESPESAS " & u
                                       Escolher(c.cmbPlanCta, ref & " ")
                                       c.txtValRec.Text = "150,00"
                                       c.btnGravar.PerformClick()
                                       c.ChkBaixada.Checked = True
-                                      pagos = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u)
+                                      pago = Linha(c.dgvCp, "Descricao", "ALUGUEL " & u).Cells("Recebido").Value
                                       ' the paid list printed on the graphic printer
                                       Sessao.Responder(DialogResult.Yes) : Sessao.Responder(DialogResult.No)
                                       Dim antes = Sessao.PDFs()
                                       c.btnRelatorio.PerformClick()
                                       impresso = Sessao.Impresso(antes)
+                                      ' a period ending before the bill leaves it out
+                                      c.dtpDataFin.Value = Date.Today.AddDays(-50)
+                                      Assert.Null(Linha(c.dgvCp, "Descricao", "ALUGUEL " & u))
                                   End Sub)
         ' opened by its side icon
         Sessao.Clicar(p.PicCtaPgar)
-        Assert.NotNull(pagos)
-        Assert.Equal(150D, CDec(pagos.Cells("Recebido").Value))
+        Assert.Equal(150D, CDec(pago))
         Assert.Matches("ALUGUEL " & u, impresso)
         Assert.Contains(doc, impresso)
         ' The payment reaches the cash sheet of the bank (installation "01"), and leaves the bank.
@@ -107,10 +114,18 @@ Public Class FinanceiroTestes
         Assert.Equal(850D, CDec(Consulta("select saldo from bancos where codigo = @c", New SqlParameter("@c", banco)).Rows(0)(0)))
         ' The plan keeps the group as typed, and its results sheet has the payment at unit 1.
         Assert.Equal("DESPESAS " & u, CStr(Consulta("select grupo from CentrodeCusto where referencia = @r", New SqlParameter("@r", ref)).Rows(0)(0)))
-        Dim planilha As Object = Nothing
-        Sessao.AoAbrir("PlanCta", Sub(f) planilha = Linha(CType(f, PlanCta).dgv, "Referencia", ref).Cells("1").Value)
+        ' paid 40 days back: not in today's sheet, in the one from 60 days back, out again when it ends 50 days back
+        Dim planilha As New List(Of Decimal)
+        Sessao.AoAbrir("PlanCta", Sub(f)
+                                      Dim c = CType(f, PlanCta)
+                                      planilha.Add(CDec(Linha(c.dgv, "Referencia", ref).Cells("1").Value))
+                                      c.dtpDataIn.Value = Date.Today.AddDays(-60)
+                                      planilha.Add(CDec(Linha(c.dgv, "Referencia", ref).Cells("1").Value))
+                                      c.dtpDataFi.Value = Date.Today.AddDays(-50)
+                                      planilha.Add(CDec(Linha(c.dgv, "Referencia", ref).Cells("1").Value))
+                                  End Sub)
         p.PlanoDeContasToolStripMenuItem.PerformClick()
-        Assert.Equal(150D, CDec(planilha))
+        Assert.Equal({0D, 150D, 0D}, planilha.ToArray)
     End Sub
 
     <Fact>
@@ -258,10 +273,15 @@ Public Class FinanceiroTestes
         Dim u = Unico(), dia = New Date(2025, 3, 14), banco = NovoBanco("BANCO T" & u)
         Dim antiga = NovaForma("ANTIGA " & u, banco, "030"), nova = NovaForma("NOVA " & u, banco, "030")
         NovoCaixa(antiga, 40D, dia, u)
-        Dim detalhe As DataGridViewRow = Nothing
+        Dim detalhe As DataGridViewRow = Nothing, foraDoPeriodo As New List(Of Boolean)
         Sessao.AoAbrir("FecCaixa", Sub(f)
                                        Dim c = CType(f, FecCaixa)
                                        c.dtpIni.Value = dia
+                                       c.dtpData2.Value = dia
+                                       ' a start after the day, or an end before it, leaves its line out
+                                       c.dtpIni.Value = dia.AddDays(1) : foraDoPeriodo.Add(Linha(c.dgv6, "Doc", u) Is Nothing)
+                                       c.dtpIni.Value = dia
+                                       c.dtpData2.Value = dia.AddDays(-1) : foraDoPeriodo.Add(Linha(c.dgv6, "Doc", u) Is Nothing)
                                        c.dtpData2.Value = dia
                                        c.TabControl1.SelectedTab = c.TabPage2
                                        c.dgv6.CurrentCell = Linha(c.dgv6, "Doc", u).Cells(0)
@@ -274,6 +294,7 @@ Public Class FinanceiroTestes
                                        detalhe = Linha(c.dgv6, "Doc", u)
                                    End Sub)
         p.FechamentoDeCaixaToolStripMenuItem.PerformClick()
+        Assert.Equal({True, True}, foraDoPeriodo.ToArray)
         Assert.Equal(nova, CStr(detalhe.Cells("Cod").Value))
         Dim cx = Consulta("select formapgt, valor from caixa where documento = @d", New SqlParameter("@d", u))
         Assert.Equal(nova, CStr(cx.Rows(0)("formapgt")))
@@ -287,14 +308,20 @@ Public Class FinanceiroTestes
         Dim forma = NovaForma("LANC " & u, NovoBanco("BANCO L" & u), "030")
         ' one cash line; generating again for the period, which now has its credit, is refused
         NovoCaixa(forma, 100D, dia, u)
+        ' the cash line is listed from its day on, and not in a period ending the day before
+        Dim listado As New List(Of Boolean)
         Sessao.AoAbrir("LancCreditos", Sub(f)
                                            Dim c = CType(f, LancCreditos)
                                            c.dtpInicio.Value = dia
+                                           listado.Add(Linha(c.dgv, "Doc", u) IsNot Nothing)
+                                           c.dtpFinal.Value = dia.AddDays(-1)
+                                           listado.Add(Linha(c.dgv, "Doc", u) IsNot Nothing)
                                            c.dtpFinal.Value = dia
                                            c.btnGerar.PerformClick()
                                            c.btnGerar.PerformClick()
                                        End Sub)
         p.CreditoDeFechamentoDeCaixaToolStripMenuItem.PerformClick()
+        Assert.Equal({True, False}, listado.ToArray)
         Assert.Contains("Processo Finalizado", Sessao.Mensagens)
         Assert.Contains("Ja existem Créditos para este período", Sessao.Mensagens)
         Dim cred = Consulta("select valor from creditos where formapgt = @f", New SqlParameter("@f", forma))
@@ -306,15 +333,24 @@ Public Class FinanceiroTestes
         Dim p = Sessao.Entrar()
         Dim u = Unico(), dia = New Date(2025, 4, 9)
         Dim forma = NovaForma("EXC " & u, NovoBanco("BANCO E" & u), "030")
-        Dim v As New ClnVendas With {.Data = "09/04/2025", .DataCred = "09/05/2025", .ValorCred = "33", .NumPedido = u, .formapgto = forma, .valor = "33", .Empresa = "1"}
-        v.GravarCredito()
+        ' the day's credit of unit 1 (listed first), and the one to delete, of another store
+        Call New ClConBanco().ExecutaComando("insert into filiais (Data, razao, nomefantasia, estatus, Pro_Fra, percente) values (getdate(), @n, @n, 'A', 'P', 0)", New SqlParameter("@n", "LOJA C" & u))
+        Dim loja = CStr(Consulta("select max(cod_fil) from filiais where nomefantasia = @n", New SqlParameter("@n", "LOJA C" & u)).Rows(0)(0))
+        Dim matriz = CStr(CLng(u) + 1), naMatriz = False
+        For Each unidade In {"1", loja}
+            Dim v As New ClnVendas With {.Data = "09/04/2025", .DataCred = "09/05/2025", .ValorCred = "33", .NumPedido = If(unidade = "1", matriz, u), .formapgto = forma, .valor = "33", .Empresa = unidade}
+            v.GravarCredito()
+        Next
         Sessao.AoAbrir("Creditos", Sub(f)
                                        Dim c = CType(f, Creditos)
                                        c.dtpData.Value = dia
+                                       naMatriz = Linha(c.dgv, "Documento", matriz) IsNot Nothing
+                                       Escolher(c.cmbEmpresa, "LOJA C" & u)
                                        c.dgv.CurrentCell = Linha(c.dgv, "Documento", u).Cells(0)
                                        c.btnExcluir.PerformClick()
                                    End Sub)
         p.ExclusãoDeCreditoDeLançamentoToolStripMenuItem.PerformClick()
+        Assert.True(naMatriz)
         Assert.Contains("Registro excluído com sucesso", Sessao.Mensagens)
         Assert.Equal(0, Consulta("select sequencia from creditos where documento = @d", New SqlParameter("@d", u)).Rows.Count)
     End Sub
@@ -494,7 +530,7 @@ Public Class FinanceiroTestes
         Call New ClConBanco().ExecutaComando("insert into Documentos (Nome, registro, documento, proposta, valororig, valorcalc, parcela, qtdpar, usuarioreg, usuarioaut, numautorizacao) values (@n, @d, @u, @u, 300, 310, 155.5, 2, 'loja', '', '')",
             New SqlParameter("@n", "CLIENTE " & u), New SqlParameter("@d", dia), New SqlParameter("@u", u))
         Dim seq = CStr(Consulta("select sequencia from Documentos where documento = @u", New SqlParameter("@u", u)).Rows(0)(0))
-        Dim parcela = "", autorizacao = "", depois = 0
+        Dim parcela = "", autorizacao = "", depois = 0, diaSeguinte = -1
         Sessao.AoAbrir("AutPagmentos", Sub(f)
                                            Dim c = CType(f, AutPagmentos)
                                            c.dtpData.Value = dia
@@ -505,12 +541,16 @@ Public Class FinanceiroTestes
                                            autorizacao = c.lblNAut.Text
                                            c.btnDesautorizar.PerformClick()
                                            depois = c.dgvProposta.RowCount
+                                           ' the list starts at the picked day
+                                           c.dtpData.Value = dia.AddDays(1)
+                                           diaSeguinte = c.dgvProposta.RowCount
                                        End Sub)
         p.AutorizacoesDePagamentoToolStripMenuItem.PerformClick()
         Assert.Equal("Num Parcelas.. 2 no Valor de 155,50", parcela)
         ' The number starts with the document's sequence and ends with today's date and time.
         Assert.StartsWith("Autorização.." & seq & Date.Now.Day & Date.Now.Month & Date.Now.Year, autorizacao)
         Assert.Equal(1, depois)
+        Assert.Equal(0, diaSeguinte)
         Dim d = Consulta("select numautorizacao, usuarioaut from Documentos where sequencia = @s", New SqlParameter("@s", seq)).Rows(0)
         Assert.Equal("", CStr(d("numautorizacao")))
         Assert.Equal("admin", CStr(d("usuarioaut")))

@@ -190,15 +190,22 @@ Public Class NFeTestes
         CriaPedido(chave)
         Autoriza(chave)
         Sql("update PedidoFranquia set SeqNFe = 9902 where pedido = @p", "@p", pedido)
+        Dim doMes = False, anoPassado = -1
         Sessao.AoAbrir("CompactArq", Sub(f)
                                  Dim c = DirectCast(f, CompactArq)
-                                 ' Mono's list-only combos raise no TextChanged: the branch, chosen last, reloads the grid
-                                 c.cmbMes.SelectedIndex = Date.Now.Month - 1
-                                 c.cmbAno.SelectedIndex = c.cmbAno.Items.IndexOf(Date.Now.ToString("yy"))
+                                 ' the branch, then the year and the month, each reloading the list; last year's has none
                                  EscolheEmitente(c.cmbEmpresa)
+                                 c.cmbAno.SelectedIndex = c.cmbAno.Items.IndexOf(Date.Now.ToString("yy"))
+                                 c.cmbMes.SelectedIndex = Date.Now.Month - 1
+                                 doMes = c.dgvNFes.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("NFe").Value) = chave)
+                                 c.cmbAno.SelectedIndex -= 1
+                                 anoPassado = c.dgvNFes.RowCount
+                                 c.cmbAno.SelectedIndex += 1
                                  c.Button1.PerformClick()
                              End Sub)
         p.TransmitirCopiasDeNFesToolStripMenuItem.PerformClick()
+        Assert.True(doMes)
+        Assert.Equal(0, anoPassado)
         Assert.Contains("Arquivo Enviado com sucesso", Sessao.Mensagens)
         Dim mensagem = Directory.GetDirectories(Environment.GetEnvironmentVariable("WELDAVEX_EMAIL")).Single(Function(d) File.Exists(Path.Combine(d, chave & "-procNFe.xml")))
         Assert.True(File.Exists(Path.Combine(mensagem, chave.Substring(3) & "-nfe.pdf")))

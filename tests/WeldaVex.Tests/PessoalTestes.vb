@@ -31,11 +31,11 @@ Public Class PessoalTestes
         Return New ClConBanco().RetornaDataSet(sql, p).Tables(0)
     End Function
 
-    ''' <summary>A registered active employee of unit 1, written by the program's data class.</summary>
-    Private Shared Function NovoFuncionario(ByVal nome As String, ByVal registro As Date, ByVal ferias As Date, ByVal exame As Date, Optional ByVal tipovt As String = "") As String
+    ''' <summary>A registered active employee of unit 1 (or the unit given), written by the program's data class.</summary>
+    Private Shared Function NovoFuncionario(ByVal nome As String, ByVal registro As Date, ByVal ferias As Date, ByVal exame As Date, Optional ByVal tipovt As String = "", Optional ByVal empresa As String = "1") As String
         Dim f As New clnFuncionarios
         With f
-            .Nome = nome : .Empresa = "1" : .Estatus = "A" : .Controle = "R" : .Cargo = "VENDEDOR" : .Salario = "1500.00"
+            .Nome = nome : .Empresa = empresa : .Estatus = "A" : .Controle = "R" : .Cargo = "VENDEDOR" : .Salario = "1500.00"
             .Registro = Format(registro, "dd/MM/yyyy") : .Ferias = Format(ferias, "dd/MM/yyyy") : .Exame = Format(exame, "dd/MM/yyyy")
             .ValeTransp = If(tipovt = "", "N", "S") : .TipoVt = tipovt
             .Gravar()
@@ -217,10 +217,10 @@ Public Class PessoalTestes
         Assert.Equal(0, bienal)
     End Sub
 
-    Private Shared Function NovoPonto(ByVal cod As String) As String
+    Private Shared Function NovoPonto(ByVal cod As String, ByVal dia As Date) As String
         ' The stores' program writes the punches; here they are written directly.
         Call New ClConBanco().ExecutaComando("insert into BcoHoras (Data, Codigo, horent, minent, horient, minient, HorISai, MinISai, horsai, minsai, Classificacao, estatus) values (@d, @c, 8, 0, 12, 0, 13, 0, 17, 30, 'NORMAL', '')",
-            New SqlParameter("@d", Today), New SqlParameter("@c", CInt(cod)))
+            New SqlParameter("@d", dia), New SqlParameter("@c", CInt(cod)))
         Return Consulta("select max(Sequencia) from BcoHoras where Codigo = @c", New SqlParameter("@c", CInt(cod))).Rows(0)(0).ToString
     End Function
 
@@ -228,9 +228,19 @@ Public Class PessoalTestes
     Public Sub BancoDeHorasValidaLancamento()
         Dim p = Sessao.Entrar()
         Dim cod = NovoFuncionario("EDU PONTO " & Unico, Today, Today, Today)
-        Dim seq = NovoPonto(cod)
+        Dim dia = Today.AddDays(-40)
+        Dim seq = NovoPonto(cod, dia)
+        ' the same day's punch of an employee of another unit
+        Dim outro = NovoPonto(NovoFuncionario("GIL PONTO " & Unico, Today, Today, Today, empresa:="2"), dia)
         p.BcoDeHorasToolStripMenuItem.PerformClick()
         Dim f = Sessao.Forms.ConfBcoHoras
+        ' The list starts today: the punches show once their day is picked as the start.
+        Assert.Null(Linha(f.dgvBcoH, "Seq", seq))
+        f.dtpDatIni.Value = dia
+        Assert.NotNull(Linha(f.dgvBcoH, "Seq", outro))
+        ' Unit 1 picked: the other unit's punch leaves the list.
+        f.cmbEmpresa.SelectedIndex = f.cmbEmpresa.FindString("1   ")
+        Assert.Null(Linha(f.dgvBcoH, "Seq", outro))
         Dim r = Linha(f.dgvBcoH, "Seq", seq)
         Assert.Equal("08:00", r.Cells("Entrada").Value.ToString)
         Assert.Equal("12:00 as 13:00", r.Cells("Intervalo").Value.ToString)
@@ -244,10 +254,15 @@ Public Class PessoalTestes
     Public Sub BancoDeHorasCorrigeHorarios()
         Dim p = Sessao.Entrar()
         Dim cod = NovoFuncionario("FABIO PONTO " & Unico, Today, Today, Today)
-        Dim seq = NovoPonto(cod)
+        Dim seq = NovoPonto(cod, Today.AddDays(-2))
+        Dim seguinte = NovoPonto(cod, Today.AddDays(-1))
         p.BcoDeHorasToolStripMenuItem.PerformClick()
         Dim f = Sessao.Forms.ConfBcoHoras
-        Linha(f.dgvBcoH, "Seq", seq)
+        ' the period narrowed to the one day: the next day's punch leaves the list
+        f.dtpDatIni.Value = Today.AddDays(-2)
+        f.dtpDatFin.Value = Today.AddDays(-2)
+        Assert.Null(Linha(f.dgvBcoH, "Seq", seguinte))
+        Assert.NotNull(Linha(f.dgvBcoH, "Seq", seq))
         Sessao.Clicar(f.dgvBcoH)
         Assert.Equal("17", f.txtHSai.Text)
         f.txtHSai.Text = "18"
