@@ -334,8 +334,7 @@ Public Class FinanceiroTestes
         Dim u = Unico(), dia = New Date(2025, 4, 9)
         Dim forma = NovaForma("EXC " & u, NovoBanco("BANCO E" & u), "030")
         ' the day's credit of unit 1 (listed first), and the one to delete, of another store
-        Call New ClConBanco().ExecutaComando("insert into filiais (Data, razao, nomefantasia, estatus, Pro_Fra, percente) values (getdate(), @n, @n, 'A', 'P', 0)", New SqlParameter("@n", "LOJA C" & u))
-        Dim loja = CStr(Consulta("select max(cod_fil) from filiais where nomefantasia = @n", New SqlParameter("@n", "LOJA C" & u)).Rows(0)(0))
+        Dim loja = Sessao.Loja("LOJA C" & u)
         Dim matriz = CStr(CLng(u) + 1), naMatriz = False
         For Each unidade In {"1", loja}
             Dim v As New ClnVendas With {.Data = "09/04/2025", .DataCred = "09/05/2025", .ValorCred = "33", .NumPedido = If(unidade = "1", matriz, u), .formapgto = forma, .valor = "33", .Empresa = unidade}

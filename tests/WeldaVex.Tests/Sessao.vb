@@ -74,6 +74,12 @@ Friend Module Sessao
         End If
     End Sub
 
+    ''' <summary>A new active store; returns its cod_fil.</summary>
+    Public Function Loja(ByVal nome As String) As String
+        Call New ClConBanco().ExecutaComando("insert into filiais (Data, razao, nomefantasia, estatus, Pro_Fra, percente) values (getdate(), @n, @n, 'A', 'P', 0)", New SqlClient.SqlParameter("@n", nome))
+        Return New ClConBanco().RetornaDataSet("select max(cod_fil) from filiais where nomefantasia = @n", New SqlClient.SqlParameter("@n", nome)).Tables(0).Rows(0)(0).ToString
+    End Function
+
     Public Function Porta() As String
         Return If(Environment.GetEnvironmentVariable("WELDAVEX_SQL_PORT"), "14330")
     End Function
