@@ -39,7 +39,7 @@ Partial Public Class Compra
 
     Private Sub cmbGrupo_TextChanged(
          sender As Object,
-         e As System.EventArgs) Handles cmbGrupo.TextChanged
+         e As System.EventArgs) Handles cmbGrupo.SelectedIndexChanged
 
         Dim zRegra As New ClnProduto
         Dim zCons As SqlClient.SqlDataReader
@@ -384,7 +384,7 @@ Partial Public Class Compra
         CarregaGrid5()
 
         ' Setting the selected index requires each list to have at least one item. On cmbGrupo it
-        ' can also raise TextChanged, which loads that family's grid, so the first entry must meet
+        ' can also raise SelectedIndexChanged, which loads that family's grid, so the first entry must meet
         ' the same length rule.
         cmbForma.SelectedIndex = 0
         cmbCor.SelectedIndex = 0

@@ -202,7 +202,7 @@ Public Class Familias
             ' the spaces after the code.
             cmbGrade.Items.Add(rs("codigo") & "   " & rs("sequencia") & "    ")
         End While
-        ' Setting the index raises cmbGrade.TextChanged, which fills the size labels. With no
+        ' Setting the index raises cmbGrade.SelectedIndexChanged, which fills the size labels. With no
         ' grade rows this throws, and it is outside the Try.
         cmbGrade.SelectedIndex = 0
         ' This runs after the record is loaded, so the type shown after loading is the first item.

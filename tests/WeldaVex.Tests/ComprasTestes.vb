@@ -30,9 +30,14 @@ Public Class ComprasTestes
         ' three orders to be delivered in 45 days
         Sql("insert into entregas (numpedido, data, estatus, qtd) values (99001, @d, ' ', 1), (99002, @d, ' ', 1), (99003, @d, ' ', 1)", "@d", Date.Today.AddDays(45))
         Dim antes = Sessao.PDFs()
-        Dim pedido = "", itens = 0, total = "", aEntregar = ""
+        Dim pedido = "", itens = 0, total = "", aEntregar = "", tamAbertura = "", tamEscolhido = ""
         Ao("Compra", Sub(f)
                          Dim c = DirectCast(f, Compra)
+                         Dim tamanhos = Function() String.Join(" ", c.lblTam01.Text, c.lblTam02.Text, c.lblTam03.Text, c.lblTam04.Text)
+                         ' the first group's sizes on opening, the other group's once it is chosen
+                         tamAbertura = tamanhos()
+                         c.cmbGrupo.SelectedIndex = c.cmbGrupo.Items.Cast(Of String).ToList.FindIndex(Function(x) x.StartsWith("CAMISAS "))
+                         tamEscolhido = tamanhos()
                          Tecla(c.txtPedido)
                          pedido = c.txtPedido.Text
                          ' that day picked shows its orders to deliver; the delivery back to today
@@ -52,6 +57,8 @@ Public Class ComprasTestes
                      End Sub)
         p.PedidoDeComprasToolStripMenuItem.PerformClick()
         Assert.True(Falha Is Nothing, Falha)
+        Assert.Equal("36 38 40 42", tamAbertura)
+        Assert.Equal("P M G ", tamEscolhido)
         Assert.Equal("3", aEntregar)
         Assert.Equal(1, itens)
         Assert.Equal("125,00", total)
@@ -331,7 +338,8 @@ Public Class ComprasTestes
             Sql("insert into Grades (codigo, tam01, tam02, tam03, tam04, tam05, tam06, tam07, tam08, tam09, tam10) values ('G1', 'P', 'M', 'G', '', '', '', '', '', '', '')")
         End If
         If Sql("select count(*) from familias where codigo = 10") = 0 Then
-            Sql("insert into familias (codigo, descricao, tipo, estatus, grade, peso01, peso02, peso03, peso04, peso05, peso06, peso07, peso08, peso09, peso10) values (10, 'CAMISAS', 'V', 'A', 'G1', 1, 0, 0, 0, 0, 0, 0, 0, 0, 0)")
+            Sql("insert into Grades (codigo, tam01, tam02, tam03, tam04, tam05, tam06, tam07, tam08, tam09, tam10) values ('G2', '36', '38', '40', '42', '', '', '', '', '', '')")
+            Sql("insert into familias (codigo, descricao, tipo, estatus, grade, peso01, peso02, peso03, peso04, peso05, peso06, peso07, peso08, peso09, peso10) values (10, 'CAMISAS', 'V', 'A', 'G1', 1, 0, 0, 0, 0, 0, 0, 0, 0, 0), (11, 'CALCAS', 'V', 'A', 'G2', 1, 0, 0, 0, 0, 0, 0, 0, 0, 0)")
         End If
         If Sql("select count(*) from formapgto where forma = 'DINHEIRO'") = 0 Then
             Sql("insert into formapgto (forma, descricao, estatus, tipoforma, gercred) values ('DINHEIRO', 'DINHEIRO', 'A', 'C', 'N')")
