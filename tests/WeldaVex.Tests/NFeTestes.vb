@@ -72,7 +72,7 @@ Public Class NFeTestes
     Public Sub CancelarNFeGravaOEventoDeCancelamento()
         Dim p = Sessao.Entrar()
         Dim pedido = ProximoPedido()
-        Dim chave = "NFe" & NFe.digito("35" & Date.Now.ToString("yyMM") & "44555666000100" & "55001" & "000009901" & "1" & pedido.ToString("00000000"))
+        Dim chave = ChaveDaNFe(9901, pedido)
         CriaPedido(chave)
         Dim protocolo = Regex.Match(Autoriza(chave), "<nProt>(\d+)</nProt>").Groups(1).Value
         Dim mensagem = "", lida = "", lido = ""
@@ -107,7 +107,7 @@ Public Class NFeTestes
     Public Sub CartaDeCorrecaoSaiComAChaveDaNFe()
         Dim p = Sessao.Entrar()
         Dim pedido = ProximoPedido()
-        Dim chave = "NFe" & NFe.digito("35" & Date.Now.ToString("yyMM") & "44555666000100" & "55001" & "000009903" & "1" & pedido.ToString("00000000"))
+        Dim chave = ChaveDaNFe(9903, pedido)
         CriaPedido(chave)
         Autoriza(chave)
         AbreNFe(p, pedido, Sub(n)
@@ -186,7 +186,7 @@ Public Class NFeTestes
     Public Sub CopiasDasNFesDoMesVaoParaAContabilidade()
         Dim p = Sessao.Entrar()
         Dim pedido = ProximoPedido()
-        Dim chave = "NFe" & NFe.digito("35" & Date.Now.ToString("yyMM") & "44555666000100" & "55001" & "000009902" & "1" & pedido.ToString("00000000"))
+        Dim chave = ChaveDaNFe(9902, pedido)
         CriaPedido(chave)
         Autoriza(chave)
         Sql("update PedidoFranquia set SeqNFe = 9902 where pedido = @p", "@p", pedido)
@@ -241,12 +241,17 @@ Public Class NFeTestes
         Return CInt(Sql("select isnull(max(pedido), 7000) + 1 from PedidoFranquia"))
     End Function
 
+    ''' <summary>The key of the emitting branch's NF-e number numero for the franchise order.</summary>
+    Private Function ChaveDaNFe(ByVal numero As Integer, ByVal pedido As Integer) As String
+        Return "NFe" & NFe.digito("35" & Date.Now.ToString("yyMM") & "44555666000100" & "55001" & numero.ToString("000000000") & "1" & pedido.ToString("00000000"))
+    End Function
+
     ''' <summary>The NF-e handed to UniNFe as Gerar does; returns the authorised file UniNFe writes.</summary>
     Private Function Autoriza(ByVal chave As String) As String
         File.WriteAllText(Path.Combine(Sessao.Pasta(Path.Combine("NFe", "44555666000100", "Envio")), chave & "-nfe.xml"),
             "<?xml version=""1.0"" encoding=""UTF-8"" ?><NFe xmlns=""http://www.portalfiscal.inf.br/nfe""><infNFe Id=""" & chave & """><ide><nNF>" & CInt(chave.Substring(28, 9)) & "</nNF></ide>" &
             "<emit><CNPJ>44555666000100</CNPJ><xNome>EMITENTE NFE TESTE LTDA</xNome></emit><total><ICMSTot><vNF>102.00</vNF></ICMSTot></total></infNFe></NFe>")
-        Dim autorizada = Path.Combine(Sessao.Pasta("NFeXML"), "44555666000100", "Enviado", "Autorizados", "20" & chave.Substring(5, 4), chave & "-procNFe.xml")
+        Dim autorizada = Autorizado(chave)
         Esperar(Function() File.Exists(autorizada))
         Return File.ReadAllText(autorizada)
     End Function
