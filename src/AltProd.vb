@@ -28,7 +28,7 @@ Public Class AltProd
                 pValor = Replace(pValor, ",", ".")
             End If
             txtCorQtd.Text = Replace(txtCorQtd.Text, ",", ".")
-            If txtCorQtd.Text <> 0 Then
+            If IsNumeric(txtCorQtd.Text) AndAlso txtCorQtd.Text <> 0 Then
                 Dim oCln As New ClnCompra
                 With oCln
                     .Sequencia = Trim(lblCorSeq.Text)
