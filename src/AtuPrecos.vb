@@ -133,6 +133,7 @@ Public Class AtuPrecos
                 txtCusto.Text = dr("Custo")
                 lblAtualizacao.Text = dr("atualizacao")
             End If
+            dr.Close()
             txtValor.Focus()
 
         End If
@@ -259,6 +260,11 @@ Public Class AtuPrecos
 
     End Sub
 
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wdados = 0
+        paginaAtual = 1
+    End Sub
+
     'CABEÇALHO DA IMPRESSÃO
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
 
@@ -360,7 +366,9 @@ Public Class AtuPrecos
         ' The logo is read from the application folder on every page. If it cannot be loaded, the
         ' page prints without it.
         Try
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\logo.jpg"), 20, 10, 100, 60)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 20, 10, 100, 60)
+            End Using
         Catch ex As Exception
         End Try
 
@@ -377,6 +385,8 @@ Public Class AtuPrecos
         Else
             e.HasMorePages = True
         End If
+        caneta.Dispose() : fonteCabecalho.Dispose() : fonteCabecalhoP.Dispose()
+        fonteCabecalho2.Dispose() : fonteGrid.Dispose() : headerFont.Dispose()
 
     End Sub
 
@@ -394,9 +404,9 @@ Public Class AtuPrecos
             If Login.wFranquias = "S" Then
                 SendKeys.Send("{TAB}")
             Else
-                ' Val reads only up to the comma, so "12,50" tests as 12 and "0,50" as 0. A value
-                ' like "0,50" fails this check and the save is skipped.
-                If Val(txtPreco2.Text) > 0 And Val(txtValor.Text) > 0 Then
+                ' The comma is read as the decimal point here, so "12,50" tests as 12.5 and "0,50"
+                ' as 0.5.
+                If Val(Replace(txtPreco2.Text, ",", ".")) > 0 And Val(Replace(txtValor.Text, ",", ".")) > 0 Then
                     ' The previous prices are taken from the labels filled at lookup, before the
                     ' boxes are rewritten, and are sent as the VendaAnt values.
                     Dim tabelaA1 As String = lblVenda.Text
@@ -435,7 +445,7 @@ Public Class AtuPrecos
 
                     ' Cleared only after its text was copied into CLn.Descricao.
                     txtDescricao.Text = ""
-                    Dim dr As SqlClient.SqlDataReader
+                    Dim dr As SqlClient.SqlDataReader = Nothing
                     Try
                         ' chkDescricao picks the MudaDados calls over MudaPreco, matching its
                         ' caption about cost and description. chkFranquias picks the Ger variants.
@@ -457,6 +467,7 @@ Public Class AtuPrecos
                         ' reloaded either way.
                         MessageBox.Show("Atualização não Realizada..", "Dados incompletos")
                     End Try
+                    If dr IsNot Nothing Then dr.Close()
 
                     CarregaGrid()
                     CarregaGrid2()
@@ -582,7 +593,7 @@ Public Class AtuPrecos
                     .VlFran3 = txtFra03.Text
                 End With
                 txtDescricao.Text = ""
-                Dim dr As SqlClient.SqlDataReader
+                Dim dr As SqlClient.SqlDataReader = Nothing
                 Try
                     If chkDescricao.Checked = False Then
                         If chkFranquias.Checked = True Then
@@ -602,6 +613,7 @@ Public Class AtuPrecos
                 Catch ex As Exception
                     MessageBox.Show("Atualização não Realizada..", "Dados incompletos")
                 End Try
+                If dr IsNot Nothing Then dr.Close()
                 CarregaGrid()
                 CarregaGrid2()
                 wdados = 0
