@@ -53,8 +53,8 @@ Public Class AutPagmentos
     End Sub
 
     ''' <summary>
-    ''' This runs on every date change. It reloads the grid and then shows images taken directly
-    ''' from the current grid row.
+    ''' This runs on every date change. It reloads the grid and then loads the details of the
+    ''' current grid row.
     ''' </summary>
     Private Sub dtpData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpData.ValueChanged
 
@@ -80,6 +80,8 @@ Public Class AutPagmentos
             PicCompro.Image = My.Resources.icon_perguntas
         End Try
 
+        dgvProposta_Click(sender, e)
+
     End Sub
 
     ''' <summary>
@@ -90,9 +92,9 @@ Public Class AutPagmentos
 
         CarregaGrid()
 
+        Dim dc As SqlDataReader = Nothing
         Try
             Dim ObjDoc As New ClnDocumentos
-            Dim dc As SqlDataReader
 
             ' With an empty grid CurrentRow is Nothing. The outer empty Catch then ends the method
             ' with the panel unchanged.
@@ -128,6 +130,8 @@ Public Class AutPagmentos
 
         Catch ex As Exception
 
+        Finally
+            If dc IsNot Nothing Then dc.Close()
         End Try
 
     End Sub
@@ -137,9 +141,9 @@ Public Class AutPagmentos
     ''' </summary>
     Private Sub dgvProposta_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvProposta.Click
 
+        Dim dc As SqlDataReader = Nothing
         Try
             Dim ObjDoc As New ClnDocumentos
-            Dim dc As SqlDataReader
 
             dc = ObjDoc.PesqDocumento(dgvProposta.CurrentRow.Cells(16).Value)
 
@@ -171,7 +175,9 @@ Public Class AutPagmentos
             End Try
 
         Catch ex As Exception
-
+            If dgvProposta.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
+        Finally
+            If dc IsNot Nothing Then dc.Close()
         End Try
 
     End Sub
@@ -211,9 +217,9 @@ Public Class AutPagmentos
             ' row is current after the reload.
             CarregaGrid()
 
+            Dim dc As SqlDataReader = Nothing
             Try
                 Dim ObjDoc As New ClnDocumentos
-                Dim dc As SqlDataReader
 
                 dc = ObjDoc.PesqDocumento(dgvProposta.CurrentRow.Cells(16).Value)
 
@@ -246,6 +252,8 @@ Public Class AutPagmentos
 
             Catch ex As Exception
 
+            Finally
+                If dc IsNot Nothing Then dc.Close()
             End Try
 
         End If
@@ -293,9 +301,9 @@ Public Class AutPagmentos
 
             CarregaGrid()
 
+            Dim dc As SqlDataReader = Nothing
             Try
                 Dim ObjDoc As New ClnDocumentos
-                Dim dc As SqlDataReader
 
                 dc = ObjDoc.PesqDocumento(dgvProposta.CurrentRow.Cells(16).Value)
 
@@ -328,6 +336,8 @@ Public Class AutPagmentos
 
             Catch ex As Exception
 
+            Finally
+                If dc IsNot Nothing Then dc.Close()
             End Try
 
         End If
