@@ -96,8 +96,13 @@ Public Class AuxBarras
             ' then "123    ". Substring(15, 4) then yields "123 ", and Substring(0, 15) yields the
             ' padded name. The trailing spaces keep a 4-character read in range for shorter codes.
             ' Only the first 4 characters of cod_for are ever read back.
-            cmbFornecedor.Items.Add((drp.Item("nomefantasia") & "              ").ToString.Substring(0, 15) & drp.Item("cod_for") & "    ")
+            cmbFornecedor.Items.Add((drp.Item("nomefantasia") & "               ").ToString.Substring(0, 15) & drp.Item("cod_for") & "    ")
         End While
+        drp.Close()
+        If cmbFornecedor.Items.Count = 0 Then
+            CarregaGrid()
+            Exit Sub
+        End If
         ' Setting the index raises cmbFornecedor_SelectedValueChanged, which fills the product
         ' list before the lines below run.
         cmbFornecedor.SelectedIndex = 0
@@ -114,6 +119,7 @@ Public Class AuxBarras
             ' as the product key.
             cmbProduto.Items.Add(dr.Item("codbarras") & " " & dr.Item("Descricao"))
         End While
+        dr.Close()
         ' On an empty product list, setting index 0 throws; the error is swallowed and nothing is
         ' selected.
         Try
@@ -135,6 +141,7 @@ Public Class AuxBarras
         Dim DadosBanco As ClnProduto
         DadosBancoFilial = New ClnFiliais
         drFilial = DadosBancoFilial.ListarFiliais("")
+        drFilial.Close()
 
         If txtBarras.Text = "" Then
             MessageBox.Show("Digite um Codigo Auxiliar do Produto", "Verifique o Código Auxiliar do Produto")
@@ -161,6 +168,7 @@ Public Class AuxBarras
                 txtBarras.Text = ""
                 CarregaGrid()
             End If
+            drb.Close()
         End If
 
     End Sub
@@ -170,7 +178,7 @@ Public Class AuxBarras
         Dim Produtos As ClnProduto
         Dim dr As SqlDataReader
         Produtos = New ClnProduto
-        dr = Produtos.Pesqui(Trim(cmbProduto.Text.Substring(0, 8)))
+        dr = Produtos.Pesqui(Trim(Microsoft.VisualBasic.Strings.Left(cmbProduto.Text, 8)))
         ' The label is cleared first so that an unknown product leaves it blank.
         lblDescricao.Text = ""
 
@@ -185,6 +193,7 @@ Public Class AuxBarras
                 picFoto.Image = My.Resources.Resources.icon_perguntas
             End Try
         End While
+        dr.Close()
 
     End Sub
 
@@ -224,6 +233,7 @@ Public Class AuxBarras
         While dr.Read = True
             cmbProduto.Items.Add(dr.Item("codbarras") & " " & dr.Item("Descricao"))
         End While
+        dr.Close()
         Try
             cmbProduto.SelectedIndex = 0
         Catch ex As Exception

@@ -208,7 +208,7 @@ Partial Public Class Produto
                 Dim clnfor As New clnFornecedor
                 drf = clnfor.PesqFornec(Fornecedor)
                 Do While drf.Read = True
-                    cmbFornecedor.Text = (drf("nomefantasia") & "              ").ToString.Substring(0, 15) & drf("cod_aux") & "    "
+                    cmbFornecedor.Text = (drf("nomefantasia") & "               ").ToString.Substring(0, 15) & drf("cod_aux") & "    "
                 Loop
 
                 Dim clncor As New ClnCor

@@ -180,7 +180,7 @@ Partial Public Class Produto
                 ' fornecedor field.
                 Dim dsForn As SqlDataReader = cln2.PesqFornec(wFornecedor)
                 Do While dsForn.Read
-                    cmbFornecedor.Text = (dsForn("nomefantasia") & "              ").ToString.Substring(0, 15) & dsForn("cod_aux") & "    "
+                    cmbFornecedor.Text = (dsForn("nomefantasia") & "               ").ToString.Substring(0, 15) & dsForn("cod_aux") & "    "
                 Loop
 
                 Dim cln3 As New ClnCor

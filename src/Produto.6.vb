@@ -188,7 +188,7 @@ Partial Public Class Produto
                 Dim forns As New clnFornecedor
                 reg3 = forns.PesqFornec(wForn)
                 While reg3.Read()
-                    cmbFornecedor.Text = (reg3("nomefantasia") & "              ").ToString.Substring(0, 15) & reg3("cod_aux") & "    "
+                    cmbFornecedor.Text = (reg3("nomefantasia") & "               ").ToString.Substring(0, 15) & reg3("cod_aux") & "    "
                 End While
 
                 Dim cors As New ClnCor
@@ -386,7 +386,7 @@ Partial Public Class Produto
         Dim forns As New clnFornecedor
         reg2 = forns.ListarUsuario("")
         While reg2.Read()
-            cmbFornecedor.Items.Add((reg2("nomefantasia") & "              ").ToString.Substring(0, 15) & reg2("cod_for") & "    ")
+            cmbFornecedor.Items.Add((reg2("nomefantasia") & "               ").ToString.Substring(0, 15) & reg2("cod_for") & "    ")
         End While
         cmbFornecedor.SelectedIndex = 0
         cmbQualificacao.SelectedIndex = 0

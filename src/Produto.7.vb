@@ -156,7 +156,7 @@ Partial Public Class Produto
                 Dim hx As New clnFornecedor
                 rh = hx.PesqFornec(wforne)
                 While rh.Read
-                    cmbFornecedor.Text = (rh.Item("nomefantasia") & "              ").ToString.Substring(0, 15) & rh.Item("cod_aux") & "    "
+                    cmbFornecedor.Text = (rh.Item("nomefantasia") & "               ").ToString.Substring(0, 15) & rh.Item("cod_aux") & "    "
                 End While
 
                 bb = New ClnCor

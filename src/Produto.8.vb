@@ -226,7 +226,7 @@ Partial Public Class Produto
                 Dim clnFor As New clnFornecedor
                 Dim dsFornec As SqlDataReader = clnFor.PesqFornec(wFornecedor)
                 Do While dsFornec.Read
-                    cmbFornecedor.Text = (dsFornec("nomefantasia") & "              ").ToString.Substring(0, 15) & dsFornec("cod_aux") & "    "
+                    cmbFornecedor.Text = (dsFornec("nomefantasia") & "               ").ToString.Substring(0, 15) & dsFornec("cod_aux") & "    "
                 Loop
 
                 Dim clnCor As New ClnCor

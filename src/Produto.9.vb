@@ -183,7 +183,7 @@ Partial Public Class Produto
                 Dim cFornec As New clnFornecedor
                 Dim wFornecedor As SqlDataReader = cFornec.PesqFornec(tfornecedor)
                 While wFornecedor.Read
-                    cmbFornecedor.Text = (wFornecedor.Item("nomefantasia") & "              ").ToString.Substring(0, 15) & wFornecedor.Item("cod_aux") & "    "
+                    cmbFornecedor.Text = (wFornecedor.Item("nomefantasia") & "               ").ToString.Substring(0, 15) & wFornecedor.Item("cod_aux") & "    "
                 End While
 
                 'Carrega Cor
