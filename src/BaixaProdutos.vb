@@ -13,8 +13,8 @@ Public Class BaixaProdutos
         Try
             Dim ocor As New ClnProduto
             With ocor
-                ' Substring(0, 3) throws on an empty combo. The empty Catch then leaves the grid
-                ' as it was and shows no message.
+                ' Substring(0, 3) throws on an empty combo. The Catch then shows the error
+                ' message.
                 .Unidade = Trim(cmbOrigem.Text.Substring(0, 3))
             End With
             ' The day's filter is today's date, sent as a dd/MM/yyyy string.
@@ -34,7 +34,7 @@ Public Class BaixaProdutos
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "* * ATENÇÃO * *")
         End Try
     End Sub
     Private Sub CarregaGrid2()
@@ -64,7 +64,7 @@ Public Class BaixaProdutos
             End With
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "* * ATENÇÃO * *")
         End Try
     End Sub
     Private Sub BaixaProdutos_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -80,6 +80,7 @@ Public Class BaixaProdutos
                 cmbUnidade.Items.Add(ORead("cod_fil") & "   " & ORead("nomefantasia"))
             End If
         Loop
+        ORead.Close()
         ' This throws when no active branch exists. Setting the index raises SelectedValueChanged,
         ' which already loads the grids before the call below.
         cmbOrigem.SelectedIndex = 0
@@ -95,6 +96,11 @@ Public Class BaixaProdutos
             ' quantity, and 10-11 go to Cor. For example, "123456780305" gives code 12345678, puts
             ' the quantity in Qtd03, and sets Cor to "05".
             If txtProduto.Text.Length = 12 Then
+                If Not IsNumeric(txtQtd.Text) Then
+                    txtQtd.Focus()
+                    MessageBox.Show("Quantidade inválida...", "* * ATENÇÃO * *")
+                    Exit Sub
+                End If
                 Dim Oread As System.Data.SqlClient.SqlDataReader
                 Dim ocor As ClnProduto
                 Dim mcod As String = "01"
@@ -169,6 +175,7 @@ Public Class BaixaProdutos
                     mref = Oread("reffor")
                     mgrupo = Oread("grupo")
                     Label1.Text = Oread("descricao")
+                    Oread.Close()
                     Oread = ocor.PesqProd3(mcod)
                     With ocor
                         .Cor = mcod
@@ -226,6 +233,7 @@ Public Class BaixaProdutos
                     txtProduto.Focus()
                     MessageBox.Show("Código Não Cadastrado...", "* * ATENÇÃO * *")
                 End If
+                Oread.Close()
                 ' The field is cleared and refocused after every accepted code, ready for the next
                 ' scan.
                 txtProduto.Clear()
@@ -312,6 +320,7 @@ Public Class BaixaProdutos
         fonteLinha = New Font("Verdana", 15, FontStyle.Bold)
         fonteLinha2 = New Font("Arial", 12, FontStyle.Bold)
         fonteConsulta = New Font("Arial", 8)
+        fonte9Normal.Dispose()
         fonte9Normal = New Font("Arial", 8)
         '---------------------------------------------------
         quantidadeColunas = 0
@@ -371,7 +380,9 @@ Public Class BaixaProdutos
 
         Try
             ' If logo.jpg is missing or unreadable, the page prints without it.
-            e.Graphics.DrawImage(Bitmap.FromFile(Application.StartupPath & "\logo.jpg"), 20, 10, 100, 60)
+            Using logo As Image = Bitmap.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 20, 10, 100, 60)
+            End Using
         Catch ex As Exception
 
         End Try
@@ -394,6 +405,11 @@ Public Class BaixaProdutos
             e.HasMorePages = True
         End If
 
+        lapisPreto.Dispose()
+        fonte9Normal.Dispose()
+        fonteLinha.Dispose()
+        fonteLinha2.Dispose()
+        fonteConsulta.Dispose()
     End Sub
 
 End Class
