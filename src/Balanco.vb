@@ -331,6 +331,7 @@ Public Class Balanco
             Principal.ToolStripStatusLabel5.Text = wLinhas
 
         End While
+        sr.Close()
         dgvNCol.DataSource = tb
 
         lblBalanco.Text = wLinhas
@@ -522,7 +523,7 @@ Public Class Balanco
             For xConta As Integer = 1 To CInt(wTotaLer)
 
                 WORD2 = sr.ReadLine()
-                If WORD2.Length > 4 Then
+                If WORD2.Length > 11 Then
                     wlanc = Trim(WORD2.Substring(0, 8).ToUpper)
                     wCor = Trim(WORD2.Substring(10, 2).ToUpper)
                     wTam = Trim(WORD2.Substring(8, 2).ToUpper)
@@ -799,6 +800,13 @@ Public Class Balanco
 
     End Sub
 
+    Private Sub m_PrintDocument_BeginPrint(sender As Object, e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wDados = 0
+        paginaAtual = 1
+        wTot = 0
+        wTotp = 0
+    End Sub
+
     Private Sub m_PrintDocument_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
 
         Dim pnlLinha As Pen ' Cria as Linhas para contruir a Tabela
@@ -937,7 +945,11 @@ Public Class Balanco
         topoLinha = topoMargem + linhasProcessadas * fntFonte2.GetHeight(e.Graphics)
         e.Graphics.DrawString("verdadeiros. Neste processo de balanço ou inventário, estiveram presentes as seguintes pessoas:", fntFonte2, Brushes.Black, esquerdaMargem + 10, topoLinha, New StringFormat)
 
-        If File.Exists(Application.StartupPath & "\fotos\logo.jpg") Then e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\fotos\logo.jpg"), 20, 10)
+        If File.Exists(Application.StartupPath & "\fotos\logo.jpg") Then
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\fotos\logo.jpg")
+                e.Graphics.DrawImage(logo, 20, 10)
+            End Using
+        End If
         e.Graphics.DrawLine(pnlLinha, esquerdaMargem, baixoMargem, direitaMargem, baixoMargem)
         e.Graphics.DrawString("Peltebex Up Soluções em Informática Ltda. - suporte@empresa.example", fntFonte2, Brushes.Black, esquerdaMargem, baixoMargem, New StringFormat)
         linhasProcessadas = linhasProcessadas + fntDados.GetHeight(e.Graphics)
@@ -1150,6 +1162,14 @@ Public Class Balanco
 
     End Sub
 
+    Private Sub m_PrintDocument3_BeginPrint(sender As Object, e As PrintEventArgs) Handles m_PrintDocument3.BeginPrint
+        wDados = 0
+        paginaAtual = 1
+        wTot = 0
+        wTotp = 0
+        wTotCus = 0
+    End Sub
+
     Private Sub btnNovColeta_Click(sender As System.Object, e As System.EventArgs) Handles btnNovColeta.Click
 
         ' Rebuilds the collected list straight from the file without the auxiliary mapping. The
@@ -1171,9 +1191,9 @@ Public Class Balanco
 
         While sr.Peek() <> -1
             WORD2 = sr.ReadLine()
-            ' Lines of 8 characters or less are ignored. Size is read from characters 8 to 9 and
+            ' Lines of 11 characters or less are ignored. Size is read from characters 8 to 9 and
             ' colour from 10 to 11.
-            If WORD2.Length > 8 Then
+            If WORD2.Length > 11 Then
                 Dim wlanc As String = WORD2.Substring(0, 8)
                 wCor = WORD2.Substring(10, 2)
                 wTam = WORD2.Substring(8, 2)
@@ -1182,6 +1202,7 @@ Public Class Balanco
 
             End If
         End While
+        sr.Close()
         dgvNCol.DataSource = tb
 
     End Sub
@@ -1258,6 +1279,10 @@ Public Class Balanco
         lblDif.Text = 0
         lblCusto.Text = 0
         lblVendas.Text = 0
+
+        For Each linha As DataGridViewRow In dgv.Rows
+            linha.Cells(2).Value = 0 : linha.Cells(3).Value = 0
+        Next
 
         '' Coleta Dados NOVO BALANCO..
         While wLinP <= dgvNovoEstoque.RowCount - 1
@@ -1439,8 +1464,8 @@ Public Class Balanco
         e.Graphics.DrawLine(pnlLinha, 560, 110, 560, topoLinha) '' linha divisoria 3
         e.Graphics.DrawLine(pnlLinha, 600, 110, 600, topoLinha) '' linha divisoria 4
 
-        ' Grand totals print only on the page where the cursor reaches the last rows.
-        If wDados >= dgvDif.RowCount - 1 Then
+        ' Grand totals print only on the page where the cursor reaches the end of the rows.
+        If wDados >= dgvDif.RowCount Then
 
             e.Graphics.DrawString("Valor Venda: " & FormatCurrency(wTot, 2), fntFonte2, Brushes.Black, esquerdaMargem + 440, topoLinha, New StringFormat)
             If cbCusto.Checked = True Then
@@ -1450,7 +1475,11 @@ Public Class Balanco
 
         End If
 
-        If File.Exists(Application.StartupPath & "\fotos\logo.jpg") Then e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\fotos\logo.jpg"), 20, 10)
+        If File.Exists(Application.StartupPath & "\fotos\logo.jpg") Then
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\fotos\logo.jpg")
+                e.Graphics.DrawImage(logo, 20, 10)
+            End Using
+        End If
         e.Graphics.DrawLine(pnlLinha, esquerdaMargem, baixoMargem, direitaMargem, baixoMargem)
         e.Graphics.DrawString("Peltebex Up Soluções em Informática Ltda. - Diferenças da Pagina: Qtd..: " & Format(wDifQ, "##,###") & "  Valor: " & Format(CDbl(wDifV), "#,###,###.00"), fntFonte2, Brushes.Black, esquerdaMargem, baixoMargem, New StringFormat)
 
