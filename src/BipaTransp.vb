@@ -73,8 +73,8 @@ Public Class BipaTransp
                     '*** Grava Em Transfi 
                     With cn
                         ' Branch codes are the first three characters of each combo's text.
-                        ' Shorter text throws, and the Catch below drops the scan without a
-                        ' message.
+                        ' Shorter text throws, and the Catch below shows the error and drops the
+                        ' scan.
                         .Desti = Trim(Transferencia.cmbDestino.Text.Substring(0, 3))
                         .Orige = Trim(Transferencia.cmbOrigem.Text.Substring(0, 3))
                         .FilialE = Trim(Transferencia.cmbDestino.Text.Substring(0, 3))
@@ -135,7 +135,7 @@ Public Class BipaTransp
                         MessageBox.Show("Código Não Cadastrado...", "* * ATENÇÃO * *")
                     End If
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "* * ATENÇÃO * *")
                 End Try
                 ' Runs on every path, including after an exception, so the next scan starts empty.
                 txtProduto.Clear()
