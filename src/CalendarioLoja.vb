@@ -111,6 +111,8 @@ Public Class CalendarioLoja
                 End If
             Catch ex As Exception
 
+            Finally
+                If Lojas IsNot Nothing Then Lojas.Close()
             End Try
         Next
 
