@@ -41,8 +41,8 @@ Partial Public Class Clientes
 
             Dim L As New ClnContas
             ' Column 5 of the selected customer row is the key passed to the receivables query. If
-            ' there is no current row, the exception is swallowed and the grid keeps its previous
-            ' rows.
+            ' there is no current row, the exception is swallowed and the grid is left empty.
+            dgvContasR.DataSource = Nothing
             dgvContasR.DataSource = L.ListaR(dgv.CurrentRow.Cells(5).Value).Tables(0)
 
             dgvContasR.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
@@ -97,6 +97,7 @@ Partial Public Class Clientes
                 .DataFin = Format(DateAdd(DateInterval.Day, 30, Date.Now), "dd/MM/yyyy")
                 .Tipo = "P"
             End With
+            dgvCtaPagas.DataSource = Nothing
             dgvCtaPagas.DataSource = L.ListaR2(dgv.CurrentRow.Cells(5).Value).Tables(0)
             dgvCtaPagas.AlternatingRowsDefaultCellStyle.BackColor = Color.LightSkyBlue
             dgvCtaPagas.Columns("Documento").Width = 80
