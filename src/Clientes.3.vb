@@ -54,6 +54,7 @@ Partial Public Class Clientes
             End If
 
             lblNumLoja.Text = rdrCliente("unidade")
+            rdrCliente.Close()
             txtCredito.Enabled = False
             txtBairro.Enabled = False
             mskCelular.Enabled = False
@@ -82,7 +83,7 @@ Partial Public Class Clientes
                 btnAlterar.Enabled = True : btnExcluir.Enabled = True
             End If
         Catch ex As Exception
-
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
         End Try
 
         ' The grids reload even if loading the client failed, because the calls sit outside the
@@ -127,6 +128,7 @@ Partial Public Class Clientes
                 txtCredito.Text = rdrCliente("credito")
 
             End If
+            rdrCliente.Close()
 
             txtCredito.Enabled = False
             txtBairro.Enabled = False
@@ -153,7 +155,7 @@ Partial Public Class Clientes
                 btnAlterar.Enabled = True : btnExcluir.Enabled = True
             End If
         Catch ex As Exception
-
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
         End Try
 
         txtNomes.Clear()
@@ -197,6 +199,7 @@ Partial Public Class Clientes
             cmbFilial.Items.Add(rdrFilial("cod_fil") & "   " & rdrFilial("nomefantasia"))
             cmbFilTrans.Items.Add(rdrFilial("cod_fil") & "   " & rdrFilial("nomefantasia"))
         Loop
+        rdrFilial.Close()
 
         ' SelectedIndex 0 throws if no branch was returned.
         cmbFilial.SelectedIndex = 0
@@ -217,6 +220,7 @@ Partial Public Class Clientes
                 cmbForma.Items.Add(rdrFormaV("codigo") & "  " & rdrFormaV("forma"))
             End If
         Loop
+        rdrFormaV.Close()
 
         cmbForma.SelectedIndex = 0
 
@@ -239,6 +243,7 @@ Partial Public Class Clientes
         Do While rdrPlanCtaT.Read
             cmbTDoc.Items.Add(rdrPlanCtaT("Grupo"))
         Loop
+        rdrPlanCtaT.Close()
 
         Try
             cmbTDoc.SelectedIndex = 0
@@ -255,6 +260,7 @@ Partial Public Class Clientes
         Do While rdrPlanCta.Read
             cmbPlanCta.Items.Add(rdrPlanCta("referencia") & "              " & rdrPlanCta("Classificacao"))
         Loop
+        rdrPlanCta.Close()
         Try
             cmbPlanCta.SelectedIndex = 0
         Catch ex As Exception
@@ -328,14 +334,14 @@ Partial Public Class Clientes
 
             txtValRec.Focus()
 
+            lblMarcados.Text = 0
             wdados = 0
             Do While wdados <= dgvContasR.RowCount - 1
                 If dgvContasR.Rows(wdados).Cells(0).Value = True Then
                     lblMarcados.Text = CDbl(lblMarcados.Text) + 1
                     ' VB turns the text total and the cell value into numbers and adds them, so
                     ' this sums column 4 of the ticked rows, starting from 0. The count in
-                    ' lblMarcados is not reset here; it relies on the resets to 0 in the grid
-                    ' click, cancel and load handlers.
+                    ' lblMarcados is reset to 0 before this loop.
                     txtValDoc.Text = txtValDoc.Text + dgvContasR.Rows(wdados).Cells(4).Value
                 End If
                 wdados = wdados + 1
@@ -431,6 +437,7 @@ Partial Public Class Clientes
             If rdrFormaBa.Read Then
                 wbanco = rdrFormaBa("banco")
             End If
+            rdrFormaBa.Close()
 
             Dim bcoDebito As New ClnBancos
 
