@@ -12,6 +12,7 @@ Partial Public Class Clientes
         Dim Valr As Object
         wwvaal = 0
         Valr = InputBox("Valor..: ", "Valor a Cobrar..", wwvaal, 200, 200)
+        If Not IsNumeric(Valr) Then Exit Sub
         wwvaal = Valr
 
 
@@ -150,6 +151,13 @@ Partial Public Class Clientes
 
         e.HasMorePages = False
 
+        Pen.Dispose()
+        FontLinhaNegrito.Dispose()
+        fontTitulo.Dispose()
+        fonte.Dispose()
+        FontLinha.Dispose()
+        FontLinha2.Dispose()
+
         '*********************************************************************
     End Sub
 
@@ -196,6 +204,7 @@ Partial Public Class Clientes
 
             cmbPlanCta.Items.Add(RSql("referencia") & "              " & RSql("Classificacao"))
         Loop
+        RSql.Close()
         Try
             cmbPlanCta.SelectedIndex = 0
         Catch ex As Exception
@@ -205,6 +214,7 @@ Partial Public Class Clientes
     Private Sub btnConTransf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConTransf.Click
         Dim resposta As Integer
 
+        If cmbFilTrans.Text.Length < 2 Then Exit Sub
         resposta = MessageBox.Show("Confirma Transferência de Documento para  " + cmbFilTrans.Text, "Transferência de Documentos", MessageBoxButtons.YesNo)
         If resposta = vbYes Then
 
