@@ -181,12 +181,12 @@ Public Class ClnAviamento
     Public Function ListaFil(ByRef strDescricao As String) As DataSet
 
         If _Fornecedor.Length > 0 Then
-            _CComando1 = "aviamento.fornecedor = " & _Fornecedor & " and fornecedor.cod_for = " & _Fornecedor
+            _CComando1 = "aviamento.fornecedor = " & SqlNum(_Fornecedor) & " and fornecedor.cod_for = " & SqlNum(_Fornecedor)
         Else
             _CComando1 = "aviamento.fornecedor = fornecedor.cod_for"
         End If
         If _Grupo.Length > 0 Then
-            _CComando2 = "aviamento.grupo = " & _Grupo & " and grupoavi.sequencia = " & _Grupo
+            _CComando2 = "aviamento.grupo = " & SqlNum(_Grupo) & " and grupoavi.sequencia = " & SqlNum(_Grupo)
         Else
             _CComando2 = "aviamento.grupo = grupoavi.sequencia"
         End If
@@ -197,9 +197,9 @@ Public Class ClnAviamento
         StrBuilder.Append(" from Aviamento, GrupoAvi, Fornecedor ")
 
         If _Tamanho.Length > 0 Then
-            StrBuilder.Append(" where Aviamento.descricao like '" & Trim(strDescricao) & "%' and Aviamento.cor like '" & _Cor & "%' and Aviamento.tamanho = '" & _Tamanho & "' and Aviamento.qtd >= " & _Qtd & " and " & _CComando2 & " and " & _CComando1 & " order by aviamento.descricao ")
+            StrBuilder.Append(" where Aviamento.descricao like '" & SqlTxt(Trim(strDescricao)) & "%' and Aviamento.cor like '" & SqlTxt(_Cor) & "%' and Aviamento.tamanho = '" & SqlTxt(_Tamanho) & "' and Aviamento.qtd >= " & SqlNum(_Qtd) & " and " & _CComando2 & " and " & _CComando1 & " order by aviamento.descricao ")
         Else
-            StrBuilder.Append(" where Aviamento.descricao like '" & Trim(strDescricao) & "%' and Aviamento.cor like '" & _Cor & "%' and Aviamento.qtd >= " & _Qtd & " and " & _CComando2 & " and " & _CComando1 & " order by aviamento.descricao ")
+            StrBuilder.Append(" where Aviamento.descricao like '" & SqlTxt(Trim(strDescricao)) & "%' and Aviamento.cor like '" & SqlTxt(_Cor) & "%' and Aviamento.qtd >= " & SqlNum(_Qtd) & " and " & _CComando2 & " and " & _CComando1 & " order by aviamento.descricao ")
         End If
 
         Dim Banco As New ClConBanco
@@ -214,7 +214,7 @@ Public Class ClnAviamento
 
         StrBuilder.Append(" SELECT Aviamento.Sequencia as Seq, grupoavi.descricao as Grupo, aviamento.Referencia, Aviamento.Descricao, Aviamento.Cor, Aviamento.Tamanho as Tam, Aviamento.qtd, Aviamento.Valor, (Aviamento.qtd * aviamento.valor) as Total")
         StrBuilder.Append(" FROM Aviamento, grupoavi ")
-        StrBuilder.Append(" WHERE aviamento.descricao like '" & Trim(strDescricao) & "%' and aviamento.grupo = grupoavi.sequencia order by aviamento.descricao")
+        StrBuilder.Append(" WHERE aviamento.descricao like '" & SqlTxt(Trim(strDescricao)) & "%' and aviamento.grupo = grupoavi.sequencia order by aviamento.descricao")
 
         Dim Banco As New ClConBanco
 
@@ -228,7 +228,7 @@ Public Class ClnAviamento
 
         StrBuilder.Append(" SELECT Aviamento.Sequencia as Seq, grupoavi.descricao as Grupo, aviamento.Referencia, Aviamento.Descricao, Aviamento.Cor, Aviamento.Tamanho as Tam, Aviamento.qtd, Aviamento.Valor, (Aviamento.qtd * aviamento.valor) as Total")
         StrBuilder.Append(" FROM Aviamento, grupoavi ")
-        StrBuilder.Append(" WHERE " & _Pesquisa & " = '" & Trim(strDescricao) & "' and aviamento.grupo = grupoavi.sequencia order by aviamento.descricao")
+        StrBuilder.Append(" WHERE " & SqlCol(_Pesquisa) & " = '" & SqlTxt(Trim(strDescricao)) & "' and aviamento.grupo = grupoavi.sequencia order by aviamento.descricao")
 
         Dim Banco As New ClConBanco
 
@@ -256,7 +256,7 @@ Public Class ClnAviamento
 
         StrBuilder.Append(" select Aviamento.sequencia as Codigo, GrupoAvi.Descricao as Grupo, Aviamento.Referencia, Aviamento.Descricao, Aviamento.Tamanho as Tam, Aviamento.Cor, Aviamento.Qtd, Aviamento.Valor, Fornecedor.NomeFantasia as Fornecedor")
         StrBuilder.Append(" from Aviamento, GrupoAvi, Fornecedor ")
-        StrBuilder.Append(" where " & _Pesquisa & " = '" & Trim(strDescricao) & "'  and aviamento.grupo = grupoavi.sequencia and aviamento.fornecedor = fornecedor.cod_for order by aviamento.descricao ")
+        StrBuilder.Append(" where " & SqlCol(_Pesquisa) & " = '" & SqlTxt(Trim(strDescricao)) & "'  and aviamento.grupo = grupoavi.sequencia and aviamento.fornecedor = fornecedor.cod_for order by aviamento.descricao ")
 
         Dim Banco As New ClConBanco
 
@@ -298,7 +298,7 @@ Public Class ClnAviamento
 
         StrBuilder.Append(" select MoviAvi.sequencia as Seq, MoviAvi.Produto as Codigo, Aviamento.Descricao, Aviamento.Cor, MoviAvi.Qtd, MoviAvi.Valor, (MoviAvi.Qtd * MoviAvi.Valor) as Total")
         StrBuilder.Append(" from MoviAvi, Aviamento ")
-        StrBuilder.Append(" where MoviAvi.Documento = '" & Trim(strDescricao) & "' and MoviAvi.Data = '" & _Data & "' and MoviAvi.Produto = Aviamento.Referencia  and MoviAvi.FornecedorE = '" & _Fornecedor & "' and MoviAvi.Tipo = 'E'")
+        StrBuilder.Append(" where MoviAvi.Documento = '" & SqlTxt(Trim(strDescricao)) & "' and MoviAvi.Data = '" & SqlTxt(_Data) & "' and MoviAvi.Produto = Aviamento.Referencia  and MoviAvi.FornecedorE = '" & SqlTxt(_Fornecedor) & "' and MoviAvi.Tipo = 'E'")
 
         Dim Banco As New ClConBanco
 
@@ -338,7 +338,7 @@ Public Class ClnAviamento
 
         StrBuilder.Append(" select MoviAvi.Documento, MoviAvi.Qtd, MoviAvi.Valor, (MoviAvi.Qtd * MoviAvi.Valor) as Total, MoviAvi.Tipo, MoviAvi.Usuario")
         StrBuilder.Append(" from MoviAvi, Aviamento ")
-        StrBuilder.Append(" where MoviAvi.Data >= '" & Trim(strDescricao) & "' and MoviAvi.Data <= '" & _Data & "' and moviavi.produto = aviamento.referencia and MoviAvi.Produto = '" & _Referencia & "'")
+        StrBuilder.Append(" where MoviAvi.Data >= '" & SqlTxt(Trim(strDescricao)) & "' and MoviAvi.Data <= '" & SqlTxt(_Data) & "' and moviavi.produto = aviamento.referencia and MoviAvi.Produto = '" & SqlTxt(_Referencia) & "'")
 
         Dim Banco As New ClConBanco
 
@@ -387,19 +387,19 @@ Public Class ClnAviamento
         StrBuilder.Append(", Atualizacao ")
         StrBuilder.Append(" ) ")
         StrBuilder.Append(" VALUES ( ")
-        StrBuilder.Append(" '" & _Data & "' ")
-        StrBuilder.Append(", '" & _Grupo & "' ")
-        StrBuilder.Append(", '" & _Referencia & "' ")
-        StrBuilder.Append(", '" & _NCM & "' ")
-        StrBuilder.Append(", '" & _Cor & "' ")
-        StrBuilder.Append(", '" & _Tamanho & "' ")
-        StrBuilder.Append(", '" & _Descricao & "' ")
-        StrBuilder.Append(", " & _Peso)
-        StrBuilder.Append(", " & _Valor)
-        StrBuilder.Append(", " & _Qtd)
-        StrBuilder.Append(", '" & _Fornecedor & "' ")
-        StrBuilder.Append(", '" & _Estatus & "' ")
-        StrBuilder.Append(", '" & _Usuario & "' ")
+        StrBuilder.Append(" '" & SqlTxt(_Data) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Grupo) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Referencia) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_NCM) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Cor) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Tamanho) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Descricao) & "' ")
+        StrBuilder.Append(", " & SqlNum(_Peso))
+        StrBuilder.Append(", " & SqlNum(_Valor))
+        StrBuilder.Append(", " & SqlNum(_Qtd))
+        StrBuilder.Append(", '" & SqlTxt(_Fornecedor) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Estatus) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Usuario) & "' ")
         StrBuilder.Append(", '" & CType(Date.Now, String) & "' ")
         StrBuilder.Append(" ); ")
 
@@ -446,17 +446,17 @@ Public Class ClnAviamento
         StrBuilder.Append(" ) ")
         StrBuilder.Append(" VALUES ( ")
         StrBuilder.Append(" '" & CType(Date.Now, String) & "' ")
-        StrBuilder.Append(", '" & _Data & "' ")
-        StrBuilder.Append(", '" & _Fornecedor & "' ")
-        StrBuilder.Append(", '" & _Fornecedor2 & "' ")
-        StrBuilder.Append(", '" & _Documento & "' ")
-        StrBuilder.Append(", '" & _Codigo & "' ")
-        StrBuilder.Append(", " & _Peso)
-        StrBuilder.Append(", " & _Qtd)
-        StrBuilder.Append(", " & _Valor)
-        StrBuilder.Append(", '" & _Estatus & "' ")
-        StrBuilder.Append(", '" & _Tipo & "' ")
-        StrBuilder.Append(", '" & _Usuario & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Data) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Fornecedor) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Fornecedor2) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Documento) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Codigo) & "' ")
+        StrBuilder.Append(", " & SqlNum(_Peso))
+        StrBuilder.Append(", " & SqlNum(_Qtd))
+        StrBuilder.Append(", " & SqlNum(_Valor))
+        StrBuilder.Append(", '" & SqlTxt(_Estatus) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Tipo) & "' ")
+        StrBuilder.Append(", '" & SqlTxt(_Usuario) & "' ")
         StrBuilder.Append(", '" & CType(Date.Now, String) & "' ")
         StrBuilder.Append(" ); ")
 
@@ -468,19 +468,19 @@ Public Class ClnAviamento
         Dim StrBuilder As New System.Text.StringBuilder
         StrBuilder.Append(" UPDATE Aviamento ")
         StrBuilder.Append(" SET ")
-        StrBuilder.Append(" descricao = '" & _Descricao & "'")
-        StrBuilder.Append(", referencia = '" & _Referencia & "'")
-        StrBuilder.Append(", Cor = '" & _Cor & "'")
-        StrBuilder.Append(", ncm = '" & _NCM & "'")
-        StrBuilder.Append(", Grupo = '" & _Grupo & "'")
-        StrBuilder.Append(", Tamanho = '" & _Tamanho & "'")
-        StrBuilder.Append(", Peso = " & _Peso)
-        StrBuilder.Append(", Valor = " & _Valor)
-        StrBuilder.Append(", Fornecedor = '" & _Fornecedor & "'")
-        StrBuilder.Append(", usuario = '" & _Usuario & "'")
+        StrBuilder.Append(" descricao = '" & SqlTxt(_Descricao) & "'")
+        StrBuilder.Append(", referencia = '" & SqlTxt(_Referencia) & "'")
+        StrBuilder.Append(", Cor = '" & SqlTxt(_Cor) & "'")
+        StrBuilder.Append(", ncm = '" & SqlTxt(_NCM) & "'")
+        StrBuilder.Append(", Grupo = '" & SqlTxt(_Grupo) & "'")
+        StrBuilder.Append(", Tamanho = '" & SqlTxt(_Tamanho) & "'")
+        StrBuilder.Append(", Peso = " & SqlNum(_Peso))
+        StrBuilder.Append(", Valor = " & SqlNum(_Valor))
+        StrBuilder.Append(", Fornecedor = '" & SqlTxt(_Fornecedor) & "'")
+        StrBuilder.Append(", usuario = '" & SqlTxt(_Usuario) & "'")
         StrBuilder.Append(", Atualizacao = '" & CType(Date.Now, String) & "'")
         StrBuilder.Append(" WHERE ")
-        StrBuilder.Append(" sequencia = '" & _Codigo & "' ")
+        StrBuilder.Append(" sequencia = '" & SqlTxt(_Codigo) & "' ")
 
         Dim Banco As New ClConBanco
         Banco.ExecutaComando(StrBuilder.ToString())
@@ -502,9 +502,9 @@ Public Class ClnAviamento
         Dim StrBuilder As New System.Text.StringBuilder
         StrBuilder.Append(" UPDATE Aviamento ")
         StrBuilder.Append(" SET ")
-        StrBuilder.Append(" qtd = qtd + " & _Qtd)
+        StrBuilder.Append(" qtd = qtd + " & SqlNum(_Qtd))
         StrBuilder.Append(" WHERE ")
-        StrBuilder.Append(" referencia = '" & _Referencia & "' ")
+        StrBuilder.Append(" referencia = '" & SqlTxt(_Referencia) & "' ")
 
         Dim Banco As New ClConBanco
         Banco.ExecutaComando(StrBuilder.ToString())
@@ -513,9 +513,9 @@ Public Class ClnAviamento
         Dim StrBuilder As New System.Text.StringBuilder
         StrBuilder.Append(" UPDATE Aviamento ")
         StrBuilder.Append(" SET ")
-        StrBuilder.Append(" qtd = qtd - " & _Qtd)
+        StrBuilder.Append(" qtd = qtd - " & SqlNum(_Qtd))
         StrBuilder.Append(" WHERE ")
-        StrBuilder.Append(" referencia = '" & _Referencia & "' ")
+        StrBuilder.Append(" referencia = '" & SqlTxt(_Referencia) & "' ")
 
         Dim Banco As New ClConBanco
         Banco.ExecutaComando(StrBuilder.ToString())
@@ -536,7 +536,7 @@ Public Class ClnAviamento
     Public Sub Excluir(ByVal Nome As String)
         Dim StrBuilder As New System.Text.StringBuilder
         StrBuilder.Append(" DELETE FROM Aviamento ")
-        StrBuilder.Append(" WHERE sequencia = '" & Trim(Nome) & "'")
+        StrBuilder.Append(" WHERE sequencia = '" & SqlTxt(Trim(Nome)) & "'")
 
         Dim Banco As New ClConBanco
         Banco.ExecutaComando(StrBuilder.ToString())
@@ -580,7 +580,7 @@ Public Class ClnAviamento
     End Function
 
     Public Function PesqAvi(ByVal nome As String) As SqlClient.SqlDataReader
-        Dim strQuery As String = "select * from Aviamento where referencia = '" & Trim(nome) & "'"
+        Dim strQuery As String = "select * from Aviamento where referencia = '" & SqlTxt(Trim(nome)) & "'"
         Dim Banco As New ClConBanco
 
         Return Banco.RetornaDataReader(strQuery.ToString())
@@ -591,6 +591,23 @@ Public Class ClnAviamento
         Dim strQuery As String = "select * from Aviamento where sequencia = '" & Trim(nome) & "'"
         Dim Banco As New ClConBanco
         Return Banco.RetornaDataReader(strQuery.ToString())
+    End Function
+
+    Private Function SqlTxt(ByVal valor As String) As String
+        Return If(valor, "").Replace("'", "''")
+    End Function
+
+    Private Function SqlNum(ByVal valor As String) As String
+        Dim estilo As System.Globalization.NumberStyles = System.Globalization.NumberStyles.AllowLeadingSign Or System.Globalization.NumberStyles.AllowDecimalPoint
+        Return Decimal.Parse(Trim(valor), estilo, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Function SqlCol(ByVal nome As String) As String
+        Dim partes() As String = Trim(nome).Split("."c)
+        For i As Integer = 0 To partes.Length - 1
+            partes(i) = "[" & partes(i).Replace("]", "]]") & "]"
+        Next
+        Return String.Join(".", partes)
     End Function
 
 End Class
