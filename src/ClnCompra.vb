@@ -676,7 +676,7 @@ Public Class ClnCompra
         Dim COMANDOSQL As Text.StringBuilder = New Text.StringBuilder
         COMANDOSQL.Append(" select Det_Compra.produto as Ref, isnull((select produtos.descricao from Produtos where Produtos.Referencia = Det_Compra.produto group by Produtos.descricao ),'Produto não localizado') as Produto, Det_Compra.qtd , Det_Compra.valor , (Det_Compra.qtd * Det_Compra.valor ) as Total, Det_Compra.entrega")
         COMANDOSQL.Append(" from Det_Compra ")
-        COMANDOSQL.Append(" where Det_Compra.numPedido = " + Trim(strDescricao))
+        COMANDOSQL.Append(" where Det_Compra.numPedido = '" + Trim(strDescricao).Replace("'", "''") + "'")
 
         oConBanco = New ClConBanco
         Return oConBanco.RetornaDataSet(COMANDOSQL.ToString)
@@ -810,7 +810,7 @@ Public Class ClnCompra
         Dim COMANDOSQL As Text.StringBuilder = New Text.StringBuilder
         COMANDOSQL.Append(" SELECT  det_compra.numpedido as Pedido, fornecedor.nome as Fornecedor, fornecedor.enderecoent as Endereco, compra.tipopedido")
         COMANDOSQL.Append(" FROM compra, fornecedor, det_compra ")
-        COMANDOSQL.Append(" WHERE compra.controle = ' ' and compra.estatus = 'P'  and det_compra.numpedido = compra.numpedido and det_compra.entrega = '" + strDescricao + "' and det_pedido.qtdent < det_pedido.qtd  and pedido.cond_ped = 'E' and pedido.disponivel = 'D' group by det_compra.numpedido, fornecedor.nome, compra.tipopedido order by compra.tipopedido desc")
+        COMANDOSQL.Append(" WHERE compra.controle = ' ' and compra.estatus = 'P'  and det_compra.numpedido = compra.numpedido and compra.cod_for = fornecedor.cod_for and det_compra.entrega = '" + strDescricao + "' and det_compra.qtdent < det_compra.qtd  and compra.cond_ped = 'E' and compra.disponivel = 'D' group by det_compra.numpedido, fornecedor.nome, fornecedor.enderecoent, compra.tipopedido order by compra.tipopedido desc")
 
         oConBanco = New ClConBanco
         Return oConBanco.RetornaDataSet(COMANDOSQL.ToString)
@@ -846,7 +846,7 @@ Public Class ClnCompra
         Dim COMANDOSQL As Text.StringBuilder = New Text.StringBuilder
         COMANDOSQL.Append(" select Recibo.NumRec as Recibo, Recibo.datapgto as Data, Fornecedor.nomefantasia as Fornec, Recibo.valor, recibo.controle as St")
         COMANDOSQL.Append(" from Recibo, Fornecedor")
-        COMANDOSQL.Append(" where Recibo.controle = '" + strDescricao + "' and Recibo.cod_for = Fornecedor.COD_AUX ")
+        COMANDOSQL.Append(" where Recibo.controle = '" + strDescricao.Replace("'", "''") + "' and Recibo.cod_for = Fornecedor.COD_AUX ")
 
         oConBanco = New ClConBanco
         Return oConBanco.RetornaDataSet(COMANDOSQL.ToString)
@@ -880,7 +880,7 @@ Public Class ClnCompra
     Public Function ListaCompra(ByRef strDescricao As String) As DataSet
         Dim oConBanco As ClConBanco
         Dim COMANDOSQL As Text.StringBuilder = New Text.StringBuilder
-        COMANDOSQL.Append(" SELECT  compra.numpedido as Pedido, compra.data, compra.dataentrega as Entrega, fornecedor.nomefantasia as nome, compra.telefone, compra.valor, compra.descontoval as Desconto, (compra.valor - (compra.valor * (compra.descontoval / 100))) as Total, compra.nota")
+        COMANDOSQL.Append(" SELECT  compra.numpedido as Pedido, compra.data, compra.dataentrega as Entrega, fornecedor.nomefantasia as nome, compra.telefone, compra.valor, compra.descontoval as Desconto, (compra.valor - compra.descontoval) as Total, compra.nota")
         COMANDOSQL.Append(" FROM compra, fornecedor ")
         COMANDOSQL.Append(" WHERE  compra.data >= '" + Trim(strDescricao) + "' and compra.cod_for = fornecedor.cod_for and compra.estatus = 'P' order by data,numpedido desc")
 
@@ -1022,7 +1022,7 @@ Public Class ClnCompra
         COMANDOSQL.Append(", '" + _TipoPedido + "' ")
         COMANDOSQL.Append(", '" + _DescontoV + "' ")
         COMANDOSQL.Append(", '" + _DescontoP + "' ")
-        COMANDOSQL.Append(", '" + _Observacao + "' ")
+        COMANDOSQL.Append(", '" + _Observacao.Replace("'", "''") + "' ")
         COMANDOSQL.Append(", '" + _Disponivel + "' ")
         COMANDOSQL.Append(", '" + _Nota + "' ")
         COMANDOSQL.Append(" ); ")
@@ -1149,7 +1149,7 @@ Public Class ClnCompra
         COMANDOSQL.Append(", '" + _DescontoP + "' ")
         COMANDOSQL.Append(", '" + _DescontoV + "' ")
         COMANDOSQL.Append(", '" + _DataEnt + "' ")
-        COMANDOSQL.Append(", '" + _Observacao + "' ")
+        COMANDOSQL.Append(", '" + _Observacao.Replace("'", "''") + "' ")
         COMANDOSQL.Append(", '" + _NomeCor + "' ")
         COMANDOSQL.Append(", '" + _Fami + "' ")
         COMANDOSQL.Append(" ); ")
@@ -1209,7 +1209,7 @@ Public Class ClnCompra
         COMANDOSQL.Append(", data = '" + _Data + "' ")
         COMANDOSQL.Append(", cond_ped = '" + _cond_ped + "' ")
         COMANDOSQL.Append(", tipopedido = '" + _TipoPedido + "' ")
-        COMANDOSQL.Append(", observacao = '" + _Observacao + "' ")
+        COMANDOSQL.Append(", observacao = '" + _Observacao.Replace("'", "''") + "' ")
         COMANDOSQL.Append(", disponivel = '" + _Disponivel + "' ")
         COMANDOSQL.Append(", nota = '" + _Nota + "' ")
         COMANDOSQL.Append(" WHERE ")
@@ -1457,13 +1457,13 @@ Public Class ClnCompra
     End Function
 
     Public Function CancePedCompra(ByVal nome As String) As SqlClient.SqlDataReader
-        Dim comando As String = "delete from compra where numpedido = " + Trim(nome)
+        Dim comando As String = "delete from compra where numpedido = '" + Trim(nome).Replace("'", "''") + "'"
         Dim oConBanco As New ClConBanco
         Return oConBanco.RetornaDataReader(comando.ToString)
     End Function
 
     Public Function CanceDetPedCompra(ByVal nome As String) As SqlClient.SqlDataReader
-        Dim comando As String = "delete from det_compra where numpedido = " + Trim(nome)
+        Dim comando As String = "delete from det_compra where numpedido = '" + Trim(nome).Replace("'", "''") + "'"
         Dim oConBanco As New ClConBanco
         Return oConBanco.RetornaDataReader(comando.ToString)
     End Function
@@ -1499,7 +1499,7 @@ Public Class ClnCompra
     End Function
 
     Public Function ProrPgtoCompra(ByVal nome As String) As SqlClient.SqlDataReader
-        Dim comando As String = "update ContasP set data = data + " + _Data + " where documento = 'cpr:" + Trim(nome) + "'"
+        Dim comando As String = "update ContasP set data = data + " + CInt(_Data).ToString + " where documento = 'cpr:" + Trim(nome).Replace("'", "''") + "'"
         Dim oConBanco As New ClConBanco
         Return oConBanco.RetornaDataReader(comando.ToString)
     End Function
