@@ -155,14 +155,13 @@ Public Class ClnFranquias1
         Return mConexao.RetornaDataSet(sql.ToString())
     End Function
     ''' <summary>
-    ''' GROUP BY data returns one row per day, not a single period total. PA adds the per-row
-    ''' Pecas/Clientes ratios; it is not Pecas divided by Clientes for the day. A row with Clientes
-    ''' = 0 makes SQL Server raise a divide-by-zero error.
+    ''' GROUP BY data returns one row per day, not a single period total. PA is Pecas divided by
+    ''' Clientes for the day, or 0 when the day has no customers recorded.
     ''' </summary>
     Public Function LstFranqPA(ByRef strDescricao As String) As DataSet
         Dim sql As New StringBuilder
         Dim mConexao As ClConBanco
-        sql.Append(" select isnull(sum(Clientes),0) as Clientes, isnull(sum(Pecas),0) as Pecas, isnull(sum(Pecas/Clientes),0) as PA from FechaFranqPa where FechaFranqpa.data >= '" & EscapaTexto(_DatIni) & "'")
+        sql.Append(" select isnull(sum(Clientes),0) as Clientes, isnull(sum(Pecas),0) as Pecas, isnull(sum(Pecas)/nullif(sum(Clientes),0),0) as PA from FechaFranqPa where FechaFranqpa.data >= '" & EscapaTexto(_DatIni) & "'")
         sql.Append(" and FechaFranqpa.data <= '" & EscapaTexto(_DatFin) & "'")
         sql.Append(" and FechaFranqpa.cnpj = '" & EscapaTexto(strDescricao) & "' group by data")
         mConexao = New ClConBanco()
