@@ -309,6 +309,8 @@ Public Class ClnTranportadoras
         cmd.Append(", site = '" & Aspas(_site) & "' ")
         cmd.Append(", cep = '" & Aspas(_cep) & "' ")
         cmd.Append(", estado = '" & Aspas(Left(_estado, 2)) & "' ")
+        cmd.Append(", contato = '" & Aspas(_contato) & "' ")
+        cmd.Append(", fax = '" & Aspas(_fax) & "' ")
         cmd.Append(" WHERE ")
         cmd.Append(" cod_tra = '" & _codigo & "' ")
 
