@@ -207,7 +207,7 @@ Partial Public Class ClnVendas
     Public Function MarGeralL(ByVal nome As String) As SqlClient.SqlDataReader
 
 
-        Dim strSQL As String = "select sum(((Produtos.venda - produtos.custo) )) as Margem from Produtos, ProdLoja where Produtos.codbarras = ProdLoja.barras and Produtos.Cor = ProdLoja.Cor and ProdLoja.Loja = " & nome
+        Dim strSQL As String = "select sum(((Produtos.venda - produtos.custo) )) as Margem from Produtos, ProdLoja where Produtos.codbarras = ProdLoja.barras and Produtos.Cor = ProdLoja.Cor and ProdLoja.Loja = '" & EscapaSql(nome) & "'"
 
         Dim Conta As New ClConBanco
 
@@ -220,7 +220,7 @@ Partial Public Class ClnVendas
     Public Function MarGeralLFam(ByVal nome As String) As SqlClient.SqlDataReader
 
 
-        Dim strSQL As String = "select sum(((Produtos.venda - produtos.custo) )) as Margem from Produtos, ProdLoja where Produtos.codbarras = ProdLoja.barras and Produtos.Cor = ProdLoja.Cor and ProdLoja.Loja = " & nome & " and produtos.grupo = '" & EscapaSql(Trim(_Familia)) & "'"
+        Dim strSQL As String = "select sum(((Produtos.venda - produtos.custo) )) as Margem from Produtos, ProdLoja where Produtos.codbarras = ProdLoja.barras and Produtos.Cor = ProdLoja.Cor and ProdLoja.Loja = '" & EscapaSql(nome) & "' and produtos.grupo = '" & EscapaSql(Trim(_Familia)) & "'"
 
         Dim Conta As New ClConBanco
 
