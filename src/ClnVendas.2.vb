@@ -21,7 +21,7 @@ Partial Public Class ClnVendas
         Dim SQL As New StringBuilder
         SQL.Append(" SELECT  pedido.numpedido, pedido.data, pedido.nome, pedido.valor")
         SQL.Append(" FROM pedido, cliente ")
-        SQL.Append(" WHERE pedido.controle = ' ' and pedido.estatus = 'O' and pedido.cod_cli = cliente.cod_cli and pedido.data >= '" & _Data & "' and pedido.nome like '" & strDescricao & "%' order by pedido.data,pedido.numpedido desc")
+        SQL.Append(" WHERE pedido.controle = ' ' and pedido.estatus = 'O' and pedido.cod_cli = cliente.cod_cli and pedido.data >= '" & _Data & "' and pedido.nome like '" & strDescricao.Replace("'", "''") & "%' order by pedido.data,pedido.numpedido desc")
 
         Dim Bd As New ClConBanco
 
@@ -34,7 +34,7 @@ Partial Public Class ClnVendas
         Dim SQL As New StringBuilder
         SQL.Append(" SELECT  numpedido, data, nome, telefone, endereco, valor, descontoval, (valor - (valor * (descontoval / 100)))")
         SQL.Append(" FROM pedido ")
-        SQL.Append(" WHERE controle = ' ' and estatus = 'P'  and data >= '" & _Data & "' and " & _CampoPesq & " like '" & strDescricao & "%' order by data,numpedido desc")
+        SQL.Append(" WHERE controle = ' ' and estatus = 'P'  and data >= '" & _Data & "' and " & _CampoPesq & " like '" & strDescricao.Replace("'", "''") & "%' order by data,numpedido desc")
 
         Dim Bd As New ClConBanco
 
@@ -111,7 +111,7 @@ Partial Public Class ClnVendas
         Dim SQL As New StringBuilder
         SQL.Append(" SELECT  creditos.sequencia, formapgto.forma, creditos.datacred as credito, creditos.valor, creditos.Documento")
         SQL.Append(" FROM Creditos, formapgto ")
-        SQL.Append(" WHERE creditos.dataoper = '" & _Data & "' and creditos.formapgt = formapgto.codigo and creditos.unidade = " & Trim(strDescricao) & " order by creditos.sequencia desc")
+        SQL.Append(" WHERE creditos.dataoper = '" & _Data & "' and creditos.formapgt = formapgto.codigo and creditos.unidade = '" & Trim(strDescricao).Replace("'", "''") & "' order by creditos.sequencia desc")
 
         Dim Bd As New ClConBanco
 
@@ -208,7 +208,7 @@ Partial Public Class ClnVendas
         Dim SQL As New StringBuilder
         SQL.Append(" SELECT  caixa.sequencia as Seq, caixa.dataoper as Data, caixa.descricao, caixa.documento as Doc, formapgto.forma, caixa.valor as Credito, caixa.valorSaida as Debito, caixa.tiplan as Tipo, caixa.lanc as Lancamento, caixa.usuario as Usuario")
         SQL.Append(" FROM caixa, formapgto ")
-        SQL.Append(" WHERE caixa.descricao like '" & Trim(strDescricao) & "%' and caixa.formapgt = formapgto.codigo order by caixa.dataoper desc")
+        SQL.Append(" WHERE caixa.descricao like '" & Trim(strDescricao).Replace("'", "''") & "%' and caixa.formapgt = formapgto.codigo order by caixa.dataoper desc")
 
         Dim Bd As New ClConBanco
 
