@@ -98,7 +98,7 @@ Partial Public Class ClnVendas
                             "(select isnull(sum(qtd),0) from CadVenda where CadVenda.Data  >= '" & strData & "' and CadVenda.Data  <= '" & strData2 & "' and CadVenda.Loja   = Filiais.COD_FIL  and CadVenda.documento <> '0') as Peças, " & _
                             "'' as PA, " & _
                             "((select isnull(SUM(caixa.valor),0) from caixa where caixa.dataoper >= '" & strData & "' and caixa.dataoper <= '" & strData2 & "' and caixa.unidade  = Filiais.COD_FIL  and caixa.documento <> '0') / " & _
-                            "(select isnull(sum(qtd),0) from CadVenda where CadVenda.Data  >= '" & strData & "' and CadVenda.Data  <= '" & strData2 & "' and CadVenda.Loja   = Filiais.COD_FIL  and CadVenda.documento <> '0') ) as Pç_Médio, " & _
+                            "(select nullif(isnull(sum(qtd),0),0) from CadVenda where CadVenda.Data  >= '" & strData & "' and CadVenda.Data  <= '" & strData2 & "' and CadVenda.Loja   = Filiais.COD_FIL  and CadVenda.documento <> '0') ) as Pç_Médio, " & _
                             "(select isnull(SUM(caixa.valor),0) from caixa where caixa.dataoper >= '" & strData & "' and caixa.dataoper <= '" & strData2 & "' and caixa.unidade  = Filiais.COD_FIL  and caixa.documento <> '0') as Total")
 
         ' The join limits the result to branches with at least one caixa row dated inside the
@@ -131,7 +131,7 @@ Partial Public Class ClnVendas
                             "(select isnull(sum(qtd),0) from CadVenda where CadVenda.Data  >= '" & strData & "' and CadVenda.Data  <= '" & strData2 & "' and CadVenda.Loja   = Filiais.COD_FIL  and CadVenda.documento <> '0') as Peças, " & _
                             "'' as PA, " & _
                             "((select isnull(SUM(caixa.valor),0) from caixa where caixa.dataoper >= '" & strData & "' and caixa.dataoper <= '" & strData2 & "' and caixa.unidade  = Filiais.COD_FIL  and caixa.documento <> '0') / " & _
-                            "(select isnull(sum(qtd),0) from CadVenda where CadVenda.Data  >= '" & strData & "' and CadVenda.Data  <= '" & strData2 & "' and CadVenda.Loja   = Filiais.COD_FIL  and CadVenda.documento <> '0') ) as Pç_Médio")
+                            "(select nullif(isnull(sum(qtd),0),0) from CadVenda where CadVenda.Data  >= '" & strData & "' and CadVenda.Data  <= '" & strData2 & "' and CadVenda.Loja   = Filiais.COD_FIL  and CadVenda.documento <> '0') ) as Pç_Médio")
 
         ' As in MapaPa, the join only limits the result to branches with caixa rows in the range.
         ' The figures come from the subqueries, so the joined rows do not change them.

@@ -436,10 +436,12 @@ Public Class FecCaixa
         wdados = 0
         While wdados <= dgvPA.RowCount - 1
 
-            ' Overwrites cell 4 with cell 3 divided by cell 2. Example: 30 over 12 shows 2.50.
-            wEst = dgvPA.Rows(wdados).Cells(3).Value / dgvPA.Rows(wdados).Cells(2).Value
-
-            dgvPA.Rows(wdados).Cells(4).Value = Format(wEst, "##0.00")
+            ' Overwrites cell 4 with cell 3 divided by cell 2, when a unit has customers. Example:
+            ' 30 over 12 shows 2.50.
+            If dgvPA.Rows(wdados).Cells(2).Value > 0 Then
+                wEst = dgvPA.Rows(wdados).Cells(3).Value / dgvPA.Rows(wdados).Cells(2).Value
+                dgvPA.Rows(wdados).Cells(4).Value = Format(wEst, "##0.00")
+            End If
             wdados = wdados + 1
         End While
 
@@ -512,9 +514,10 @@ Public Class FecCaixa
         wdados = 0
         While wdados <= dgvPA.RowCount - 1
 
-            wEst = dgvPA.Rows(wdados).Cells(3).Value / dgvPA.Rows(wdados).Cells(2).Value
-
-            dgvPA.Rows(wdados).Cells(4).Value = Format(wEst, "##0.00")
+            If dgvPA.Rows(wdados).Cells(2).Value > 0 Then
+                wEst = dgvPA.Rows(wdados).Cells(3).Value / dgvPA.Rows(wdados).Cells(2).Value
+                dgvPA.Rows(wdados).Cells(4).Value = Format(wEst, "##0.00")
+            End If
             wdados = wdados + 1
         End While
 
@@ -643,9 +646,10 @@ Public Class FecCaixa
         wdados = 0
         While wdados <= dgvPA.RowCount - 1
 
-            wEst = dgvPA.Rows(wdados).Cells(3).Value / dgvPA.Rows(wdados).Cells(2).Value
-
-            dgvPA.Rows(wdados).Cells(4).Value = Format(wEst, "##0.00")
+            If dgvPA.Rows(wdados).Cells(2).Value > 0 Then
+                wEst = dgvPA.Rows(wdados).Cells(3).Value / dgvPA.Rows(wdados).Cells(2).Value
+                dgvPA.Rows(wdados).Cells(4).Value = Format(wEst, "##0.00")
+            End If
             wdados = wdados + 1
         End While
 
