@@ -595,7 +595,7 @@ Partial Public Class ClnVendas
         Dim objSql As New System.Text.StringBuilder()
         objSql.Append(" select FormaPgto.forma, Caixa.dataoper as Data, Caixa.Valor , Caixa.Usuario, caixa.sequencia")
         objSql.Append(" from Caixa, FormaPgto")
-        objSql.Append(" where Caixa.Documento = " + strDescricao + " and caixa.unidade = " + Trim(_Empresa) + " and Caixa.formapgt = FormaPgto.codigo ")
+        objSql.Append(" where Caixa.Documento = " + Long.Parse(strDescricao).ToString() + " and caixa.unidade = " + Trim(_Empresa) + " and Caixa.formapgt = FormaPgto.codigo ")
 
         Dim objConBanco As New ClConBanco()
         LCupom1 = objConBanco.RetornaDataSet(objSql.ToString)
@@ -614,7 +614,7 @@ Partial Public Class ClnVendas
                                "(select Produtos.icm from Produtos " & _
                       " where LEFT(cadvenda.codbarras,8) = Produtos.codbarras and RIGHT(cadvenda.codbarras,2) = Produtos.DigCor) as ICM")
         objSql.Append(" from CadVenda")
-        objSql.Append(" where CadVenda.Documento = " + strDescricao + " and CadVenda.Loja  = " + Trim(_Empresa))
+        objSql.Append(" where CadVenda.Documento = " + Long.Parse(strDescricao).ToString() + " and CadVenda.Loja  = " + Trim(_Empresa))
 
         Dim objConBanco As New ClConBanco()
         LCupom2 = objConBanco.RetornaDataSet(objSql.ToString)
@@ -676,7 +676,7 @@ Partial Public Class ClnVendas
         Dim objSql As New System.Text.StringBuilder()
         objSql.Append(" select Fornecedor.nomefantasia as Fornecedor, defeitos.Data , SUM(defeitos.QTD) AS Qtd, Produtos .custo , (SUM(defeitos.QTD) * custo ) as Valor")
         objSql.Append(" from Fornecedor , defeitos ,Produtos ")
-        objSql.Append(" where defeitos.data = '" & strDescricao & "' and defeitos.loja = " + Trim(_Empresa) + " and left(defeitos.codbarras,8) = Produtos .codbarras and RIGHT(defeitos.codbarras,2) = Produtos.DigCor and Produtos .Fornecedor = Fornecedor.cod_aux  and defeitos.controle = 'A' group by Fornecedor.nomefantasia, defeitos.data,Produtos .custo, Defeitos .qtd order by defeitos.data")
+        objSql.Append(" where defeitos.data = '" & strDescricao & "' and defeitos.loja = " + Trim(_Empresa) + " and left(defeitos.codbarras,8) = Produtos .codbarras and RIGHT(defeitos.codbarras,2) = Produtos.DigCor and Produtos .Fornecedor = Fornecedor.cod_aux  and defeitos.controle = 'A' group by Fornecedor.nomefantasia, defeitos.data,Produtos .custo order by defeitos.data")
 
         Dim objConBanco As New ClConBanco()
         RelaDefFor = objConBanco.RetornaDataSet(objSql.ToString)
