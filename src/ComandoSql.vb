@@ -15,6 +15,7 @@ Public Class ComandoSql
                 Cln.ExecSql()
                 MessageBox.Show("Comando Executado com Sucesso", "Ok")
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
