@@ -85,9 +85,12 @@ Public Class CompactArq
                 cmbEmpresa.Items.Add(objConsulta("cod_fil") & "   " & objConsulta("nomefantasia"))
             End If
         Loop
+        objConsulta.Close()
 
-        ' If the reader returned no active branch, the list is empty and this throws.
-        cmbEmpresa.SelectedIndex = 0
+        ' If the reader returned no active branch, the list is empty and nothing is selected.
+        If cmbEmpresa.Items.Count > 0 Then
+            cmbEmpresa.SelectedIndex = 0
+        End If
 
         Label3.Text = Login.wEmailFiscal
         Label6.Text = Login.wwwtxtEmail
@@ -101,6 +104,7 @@ Public Class CompactArq
             If objConsulta2.Read Then
                 wNomeEmpresa = objConsulta2.Item("razao")
             End If
+            objConsulta2.Close()
         Catch ex As Exception
             wNomeEmpresa = "Empresa Modelo Ltda"
         End Try
@@ -140,7 +144,7 @@ Public Class CompactArq
         wdados = 0
 
         msg = "<head><title> Detalhamento das NFes </title></head>"
-        msg = "<h3> Detalhamento das NFes: " & cmbMes.Text & " / " & cmbAno.Text & " </h3>"
+        msg = msg & "<h3> Detalhamento das NFes: " & cmbMes.Text & " / " & cmbAno.Text & " </h3>"
         msg = msg & "<br>"
 
         ' First pass asks ACBr for every missing PDF. ENT.Txt is overwritten per row, so the
@@ -240,6 +244,9 @@ Public Class CompactArq
 
         End Try
 
+        objMail.Dispose()
+        mySmtp.Dispose()
+
         ' The form closes whether or not the send succeeded.
         Me.Close()
 
@@ -268,6 +275,7 @@ Public Class CompactArq
         Else
             lblCNPJ.Text = "..."
         End If
+        objConsulta.Close()
 
         CarregaGrid()
     End Sub
