@@ -137,6 +137,7 @@ Partial Public Class Compra
         Else
             lblTotalNota.Text = "0"
         End If
+        dr.Close()
 
         Dim CNTotPreco As New ClnCompra
         ' With no order row the discount counts as 0, so the net equals the gross total.
@@ -146,6 +147,7 @@ Partial Public Class Compra
         Else
             vdesconto = 0
         End If
+        dr2.Close()
 
         ' The gross total is captured here, before the discount is subtracted from lblTotalNota
         ' below.
@@ -197,6 +199,7 @@ Partial Public Class Compra
                 txtValPago.Text = 0
             End Try
         End If
+        dr.Close()
 
         ' lblPago ends up holding the amount paid, and txtValPago the balance still due. Example:
         ' net total 1.400,00 with 1.000,00 paid leaves 400,00 due.
