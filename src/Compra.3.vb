@@ -71,6 +71,7 @@ Partial Public Class Compra
             End With
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -109,6 +110,7 @@ Partial Public Class Compra
 
 
         End While
+        v_Reader.Close()
 
         ' The Try covers an empty list, where setting SelectedIndex to 0 throws.
         Try
@@ -124,12 +126,15 @@ Partial Public Class Compra
         While v_ReaderFilial.Read()
             ' The description is padded to 15 characters so the code always starts at position 15.
             ' For example, "Azul" becomes "Azul" plus 11 spaces plus the code. An empty
-            ' description gives only 14 characters, and Substring(0, 15) then throws.
-            Me.cmbCor.Items.Add((v_ReaderFilial.Item("descricao") & "              ").ToString.Substring(0, 15) & v_ReaderFilial.Item("codigo") & "    ")
+            ' description gives 15 spaces.
+            Me.cmbCor.Items.Add((v_ReaderFilial.Item("descricao") & "               ").ToString.Substring(0, 15) & v_ReaderFilial.Item("codigo") & "    ")
         End While
-        ' Unlike the payment and group lists, this is not inside a Try, so Load fails if no
-        ' colours come back.
-        Me.cmbCor.SelectedIndex = 0
+        v_ReaderFilial.Close()
+        ' As with the payment and group lists, the Try covers an empty list.
+        Try
+            Me.cmbCor.SelectedIndex = 0
+        Catch ex As Exception
+        End Try
 
         Dim lGrade As ClnProduto = New ClnProduto
         v_ReaderGrade = lGrade.ListarGrade(wGrade)
@@ -147,6 +152,7 @@ Partial Public Class Compra
             Me.lblTam09.Text = v_ReaderGrade.Item("tam09")
             Me.lblTam10.Text = v_ReaderGrade.Item("tam10")
         End While
+        v_ReaderGrade.Close()
 
 
         Dim lGrupo As ClnProduto = New ClnProduto
@@ -154,13 +160,13 @@ Partial Public Class Compra
         Me.cmbGrupo.Items.Clear()
 
         While v_ReaderGrupo.Read()
-            ' Only active groups are listed, in the same 15-character layout as the colours, so
-            ' the same non-empty rule applies.
+            ' Only active groups are listed, in the same 15-character layout as the colours.
             If v_ReaderGrupo.Item("estatus") = "A" Then
-                Me.cmbGrupo.Items.Add((v_ReaderGrupo.Item("descricao") & "              ").ToString.Substring(0, 15) & v_ReaderGrupo.Item("codigo") & "    ")
+                Me.cmbGrupo.Items.Add((v_ReaderGrupo.Item("descricao") & "               ").ToString.Substring(0, 15) & v_ReaderGrupo.Item("codigo") & "    ")
             End If
 
         End While
+        v_ReaderGrupo.Close()
 
         Try
             Me.cmbGrupo.SelectedIndex = 0
@@ -254,6 +260,7 @@ Partial Public Class Compra
             Else
                 lblPedEntre.Text = 0
             End If
+            dt.Close()
 
 
             btnProgParcial.Enabled = True
@@ -265,7 +272,7 @@ Partial Public Class Compra
 
             ' Load sets the number to 0, so 0 means "create a new order" and any other number
             ' opens that existing order.
-            If (txtPedido.Text) <> 0 And txtPedido.Text <> "" Then
+            If txtPedido.Text <> "" AndAlso IsNumeric(txtPedido.Text) AndAlso (txtPedido.Text) <> 0 Then
                 Dim eComp As New ClnCompra
                 dt2 = eComp.PesquisaVenda(txtPedido.Text)
 
@@ -350,6 +357,7 @@ Partial Public Class Compra
                     Else
                         txtNome.Focus()
                     End If
+                    rsfornecedor.Close()
 
                     ' The grids are reloaded only after txtPedido holds the order number, because
                     ' CarregaGrid4 lists deliveries for that number.
@@ -398,6 +406,7 @@ Partial Public Class Compra
                     txtPedido.Enabled = True
                     txtPedido.Focus()
                 End If
+                dt2.Close()
 
             Else
 
@@ -432,6 +441,7 @@ Partial Public Class Compra
                 If dt2.Read Then
                     txtPedido.Text = dt2("numpedido")
                 End If
+                dt2.Close()
 
                 Label18.Text = txtPedido.Text
                 Label18.Visible = True
@@ -466,15 +476,15 @@ Partial Public Class Compra
             If Val(n) > 0 Then
             End If
 
-            If e.KeyChar = "." Then e.KeyChar = ","
-
-            If e.KeyChar = "," And InStr(txtPedido.Text, ",") <> 0 Then
-                e.KeyChar = ""
-                Exit Sub
-            End If
-            If ((e.KeyChar < "0" Or e.KeyChar > "9") And e.KeyChar <> Chr(8)) And (e.KeyChar <> ",") Then e.KeyChar = ""
-
         End If
+
+        If e.KeyChar = "." Then e.KeyChar = ","
+
+        If e.KeyChar = "," And InStr(txtPedido.Text, ",") <> 0 Then
+            e.KeyChar = ""
+            Exit Sub
+        End If
+        If ((e.KeyChar < "0" Or e.KeyChar > "9") And e.KeyChar <> Chr(8)) And (e.KeyChar <> ",") Then e.KeyChar = ""
 
     End Sub
 
@@ -597,6 +607,7 @@ Partial Public Class Compra
         Else
             txtNome.Focus()
         End If
+        rsfornecedor.Close()
 
 
     End Sub
