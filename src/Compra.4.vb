@@ -53,6 +53,7 @@ Partial Public Class Compra
                             ' qtdent 4 this gives 6.
                             wqtd = CStr(wrs("qtd")) - CStr(wrs("qtdent"))
                         End If
+                        wrs.Close()
                         Try
                             wrs = clnvendas.PesqSaldoItem(wcodigo)
                             If wrs.Read Then
@@ -67,6 +68,7 @@ Partial Public Class Compra
                                     wqtdsaida = Val(wqtd) - Val(wsaldo1)
                                 End If
                             End If
+                            wrs.Close()
                         Catch ex
                         End Try
                         ' A delivery is written only when both the balance and the quantity to
@@ -95,6 +97,8 @@ Partial Public Class Compra
                             Clnentrega.Gravar()
                         End If
                     Catch ex
+                        MessageBox.Show(ex.Message, txtPedido.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
                 End If
                 wdados = wdados + 1
@@ -228,10 +232,11 @@ Partial Public Class Compra
                 Catch ex
                 End Try
             End If
+            dr.Close()
             wcred = 0
             ' When the payment form's gercred is "S", the payable is written with control "A" and
             ' a due date pushed out by the days the user types. Otherwise it is written with "P"
-            ' and ValorPg set to the paid value.
+            ' and ValorPg set to each branch's share of the paid value.
             If wfil = "S" Then
                 wfil = "A"
                 wdias = 0
@@ -273,6 +278,7 @@ Partial Public Class Compra
                 Else
                     wpercente = 0
                 End If
+                drContas.Close()
                 wpercente = dgvFiliais.Rows(wdados).Cells(4).Value
                 wpercente = Replace(wpercente, ".", "")
                 wpercente = Replace(wpercente, ",", ".")
@@ -281,6 +287,7 @@ Partial Public Class Compra
                 wvlrconta = Val(wvalor) * (Val(wpercente) / 100)
                 wvlrconta = Replace(wvlrconta, ".", "")
                 wvlrconta = Replace(wvlrconta, ",", ".")
+                If wfil = "P" Then wdias = wvlrconta
                 ' Branches at 0 percent or below get no payable.
                 If dgvFiliais.Rows(wdados).Cells(4).Value > 0 Then
                     contas = New ClnContas
@@ -518,7 +525,9 @@ Partial Public Class Compra
                 btnExcluir.Enabled = True
                 ' Rewrites the unit value with thousands grouping and two decimals in the current
                 ' culture.
-                lblValUni.Text = Val(lblValUni.Text).ToString
+                Dim wvaluni As Double
+                Double.TryParse(lblValUni.Text, wvaluni)
+                lblValUni.Text = wvaluni.ToString
                 lblValUni.Text = Format(Convert.ToDouble(lblValUni.Text), "##,##0.00")
                 Dim vtotal As String
                 Dim vsit As String
