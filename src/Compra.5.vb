@@ -19,9 +19,9 @@ Partial Public Class Compra
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
             Dim item As New ClnProduto
             Dim dr As SqlDataReader
-            ' The family code is read from characters 16 to 18 of the group text, so that text
-            ' must be at least 18 characters long or Substring throws.
-            dr = item.ListarFami(Trim(Me.cmbGrupo.Text.Substring(15, 3)))
+            ' The family code is read from characters 16 to 18 of the group text; a shorter
+            ' text gives a shorter or empty code.
+            dr = item.ListarFami(Trim(Mid(Me.cmbGrupo.Text, 16, 3)))
             ' The weights are not reset here. If no row comes back, the values from the previous
             ' Enter are used, and if several rows come back, the last one wins.
             Do While dr.Read = True
@@ -37,16 +37,17 @@ Partial Public Class Compra
                 wPes10 = dr("peso10")
                 wGrade = dr("grade")
             Loop
+            dr.Close()
 
             ' Marks the Enter key as handled, so the text box does not process it.
             e.Handled = True
             ' The observation field gets the first 15 characters of the group text, the part in
             ' front of the family code.
-            txtObservacao.Text = cmbGrupo.Text.Substring(0, 15)
+            txtObservacao.Text = Mid(cmbGrupo.Text, 1, 15)
             txtCusto.BackColor = Color.Pink
             ' A zero total would divide by zero, so in that case the size fields keep their
             ' current values.
-            If wPes01 + wPes02 + wPes03 + wPes04 + wPes05 + wPes06 + wPes07 + wPes08 + wPes09 + wPes10 > 0 Then
+            If IsNumeric(txtQtd.Text) AndAlso wPes01 + wPes02 + wPes03 + wPes04 + wPes05 + wPes06 + wPes07 + wPes08 + wPes09 + wPes10 > 0 Then
                 ' Math.Round rounds halves to even, so 2.5 becomes 2. With quantity 10 and weights
                 ' 1, 1, 1 (the rest 0), each size gets 10 / 3 = 3.33, rounded to 3, which totals 9
                 ' and leaves a gap of 1 for the correction below.
