@@ -134,8 +134,8 @@ Partial Public Class Compra
             ' the item.
             wSoma = 0
 
-            ' Any lookup error is swallowed, and the size labels then keep the values from the
-            ' previous item on this page, or stay empty.
+            ' Any lookup error is shown to the user, and the size labels then keep the values from
+            ' the previous item on this page, or stay empty.
             Try
                 Dim ClnGrade As New ClnProduto
                 Dim rw7 As SqlClient.SqlDataReader
@@ -144,6 +144,7 @@ Partial Public Class Compra
                 While rw7.Read
                     wGrade = rw7("grade")
                 End While
+                rw7.Close()
 
                 Dim ClnGrade2 As New ClnProduto
                 Dim rw8 As SqlClient.SqlDataReader
@@ -160,7 +161,9 @@ Partial Public Class Compra
                     wtam09 = rw8("tam09")
                     wtam10 = rw8("tam10")
                 End While
+                rw8.Close()
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
 
@@ -230,6 +233,7 @@ Partial Public Class Compra
                     wPes09 = 0
                     wPes10 = 0
                 End If
+                myRegistro2.Close()
 
                 wSoma1 = wSoma1 + CDbl(wpercente)
 
@@ -356,21 +360,32 @@ Partial Public Class Compra
         ' The photo shown is the one for the product on the last branch row printed on this page,
         ' placed at a fixed spot in the header.
         If System.IO.File.Exists(Login.wLocalFPro + "\FotoPro\" & Trim(wProduto) & ".jpg") Then
-            e.Graphics.DrawImage(Drawing.Image.FromFile(Login.wLocalFPro + "\FotoPro\" & Trim(wProduto) & ".jpg"), 640, 125, 110, 100)
+            Using imgFoto As Drawing.Image = Drawing.Image.FromFile(Login.wLocalFPro + "\FotoPro\" & Trim(wProduto) & ".jpg")
+                e.Graphics.DrawImage(imgFoto, 640, 125, 110, 100)
+            End Using
         End If
         If System.IO.File.Exists(Application.StartupPath + "\logo.jpg") Then
-            e.Graphics.DrawImage(Drawing.Image.FromFile(Application.StartupPath + "\logo.jpg"), 30, 10, 100, 70)
+            Using imgLogo As Drawing.Image = Drawing.Image.FromFile(Application.StartupPath + "\logo.jpg")
+                e.Graphics.DrawImage(imgLogo, 30, 10, 100, 70)
+            End Using
         End If
         numlinea = numlinea + CInt(tipoletra8.GetHeight(e.Graphics))
 
         numlinea = numlinea + 1
-        ' Another page is requested only when this page went past the line budget. After any
-        ' completed branch loop, wdados equals dgvFiliais.RowCount.
-        If numlinea > pn_lineas And wdados >= dgvFiliais.RowCount Then
+        ' Another page is requested only when this page went past the line budget and items
+        ' remain. After any completed branch loop, wdados equals dgvFiliais.RowCount.
+        If numlinea > pn_lineas And wdados >= dgvFiliais.RowCount And wdados2 <= dgvItens.RowCount - 1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
         End If
+
+        lapizNegro.Dispose()
+        tipoletra.Dispose()
+        tipoletra5.Dispose()
+        tipoletra6.Dispose()
+        tipoletra7.Dispose()
+        tipoletra8.Dispose()
 
     End Sub
 
