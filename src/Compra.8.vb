@@ -46,7 +46,8 @@ Partial Public Class Compra
         Dim zCons1 As SqlClient.SqlDataReader
 
         ' The group text must be at least 18 characters long, because the family code is read from
-        ' position 15. Shorter text makes Substring throw, and nothing here catches it.
+        ' position 15. Shorter text is ignored until the group text is complete.
+        If Me.cmbGrupo.Text.Length < 18 Then Exit Sub
         zCons = zRegra.ListarFami(Trim(Me.cmbGrupo.Text.Substring(15, 3)))
 
         ' Only the last row read is kept. If the family returns no rows, wGrade and the weights
@@ -64,6 +65,7 @@ Partial Public Class Compra
             wPes10 = CInt(zCons("peso10"))
             wGrade = zCons("grade")
         End While
+        zCons.Close()
 
         ' Runs after the family loop because the grid code comes from that loop. The size captions
         ' show the last grid row returned.
@@ -81,6 +83,7 @@ Partial Public Class Compra
             lblTam09.Text = zCons1("tam09")
             lblTam10.Text = zCons1("tam10")
         End While
+        zCons1.Close()
 
     End Sub
 
@@ -243,6 +246,7 @@ Partial Public Class Compra
         Else
             lblPedEntre.Text = 0
         End If
+        Zcons2.Close()
 
     End Sub
 
