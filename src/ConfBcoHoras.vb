@@ -65,6 +65,7 @@ Public Class ConfBcoHoras
         While lista.Read
             cmbEmpresa.Items.Add(lista.Item("cod_fil") & "   " & lista.Item("nomefantasia"))
         End While
+        lista.Close()
         ' This raises cmbEmpresa.SelectedIndexChanged, so the grid loads here and again below. If a
         ' restricted user's query returns no rows, the list is empty and this throws.
         cmbEmpresa.SelectedIndex = 0
@@ -82,8 +83,9 @@ Public Class ConfBcoHoras
     End Sub
 
     Private Sub dgvBcoH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvBcoH.Click
+        ' With no rows, CurrentRow is Nothing and there is nothing to load.
+        If dgvBcoH.CurrentRow Is Nothing Then Exit Sub
         btnAtualizar.Enabled = True
-        ' With no rows, CurrentRow is Nothing and this throws.
         lblSequencia.Text = Trim(dgvBcoH.CurrentRow.Cells(7).Value)
         lblData.Text = Trim(dgvBcoH.CurrentRow.Cells(0).Value)
         Try
@@ -106,6 +108,7 @@ Public Class ConfBcoHoras
             txtMSai.Text = dt.Item("minsai")
             txtMotivo.Text = dt.Item("classificacao")
         End If
+        dt.Close()
     End Sub
 
     Private Sub dgvBcoH_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvBcoH.DoubleClick
@@ -144,9 +147,9 @@ Public Class ConfBcoHoras
         btnAtualizar.Enabled = False
         Dim resposta As Integer
         Dim stat As String = ""
-        ' The sequence is read from the current grid row, not from lblSequencia.
-        Dim seq As String = Trim(dgvBcoH.CurrentRow.Cells(7).Value)
-        resposta = MessageBox.Show("Confirma Atualização de Lançamento? " & Trim(dgvBcoH.CurrentRow.Cells(0).Value), "Atualização de Lanaçamento", MessageBoxButtons.YesNo)
+        ' The sequence is read from lblSequencia, set by the last grid click.
+        Dim seq As String = Trim(lblSequencia.Text)
+        resposta = MessageBox.Show("Confirma Atualização de Lançamento? " & Trim(lblData.Text), "Atualização de Lanaçamento", MessageBoxButtons.YesNo)
         If resposta = vbYes Then
             Dim clase As New clnFuncionarios
             With clase
