@@ -15,6 +15,7 @@ Public Class ConsVendaCanceladaRemota
 
 
 
+            dgv.DataSource = Nothing
             dgv.DataSource = qdados.PVendaCanceladaRem("").Tables(0)
 
 
@@ -41,7 +42,7 @@ Public Class ConsVendaCanceladaRemota
 
 
         Catch ex As Exception
-
+            If dgv.DataSource Is Nothing Then MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -62,9 +63,10 @@ Public Class ConsVendaCanceladaRemota
             End If
 
         Loop
+        rFil.Close()
 
         ' Changing the selection raises TextChanged, which also looks up the IP.
-        cmbEmpresa.SelectedIndex = 0
+        If cmbEmpresa.Items.Count > 0 Then cmbEmpresa.SelectedIndex = 0
 
         Try
             ' Trim drops the spacing when the branch code is shorter than three characters.
@@ -73,6 +75,7 @@ Public Class ConsVendaCanceladaRemota
             If rs.Read Then
                 lblIP.Text = rs("numip")
             End If
+            rs.Close()
 
         Catch ex As Exception
 
@@ -114,9 +117,11 @@ Public Class ConsVendaCanceladaRemota
             If rs.Read Then
                 lblIP.Text = rs("numip")
             End If
+            rs.Close()
 
         Catch ex As Exception
-
+            lblIP.Text = ""
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
