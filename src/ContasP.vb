@@ -251,15 +251,15 @@ Public Class ContasP
             MessageBox.Show("Digite uma Descricao")
             txtNome.Focus()
         Else
-            ' Every save that is not a new bill requires a chosen plan account and a paid value
-            ' above zero.
+            ' Every save that is not a new bill requires a chosen plan account, and a payment,
+            ' where the paid value box is enabled, a paid value above zero.
             If V_TipoGravacao <> 1 Then
                 If Trim(cmbPlanCta.Text) = "" Then
                     MessageBox.Show("Não foi informado o Plano de Contas")
                     cmbPlanCta.Focus()
                     Exit Sub
                 End If
-                If Val(txtValRec.Text) <= 0 Then
+                If txtValRec.Enabled AndAlso Val(Replace(Replace(txtValRec.Text, ".", ""), ",", ".")) <= 0 Then
                     MessageBox.Show("Informe o Valor Pago")
                     txtValRec.Focus()
                     Exit Sub
@@ -641,6 +641,7 @@ Public Class ContasP
         Dim wUnidade As String = ""
         Dim WControle As String = ""
 
+        If dgvCp.CurrentRow Is Nothing Then Exit Sub
         drContas = clConta.PesqContasP(dgvCp.CurrentRow.Cells(7).Value)
         If drContas.Read Then
             dtpData.Text = drContas.Item("data")
@@ -669,6 +670,8 @@ Public Class ContasP
         If dreg.Read Then
             Label11.Text = dreg.Item("razao")
         End If
+        drContas.Close()
+        dreg.Close()
     End Sub
 
     ''' <summary>
@@ -701,7 +704,7 @@ Public Class ContasP
 
                 ' The matrix report is written as plain text to Texto.txt under Login.wLocalImp
                 ' and then handed to impre.bat.
-                Dim fs As New IO.StreamWriter(Login.wLocalImp & "\" & "Texto.txt")
+                Using fs As New IO.StreamWriter(Login.wLocalImp & "\" & "Texto.txt")
                 VDcto = " "
                 wEncoding = 0
 
@@ -773,6 +776,7 @@ Public Class ContasP
                 vdados = Replace(vdados.ToUpper, "Í", "I")
                 fs.Write(vdados)
                 fs.Close()
+                End Using
                 Shell("impre.bat", AppWinStyle.MinimizedFocus, False)
                 If IO.File.Exists(Application.StartupPath & "\" & "texto.txt") = True Then
                 End If
@@ -803,6 +807,11 @@ Public Class ContasP
             PageSetupDialog1.ShowDialog()
             PrintPreviewDialog1.ShowDialog()
         End If
+    End Sub
+
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wdados = 0
+        paginaAtual = 1
     End Sub
 
     ''' <summary>
@@ -943,6 +952,12 @@ Public Class ContasP
         Else
             e.HasMorePages = True
         End If
+        myPen.Dispose()
+        printerFont.Dispose()
+        printerFont2N.Dispose()
+        printerFont2.Dispose()
+        printerFont3.Dispose()
+        printerFont4.Dispose()
     End Sub
 
     ''' <summary>
@@ -1017,6 +1032,10 @@ Public Class ContasP
         Dim ClsCom As New ClnCompra
         Dim dvenda As SqlClient.SqlDataReader
         dvenda = ClsCom.PesquisaVenda(Wddocmto) 'Pesquisa cliente pelo numero da Venda
+        drContas.Close()
+        dreg.Close()
+        drEmpre.Close()
+        dvenda.Close()
 
     End Sub
 
