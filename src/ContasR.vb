@@ -104,6 +104,7 @@ Public Class ContasR
         Do While rst3.Read()
             cmbTDoc.Items.Add(rst3("Grupo"))
         Loop
+        rst3.Close()
         Try
             cmbTDoc.SelectedIndex = 0
         Catch ex As Exception
@@ -117,6 +118,7 @@ Public Class ContasR
             ' index 0 means nothing chosen.
             If rst4("condicao") = "C" Then cmbPlanCta.Items.Add(rst4("referencia") & "              " & rst4("Classificacao"))
         Loop
+        rst4.Close()
         Try
             cmbPlanCta.SelectedIndex = 0
         Catch ex As Exception
@@ -128,6 +130,7 @@ Public Class ContasR
         Do While rst.Read()
             cmbEmpresa.Items.Add(rst("cod_fil") & "   " & rst("nomefantasia"))
         Loop
+        rst.Close()
         ' At least one branch must exist, or load throws here.
         cmbEmpresa.SelectedIndex = 0
 
@@ -136,6 +139,7 @@ Public Class ContasR
         Do While rst2.Read()
             cmbBanco.Items.Add(rst2("codigo") & "  " & Trim(rst2("Conta")) & " - " & rst2("Banco"))
         Loop
+        rst2.Close()
         CarregaGrid()
         CarregaGrid2()
     End Sub
@@ -219,16 +223,16 @@ Public Class ContasR
             Exit Sub
         End If
 
-        ' Any mode other than 1, which includes both Alterar and Receber, needs a cost center and
-        ' a paid value above zero. The blank first item of cmbPlanCta trims to empty and is
-        ' rejected here.
+        ' Any mode other than 1, which includes both Alterar and Receber, needs a cost center.
+        ' Receber, where the paid-value box is enabled, also needs a paid value above zero. The
+        ' blank first item of cmbPlanCta trims to empty and is rejected here.
         If V_TipoGravacao <> 1 Then
             If Trim(cmbPlanCta.Text) = "" Then
                 MessageBox.Show("Não foi informado o Plano de Contas")
                 cmbPlanCta.Focus()
                 Exit Sub
             End If
-            If Val(txtValRec.Text) <= 0 Then
+            If txtValRec.Enabled AndAlso Val(Replace(Replace(txtValRec.Text, ".", ""), ",", ".")) <= 0 Then
                 MessageBox.Show("Informe o Valor Pago")
                 txtValRec.Focus()
                 Exit Sub
@@ -648,6 +652,11 @@ Public Class ContasR
         End If
     End Sub
 
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        paginaAtual = 1
+        wdados = 0
+    End Sub
+
     Private Sub ChkBaixada_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBaixada.CheckedChanged
         CarregaGrid()
     End Sub
@@ -827,6 +836,7 @@ Public Class ContasR
         Do While rst4.Read()
             cmbPlanCta.Items.Add(rst4("referencia") & "              " & rst4("Classificacao"))
         Loop
+        rst4.Close()
         Try
             cmbPlanCta.SelectedIndex = 0
         Catch ex As Exception
@@ -855,8 +865,9 @@ Public Class ContasR
         Dim ct As String = ""
         Dim objCTR As New ClnContas
         Dim rst As SqlDataReader
-        ' Cancel discards edits by reloading the current grid row from the database, so a row must
-        ' be current.
+        ' Cancel discards edits by reloading the current grid row from the database, when a row is
+        ' current.
+        If dgvCr.CurrentRow Is Nothing Then Exit Sub
         rst = objCTR.PesqContasR(dgvCr.CurrentRow.Cells(7).Value)
         If rst.Read() Then
             dtpData.Text = rst("data")
@@ -895,12 +906,12 @@ Public Class ContasR
         MessageBox.Show("Limpando Lista de Boletos")
 
         Dim Configura_Boleto As New System.IO.StreamWriter(Login.wLocalACBr & "\" & "ENT.Txt", False)
-        Configura_Boleto.WriteLine("BOLETO.ConfigurarDados(" & Application.StartupPath & "\" & "cedente.ini")
+        Configura_Boleto.WriteLine("BOLETO.ConfigurarDados(" & Application.StartupPath & "\" & "cedente.ini)")
         Configura_Boleto.Close()
         MessageBox.Show("Configurando Boletos")
 
         Dim GerarBoleto As New System.IO.StreamWriter(Login.wLocalACBr & "\" & "ENT.Txt", False)
-        GerarBoleto.WriteLine("BOLETO.IncluirTitulos(" & Application.StartupPath & "\" & "titulos.ini" & ",I")
+        GerarBoleto.WriteLine("BOLETO.IncluirTitulos(" & Application.StartupPath & "\" & "titulos.ini" & ",I)")
         GerarBoleto.Close()
         MessageBox.Show("Gerando Boletos")
 
