@@ -68,6 +68,7 @@ Public Class CorreTabela
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
         Catch ex As Exception
+            If dgv.DataSource Is Nothing Then MessageBox.Show(ex.Message, "Atenção")
 
         End Try
     End Sub
@@ -102,6 +103,7 @@ Public Class CorreTabela
                 Else
                     CorProd = ""
                 End If
+                dr.Close()
                 With sClnProduto
                     .Sequencia = Trim(dgv.Rows(wDados).Cells(0).Value)
                     .Cor = CorProd
@@ -233,6 +235,7 @@ AntGravaProd:
             Else
                 sClnProduto.ExcPLoja(BarrasVer)
             End If
+            dr.Close()
             ' Same pause as in the merge, here on every 71st row.
             If VezGrava = 70 Then
                 MessageBox.Show("..Aguardando...", "TEMPO GRAVANDO")
