@@ -4,7 +4,7 @@ Public Class CorreVendas
         Try
             Dim obj As New ClnVendas
             ' Filters by the picker's short-date text; any failure here or a missing column name
-            ' below is swallowed and leaves the grid partly formatted.
+            ' below is reported to the user and may leave the grid partly formatted.
             dgv.DataSource = obj.LVendaFunGer(dtpData.Text).Tables(0)
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.SeaShell
 
@@ -26,6 +26,7 @@ Public Class CorreVendas
             dColumn = dgv.Columns.Item(4)
             dColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
         Catch excecao As Exception
+            MessageBox.Show(excecao.Message)
         End Try
     End Sub
     Private Sub btnSair_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSair.Click
@@ -64,9 +65,9 @@ Public Class CorreVendas
             Dim msg As Integer
             msg = MessageBox.Show("Confirma Alteração Realizada? ", "ATUALIZAÇÂO DE LANÇAMENTO", MessageBoxButtons.YesNo)
             If msg = vbYes Then
-                ' Strips thousands dots, then turns the decimal comma into a dot, e.g. "1.234,56"
-                ' becomes "1234.56"; the converted text is what the audit note records.
-                txtValor.Text = Replace(txtValor.Text, ".", "")
+                ' Strips thousands dots when a decimal comma is present, then turns the decimal comma
+                ' into a dot, e.g. "1.234,56" becomes "1234.56"; the converted text is what the audit note records.
+                If txtValor.Text.Contains(",") Then txtValor.Text = Replace(txtValor.Text, ".", "")
                 txtValor.Text = Replace(txtValor.Text, ",", ".")
                 Dim obj As New ClnVendas
                 With obj
@@ -75,7 +76,6 @@ Public Class CorreVendas
                     .Codigo = txtCodigo.Text
                 End With
                 obj.AltFunCx()
-            End If
 
             Dim obj1 As New ClnAcerto
             With obj1
@@ -86,6 +86,7 @@ Public Class CorreVendas
                 .Usuario = Login.UsernameTextBox.Text
             End With
             obj1.Gravar()
+            End If
             CarregaGrid()
         Catch excecao As Exception
             MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(")
