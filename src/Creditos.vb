@@ -68,11 +68,12 @@ Public Class Creditos
             cmbEmpresa.Items.Add(cFil("cod_fil") & "   " & cFil("nomefantasia"))
 
         Loop
+        cFil.Close()
         ' Needs at least one branch, since this line is outside the Try. Changing the index raises
         ' SelectedIndexChanged, which already loads the grid once.
         cmbEmpresa.SelectedIndex = 0
         CarregaGrid()
-        Dim Credito As SqlDataReader
+        Dim Credito As SqlDataReader = Nothing
         Try
             ' With an empty grid CurrentRow is Nothing, and the details are left unfilled.
             Dim wdocumento As String = CStr(dgv.CurrentRow.Cells(0).Value)
@@ -96,6 +97,8 @@ Public Class Creditos
 
             btnExcluir.Enabled = True
         Catch Err As Exception
+        Finally
+            If Credito IsNot Nothing Then Credito.Close()
         End Try
     End Sub
 
@@ -104,21 +107,25 @@ Public Class Creditos
             Dim wdocumento As String = CStr(dgv.CurrentRow.Cells(0).Value)
 
             Dim oCred As New ClnVendas
-            Dim Credito As SqlDataReader = oCred.PesquisaCredito(wdocumento)
-            If Credito.Read Then
-                txtDocumento.Text = CStr(Credito("documento"))
-                txtValorCre.Text = CStr(Credito("valor"))
-                txtValorOri.Text = CStr(Credito("valorori"))
-                dtpDataCred.Text = CStr(Credito("datacred"))
-                dtpDataMov.Text = CStr(Credito("dataoper"))
-            Else
-                txtDocumento.Clear()
-                txtValorCre.Text = 0
-                txtValorOri.Text = 0
-            End If
+            Using Credito As SqlDataReader = oCred.PesquisaCredito(wdocumento)
+                If Credito.Read Then
+                    txtDocumento.Text = CStr(Credito("documento"))
+                    txtValorCre.Text = CStr(Credito("valor"))
+                    txtValorOri.Text = CStr(Credito("valorori"))
+                    dtpDataCred.Text = CStr(Credito("datacred"))
+                    dtpDataMov.Text = CStr(Credito("dataoper"))
+                Else
+                    txtDocumento.Clear()
+                    txtValorCre.Text = 0
+                    txtValorOri.Text = 0
+                End If
+            End Using
             btnExcluir.Enabled = True
 
         Catch Err As Exception
+            txtDocumento.Clear()
+            txtValorCre.Text = 0
+            txtValorOri.Text = 0
         End Try
 
     End Sub
