@@ -17,7 +17,7 @@ Partial Public Class Cupom
 
     ''' <summary>
     ''' Fills the payments grid for the receipt typed in txtDocumento. Any exception stops the
-    ''' method silently, so the grid keeps whatever binding and formatting it reached.
+    ''' method and its message is shown, so the grid keeps whatever binding and formatting it reached.
     ''' </summary>
     Private Sub CarregaGrid()
         Try
@@ -51,13 +51,13 @@ Partial Public Class Cupom
             coluna = dgv.Columns(4)
             coluna.DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     ''' <summary>
     ''' Fills the sold items grid for the same document and company. It follows the same rules as
-    ''' CarregaGrid, including silently stopping on any exception.
+    ''' CarregaGrid, including stopping on any exception and showing its message.
     ''' </summary>
     Private Sub CarregaGrid2()
         Try
@@ -92,7 +92,7 @@ Partial Public Class Cupom
             coluna = dgvItens.Columns(6)
             coluna.DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 #End Region
