@@ -20,6 +20,7 @@ Partial Public Class Cupom
             If rstemp.Read Then
                 lblCondNFe.Text = rstemp("modonfe")
             End If
+            rstemp.Close()
         Catch ex As Exception
 
         End Try
@@ -55,6 +56,7 @@ Partial Public Class Cupom
             lblCOFINS.Text = rst("cofins")
             lblAliqCOFINS.Text = rst("AliqCOFINS")
         End If
+        rst.Close()
 
         wdados = 0
         lblCalcPIS.Text = 0.0
