@@ -7,7 +7,7 @@ Public Class Defeitos
 
     ''' <summary>
     ''' Loads the detailed list for the company and date in the selected grouped row. With no row
-    ''' selected, CurrentRow is Nothing, the exception is swallowed and dgv keeps its previous rows.
+    ''' selected, CurrentRow is Nothing, the exception is swallowed and dgv is cleared.
     ''' </summary>
     Private Sub CarregaGrid()
         Try
@@ -35,6 +35,7 @@ Public Class Defeitos
             dgv.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
 
         Catch ex As Exception
+            dgv.DataSource = Nothing
         End Try
     End Sub
 
@@ -66,6 +67,7 @@ Public Class Defeitos
     ''' </summary>
     Private Sub CarregaGrid3()
         Try
+            dgv3.DataSource = Nothing
             Dim cd As New ClnVendas
             With cd
                 .Empresa = Trim(dgv2.CurrentRow.Cells(0).Value)
@@ -178,6 +180,11 @@ Public Class Defeitos
         End If
     End Sub
 
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wdados = 0
+        paginaAtual = 1
+    End Sub
+
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
 
         Dim printFont As Font
@@ -222,7 +229,9 @@ Public Class Defeitos
         e.Graphics.DrawString(Login.UsernameTextBox.Text.ToLower, printFont3, System.Drawing.Brushes.Brown, LeftMarginT + 560, 35, New StringFormat())
         e.Graphics.DrawLine(pen, LeftMarginT, 100, RightMargin, 100)
         e.Graphics.DrawString(dtpData.Text, printFont3, System.Drawing.Brushes.Black, LeftMarginT, 75, New StringFormat())
-        e.Graphics.DrawString("Origem: " & Trim(dgv2.CurrentRow.Cells(1).Value), printFont3, System.Drawing.Brushes.Black, LeftMarginT + 80, 75, New StringFormat())
+        If dgv2.CurrentRow IsNot Nothing Then
+            e.Graphics.DrawString("Origem: " & Trim(dgv2.CurrentRow.Cells(1).Value), printFont3, System.Drawing.Brushes.Black, LeftMarginT + 80, 75, New StringFormat())
+        End If
         e.Graphics.DrawString(lblTotal.Text, printFont, System.Drawing.Brushes.Black, LeftMarginT + 580, 75, New StringFormat())
 
         ' Each record uses two slots of i: one for the text and one for the rule below it. For a
@@ -257,7 +266,9 @@ Public Class Defeitos
 
         ' The logo is drawn only if the file exists, at a fixed spot on every page.
         If (System.IO.File.Exists(Application.StartupPath() & "\fotos\logo.jpg")) Then
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath() & "\fotos\logo.jpg"), 20, 10)
+            Using logo As Image = Image.FromFile(Application.StartupPath() & "\fotos\logo.jpg")
+                e.Graphics.DrawImage(logo, 20, 10)
+            End Using
         End If
 
         e.Graphics.DrawLine(pen, LeftMarginT, BottomMargin, RightMargin, BottomMargin)
@@ -295,10 +306,8 @@ Public Class Defeitos
                             .Estatus = "A"
                             .Sequencia = Trim(dgv.Rows(wdados).Cells(0).Value)
                         End With
-                        ' The status is written before the restock. If anything after this throws,
-                        ' the row is already marked A, so a later confirm will not pick it up
-                        ' again.
-                        cd.AtuaDefeitos()
+                        ' The status is written after the restock. If anything before it throws,
+                        ' the row stays blank, so a later confirm picks it up again.
                         Dim Qtd01 As String = 0
                         Dim Qtd02 As String = 0
                         Dim Qtd03 As String = 0
@@ -312,38 +321,38 @@ Public Class Defeitos
 
                         ' The barcode is read by fixed positions: 0-7 product code, 8-9 size slot,
                         ' 10-11 color. For "12345678" & "03" & "07" this gives code 12345678,
-                        ' Qtd03 = 1 and color 07. A trimmed value shorter than 12 characters
+                        ' Qtd03 = the row's qtd and color 07. A trimmed value shorter than 12 characters
                         ' throws, and the Catch skips the row. A slot outside 01 to 10 leaves
                         ' every Qtd at 0.
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "01" Then
-                            Qtd01 = 1
+                            Qtd01 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "02" Then
-                            Qtd02 = 1
+                            Qtd02 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "03" Then
-                            Qtd03 = 1
+                            Qtd03 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "04" Then
-                            Qtd04 = 1
+                            Qtd04 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "05" Then
-                            Qtd05 = 1
+                            Qtd05 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "06" Then
-                            Qtd06 = 1
+                            Qtd06 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "07" Then
-                            Qtd07 = 1
+                            Qtd07 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "08" Then
-                            Qtd08 = 1
+                            Qtd08 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "09" Then
-                            Qtd09 = 1
+                            Qtd09 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
                         If Trim(dgv.Rows(wdados).Cells(2).Value).Substring(8, 2) = "10" Then
-                            Qtd10 = 1
+                            Qtd10 = Trim(dgv.Rows(wdados).Cells(1).Value)
                         End If
 
 
@@ -352,8 +361,7 @@ Public Class Defeitos
                             .CodigoBar = Trim(dgv.Rows(wdados).Cells(2).Value).Substring(0, 8)
                             .Cor = Trim(dgv.Rows(wdados).Cells(2).Value).Substring(10, 2)
                             .Desti = Trim(dgv2.CurrentRow.Cells(0).Value)
-                            ' Each confirmed row adds exactly one unit in its size slot. The qtd
-                            ' column of the row is not read here.
+                            ' Each confirmed row adds the qtd column of the row in its size slot.
                             .Qtd01 = Qtd01
                             .Qtd02 = Qtd02
                             .Qtd03 = Qtd03
@@ -376,10 +384,12 @@ Public Class Defeitos
                             cor = wrst1("cor")
                             referencia = wrst1("reffor")
                         End If
+                        wrst1.Close()
                         With cl
                             .Cor = cor
                         End With
                         cl.AtuaTEntLoj2()
+                        cd.AtuaDefeitos()
                     Catch ex As Exception
                     End Try
                 End If
