@@ -115,8 +115,9 @@ Public Class DetMapVendas
                 .DataIni = MapaVendas.dtpIni.Text
                 .DataFin = MapaVendas.dtpFin.Text
             End With
-            ' Keyed on the current dgv row. If this throws, the catch leaves dgvELojas with its
-            ' previous rows, and the totals computed afterwards sum those rows.
+            ' Keyed on the current dgv row. dgvELojas is cleared first, so if this throws it is
+            ' left empty and the totals computed afterwards come out zero.
+            dgvELojas.DataSource = Nothing
             dgvELojas.DataSource = Consulta.Lista2(CStr(dgv.CurrentRow.Cells(0).Value)).Tables(0)
             dgvELojas.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
             dgvELojas.Columns("Unidade").Width = 100
@@ -158,6 +159,7 @@ Public Class DetMapVendas
                 ' trims them.
                 .Origem = MapaVendas.cmbEmpresa.Text.Substring(0, 3)
             End With
+            dgv3.DataSource = Nothing
             dgv3.DataSource = Consulta.DetLstVenDet(CStr(dgv.CurrentRow.Cells(0).Value)).Tables(0)
             dgv3.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
             dgv3.Columns("Codbarras").Width = 60
@@ -313,6 +315,12 @@ Public Class DetMapVendas
         Me.Close()
     End Sub
 
+    Private Sub TrocaFoto(ByVal caminho As String)
+        Dim fotoAnterior As Image = picFoto.Image
+        picFoto.Image = Image.FromFile(caminho)
+        If fotoAnterior IsNot Nothing Then fotoAnterior.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Activated fires after Load and again each time the form regains focus, for example when the
     ''' print preview closes. Grids 2 and 3, the store totals, the photo and the sizes reload every
@@ -350,13 +358,13 @@ Public Class DetMapVendas
             ' missing, Produto.jpg from the startup folder is used. Image.FromFile keeps the file
             ' locked while the image is in use.
             If (System.IO.File.Exists(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")) = True Then
-                picFoto.Image = Image.FromFile(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")
+                TrocaFoto(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")
                 picFoto.SizeMode = PictureBoxSizeMode.StretchImage
 
             Else
 
                 If (System.IO.File.Exists(Application.StartupPath + "\FotoPro\Produto.jpg")) = True Then
-                    picFoto.Image = Image.FromFile(Application.StartupPath + "\FotoPro\Produto.jpg")
+                    TrocaFoto(Application.StartupPath + "\FotoPro\Produto.jpg")
                     picFoto.SizeMode = PictureBoxSizeMode.StretchImage
 
                 End If
@@ -367,15 +375,16 @@ Public Class DetMapVendas
 
 
         Dim wGrade As String = ""
+        Dim nRegAlt As SqlClient.SqlDataReader = Nothing
+        Dim lRegs As SqlClient.SqlDataReader = Nothing
         Try
             Dim NFamilia As New ClnProduto()
-            Dim nRegAlt As SqlClient.SqlDataReader
             nRegAlt = NFamilia.Pesqui(dgv.CurrentRow.Cells(0).Value)
             If nRegAlt.Read = True Then
                 wGrade = nRegAlt.Item("grade")
             End If
+            nRegAlt.Close()
 
-            Dim lRegs As SqlClient.SqlDataReader
             lRegs = NFamilia.ListarGrade(wGrade)
             While lRegs.Read()
                 ' Labels are matched to sizes by position, not by name. Label27 at x 510 is the
@@ -393,10 +402,14 @@ Public Class DetMapVendas
                 Label18.Text = lRegs.Item("tam10")
 
             End While
+            lRegs.Close()
 
 
         Catch ex As Exception
 
+        Finally
+            If nRegAlt IsNot Nothing Then nRegAlt.Close()
+            If lRegs IsNot Nothing Then lRegs.Close()
         End Try
 
         Try
@@ -488,13 +501,13 @@ Public Class DetMapVendas
 
         Try
             If (System.IO.File.Exists(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")) = True Then
-                picFoto.Image = Image.FromFile(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")
+                TrocaFoto(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")
                 picFoto.SizeMode = PictureBoxSizeMode.StretchImage
 
             Else
 
                 If (System.IO.File.Exists(Application.StartupPath + "\FotoPro\Produto.jpg")) = True Then
-                    picFoto.Image = Image.FromFile(Application.StartupPath + "\FotoPro\Produto.jpg")
+                    TrocaFoto(Application.StartupPath + "\FotoPro\Produto.jpg")
                     picFoto.SizeMode = PictureBoxSizeMode.StretchImage
 
                 End If
@@ -527,6 +540,7 @@ Public Class DetMapVendas
                 lblMGeral.Text = 0
             End Try
         End If
+        LeitMargemGeral.Close()
         If Trim(MapaVendas.cmbEmpresa.Text.Substring(0, 3)) = "" Then
             LeitMargemGeral = Consulta.MarGeralFam("")
         Else
@@ -543,6 +557,7 @@ Public Class DetMapVendas
 
             End Try
         End If
+        LeitMargemGeral.Close()
         lblMGeral.Text = Format(Convert.ToDouble(lblMGeral.Text), "###,##0.00")
         Label16.Text = Format(Convert.ToDouble(Label16.Text), "###,##0.00")
         Label28.Text = Format(Convert.ToDouble(Label28.Text), "###,##0.00")
@@ -559,15 +574,16 @@ Public Class DetMapVendas
         Label20.Text = "*"
         Label17.Text = "*"
         Label18.Text = "*"
+        Dim nRegAlt As SqlClient.SqlDataReader = Nothing
+        Dim lRegs As SqlClient.SqlDataReader = Nothing
         Try
             Dim NFamilia As New ClnProduto()
-            Dim nRegAlt As SqlClient.SqlDataReader
             nRegAlt = NFamilia.Pesqui(dgv.CurrentRow.Cells(0).Value)
             If nRegAlt.Read = True Then
                 wGrade = nRegAlt.Item("grade")
             End If
+            nRegAlt.Close()
 
-            Dim lRegs As SqlClient.SqlDataReader
             lRegs = NFamilia.ListarGrade(wGrade)
             While lRegs.Read()
                 Label27.Text = lRegs.Item("tam01")
@@ -582,9 +598,13 @@ Public Class DetMapVendas
                 Label18.Text = lRegs.Item("tam10")
 
             End While
+            lRegs.Close()
 
         Catch ex As Exception
 
+        Finally
+            If nRegAlt IsNot Nothing Then nRegAlt.Close()
+            If lRegs IsNot Nothing Then lRegs.Close()
         End Try
 
         CarregaGrid4()
@@ -622,13 +642,13 @@ Public Class DetMapVendas
 
         Try
             If (System.IO.File.Exists(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")) = True Then
-                picFoto.Image = Image.FromFile(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")
+                TrocaFoto(Login.wLocalFPro + "\FotoPro\" & Trim(dgv.CurrentRow.Cells(1).Value) & ".jpg")
                 picFoto.SizeMode = PictureBoxSizeMode.StretchImage
 
             Else
 
                 If (System.IO.File.Exists(Application.StartupPath + "\FotoPro\Produto.jpg")) = True Then
-                    picFoto.Image = Image.FromFile(Application.StartupPath + "\FotoPro\Produto.jpg")
+                    TrocaFoto(Application.StartupPath + "\FotoPro\Produto.jpg")
                     picFoto.SizeMode = PictureBoxSizeMode.StretchImage
 
                 End If
@@ -650,30 +670,36 @@ Public Class DetMapVendas
         Label17.Text = "*"
         Label18.Text = "*"
 
-        ' Unlike Activated and Load, this lookup is not wrapped in Try, so a click with no current
-        ' row, or a null "grade", raises here.
-        Dim NFamilia As New ClnProduto()
-        Dim nRegAlt As SqlClient.SqlDataReader
-        nRegAlt = NFamilia.Pesqui(dgv.CurrentRow.Cells(0).Value)
-        If nRegAlt.Read = True Then
-            wGrade = nRegAlt.Item("grade")
-        End If
+        ' As in Activated and Load, this lookup is wrapped in Try, so a click with no current
+        ' row, or a null "grade", is skipped here.
+        Dim nRegAlt As SqlClient.SqlDataReader = Nothing
+        Dim lRegs As SqlClient.SqlDataReader = Nothing
+        Try
+            Dim NFamilia As New ClnProduto()
+            nRegAlt = NFamilia.Pesqui(dgv.CurrentRow.Cells(0).Value)
+            If nRegAlt.Read = True Then
+                wGrade = nRegAlt.Item("grade")
+            End If
 
-        Dim lRegs As SqlClient.SqlDataReader
-        lRegs = NFamilia.ListarGrade(wGrade)
-        While lRegs.Read()
-            Label27.Text = lRegs.Item("tam01")
-            Label26.Text = lRegs.Item("tam02")
-            Label25.Text = lRegs.Item("tam03")
-            Label24.Text = lRegs.Item("tam04")
-            Label23.Text = lRegs.Item("tam05")
-            Label22.Text = lRegs.Item("tam06")
-            Label21.Text = lRegs.Item("tam07")
-            Label20.Text = lRegs.Item("tam08")
-            Label17.Text = lRegs.Item("tam09")
-            Label18.Text = lRegs.Item("tam10")
+            lRegs = NFamilia.ListarGrade(wGrade)
+            While lRegs.Read()
+                Label27.Text = lRegs.Item("tam01")
+                Label26.Text = lRegs.Item("tam02")
+                Label25.Text = lRegs.Item("tam03")
+                Label24.Text = lRegs.Item("tam04")
+                Label23.Text = lRegs.Item("tam05")
+                Label22.Text = lRegs.Item("tam06")
+                Label21.Text = lRegs.Item("tam07")
+                Label20.Text = lRegs.Item("tam08")
+                Label17.Text = lRegs.Item("tam09")
+                Label18.Text = lRegs.Item("tam10")
 
-        End While
+            End While
+        Catch ex As Exception
+        Finally
+            If nRegAlt IsNot Nothing Then nRegAlt.Close()
+            If lRegs IsNot Nothing Then lRegs.Close()
+        End Try
 
 
     End Sub
@@ -726,6 +752,10 @@ Public Class DetMapVendas
             PrintPreviewDialog1.ShowDialog()
         End If
     End Sub
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint, m_PrintDocument1.BeginPrint
+        wdados = 0
+        paginaAtual = 1
+    End Sub
     ''' <summary>
     ''' Runs once per page and picks up at row wdados, so the caller must set wdados to 0 and
     ''' paginaAtual to 1 before Print or ShowDialog. Each page leaves wdados on the first row not
@@ -777,7 +807,7 @@ Public Class DetMapVendas
         e.Graphics.DrawString(Label5.Text.ToUpper, ObjLetrinha, Brushes.Brown, LeftMargin + 0, 85, New StringFormat)
         e.Graphics.DrawString(Label6.Text, ObjLetrinha, Brushes.Blue, LeftMargin + 470, 85, New StringFormat)
         ' The filter value is printed in the header only when a filter is active.
-        If wvalor <> 0 Then
+        If Not IsNumeric(wvalor) OrElse wvalor <> 0 Then
             e.Graphics.DrawString(wvalor, ObjLetrinha, Brushes.Blue, LeftMargin + 240, 75, New StringFormat)
         End If
         CurentY = 110
@@ -788,9 +818,9 @@ Public Class DetMapVendas
         While PrintCount < MaxPerPage And wdados <= dgv.RowCount - 1
 
             ' wvalor is String and is compared with the number 0, so VB converts it to a number.
-            ' The InputBox text must therefore be numeric, or the conversion throws inside
-            ' PrintPage.
-            If wvalor = 0 Then
+            ' IsNumeric is checked first, so non-numeric text is not converted and is matched
+            ' as text below.
+            If IsNumeric(wvalor) AndAlso wvalor = 0 Then
                 ContaPg = ContaPg + 1
                 CodBarra = dgv.Rows(wdados).Cells(0).Value
                 Descricao = dgv.Rows(wdados).Cells(1).Value
@@ -810,10 +840,10 @@ Public Class DetMapVendas
                 PrintCount = PrintCount + 1
             Else
 
-                ' The match is on text, so the typed value must equal the CStr form of column 6
-                ' exactly. Rows that don't match still advance wdados but use no PrintCount, so a
+                ' The match is on the numeric value when both sides are numbers, otherwise on the
+                ' CStr form of column 6. Rows that don't match still advance wdados but use no PrintCount, so a
                 ' single page can scan many rows.
-                If CStr(dgv.Rows(wdados).Cells(6).Value) = wvalor Then
+                If CStr(dgv.Rows(wdados).Cells(6).Value) = wvalor OrElse (IsNumeric(wvalor) AndAlso IsNumeric(dgv.Rows(wdados).Cells(6).Value) AndAlso CDec(dgv.Rows(wdados).Cells(6).Value) = CDec(wvalor)) Then
                     ContaPg = ContaPg + 1
                     CodBarra = dgv.Rows(wdados).Cells(0).Value
                     Descricao = dgv.Rows(wdados).Cells(1).Value
@@ -960,7 +990,9 @@ Public Class DetMapVendas
 
         ' logo.jpg is optional and is drawn at its own size. It is loaded again on every page.
         If System.IO.File.Exists(Application.StartupPath + "\fotos\logo.jpg") = True Then
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath + "\fotos\logo.jpg"), 30, 20)
+            Using logo As Image = Image.FromFile(Application.StartupPath + "\fotos\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20)
+            End Using
 
         End If
 
