@@ -128,8 +128,8 @@ Public Class EntMercadoria
 
     End Sub
     Private Sub CarregaGrid3()
-        ' This only runs when dgv2 has rows. The selected transfer note's number and destination
-        ' scope the detail query.
+        ' This only runs when dgv2 has rows; otherwise dgv3 is cleared. The selected transfer
+        ' note's number and destination scope the detail query.
         If dgv2.RowCount - 1 >= 0 Then
             Try
                 Dim vendas As New ClnVendas
@@ -173,11 +173,16 @@ Public Class EntMercadoria
             Catch ex As Exception
 
             End Try
+        Else
+            dgv3.DataSource = Nothing
         End If
     End Sub
     Private Sub CarregaGrid4()
-        ' This has no row-count guard. With dgv2 empty, the failure is swallowed and dgv4 keeps
-        ' its previous contents.
+        ' With dgv2 empty there is no current row, so dgv4 is cleared and nothing is queried.
+        If dgv2.CurrentRow Is Nothing Then
+            dgv4.DataSource = Nothing
+            Exit Sub
+        End If
         Try
             Dim vendas As New ClnVendas
             With vendas
@@ -265,7 +270,7 @@ Public Class EntMercadoria
         wDados = 0
         lblTot.Text = 0
         While wDados <= dgv.RowCount - 1
-            lblTot.Text = lblTot.Text & dgv.Rows(wDados).Cells(4).Value & dgv.Rows(wDados).Cells(5).Value & dgv.Rows(wDados).Cells(6).Value & dgv.Rows(wDados).Cells(7).Value & dgv.Rows(wDados).Cells(8).Value & dgv.Rows(wDados).Cells(9).Value & dgv.Rows(wDados).Cells(10).Value & dgv.Rows(wDados).Cells(11).Value & dgv.Rows(wDados).Cells(12).Value & dgv.Rows(wDados).Cells(13).Value
+            lblTot.Text = Val(lblTot.Text) + Val(dgv.Rows(wDados).Cells(4).Value & "") + Val(dgv.Rows(wDados).Cells(5).Value & "") + Val(dgv.Rows(wDados).Cells(6).Value & "") + Val(dgv.Rows(wDados).Cells(7).Value & "") + Val(dgv.Rows(wDados).Cells(8).Value & "") + Val(dgv.Rows(wDados).Cells(9).Value & "") + Val(dgv.Rows(wDados).Cells(10).Value & "") + Val(dgv.Rows(wDados).Cells(11).Value & "") + Val(dgv.Rows(wDados).Cells(12).Value & "") + Val(dgv.Rows(wDados).Cells(13).Value & "")
             wDados = wDados + 1
         End While
     End Sub
@@ -292,6 +297,7 @@ Public Class EntMercadoria
                 cmbUnidade.Items.Add(dr.Item("cod_fil") & "   " & dr.Item("nomefantasia"))
             End If
         End While
+        dr.Close()
         ' This needs at least one branch with estatus "A". With none, setting index 0 throws, and
         ' Load has no Try around it.
         cmbUnidade.SelectedIndex = 0
@@ -373,6 +379,7 @@ Public Class EntMercadoria
                     Else
                         ClnProduto.GraProUni()
                     End If
+                    drProduto.Close()
                     wDados = wDados + 1
                 End While
                 MessageBox.Show("Entrada realizada com sucesso.", "Ok", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -404,9 +411,9 @@ Public Class EntMercadoria
     End Sub
 
     ''' <summary>
-    ''' This runs on every keystroke: three lookups plus four grid reloads. The description and size
-    ''' labels are cleared first. lblFornecedor is set only when the supplier query returns rows, so
-    ''' otherwise it keeps the previous text.
+    ''' This runs on every keystroke: three lookups plus four grid reloads. The description, size and
+    ''' supplier labels are cleared first. lblFornecedor is set only when the supplier query returns
+    ''' rows, so otherwise it stays empty.
     ''' </summary>
     Private Sub txtReferencia_TextChanged(sender As Object, e As System.EventArgs) Handles txtReferencia.TextChanged
         Dim ClnProduto As New ClnProduto
@@ -426,6 +433,7 @@ Public Class EntMercadoria
         lblGra08.Text = ""
         lblGra09.Text = ""
         lblGra10.Text = ""
+        lblFornecedor.Text = ""
         dr = ClnProduto.PesqRef(Trim(txtReferencia.Text))
 
         If dr.Read Then
@@ -433,6 +441,7 @@ Public Class EntMercadoria
             grade = dr.Item("grade")
             Fornec = dr.Item("fornecedor")
         End If
+        dr.Close()
 
         ' The size labels lblGra01 to lblGra10 show Tam01 to Tam10 of the reference's grade, in
         ' that order.
@@ -449,6 +458,7 @@ Public Class EntMercadoria
             lblGra09.Text = dr.Item("Tam09")
             lblGra10.Text = dr.Item("Tam10")
         End If
+        dr.Close()
 
         objFornecedor = New clnFornecedor()
         drFornec = objFornecedor.PesquisaFornec(Trim(Fornec))
@@ -456,6 +466,7 @@ Public Class EntMercadoria
         While drFornec.Read
             lblFornecedor.Text = drFornec.Item("Razao")
         End While
+        drFornec.Close()
 
         CarregaGrid()
         CarregaGrid2()
@@ -488,6 +499,11 @@ Public Class EntMercadoria
 
         PrintPreviewDialog1.Document() = m_PrintDocument
         PrintPreviewDialog1.ShowDialog()
+    End Sub
+
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wDados = 0
+        paginaAtual = 1
     End Sub
 
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
@@ -535,8 +551,8 @@ Public Class EntMercadoria
         ' text and 20 after the separator line. Ten rows reach 530.
         lineAtual = 130
 
-        wDados = 0
-        While wDados <= dgv2.RowCount - 1
+        If paginaAtual = 1 Then wDados = 0
+        While wDados <= dgv2.RowCount - 1 AndAlso lineAtual + 20 <= lineBot
             contador = 0
             e.Graphics.DrawString(dgv2.Rows(wDados).Cells(0).Value, wFontSubTit, Brushes.Black, lineStart, lineAtual, New System.Drawing.StringFormat)
             e.Graphics.DrawString(dgv2.Rows(wDados).Cells(2).Value, wFontSubTit, Brushes.Black, lineStart + 100, lineAtual, New System.Drawing.StringFormat)
@@ -560,7 +576,9 @@ Public Class EntMercadoria
         ' The logo is drawn only when fotos\logo.jpg exists under the startup folder; otherwise
         ' the header has text only.
         If System.IO.File.Exists(Application.StartupPath & "\fotos\logo.jpg") Then
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\fotos\logo.jpg"), 20, 10)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\fotos\logo.jpg")
+                e.Graphics.DrawImage(logo, 20, 10)
+            End Using
         End If
 
         e.Graphics.DrawLine(pen, lineStart, lineBot, lineEnd, lineBot)
@@ -569,9 +587,14 @@ Public Class EntMercadoria
         cont = cont + 1
         e.Graphics.DrawString("Pg : " & paginaAtual, wFontSubTit, Brushes.Black, lineEnd - 50, lineBot, New System.Drawing.StringFormat)
         paginaAtual = paginaAtual + 1
-        ' The report always ends after one page. Every dgv2 row is drawn on it, however many there
-        ' are.
-        e.HasMorePages = False
+        pen.Dispose()
+        wFontTitulo.Dispose()
+        wFontTitulo2.Dispose()
+        wFontTitulo3.Dispose()
+        wFontSubTit.Dispose()
+        wFontProduto.Dispose()
+        ' The report continues on another page while dgv2 rows remain to be drawn.
+        e.HasMorePages = wDados <= dgv2.RowCount - 1
     End Sub
 
     Private Sub dgv_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellValueChanged
