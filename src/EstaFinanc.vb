@@ -33,7 +33,7 @@ Public Class EstaFinanc
             End With
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -105,6 +105,7 @@ Public Class EstaFinanc
 
     Private Sub dgv_Click(sender As Object, e As System.EventArgs) Handles dgv.Click
         ' The grid is read-only, so the tick in column 0 is toggled here in code.
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If dgv.CurrentRow.Cells(0).Value = True Then
             dgv.CurrentRow.Cells(0).Value = False
         Else
@@ -118,11 +119,11 @@ Public Class EstaFinanc
             If dgv.Rows(wDados).Cells(0).Value = False Then
                 ' Projection scales sales to the whole month: 1500 over 10 elapsed days in a
                 ' 30-day month gives 4500.
-                dgv.Rows(wDados).Cells(3).Value = dgv.Rows(wDados).Cells(2).Value / Int(lblDiasEfet.Text) * Int(lblTotDias.Text)
+                If Int(lblDiasEfet.Text) <> 0 Then dgv.Rows(wDados).Cells(3).Value = dgv.Rows(wDados).Cells(2).Value / Int(lblDiasEfet.Text) * Int(lblTotDias.Text)
             Else
                 ' Ticked rows drop Sundays from both sides: 1200 over 12 days with 2 Sundays
                 ' passed, 30-day month with 4 Sundays, gives 1200 / 10 * 26 = 3120.
-                dgv.Rows(wDados).Cells(3).Value = dgv.Rows(wDados).Cells(2).Value / (Int(lblDiasEfet.Text) - Int(lblDomDeco.Text)) * (Int(lblTotDias.Text) - Int(lblDomingo.Text))
+                If (Int(lblDiasEfet.Text) - Int(lblDomDeco.Text)) <> 0 Then dgv.Rows(wDados).Cells(3).Value = dgv.Rows(wDados).Cells(2).Value / (Int(lblDiasEfet.Text) - Int(lblDomDeco.Text)) * (Int(lblTotDias.Text) - Int(lblDomingo.Text))
             End If
             wDados += 1
         End While
