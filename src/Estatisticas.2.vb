@@ -90,7 +90,7 @@ Partial Public Class Estatisticas
             End With
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -191,7 +191,8 @@ Partial Public Class Estatisticas
             End With
 
         Catch ex As Exception
-
+            dgvELojas.DataSource = Nothing
+            If dgvProdutos.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -314,7 +315,7 @@ Partial Public Class Estatisticas
             End With
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
