@@ -3,11 +3,12 @@ Partial Public Class Estatisticas
 
     ''' <summary>
     ''' This fills dgvVenda with sales by size for the selected product at the selected store. It
-    ''' needs a current row in both dgvELojas and dgvProdutos. Any exception is swallowed, which
-    ''' leaves the grid as it was or only partly formatted.
+    ''' needs a current row in both dgvELojas and dgvProdutos. Any exception is shown, which
+    ''' leaves the grid empty or only partly formatted.
     ''' </summary>
     Private Sub CarregaGrid8()
         Try
+            dgvVenda.DataSource = Nothing
             Dim objProduto As New ClnProduto
             With objProduto
                 ' The store code comes from column 7 of the selected store row.
@@ -83,7 +84,7 @@ Partial Public Class Estatisticas
             End With
 
         Catch ex As Exception
-
+            If dgvELojas.CurrentRow IsNot Nothing AndAlso dgvProdutos.CurrentRow IsNot Nothing Then MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -94,6 +95,7 @@ Partial Public Class Estatisticas
     ''' </summary>
     Private Sub CarregaGrid9()
         Try
+            dgvVendaG.DataSource = Nothing
             Dim objProduto As New ClnProduto
             With objProduto
                 .DataIni = dtpData.Text
@@ -160,7 +162,7 @@ Partial Public Class Estatisticas
             End With
 
         Catch ex As Exception
-
+            If dgvProdutos.CurrentRow IsNot Nothing Then MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -293,8 +295,8 @@ Partial Public Class Estatisticas
                 Dim rsTamanho As SqlClient.SqlDataReader
                 rsTamanho = objProduto.ListarGrade(cGra)
                 ' Every row read overwrites the labels, so with several rows the last one wins. If
-                ' the product is not found, or the read fails, the labels keep the previous
-                ' product's sizes.
+                ' the product is not found, the labels keep the previous product's sizes. If
+                ' the read fails, the labels are blanked.
                 Do While rsTamanho.Read = True
                     Label19.Text = rsTamanho!tam01
                     Label18.Text = rsTamanho!tam02
@@ -340,18 +342,24 @@ Partial Public Class Estatisticas
                     lblT19.Text = Label37.Text
                     lblT20.Text = Label35.Text
                 Loop
+                rsTamanho.Close()
             End If
+            rsProdutod.Close()
         Catch ex As Exception
-
+            For Each lbl As Label In New Label() {Label19, Label18, Label17, Label15, Label14, Label13, Label12, Label11, Label10, Label9, Label45, Label44, Label43, Label42, Label41, Label40, Label39, Label38, Label37, Label35, lblT01, lblT02, lblT03, lblT04, lblT05, lblT06, lblT07, lblT08, lblT09, lblT10, lblT11, lblT12, lblT13, lblT14, lblT15, lblT16, lblT17, lblT18, lblT19, lblT20}
+                lbl.Text = ""
+            Next
         End Try
 
         wdados = 0
         ' This looks for the supplier row whose column 0 equals column 9 of the selected product.
-        ' Setting wdados to RowCount ends the loop on the first match. With no match, the current
-        ' row of dgvRankFor is left unchanged, and the two figures below are read from it.
-        Do While wdados <= dgvRankFor.RowCount - 1
+        ' Setting wdados to RowCount ends the loop on the first match. With no match, the two
+        ' supplier figures below are left blank.
+        Dim bAchouFor As Boolean = False
+        Do While dgvProdutos.CurrentRow IsNot Nothing AndAlso wdados <= dgvRankFor.RowCount - 1
             If CStr(dgvRankFor.Rows(wdados).Cells(0).Value) = CStr(dgvProdutos.CurrentRow.Cells(9).Value) Then
                 dgvRankFor.CurrentCell = dgvRankFor(0, wdados)
+                bAchouFor = True
                 wdados = dgvRankFor.RowCount
             End If
             wdados = wdados + 1
@@ -361,12 +369,17 @@ Partial Public Class Estatisticas
             ' The day count is inclusive of both ends, hence the +1. For example, the 1st to the
             ' 10th is 10 days, so 45 pieces sold gives 4.50 a day.
             lblMedPec.Text = Format(Convert.ToDouble(dgvProdutos.CurrentRow.Cells(3).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
-            ' Column 2 of the matched supplier row is divided by the same inclusive day count.
-            lblMovPcDia.Text = Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(2).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
-            ' The estimate divides stock by the two-decimal text of lblMovPcDia rather than by the
-            ' unrounded rate, converting that text back with the current culture. For example, 90
-            ' pieces at 4.50 a day gives 20 days.
-            lblEstPara.Text = "Est. para " & Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(3).Value / lblMovPcDia.Text), "##,##0") & " Dias"
+            If bAchouFor Then
+                ' Column 2 of the matched supplier row is divided by the same inclusive day count.
+                lblMovPcDia.Text = Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(2).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
+                ' The estimate divides stock by the two-decimal text of lblMovPcDia rather than by the
+                ' unrounded rate, converting that text back with the current culture. For example, 90
+                ' pieces at 4.50 a day gives 20 days.
+                lblEstPara.Text = "Est. para " & Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(3).Value / lblMovPcDia.Text), "##,##0") & " Dias"
+            Else
+                lblMovPcDia.Text = ""
+                lblEstPara.Text = ""
+            End If
         Catch ex As Exception
             ' Any failure in the three calculations blanks all three labels, including any that
             ' were already set.
