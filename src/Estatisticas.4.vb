@@ -37,8 +37,8 @@ Partial Public Class Estatisticas
             dgvEGeralCor.Rows(wdados).Cells(11).Style.BackColor = Color.Lavender
         Next
 
-        ' A failed lookup is swallowed. The size labels then keep the previous product's names
-        ' while the grids show the new one.
+        ' A failed lookup is swallowed. The size labels are then blanked so no name from the
+        ' previous product is left beside the new grids.
         Try
 
             Dim Pesqui = New ClnProduto
@@ -97,10 +97,15 @@ Partial Public Class Estatisticas
                     lblT20.Text = Label35.Text
 
                 Loop
+                Ds2.Close()
 
             End If
+            Ds.Close()
 
         Catch ex As Exception
+            For Each lbl As Label In New Label() {Label19, Label18, Label17, Label15, Label14, Label13, Label12, Label11, Label10, Label9, Label45, Label44, Label43, Label42, Label41, Label40, Label39, Label38, Label37, Label35, lblT01, lblT02, lblT03, lblT04, lblT05, lblT06, lblT07, lblT08, lblT09, lblT10, lblT11, lblT12, lblT13, lblT14, lblT15, lblT16, lblT17, lblT18, lblT19, lblT20}
+                lbl.Text = ""
+            Next
 
         End Try
 
@@ -109,11 +114,11 @@ Partial Public Class Estatisticas
             ' from the startup folder is used. If that is also missing, the previous product's
             ' picture stays on screen.
             If System.IO.File.Exists(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg") Then
-                picFoto.Image = Image.FromFile(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
+                TrocaFoto(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
                 picFoto.SizeMode = PictureBoxSizeMode.StretchImage
             Else
                 If System.IO.File.Exists(Application.StartupPath & "\FotoPro\Produto.jpg") Then
-                    picFoto.Image = Image.FromFile(Application.StartupPath & "\FotoPro\Produto.jpg")
+                    TrocaFoto(Application.StartupPath & "\FotoPro\Produto.jpg")
                     picFoto.SizeMode = PictureBoxSizeMode.StretchImage
                 End If
             End If
@@ -126,11 +131,13 @@ Partial Public Class Estatisticas
         ' Selects the product's row in the ranking by matching ranking cell 0 to product cell 9,
         ' compared as strings. The later averages read dgvRankFor.CurrentRow, so this must run
         ' before them.
-        Do While wdados <= dgvRankFor.RowCount - 1
+        Dim bAchouFor As Boolean = False
+        Do While dgvProdutos.CurrentRow IsNot Nothing AndAlso wdados <= dgvRankFor.RowCount - 1
             If CStr(dgvRankFor.Rows(wdados).Cells(0).Value) = CStr(dgvProdutos.CurrentRow.Cells(9).Value) Then
                 dgvRankFor.CurrentCell() = dgvRankFor(0, wdados)
+                bAchouFor = True
                 ' Jumps past the last row so only the first match is selected. If nothing matches,
-                ' the ranking's current row stays where it was.
+                ' the two supplier figures below are left blank.
                 wdados = dgvRankFor.RowCount
             End If
             wdados += 1
@@ -140,11 +147,16 @@ Partial Public Class Estatisticas
             ' The period counts both end dates. For example, dates 1 to 10 give DateDiff 9 + 1 =
             ' 10 days, and 50 pieces sold show as 5.00 a day.
             lblMedPec.Text = Format(Convert.ToDouble(dgvProdutos.CurrentRow.Cells(3).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
-            ' Daily movement for the selected ranking row over the same inclusive day count.
-            lblMovPcDia.Text = Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(2).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
-            ' Days of stock are the ranking stock divided by the daily movement, read back from
-            ' the rounded label text. For example, 120 / 4.00 shows "Est. para 30 Dias".
-            lblEstPara.Text = "Est. para " & Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(3).Value / lblMovPcDia.Text), "##,##0") & " Dias"
+            If bAchouFor Then
+                ' Daily movement for the selected ranking row over the same inclusive day count.
+                lblMovPcDia.Text = Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(2).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
+                ' Days of stock are the ranking stock divided by the daily movement, read back from
+                ' the rounded label text. For example, 120 / 4.00 shows "Est. para 30 Dias".
+                lblEstPara.Text = "Est. para " & Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(3).Value / lblMovPcDia.Text), "##,##0") & " Dias"
+            Else
+                lblMovPcDia.Text = ""
+                lblEstPara.Text = ""
+            End If
         Catch ex As Exception
             ' Any failure, such as no current row or a non-numeric cell, blanks all three labels.
             ' No partial figures are left behind.
@@ -180,11 +192,11 @@ Partial Public Class Estatisticas
                     CarregaGrid9()
 
                     If System.IO.File.Exists(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg") Then
-                        picFoto.Image = Image.FromFile(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
+                        TrocaFoto(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
                         picFoto.SizeMode = PictureBoxSizeMode.StretchImage
                     Else
                         If System.IO.File.Exists(Application.StartupPath & "\FotoPro\Produto.jpg") Then
-                            picFoto.Image = Image.FromFile(Application.StartupPath & "\FotoPro\Produto.jpg")
+                            TrocaFoto(Application.StartupPath & "\FotoPro\Produto.jpg")
                             picFoto.SizeMode = PictureBoxSizeMode.StretchImage
                         End If
                     End If
@@ -206,11 +218,11 @@ Partial Public Class Estatisticas
                     CarregaGrid9()
 
                     If System.IO.File.Exists(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg") Then
-                        picFoto.Image = Image.FromFile(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
+                        TrocaFoto(Login.wLocalFPro & "\FotoPro\" & Trim(dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
                         picFoto.SizeMode = PictureBoxSizeMode.StretchImage
                     Else
                         If System.IO.File.Exists(Application.StartupPath & "\FotoPro\Produto.jpg") Then
-                            picFoto.Image = Image.FromFile(Application.StartupPath & "\FotoPro\Produto.jpg")
+                            TrocaFoto(Application.StartupPath & "\FotoPro\Produto.jpg")
                             picFoto.SizeMode = PictureBoxSizeMode.StretchImage
                         End If
                     End If
@@ -241,7 +253,7 @@ Partial Public Class Estatisticas
             dgvEGeralCor.Rows(wdados).Cells(11).Style.BackColor = Color.Lavender
         Next
 
-        ' Same grade lookup as in the click handler. Failures are swallowed and leave the old size
+        ' Same grade lookup as in the click handler. Failures are swallowed and blank the size
         ' names.
         Try
 
@@ -297,10 +309,15 @@ Partial Public Class Estatisticas
                     lblT20.Text = Label35.Text
 
                 Loop
+                Ds2.Close()
 
             End If
+            Ds.Close()
 
         Catch ex As Exception
+            For Each lbl As Label In New Label() {Label19, Label18, Label17, Label15, Label14, Label13, Label12, Label11, Label10, Label9, Label45, Label44, Label43, Label42, Label41, Label40, Label39, Label38, Label37, Label35, lblT01, lblT02, lblT03, lblT04, lblT05, lblT06, lblT07, lblT08, lblT09, lblT10, lblT11, lblT12, lblT13, lblT14, lblT15, lblT16, lblT17, lblT18, lblT19, lblT20}
+                lbl.Text = ""
+            Next
 
         End Try
 
@@ -318,6 +335,12 @@ Partial Public Class Estatisticas
         End Try
 
 
+    End Sub
+
+    Private Sub TrocaFoto(caminho As String)
+        Dim antiga As Image = picFoto.Image
+        picFoto.Image = Image.FromFile(caminho)
+        If antiga IsNot Nothing Then antiga.Dispose()
     End Sub
 
 
