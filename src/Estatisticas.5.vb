@@ -44,11 +44,11 @@ Partial Public Class Estatisticas
         Try
             Dim dc As New ClnProduto
             ' The product is looked up by the code in column 0 of the current row. If that fails,
-            ' the empty Catch leaves the size labels from the previous product.
-            Dim dr As SqlDataReader = dc.Pesqui(Me.dgvProdutos.CurrentRow.Cells(0).Value)
+            ' the Catch clears the size labels.
+            Using dr As SqlDataReader = dc.Pesqui(Me.dgvProdutos.CurrentRow.Cells(0).Value)
             If dr.Read Then
                 Me.cGra = dr("grade")
-                Dim drg As SqlDataReader = dc.ListarGrade(Me.cGra)
+                Using drg As SqlDataReader = dc.ListarGrade(Me.cGra)
                 ' Each grid row overwrites the labels, so if several rows come back the last one
                 ' wins.
                 While drg.Read
@@ -90,8 +90,13 @@ Partial Public Class Estatisticas
                     lblT19.Text = Label37.Text
                     lblT20.Text = Label35.Text
                 End While
+                End Using
             End If
+            End Using
         Catch ex As Exception
+            For Each lbl As System.Windows.Forms.Control In New System.Windows.Forms.Control() {Label45, Label44, Label43, Label42, Label41, Label40, Label39, Label38, Label37, Label35, lblT01, lblT02, lblT03, lblT04, lblT05, lblT06, lblT07, lblT08, lblT09, lblT10, lblT11, lblT12, lblT13, lblT14, lblT15, lblT16, lblT17, lblT18, lblT19, lblT20}
+                lbl.Text = ""
+            Next
         End Try
     End Sub
 
@@ -188,10 +193,10 @@ Partial Public Class Estatisticas
         '-----------------
         Try
             Dim dc As New ClnProduto
-            Dim dr As SqlDataReader = dc.Pesqui(Me.dgvProdutos.CurrentRow.Cells(0).Value)
+            Using dr As SqlDataReader = dc.Pesqui(Me.dgvProdutos.CurrentRow.Cells(0).Value)
             If dr.Read Then
                 Me.cGra = dr("grade")
-                Dim drg As SqlDataReader = dc.ListarGrade(Me.cGra)
+                Using drg As SqlDataReader = dc.ListarGrade(Me.cGra)
                 While drg.Read
                     ' Only this path refreshes Label9 to Label19; a click on dgvELojas leaves them
                     ' unchanged.
@@ -240,7 +245,9 @@ Partial Public Class Estatisticas
                     lblT19.Text = Label37.Text
                     lblT20.Text = Label35.Text
                 End While
+                End Using
             End If
+            End Using
         Catch ex As Exception
         End Try
 
@@ -250,7 +257,7 @@ Partial Public Class Estatisticas
         ' The first rank row whose column 0 equals the product's column 9 becomes current. Setting
         ' wdados to RowCount ends the loop after that match. If no row matches, the current rank
         ' row stays as it was and the figures below use it.
-        While wdados <= dgvRankFor.RowCount - 1
+        While dgvProdutos.CurrentRow IsNot Nothing AndAlso wdados <= dgvRankFor.RowCount - 1
             If dgvRankFor.Rows(wdados).Cells(0).Value = dgvProdutos.CurrentRow.Cells(9).Value Then
                 ' The figures below read dgvRankFor.CurrentRow, so this selection must come before
                 ' them.
