@@ -89,6 +89,7 @@ Public Class ExcProd
                 lblTot.Text = 0
 
             End If
+            drV.Close()
             'Carrega a foto no PictureBox
             Try
                 ' If no product was found, or its photo is null, this read throws and the
@@ -99,10 +100,15 @@ Public Class ExcProd
             Catch ex As Exception
                 PicFoto.Image = My.Resources.icon_perguntas
             End Try
+            dr.Close()
 
             btnSair.Focus()
         End If
 
+    End Sub
+
+    Private Sub txtBarras_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBarras.TextChanged
+        btnExcluir.Enabled = False
     End Sub
 
     Private Sub ExcProd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
