@@ -23,7 +23,7 @@ Public Class Familias
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
         Catch ex As Exception
-
+            MessageBox.Show("Ocorreu um erro ao carregar as famílias: " & ex.Message)
         End Try
     End Sub
     Private Sub CarregaGrid2()
@@ -61,6 +61,16 @@ Public Class Familias
         txtPeso08.Text = 0
         txtPeso09.Text = 0
         txtPeso10.Text = 0
+        txtPeso01.Enabled = True
+        txtPeso02.Enabled = True
+        txtPeso03.Enabled = True
+        txtPeso04.Enabled = True
+        txtPeso05.Enabled = True
+        txtPeso06.Enabled = True
+        txtPeso07.Enabled = True
+        txtPeso08.Enabled = True
+        txtPeso09.Enabled = True
+        txtPeso10.Enabled = True
 
         btnAlterar.Enabled = False
         btnNovo.Enabled = False
@@ -138,8 +148,10 @@ Public Class Familias
         btnGravar.Enabled = False
 
         btnNovo.Enabled = True
-        btnExcluir.Enabled = True
-        btnAlterar.Enabled = True
+        If V_TipoGravacao = 2 AndAlso Val(Login.wAcesso) >= 3 Then
+            btnExcluir.Enabled = True
+            btnAlterar.Enabled = True
+        End If
         btnCancelar.Enabled = False
         CarregaGrid()
 
@@ -182,6 +194,7 @@ Public Class Familias
             Else
                 cmdEstatus.Text = "Inativa"
             End If
+            r.Close()
 
             btnNovo.Enabled = True
             ' Val turns a non-numeric access level into 0, which falls below 3.
@@ -202,11 +215,16 @@ Public Class Familias
             ' the spaces after the code.
             cmbGrade.Items.Add(rs("codigo") & "   " & rs("sequencia") & "    ")
         End While
+        rs.Close()
         ' Setting the index raises cmbGrade.SelectedIndexChanged, which fills the size labels. With no
         ' grade rows this throws, and it is outside the Try.
         cmbGrade.SelectedIndex = 0
-        ' This runs after the record is loaded, so the type shown after loading is the first item.
+        ' The first item is a default; dgv_Click then shows the type and grade of the current family.
         cmbTipo.SelectedIndex = 0
+        Try
+            dgv_Click(dgv, EventArgs.Empty)
+        Catch ex As Exception
+        End Try
 
     End Sub
 
@@ -278,6 +296,7 @@ Public Class Familias
 
     Private Sub dgv_Click(sender As Object, e As System.EventArgs) Handles dgv.Click
 
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         Dim clnp As New ClnProduto
         Dim rs As SqlClient.SqlDataReader = clnp.PesqFami(dgv.CurrentRow.Cells(2).Value)
         If rs.Read Then
@@ -299,6 +318,9 @@ Public Class Familias
             Else
                 cmbTipo.Text = "Não Calculável"
             End If
+        Else
+            rs.Close()
+            Exit Sub
         End If
         If rs("estatus") = "A" Then
             cmdEstatus.Text = "Ativa"
@@ -311,9 +333,11 @@ Public Class Familias
         ' The grade code is rebuilt in the item format because a DropDownList accepts only text
         ' matching an item. Setting Text also raises TextChanged.
         Dim Tamanho As SqlClient.SqlDataReader = clntamanho.ListarGrade(rs("grade"))
+        rs.Close()
         While Tamanho.Read
             cmbGrade.Text = Tamanho("codigo") & "   " & Tamanho("sequencia") & "    "
         End While
+        Tamanho.Close()
 
         Dim Tamanho2 As SqlClient.SqlDataReader = clntamanho.ListarGrade(Trim(cmbGrade.Text.Substring(0, 3)))
         While Tamanho2.Read
@@ -329,6 +353,7 @@ Public Class Familias
             lblTam10.Text = Tamanho2("tam10")
 
         End While
+        Tamanho2.Close()
         btnGravar.Enabled = False
         btnNovo.Enabled = True
         If Val(Login.wAcesso) >= 3 Then
@@ -359,7 +384,9 @@ Public Class Familias
         btnGravar.Enabled = False
         btnCancelar.Enabled = False
         btnNovo.Enabled = True
-        btnExcluir.Enabled = True
+        If Val(Login.wAcesso) >= 3 Then
+            btnExcluir.Enabled = True
+        End If
     End Sub
 
     Private Sub cmbGrade_TextChanged(sender As Object, e As System.EventArgs) Handles cmbGrade.SelectedIndexChanged
@@ -378,6 +405,7 @@ Public Class Familias
             lblTam09.Text = rs("tam09")
             lblTam10.Text = rs("tam10")
         End While
+        rs.Close()
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
