@@ -385,6 +385,7 @@ Public Class FecCaixa
                     cmbEmpresa.Items.Add(flEmpresa("cod_fil") & "   " & flEmpresa("nomefantasia"))
                 End If
             End While
+            flEmpresa.Close()
             ' At least one branch must be listed, or index 0 throws here. Selecting it also raises
             ' cmbEmpresa_SelectedValueChanged, which loads the branch grids once before the loads
             ' below.
@@ -679,8 +680,10 @@ Public Class FecCaixa
             ' Any existing credit for this date and branch blocks the whole run, so one day's
             ' receipts are never turned into credits twice.
             If fld.Read Then
+                fld.Close()
                 MessageBox.Show("Não é possivel Realizar o Procedimento, pois ja existem Registros desta Data", "* * ATENÇÃO * *", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
+                fld.Close()
                 ' Credits are dated from dtpIni alone, so the detail grid is reloaded for that
                 ' single day before rows are read. Otherwise other days' receipts would be
                 ' credited under this date.
@@ -742,6 +745,7 @@ Public Class FecCaixa
                             n_banco = flPgt("banco")
                             n_disp = flPgt("disporc")
                         End If
+                        flPgt.Close()
                     End With
 
                     ' An exception anywhere in this block skips the rest of this row, but
