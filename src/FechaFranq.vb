@@ -54,7 +54,7 @@ Public Class FechaFranq
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub CarregaGrid2()
@@ -66,8 +66,7 @@ Public Class FechaFranq
                 .DatFin = dtpFinal.Text
             End With
             ' The first cell of the current general row picks the unit. With no current row, the
-            ' exception is caught before DataSource is assigned, so this grid keeps its previous
-            ' rows.
+            ' exception is caught and this grid is cleared.
             dgvfra.DataSource = wDadFra.LstFranqUni(CStr(dgv.CurrentRow.Cells(0).Value)).Tables(0)
             dgvfra.AlternatingRowsDefaultCellStyle.BackColor = Color.LightBlue
 
@@ -86,7 +85,8 @@ Public Class FechaFranq
 
 
         Catch ex As Exception
-
+            dgvfra.DataSource = Nothing
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub CarregaGrid3()
@@ -97,6 +97,7 @@ Public Class FechaFranq
                 .DatIni = dtpInicio.Text
                 .DatFin = dtpFinal.Text
             End With
+            dgvfrapa.DataSource = Nothing
             dgvfrapa.DataSource = wDadFra.LstFranqPA(CStr(dgv.CurrentRow.Cells(0).Value)).Tables(0)
             dgvfrapa.AlternatingRowsDefaultCellStyle.BackColor = Color.Gainsboro
 
@@ -117,7 +118,7 @@ Public Class FechaFranq
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
         Catch ex As Exception
-
+            If dgvfrapa.DataSource Is Nothing AndAlso dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub CarregaGrid4()
@@ -146,7 +147,8 @@ Public Class FechaFranq
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
         Catch ex As Exception
-
+            dgvfraEstoque.DataSource = Nothing
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -245,13 +247,13 @@ Public Class FechaFranq
 
         Dim sw2 As StreamWriter
         sw2 = New StreamWriter(Login.wLocalACBr & "\ENT.Txt", False)
-        sw2.WriteLine("BOLETO.ConfigurarDados(" & Application.StartupPath & "\cedente.ini")
+        sw2.WriteLine("BOLETO.ConfigurarDados(" & Application.StartupPath & "\cedente.ini)")
         sw2.Close()
         MessageBox.Show("Configurando Boletos")
 
         Dim sw3 As StreamWriter
         sw3 = New StreamWriter(Login.wLocalACBr & "\ENT.Txt", False)
-        sw3.WriteLine("BOLETO.IncluirTitulos(" & Application.StartupPath & "\titulos.ini,I")
+        sw3.WriteLine("BOLETO.IncluirTitulos(" & Application.StartupPath & "\titulos.ini,I)")
         sw3.Close()
         MessageBox.Show("Gerando Boletos")
 

@@ -5,7 +5,7 @@
 '   NFE.ImprimirDanfePDF(<procNFe.xml>)    DANFE as PDF in <wLocalNFePDF>/<CNPJ>/NFe/20YYMM/NFe/<key>-nfe.pdf
 '   NFE.ImprimirDanfe(<procNFe.xml>, ...)  DANFE printed on the default printer (lp)
 '   NFE.ImprimirEvento(<procEventoNFe.xml>, ...)  event printed on the default printer
-'   BOLETO.LimparLista / ConfigurarDados(cedente.ini / IncluirTitulos(titulos.ini / Imprimir   bank slips:
+'   BOLETO.LimparLista / ConfigurarDados(cedente.ini) / IncluirTitulos(titulos.ini,I) / Imprimir   bank slips:
 '                                          one page with a slip a title, from the values of the ini files
 ' The DANFE is a plain text page made from the XML, not the official layout.
 ' Usage: dotnet ACBrMonitor.dll PATH/WeldaVex.cfg
