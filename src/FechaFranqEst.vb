@@ -27,7 +27,7 @@ Public Class FechaFranqEst
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
         Catch ex As Exception
-
+            If FechaFranq.dgv.CurrentRow IsNot Nothing AndAlso FechaFranq.dgvfraEstoque.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
