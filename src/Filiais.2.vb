@@ -8,7 +8,7 @@ Partial Public Class Filiais
 
     Private Sub CarregaGrid()
 
-        ' Columns are set by name. If Lista renames or drops one, the exception is swallowed and
+        ' Columns are set by name. If Lista renames or drops one, the error is shown and
         ' the remaining widths are left unset.
         Try
 
@@ -32,7 +32,7 @@ Partial Public Class Filiais
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -178,6 +178,7 @@ Partial Public Class Filiais
         If txtRazao.Text = "" Then
             'Antes de Gravar, verifica no textbox se há a razão digitada, caso não tenha, apresenta um aviso.
             MessageBox.Show("Digite a Razão")
+            txtRazao.Enabled = True
             txtRazao.Focus()
             Exit Sub
         Else
@@ -312,10 +313,10 @@ Partial Public Class Filiais
 
     Private Sub Filiais_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         CarregaGrid()
+        Dim dr As SqlDataReader = Nothing
         Try
 
             Dim obj As New ClnFiliais
-            Dim dr As SqlDataReader
 
             ' CarregaGrid has to run first so the grid has a current row to look up. On an empty
             ' grid the lookup throws and the fields stay blank.
@@ -370,6 +371,8 @@ Partial Public Class Filiais
             ' been loaded with it.
             txtNomes.Clear()
         Catch ex As Exception
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
         ' Uses the same current row as the detail lookup, so the staff grid matches the branch
@@ -384,11 +387,11 @@ Partial Public Class Filiais
     End Sub
 
     Private Sub dgv_Click(sender As System.Object, e As System.EventArgs) Handles dgv.Click
+        Dim dr As SqlDataReader = Nothing
         Try
 
 
             Dim obj As New ClnFiliais
-            Dim dr As SqlDataReader
 
             ' The field mapping here must stay identical to the one in Filiais_Load. Both read the
             ' same columns into the same controls.
@@ -439,6 +442,9 @@ Partial Public Class Filiais
             End If
 
         Catch ex As Exception
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
         CarregaGrid2()
