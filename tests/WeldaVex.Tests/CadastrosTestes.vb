@@ -172,6 +172,8 @@ Public Class CadastrosTestes
         f.txtNomes.Text = nome
         ClicaLinha(f.dgv, 0, nome)
         f.dgvContasR.Rows(0).Cells(0).Value = True
+        ' opened twice, the one ticked instalment still counts once
+        f.btnPgtoPar.PerformClick()
         f.btnPgtoPar.PerformClick()
         f.txtValRec.Text = "100"
         f.cmbForma.SelectedIndex = f.cmbForma.FindString(forma & "  ")
@@ -231,8 +233,10 @@ Public Class CadastrosTestes
         ClicaLinha(f.dgv, 0, nome)
         f.btnAlterar.PerformClick()
         f.txtBairro.Text = "CENTRO"
+        f.txtContato.Text = "JOAO"
         f.btnGravar.PerformClick()
         Assert.Equal("CENTRO", Consulta("select bairro from transportadoras where razao = @r", New SqlParameter("@r", nome)).Rows(0)(0).ToString)
+        Assert.Equal("JOAO", Consulta("select contato from transportadoras where razao = @r", New SqlParameter("@r", nome)).Rows(0)(0).ToString)
 
         Sessao.Responder(DialogResult.Yes)
         f.btnExcluir.PerformClick()

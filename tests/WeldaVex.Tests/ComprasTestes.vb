@@ -128,6 +128,8 @@ Public Class ComprasTestes
         Sql("insert into Produtos (codbarras, descricao, grupo, cor, estatus) values ('77100001', 'BLUSA PROJECAO', 10, '01', 'A')")
         Sql("insert into ProdLoja (barras, cor, Loja, qtd01, qtd02, qtd03, qtd04, qtd05, qtd06, qtd07, qtd08, qtd09, qtd10) values ('77100001', '01', 1, 5, 0, 0, 0, 0, 0, 0, 0, 0, 0)")
         Sql("insert into cadvenda (codbarras, data, loja, qtd, venda) values ('7710000101', @d, 1, 20, 30)", "@d", Date.Today)
+        ' the same month of last year stays out of this year's forecast
+        Sql("insert into cadvenda (codbarras, data, loja, qtd, venda) values ('7710000101', @d, 1, 10, 30)", "@d", Date.Today.AddYears(-1))
         Dim linha As Object() = Nothing
         Ao("MapProjVendas", Sub(f)
                                 Dim m = DirectCast(f, MapProjVendas)

@@ -272,6 +272,18 @@ Public Class PessoalTestes
         Assert.Equal(18, CInt(b("horsai")))
         Assert.Equal(30, CInt(b("minsai")))
         Assert.Equal("HORA EXTRA", b("classificacao").ToString)
+
+        ' one punch clicked, then the current row moved to the next one: the clicked punch is changed
+        f.dtpDatFin.Value = Today.AddDays(-1)
+        Linha(f.dgvBcoH, "Seq", seq)
+        Sessao.Clicar(f.dgvBcoH)
+        Linha(f.dgvBcoH, "Seq", seguinte)
+        f.txtHSai.Text = "19"
+        f.txtMotivo.Text = "HORA EXTRA"
+        f.btnAtualizar.PerformClick()
+        Dim saida = Function(s As String) CInt(Consulta("select horsai from BcoHoras where Sequencia = @s", New SqlParameter("@s", CInt(s))).Rows(0)(0))
+        Assert.Equal(19, saida(seq))
+        Assert.Equal(17, saida(seguinte))
     End Sub
 
 End Class

@@ -89,7 +89,7 @@ Public Class VendasTestes
         Dim p = Sessao.Entrar()
         Produto(9101, "91010001")
         Venda(910101, #3/10/2019#, "91010001", "01", 3, 150, 0)
-        Dim vendas = "", detalhe = "", fatia As Double = 0, rotulo = ""
+        Dim vendas = "", detalhe = "", fatia As Double = 0, rotulo = "", nome = ""
         Sessao.AoAbrir("MapaVendas",
             Sub(f)
                 Dim m = DirectCast(f, MapaVendas)
@@ -103,6 +103,9 @@ Public Class VendasTestes
                     Sub(d)
                         Dim dm = DirectCast(d, DetMapVendas)
                         detalhe = CStr(Linha(dm.dgv, 0, "91010001").Cells("Vendas").Value)
+                        ' a product of no grade clicked shows its name
+                        Sessao.Clicar(dm.dgv)
+                        nome = dm.lblNomeProduto.Text
                         d.Close()
                     End Sub)
                 Sessao.AoAbrir("GraficoMapa",
@@ -123,6 +126,7 @@ Public Class VendasTestes
         Abrir(p.MapaDeVendasMovimentaçãoToolStripMenuItem)
         Assert.Equal(3D, CDec(vendas))
         Assert.Equal(3D, CDec(detalhe))
+        Assert.Equal("PRODUTO 91010001", nome)
         Assert.Equal(3D, CDec(rotulo.Substring(10)))
         Assert.Equal(100.0, fatia)
     End Sub
@@ -157,7 +161,10 @@ Public Class VendasTestes
         Venda(910301, #5/10/2019#, "91030001", "01", 3, 90)
         Venda(910302, #5/11/2019#, "91030001", "01", 1, 30)
         Venda(910303, #6/1/2019#, "91030001", "01", 5, 150)
-        Dim clientes = "", pecas = "", pa = "", total = ""
+        ' A month whose only cash entry sold no pieces: the unit is still listed, with 0 pieces.
+        Sql("insert into caixa (codigo, controle, dataoper, descricao, documento, formapgt, unidade, usuario, valor, tiplan) values (0, 'R', @p0, 'RECEBIMENTO', '912001', @p1, 1, 'caixa', 40, 'R')",
+            #1/15/2018#, FormaSomaFec())
+        Dim clientes = "", pecas = "", pa = "", total = "", semPecas = ""
         Sessao.AoAbrir("MapaPA",
             Sub(f)
                 Dim m = DirectCast(f, MapaPA)
@@ -166,9 +173,13 @@ Public Class VendasTestes
                 Dim r = Linha(m.dgv, 0, 1)
                 clientes = CStr(r.Cells("Clientes").Value) : pecas = CStr(r.Cells("Peças").Value) : pa = CStr(r.Cells("PA").Value)
                 total = m.lblTotal.Text
+                m.dtpIni.Value = #1/1/2018#
+                m.dtpFin.Value = #1/31/2018#
+                semPecas = CStr(Linha(m.dgv, 0, 1).Cells("Peças").Value)
                 f.Close()
             End Sub)
         Abrir(p.PADeVendedoresToolStripMenuItem)
+        Assert.Equal(0D, CDec(semPecas))
         Assert.Equal("2", clientes)
         Assert.Equal(4D, CDec(pecas))
         Assert.Equal("2,00", pa)
@@ -272,6 +283,8 @@ Public Class VendasTestes
                 c.txtValor.Text = "65,50"
                 Depois(f, Sub()
                               ' Yes is the first button of the question, the one Sessao presses.
+                              c.btnGravar.PerformClick()
+                              ' saved again as it stands, the value is not read a hundred times larger
                               c.btnGravar.PerformClick()
                               f.Close()
                           End Sub)
