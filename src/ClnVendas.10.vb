@@ -3,18 +3,14 @@ Imports System.Data.SqlClient
 
 Partial Public Class ClnVendas
 
-    Private Shared Function SqlTexto(ByVal valor As Object) As String
-        Return Replace(CStr(valor), "'", "''")
-    End Function
-
     Public Sub AtuaDefeitos()
         Dim strSql As New StringBuilder
         strSql.Append(" UPDATE Defeitos ")
         strSql.Append(" SET ")
-        strSql.Append(" Controle = '" & SqlTexto(_estatus) & "' ")
+        strSql.Append(" Controle = '" & EscapaSql(_estatus) & "' ")
 
         strSql.Append(" WHERE ")
-        strSql.Append(" Sequencia = '" & SqlTexto(_Sequencia) & "'")
+        strSql.Append(" Sequencia = '" & EscapaSql(_Sequencia) & "'")
 
         Dim cln As New ClConBanco
         cln.ExecutaComando(strSql.ToString())
@@ -149,9 +145,9 @@ Partial Public Class ClnVendas
         Dim strSql As New StringBuilder
         strSql.Append(" UPDATE PedidoFranquia ")
         strSql.Append(" SET ")
-        strSql.Append(" Observacao = '" & SqlTexto(_Observacao) & "' ")
+        strSql.Append(" Observacao = '" & EscapaSql(_Observacao) & "' ")
         strSql.Append(" WHERE ")
-        strSql.Append(" pedido = '" & SqlTexto(_Sequencia) & "' ")
+        strSql.Append(" pedido = '" & EscapaSql(_Sequencia) & "' ")
 
         Dim cln As New ClConBanco
         cln.ExecutaComando(strSql.ToString())
@@ -234,7 +230,7 @@ Partial Public Class ClnVendas
 
         strSql.Append(" DELETE FROM Creditos ")
 
-        strSql.Append(" WHERE dataoper >= '" & SqlTexto(Trim(Nome)) & "' and dataoper <= '" & SqlTexto(_Data) & "'")
+        strSql.Append(" WHERE dataoper >= '" & EscapaSql(Trim(Nome)) & "' and dataoper <= '" & EscapaSql(_Data) & "'")
         Dim cln As New ClConBanco
         cln.ExecutaComando(strSql.ToString())
     End Sub
@@ -254,7 +250,7 @@ Partial Public Class ClnVendas
 
         strSql.Append(" DELETE from creditos ")
 
-        strSql.Append(" WHERE sequencia = '" & SqlTexto(Trim(Nome)) & "'")
+        strSql.Append(" WHERE sequencia = '" & EscapaSql(Trim(Nome)) & "'")
 
         Dim cln As New ClConBanco
         cln.ExecutaComando(strSql.ToString())
@@ -361,7 +357,7 @@ Partial Public Class ClnVendas
         Dim strSql As New StringBuilder
         strSql.Append(" select CNPJFra as CNPJ, Empresa, SeqNFe, NFe, 'Verificar' as St")
         strSql.Append(" from PedidoFranquia")
-        strSql.Append(" where SUBSTRING (nfe,8,2) = " & CInt(_Mes).ToString("00") & " and SUBSTRING (nfe,6,2) = " & CInt(_Ano).ToString("00") & " and SUBSTRING (NFe,10,14) = '" & SqlTexto(strDescricao) & "' and SeqNFe > 0 group by CNPJFra, Empresa, SeqNFe, NFe")
+        strSql.Append(" where SUBSTRING (nfe,8,2) = " & CInt(_Mes).ToString("00") & " and SUBSTRING (nfe,6,2) = " & CInt(_Ano).ToString("00") & " and SUBSTRING (NFe,10,14) = '" & EscapaSql(strDescricao) & "' and SeqNFe > 0 group by CNPJFra, Empresa, SeqNFe, NFe")
         Dim cln As New ClConBanco
         Return cln.RetornaDataSet(strSql.ToString())
     End Function
@@ -374,7 +370,7 @@ Partial Public Class ClnVendas
     End Function
     Public Function ListaGDetPreco(ByRef strDescricao As String) As DataSet
         Dim strSql As New StringBuilder
-        strSql.Append(" select vwprodppreco.Valor, vwprodppreco.Barras, SUM(vwprodppreco.qtd01+vwprodppreco.qtd02+vwprodppreco.qtd03+vwprodppreco.qtd04+vwprodppreco.qtd05+vwprodppreco.qtd06+vwprodppreco.qtd07+vwprodppreco.qtd08+vwprodppreco.qtd09+vwprodppreco.qtd10) as Qtd, Filiais.nomefantasia as Unidade from vwprodppreco, Filiais where vwprodppreco.Loja = Filiais.cod_fil and vwprodppreco.Valor = '" & SqlTexto(Trim(strDescricao)) & "' group by vwprodppreco.Valor, vwprodppreco.Barras, Filiais.nomefantasia")
+        strSql.Append(" select vwprodppreco.Valor, vwprodppreco.Barras, SUM(vwprodppreco.qtd01+vwprodppreco.qtd02+vwprodppreco.qtd03+vwprodppreco.qtd04+vwprodppreco.qtd05+vwprodppreco.qtd06+vwprodppreco.qtd07+vwprodppreco.qtd08+vwprodppreco.qtd09+vwprodppreco.qtd10) as Qtd, Filiais.nomefantasia as Unidade from vwprodppreco, Filiais where vwprodppreco.Loja = Filiais.cod_fil and vwprodppreco.Valor = '" & EscapaSql(Trim(strDescricao)) & "' group by vwprodppreco.Valor, vwprodppreco.Barras, Filiais.nomefantasia")
 
         Dim cln As New ClConBanco
         Return cln.RetornaDataSet(strSql.ToString())
@@ -388,7 +384,7 @@ Partial Public Class ClnVendas
     End Function
     Public Function PesqVendedor(ByVal nome As String) As SqlDataReader
         Dim strSql As New StringBuilder
-        strSql.Append("select codigo from ContasFun where documento = '" & SqlTexto(nome) & "' and empresa = " & _Empresa)
+        strSql.Append("select codigo from ContasFun where documento = '" & EscapaSql(nome) & "' and empresa = " & _Empresa)
         Dim cln As New ClConBanco
         Return cln.RetornaDataReader(strSql.ToString())
 
@@ -587,7 +583,7 @@ Partial Public Class ClnVendas
     End Function
     Public Function CancePgCaixa(ByVal nome As String) As SqlDataReader
 
-        Dim strSql As String = "delete from caixa where sequencia = '" & SqlTexto(Trim(nome)) & "'"
+        Dim strSql As String = "delete from caixa where sequencia = '" & EscapaSql(Trim(nome)) & "'"
 
         Dim cln As New ClConBanco
         Return cln.RetornaDataReader(strSql.ToString())
