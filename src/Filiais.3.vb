@@ -5,12 +5,13 @@ Partial Public Class Filiais
 
     ''' <summary>
     ''' Loads the branch whose key is in column 3 of the selected row. Fields are filled in order,
-    ''' so an exception part way through, such as a null column, is swallowed. The earlier fields
-    ''' stay set and the later ones keep their previous values.
+    ''' so an exception part way through, such as a null column, is shown and the code is cleared
+    ''' so the branch cannot be edited. The earlier fields stay set and the later ones keep their
+    ''' previous values.
     ''' </summary>
     Private Sub dgv_DoubleClick(sender As Object, e As System.EventArgs) Handles dgv.DoubleClick
+        Dim l As SqlDataReader = Nothing
         Try
-            Dim l As SqlDataReader
             Dim clnObj As New ClnFiliais
 
             l = clnObj.ListarUsuario(dgv.CurrentRow.Cells(3).Value)
@@ -64,7 +65,10 @@ Partial Public Class Filiais
 
 
         Catch ex As Exception
-
+            txtCodigo.Text = ""
+            MessageBox.Show(ex.Message)
+        Finally
+            If l IsNot Nothing Then l.Close()
         End Try
 
 
@@ -119,8 +123,8 @@ Partial Public Class Filiais
             btnExcluir.Enabled = False
             btnNovo.Enabled = False
             mskcnpj.Focus()
-            ' Sets the state to the first list item, replacing the state loaded from the record.
-            cmbEstado.SelectedIndex = 0
+            ' Sets the state to the first list item only when the record left it empty.
+            If cmbEstado.Text = "" Then cmbEstado.SelectedIndex = 0
             V_TipoGravacao = 2
 
         End If
@@ -185,15 +189,18 @@ Partial Public Class Filiais
             End If
 
         Catch ex As Exception
-
+            txtCodigo.Text = ""
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
         End Try
     End Sub
 
     Private Sub btnRelacao_Click(sender As System.Object, e As System.EventArgs) Handles btnRelacao.Click
-        ' wdados and paginaAtual are form-level and shared by every PrintPage handler. They are
-        ' reset here because the handlers advance them.
+        ' wdados, paginaAtual and the roster's totals are form-level, carried from page to page and
+        ' shared by every PrintPage handler. They are reset here because the handlers advance them.
         wdados = 0
         paginaAtual = 1
+        totalHorarios7x1 = 0
+        totalHorarios12x36 = 0
         ' Yes prints the roster with work hours, No prints m_PrintDocument4, and Cancel prints
         ' nothing. The caption shows the branch code.
         Dim msg As Integer = MessageBox.Show("Deseja Imprimir a Relação com Horário? " & txtRazao.Text, txtCodigo.Text, MessageBoxButtons.YesNoCancel)
@@ -260,12 +267,6 @@ Partial Public Class Filiais
         Dim messageEntrada3 As String
         Dim messageEntrada3I As String
 
-        Dim totalHorarios7x1 As Integer
-        Dim totalHorarios12x36 As Integer
-
-        totalHorarios7x1 = 0
-        totalHorarios12x36 = 0
-
 
         Dim fontBoldStyle As New Font("Tahoma", 9, FontStyle.Bold)
         Dim fontTitleStyle As New Font("Tahoma", 15, FontStyle.Bold)
@@ -313,6 +314,7 @@ Partial Public Class Filiais
 
         While (wdados <= dgvFunc.RowCount - 1)
 
+            If textoImpress > bottomMargin - 30 Then Exit While
             lineCont += 1
 
             messageCod = dgvFunc.Rows(wdados).Cells(0).Value
@@ -346,6 +348,7 @@ Partial Public Class Filiais
                 messageEntrada3I = ""
 
             End If
+            oReader.Close()
 
             ' Each row's top is currentY plus linesPerPage line heights, and linesPerPage rises by
             ' 2 per row, so rows sit two font heights apart. With a line height of 15, rows start
@@ -385,6 +388,7 @@ Partial Public Class Filiais
 
 
         End While
+        Dim proximaLinha As Integer = wdados
 
         ' Fills the rest of the page with empty ruled lines, keeping the same spacing after the
         ' last row, until the next line would fall within 30 units of the bottom margin. wdados
@@ -409,7 +413,9 @@ Partial Public Class Filiais
 
             ' logo.jpg is read from the application folder on every page. If it is missing or
             ' unreadable, the page prints without it.
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\logo.jpg"), 30, 20, 80, 60)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20, 80, 60)
+            End Using
         Catch ex As Exception
 
         End Try
@@ -426,15 +432,17 @@ Partial Public Class Filiais
 
         paginaAtual = paginaAtual + 1
 
-        ' The job is always a single page, and every row is drawn on it whatever the row count.
-        e.HasMorePages = False
+        ' Rows that do not fit above the bottom margin continue on the next page.
+        e.HasMorePages = proximaLinha <= dgvFunc.RowCount - 1
+        If e.HasMorePages Then wdados = proximaLinha
 
 
     End Sub
 
     ''' <summary>
     ''' The month name goes into the receipt heading, and the day count multiplies each daily value.
-    ''' Cancelling a prompt returns an empty string, and printing still goes ahead.
+    ''' Cancelling the month prompt returns an empty string, and printing still goes ahead; a day
+    ''' count that is not a number prints nothing.
     ''' </summary>
     Private Sub btnValeT_Click(sender As System.Object, e As System.EventArgs) Handles btnValeT.Click
 
@@ -460,6 +468,7 @@ Partial Public Class Filiais
 
         ' Exibir as Messagems, o título, e valor padrão.
         MyValue2 = InputBox(Message2, Title, Default_Renamed, 200, 200)
+        If Not IsNumeric(MyValue2) Then Exit Sub
         wwdesc = MyValue
         wqtd = MyValue2
         wdados = 0
@@ -585,6 +594,7 @@ Partial Public Class Filiais
 
             End If
 
+            oReader.Close()
             ' This runs even when the employee lookup found nothing, in which case tipovt is
             ' empty.
             oReader = clnObj.ListarVale(tipovt)
@@ -594,6 +604,7 @@ Partial Public Class Filiais
                 valcentro = oReader.Item("valor")
 
             End If
+            oReader.Close()
 
             '___________________________________________
             If Status = "A" And vale = "S" Then
