@@ -172,6 +172,12 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs _
 
         i = i + CInt(TerceiraParteFont.GetHeight(e.Graphics))
         i = i + 1
+        caneta.Dispose()
+        myFont.Dispose()
+        arialBoldFont.Dispose()
+        arialBoldFont2.Dispose()
+        SegundaParteFont.Dispose()
+        TerceiraParteFont.Dispose()
 
         ' Incrementa o contador da página
         paginaAtual = paginaAtual + 1
@@ -341,6 +347,7 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs _
             Dim image As System.Drawing.Image
             image = System.Drawing.Image.FromFile(Application.StartupPath & "\fotos\logo.jpg")
             e.Graphics.DrawImage(image, 20, 10)
+            image.Dispose()
         End If
 
 
@@ -389,7 +396,7 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs _
         Dim Titulo, Padrao As String
 
         Titulo = txtRazao.Text
-        Padrao = txtValCota.Text
+        Padrao = Replace(txtValCota.Text, ".", ",")
 
         Resp = InputBox(Msg, Titulo, Padrao, 30, 500)
 
@@ -409,10 +416,11 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs _
                     .ValCota = vCota
                 End With
                 Cota.AtuCota()
-                ' This runs only after AtuCota returns. If the update throws, the exception is
-                ' swallowed and the box keeps its old value.
+                ' This runs only after AtuCota returns. If the update throws, the error is
+                ' shown and the box keeps its old value.
                 txtValCota.Text = vCota
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
