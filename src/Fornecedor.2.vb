@@ -67,8 +67,7 @@ Partial Public Class Fornecedor
     End Sub
 
     Sub CarregaGrid3()
-        ' Failures are swallowed here. Whatever was assigned before the failing step stays on
-        ' screen.
+        ' On a failure, such as having no current supplier row, the grid is cleared.
         Try
             Dim cln As New ClnContas
 
@@ -92,7 +91,7 @@ Partial Public Class Fornecedor
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             End With
         Catch ex As Exception
-
+            dgvContasP.DataSource = Nothing
         End Try
 
     End Sub
@@ -132,7 +131,7 @@ Partial Public Class Fornecedor
             End With
 
         Catch ex As Exception
-
+            dgvProdutos.DataSource = Nothing
         End Try
     End Sub
 
@@ -168,7 +167,7 @@ Partial Public Class Fornecedor
             End With
 
         Catch ex As Exception
-
+            dgvProIna.DataSource = Nothing
         End Try
     End Sub
 
@@ -320,6 +319,18 @@ Partial Public Class Fornecedor
             Exit Sub
         End If
 
+        If cmbEstatus.Text = "" Then
+            MessageBox.Show("Selecione o Status")
+            cmbEstatus.Focus()
+            Exit Sub
+        End If
+
+        If cmbDisponivel.Text = "" Then
+            MessageBox.Show("Selecione a Disponibilidade")
+            cmbDisponivel.Focus()
+            Exit Sub
+        End If
+
         Dim cln As New clnFornecedor
         With cln
             .nome = Trim(txtNome.Text)
@@ -341,8 +352,8 @@ Partial Public Class Fornecedor
             ' The discount is always saved as 0 from this screen.
             .Desconto = 0
             .Referencia = Trim(txtReferencia.Text)
-            ' Only the first letter of each combo is stored. An empty combo text makes Substring
-            ' throw before anything is saved.
+            ' Only the first letter of each combo is stored. An empty combo text is rejected
+            ' before anything is saved.
             .estatus = cmbEstatus.Text.Substring(0, 1)
             .Disponivel = cmbDisponivel.Text.Substring(0, 1)
             ' Converts the Brazilian number format to a dot decimal, e.g. "1.234,56" becomes
