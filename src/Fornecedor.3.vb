@@ -6,7 +6,7 @@ Partial Public Class Fornecedor
     ''' Clearing the other search box raises its TextChanged only when that box held text.
     ''' </summary>
     Private Sub txtNomes_TextChanged(sender As Object, e As EventArgs) Handles txtNomes.TextChanged
-        TextBox1.Clear()
+        If txtNomes.Text <> "" Then TextBox1.Clear()
         CarregaGrid()
         CarregaGrid2()
         CarregaGrid3()
@@ -42,7 +42,7 @@ Partial Public Class Fornecedor
     End Sub
 
     ''' <summary>
-    ''' Loads the supplier from cell 4 of the clicked row. Any exception, such as a DBNull column,
+    ''' Loads the supplier from cell 4 of the clicked row. Any exception, such as a failed lookup,
     ''' stops filling fields at that point and leaves both buttons unchanged.
     ''' </summary>
     Private Sub dgv_Click(sender As Object, e As EventArgs) Handles dgv.Click
@@ -53,24 +53,24 @@ Partial Public Class Fornecedor
 
             If reader.Read Then
                 Label4.Text = reader("cod_for")
-                txtNome.Text = reader("razao")
-                txtNomeFant.Text = reader("nomefantasia")
-                txtEndereco.Text = reader("endereco")
-                txtBairro.Text = reader("bairro")
-                txtCidade.Text = reader("cidade")
-                txtEmail.Text = reader("email")
-                txtcontato.Text = reader("contato")
-                cmbEstado.Text = reader("estado")
-                mskCEP.Text = reader("cep")
-                mskCPF_CNPJ.Text = reader("cnpj")
+                txtNome.Text = reader("razao").ToString()
+                txtNomeFant.Text = reader("nomefantasia").ToString()
+                txtEndereco.Text = reader("endereco").ToString()
+                txtBairro.Text = reader("bairro").ToString()
+                txtCidade.Text = reader("cidade").ToString()
+                txtEmail.Text = reader("email").ToString()
+                txtcontato.Text = reader("contato").ToString()
+                cmbEstado.Text = reader("estado").ToString()
+                mskCEP.Text = reader("cep").ToString()
+                mskCPF_CNPJ.Text = reader("cnpj").ToString()
                 ' Spaces are stripped so the mask places the raw digits itself.
-                mskTelefone.Text = CStr(reader("telefone")).Replace(" ", "")
+                mskTelefone.Text = reader("telefone").ToString().Replace(" ", "")
                 ' Format returns a string, which is then parsed back into a Date using the current
                 ' culture. This only reads correctly where that culture orders dates as day/month.
-                dtpData.Value = Format(reader("Data"), "dd/MM/yyyy")
-                txtSite.Text = reader("site")
-                txtReferencia.Text = reader("cod_aux")
-                txtCompra.Text = reader("compra")
+                If Not IsDBNull(reader("Data")) Then dtpData.Value = Format(reader("Data"), "dd/MM/yyyy")
+                txtSite.Text = reader("site").ToString()
+                txtReferencia.Text = reader("cod_aux").ToString()
+                txtCompra.Text = reader("compra").ToString()
                 ' A DBNull in condpagamento cannot be cast to String. It falls back to empty here
                 ' so it does not abort the rest of the fill.
                 Try
@@ -78,23 +78,24 @@ Partial Public Class Fornecedor
                 Catch ex As Exception
                     txtCondPgto.Text = ""
                 End Try
-                mskFax.Text = CStr(reader("fax")).Replace(" ", "")
+                mskFax.Text = reader("fax").ToString().Replace(" ", "")
 
                 ' Only "A" shows as active and only "D" shows as available. Any other stored
-                ' value, DBNull excepted, shows the opposite choice.
-                If CStr(reader("estatus")) = "A" Then
+                ' value, DBNull included, shows the opposite choice.
+                If reader("estatus").ToString() = "A" Then
                     cmbEstatus.Text = "Ativo"
                 Else
                     cmbEstatus.Text = "Inativo"
                 End If
 
-                If CStr(reader("Disponivel")) = "D" Then
+                If reader("Disponivel").ToString() = "D" Then
                     cmbDisponivel.Text = "Disponível"
                 Else
                     cmbDisponivel.Text = "Não Disponível"
                 End If
 
             End If
+            reader.Close()
             ' This is reached even when reader.Read finds no row.
             btnAlterar.Enabled = True
             btnExcluir.Enabled = True
@@ -137,41 +138,42 @@ Partial Public Class Fornecedor
 
             If reader.Read Then
                 Label4.Text = reader("cod_for")
-                txtNome.Text = reader("razao")
-                txtNomeFant.Text = reader("nomefantasia")
-                txtEndereco.Text = reader("endereco")
-                txtBairro.Text = reader("bairro")
-                txtCidade.Text = reader("cidade")
-                txtEmail.Text = reader("email")
-                txtcontato.Text = reader("contato")
-                cmbEstado.Text = reader("estado")
-                mskCEP.Text = reader("cep")
-                mskCPF_CNPJ.Text = reader("cnpj")
-                mskTelefone.Text = CStr(reader("telefone")).Replace(" ", "")
-                dtpData.Value = Format(reader("Data"), "dd/MM/yyyy")
-                txtSite.Text = reader("site")
-                txtReferencia.Text = reader("cod_aux")
-                txtCompra.Text = reader("compra")
+                txtNome.Text = reader("razao").ToString()
+                txtNomeFant.Text = reader("nomefantasia").ToString()
+                txtEndereco.Text = reader("endereco").ToString()
+                txtBairro.Text = reader("bairro").ToString()
+                txtCidade.Text = reader("cidade").ToString()
+                txtEmail.Text = reader("email").ToString()
+                txtcontato.Text = reader("contato").ToString()
+                cmbEstado.Text = reader("estado").ToString()
+                mskCEP.Text = reader("cep").ToString()
+                mskCPF_CNPJ.Text = reader("cnpj").ToString()
+                mskTelefone.Text = reader("telefone").ToString().Replace(" ", "")
+                If Not IsDBNull(reader("Data")) Then dtpData.Value = Format(reader("Data"), "dd/MM/yyyy")
+                txtSite.Text = reader("site").ToString()
+                txtReferencia.Text = reader("cod_aux").ToString()
+                txtCompra.Text = reader("compra").ToString()
                 Try
                     txtCondPgto.Text = reader("condpagamento")
                 Catch ex As Exception
                     txtCondPgto.Text = ""
                 End Try
-                mskFax.Text = CStr(reader("fax")).Replace(" ", "")
+                mskFax.Text = reader("fax").ToString().Replace(" ", "")
 
-                If CStr(reader("estatus")) = "A" Then
+                If reader("estatus").ToString() = "A" Then
                     cmbEstatus.Text = "Ativo"
                 Else
                     cmbEstatus.Text = "Inativo"
                 End If
 
-                If CStr(reader("Disponivel")) = "D" Then
+                If reader("Disponivel").ToString() = "D" Then
                     cmbDisponivel.Text = "Disponível"
                 Else
                     cmbDisponivel.Text = "Não Disponível"
                 End If
 
             End If
+            reader.Close()
             ' Double-click also switches to the second tab.
             TabControl1.SelectedIndex = 1
             btnAlterar.Enabled = True
@@ -197,6 +199,7 @@ Partial Public Class Fornecedor
             ' description. Sequences longer than six characters are truncated.
             cmbProdutos.Items.Add((CStr(readerfor("Sequencia")) & "      ").Substring(0, 6) & readerfor("Descricao"))
         End While
+        readerfor.Close()
 
         Try
             ' The Try covers an empty product list, where index 0 does not exist.
@@ -211,8 +214,9 @@ Partial Public Class Fornecedor
         While readerBanco.Read
             cmbBanco.Items.Add(readerBanco("codigo") & "  " & readerBanco("Conta") & " - " & readerBanco("Banco"))
         End While
-        ' Unlike the product list, this is unguarded and throws when no bank is listed.
-        cmbBanco.SelectedIndex = 0
+        readerBanco.Close()
+        ' Unlike the product list, this is guarded by a count check rather than a Try.
+        If cmbBanco.Items.Count > 0 Then cmbBanco.SelectedIndex = 0
         cmbEstatus.SelectedIndex = 0
         cmbDisponivel.SelectedIndex = 0
 
@@ -246,7 +250,7 @@ Partial Public Class Fornecedor
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
-        txtNomes.Clear()
+        If TextBox1.Text <> "" Then txtNomes.Clear()
         CarregaGrid()
         CarregaGrid2()
         CarregaGrid3()
@@ -323,8 +327,8 @@ Partial Public Class Fornecedor
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         cmbBanco.Enabled = False
-        ' A bill must be selected, shown by a sequence above 0, and an amount entered.
-        If Val(lblSeq.Text) > 0 And Val(txtValPgto.Text) > 0 Then
+        ' A bill must be selected, shown by a sequence above 0, an amount entered and a bank listed.
+        If Val(lblSeq.Text) > 0 And Val(Replace(txtValPgto.Text, ",", ".")) > 0 And cmbBanco.Text <> "" Then
             Dim vValor As String = lblValor.Text
             Dim vValorPg As String = txtValPgto.Text
             vValor = Replace(vValor, ".", "")
@@ -348,7 +352,7 @@ Partial Public Class Fornecedor
             End With
             cnta.AlterarPg()
 
-            If Val(txtValPgto.Text) > 0 Then
+            If Val(vValorPg) > 0 Then
                 Dim clBanco As New ClnBancos
                 With clBanco
                     .Registro = Format(Date.Now, "dd/MM/yyyy")
@@ -369,7 +373,7 @@ Partial Public Class Fornecedor
                 Try
                     clBanco.GraLancFolhaCaixa()
                 Catch ex As Exception
-
+                    MessageBox.Show("Ocorreu um erro, Efetuar o lançamento no caixa manualmente..")
                 End Try
             End If
             ' A partial payment leaves a remainder. Paying the full amount or more skips the
