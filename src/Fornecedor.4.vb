@@ -14,26 +14,26 @@ Partial Public Class Fornecedor
             If dr.Read = True Then
                 Label4.Text = dr("cod_for")
 
-                txtNome.Text = dr("razao")
-                txtNomeFant.Text = dr("nomefantasia")
-                txtEndereco.Text = dr("endereco")
-                txtBairro.Text = dr("bairro")
-                txtCidade.Text = dr("cidade")
-                txtEmail.Text = dr("email")
-                txtcontato.Text = dr("contato")
+                txtNome.Text = dr("razao").ToString()
+                txtNomeFant.Text = dr("nomefantasia").ToString()
+                txtEndereco.Text = dr("endereco").ToString()
+                txtBairro.Text = dr("bairro").ToString()
+                txtCidade.Text = dr("cidade").ToString()
+                txtEmail.Text = dr("email").ToString()
+                txtcontato.Text = dr("contato").ToString()
 
-                cmbEstado.Text = dr("estado")
+                cmbEstado.Text = dr("estado").ToString()
 
-                mskCEP.Text = dr("cep")
-                mskCPF_CNPJ.Text = dr("cnpj")
+                mskCEP.Text = dr("cep").ToString()
+                mskCPF_CNPJ.Text = dr("cnpj").ToString()
                 ' Spaces are removed so the stored number fits the mask.
-                mskTelefone.Text = CStr(dr("telefone")).Replace(" ", "")
+                mskTelefone.Text = dr("telefone").ToString().Replace(" ", "")
                 ' The date is formatted to text and then converted back to a Date, which relies on
                 ' the current culture reading dd/MM/yyyy.
-                dtpData.Value = Format(dr("Data"), "dd/MM/yyyy")
-                txtSite.Text = dr("site")
-                txtReferencia.Text = dr("cod_aux")
-                txtCompra.Text = dr("compra")
+                If Not IsDBNull(dr("Data")) Then dtpData.Value = Format(dr("Data"), "dd/MM/yyyy")
+                txtSite.Text = dr("site").ToString()
+                txtReferencia.Text = dr("cod_aux").ToString()
+                txtCompra.Text = dr("compra").ToString()
                 ' A missing or null payment condition leaves the field empty instead of stopping
                 ' the remaining fields.
                 Try
@@ -42,26 +42,27 @@ Partial Public Class Fornecedor
                     txtCondPgto.Text = ""
                 End Try
 
-                mskFax.Text = CStr(dr("fax")).Replace(" ", "")
+                mskFax.Text = dr("fax").ToString().Replace(" ", "")
                 ' Any status other than "A" shows as inactive.
-                If CStr(dr("estatus")) = "A" Then
+                If dr("estatus").ToString() = "A" Then
                     cmbEstatus.Text = "Ativo"
                 Else
                     cmbEstatus.Text = "Inativo"
                 End If
-                If CStr(dr("Disponivel")) = "D" Then
+                If dr("Disponivel").ToString() = "D" Then
                     cmbDisponivel.Text = "Disponível"
                 Else
                     cmbDisponivel.Text = "Não Disponível"
                 End If
 
             End If
+            dr.Close()
             ' Any failure above skips these lines, so the edit and delete buttons keep their
             ' previous state.
             btnAlterar.Enabled = True
             btnExcluir.Enabled = True
         Catch ex As Exception
-
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message, "Atenção")
         End Try
 
 
@@ -71,7 +72,7 @@ Partial Public Class Fornecedor
         Dim oClnFornecedor As clnFornecedor
         ' The text is converted to a number under the current culture. Values of zero or less skip
         ' the insert, but the fields are still reset and the grids reloaded.
-        If txtValorPro.Text > 0 Then
+        If IsNumeric(txtValorPro.Text) AndAlso txtValorPro.Text > 0 Then
 
 
             ' Values are sent with a dot as the decimal separator, so "12,5" is stored as "12.5".
@@ -97,7 +98,7 @@ Partial Public Class Fornecedor
             Try
                 oClnFornecedor.GravarProd()
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "Atenção")
             End Try
 
         End If
@@ -125,7 +126,7 @@ Partial Public Class Fornecedor
     Private Sub cmbProdutos_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProdutos.SelectedValueChanged
         ' Everything after the sixth character is the description. "000123Parafuso" gives
         ' "Parafuso".
-        txtProduto.Text = cmbProdutos.Text.Substring(6, cmbProdutos.Text.Length - 6)
+        If cmbProdutos.Text.Length >= 6 Then txtProduto.Text = cmbProdutos.Text.Substring(6, cmbProdutos.Text.Length - 6)
     End Sub
 
     Private Sub btnExcluirItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExcluirItem.Click
@@ -198,7 +199,7 @@ Partial Public Class Fornecedor
 
                     CarregaGrid4()
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "Atenção")
                 End Try
             End If
         End If
@@ -231,7 +232,7 @@ Partial Public Class Fornecedor
                     CarregaGrid5()
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "Atenção")
                 End Try
             End If
         End If
@@ -267,7 +268,7 @@ Partial Public Class Fornecedor
                     CarregaGrid5()
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "Atenção")
                 End Try
             End If
         End If
@@ -305,7 +306,7 @@ Partial Public Class Fornecedor
 
                     CarregaGrid5()
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "Atenção")
                 End Try
             End If
         End If
@@ -351,10 +352,10 @@ Partial Public Class Fornecedor
 
             If DialogoAbrir.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim ficheiro As New IO.FileInfo(DialogoAbrir.FileName)
-                ImageAUsar = Bitmap.FromFile(DialogoAbrir.FileName)
                 ' Files of 90000 bytes or more are rejected. The bytes stored are read from the
                 ' file itself through GetFoto, not re-encoded from the bitmap.
                 If ficheiro.Length < 90000 Then ' verifica se a imagem tem menos de 90000 bytes
+                    ImageAUsar = Bitmap.FromFile(DialogoAbrir.FileName)
                     PicFoto.Image = ImageAUsar
 
 
@@ -364,7 +365,7 @@ Partial Public Class Fornecedor
                     Dim sUpDate As String
 
 
-                    If IsNothing(PicFoto.Image) = False Then
+                    If IsNothing(PicFoto.Image) = False AndAlso dgvProdutos.CurrentRow IsNot Nothing Then
 
                         imageData = insertImageStream.GetBuffer
                         sUpDate = "?"
