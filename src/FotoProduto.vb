@@ -9,10 +9,14 @@ Public Class FotoProduto
     Private Sub FotoProduto_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             If File.Exists(Login.wLocalFPro & "\FotoPro\" & Trim(Estatisticas.dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg") Then
-                PicFoto.Image = Bitmap.FromFile(Login.wLocalFPro & "\FotoPro\" & Trim(Estatisticas.dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
+                Using img As Image = Bitmap.FromFile(Login.wLocalFPro & "\FotoPro\" & Trim(Estatisticas.dgvProdutos.CurrentRow.Cells(10).Value) & ".jpg")
+                    PicFoto.Image = New Bitmap(img)
+                End Using
                 PicFoto.SizeMode = PictureBoxSizeMode.StretchImage
             ElseIf File.Exists(Application.StartupPath & "\FotoPro\Produto.jpg") Then
-                PicFoto.Image = Bitmap.FromFile(Application.StartupPath & "\FotoPro\Produto.jpg")
+                Using img As Image = Bitmap.FromFile(Application.StartupPath & "\FotoPro\Produto.jpg")
+                    PicFoto.Image = New Bitmap(img)
+                End Using
                 PicFoto.SizeMode = PictureBoxSizeMode.StretchImage
             End If
         Catch ex As Exception
