@@ -9,7 +9,7 @@ Public Class Grades
 
     ''' <summary>
     ''' Binds the full grid list and formats it. The column names must match what ListaGra returns.
-    ''' A missing name throws, and the silent catch then leaves the remaining columns unformatted.
+    ''' A missing name throws, and the catch then shows the error and leaves the remaining columns unformatted.
     ''' </summary>
     Private Sub CarregaGrid()
 
@@ -75,7 +75,7 @@ Public Class Grades
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -146,6 +146,7 @@ Public Class Grades
 
     Private Sub btnAlterar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlterar.Click
         V_TipoGravacao = 2
+        dgv.Enabled = False
         txtCodigo.Enabled = True
         txtTam01.Enabled = True
         txtTam02.Enabled = True
@@ -223,8 +224,8 @@ Public Class Grades
             cln.AlterarGrades()
         End If
 
-        ' This restores the read-only state, the same one btnCancel_Click sets, so the next action
-        ' starts from a row click or Novo.
+        ' This restores the read-only state, as btnCancel_Click does, so the next action
+        ' starts from a row click or Novo. After an insert, Excluir and Alterar wait for a row click.
         dgv.Enabled = True
         txtCodigo.Enabled = False
         txtTam01.Enabled = False
@@ -249,8 +250,8 @@ Public Class Grades
         txtPeso10.Enabled = False
         btnGravar.Enabled = False
         btnNovo.Enabled = True
-        btnExcluir.Enabled = True
-        btnAlterar.Enabled = True
+        btnExcluir.Enabled = (V_TipoGravacao <> 1)
+        btnAlterar.Enabled = (V_TipoGravacao <> 1)
 
         ' The grid is reloaded after saving so the inserted or changed row appears in the list.
         CarregaGrid()
@@ -291,19 +292,19 @@ Public Class Grades
     End Sub
 
     Private Sub dgv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgv.Click
-
+        Dim dr As SqlDataReader = Nothing
         Try
             ' Column index 11 is passed to PesqGrade as the lookup key, so this depends on the
             ' column order ListaGra returns. If there is no current row, the exception is caught
             ' silently and the fields stay as they were.
             Dim codigo As String = dgv.CurrentRow.Cells(11).Value
 
-            Dim dr As SqlDataReader
             Dim cln As ClnProduto = New ClnProduto
 
             dr = cln.PesqGrade(codigo)
 
             If dr.Read() = True Then
+                lblSeq.Text = dr("sequencia")
                 txtCodigo.Text = dr("codigo")
                 txtTam01.Text = dr("tam01")
                 txtTam02.Text = dr("tam02")
@@ -325,7 +326,6 @@ Public Class Grades
                 txtPeso08.Text = dr("peso08")
                 txtPeso09.Text = dr("peso09")
                 txtPeso10.Text = dr("peso10")
-                lblSeq.Text = dr("sequencia")
             Else
                 txtCodigo.Clear()
                 txtTam01.Clear()
@@ -358,6 +358,8 @@ Public Class Grades
 
         Catch ex As Exception
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
     End Sub
@@ -388,7 +390,9 @@ Public Class Grades
         txtPeso09.Enabled = False
         txtPeso10.Enabled = False
         btnNovo.Enabled = True
-        btnExcluir.Enabled = True
+        btnExcluir.Enabled = (V_TipoGravacao <> 1)
+        btnAlterar.Enabled = (V_TipoGravacao <> 1)
+        btnGravar.Enabled = False
 
     End Sub
 End Class
