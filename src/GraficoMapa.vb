@@ -85,10 +85,11 @@ Public Class GraficoMapa
         Chart1.Visible = True
         wdados = 0
         wInd = 0
+        Dim wTotal As Double = 0
         Do Until wdados > MapaVendas.dgv1.RowCount - 1
             ' The test is on the product of the two columns, not on each column alone.
             If MapaVendas.dgv1.Rows(wdados).Cells(2).Value * MapaVendas.dgv1.Rows(wdados).Cells(9).Value > 0 Then
-                wInd += MapaVendas.dgv1.Rows(wdados).Cells(2).Value * MapaVendas.dgv1.Rows(wdados).Cells(9).Value 'venda total
+                wTotal += MapaVendas.dgv1.Rows(wdados).Cells(2).Value * MapaVendas.dgv1.Rows(wdados).Cells(9).Value 'venda total
             End If
             wdados += 1
         Loop
@@ -100,7 +101,7 @@ Public Class GraficoMapa
             If MapaVendas.dgv1.Rows(wdados).Cells(2).Value * MapaVendas.dgv1.Rows(wdados).Cells(9).Value > 0 Then
                 ' The label here is the name only, without the total.
                 myLabels(wdados) = MapaVendas.dgv1.Rows(wdados).Cells(1).Value
-                myValores(wdados) = FormatNumber(((MapaVendas.dgv1.Rows(wdados).Cells(2).Value * MapaVendas.dgv1.Rows(wdados).Cells(9).Value) / wInd) * 100, 2)
+                myValores(wdados) = FormatNumber(((MapaVendas.dgv1.Rows(wdados).Cells(2).Value * MapaVendas.dgv1.Rows(wdados).Cells(9).Value) / wTotal) * 100, 2)
             End If
             wdados += 1
         Loop
