@@ -68,14 +68,15 @@ Public Class GravBalanco
         While oDr.Read()
             cmbEmpresa.Items.Add(oDr("cod_fil") & "   " & oDr("nomefantasia"))
         End While
+        oDr.Close()
         ' Setting the index already fires SelectedIndexChanged, and each of its two handlers
         ' reloads the grid.
         cmbEmpresa.SelectedIndex = 0
         CarregaGrid()
 
+        Dim oDRa As SqlDataReader = Nothing
         Try
             Dim ClnBal As New ClnBalanco
-            Dim oDRa As SqlDataReader
             ' Column 0 of the current row is the key for PesqHist. With an empty grid CurrentRow
             ' is Nothing, and the detail fields stay blank.
             oDRa = ClnBal.PesqHist(Dgv.CurrentRow.Cells.Item(0).Value)
@@ -96,6 +97,8 @@ Public Class GravBalanco
                 dtpData.Text = oDRa("data")
             End If
         Catch ex As Exception
+        Finally
+            If oDRa IsNot Nothing Then oDRa.Close()
         End Try
 
         ' A non-numeric level gives Val 0, which also disables editing.
@@ -114,13 +117,15 @@ Public Class GravBalanco
     End Sub
 
     Private Sub cmbEmpresa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbEmpresa.SelectedIndexChanged
+        Label12.Text = ""
         CarregaGrid()
     End Sub
 
     Private Sub Dgv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Dgv.Click
+        Dim oDRa As SqlDataReader = Nothing
+        Label12.Text = ""
         Try
             Dim ClnBal As New ClnBalanco
-            Dim oDRa As SqlDataReader
             oDRa = ClnBal.PesqHist(Dgv.CurrentRow.Cells.Item(0).Value)
             If oDRa.Read Then
                 txtDiferenca.Text = oDRa("venda") - oDRa("custo")
@@ -136,6 +141,9 @@ Public Class GravBalanco
                 dtpData.Text = oDRa("data")
             End If
         Catch ex As Exception
+            If Dgv.CurrentRow IsNot Nothing Then MsgBox(ex.Message)
+        Finally
+            If oDRa IsNot Nothing Then oDRa.Close()
         End Try
     End Sub
 
