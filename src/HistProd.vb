@@ -178,6 +178,7 @@ Public Class HistProd
         While Result.Read = True
             Me.cmbOrigem.Items.Add(Result("cod_fil") & "   " & Result("nomefantasia"))
         End While
+        Result.Close()
         ' At least one branch row is required, since index 0 on an empty list throws. Setting the
         ' index raises cmbOrigem_TextChanged, so all six grids load once with an empty barcode.
         cmbOrigem.SelectedIndex = 0
