@@ -35,7 +35,7 @@ Public Class LancCreditos
             End With
 
         Catch ex As Exception
-
+            MessageBox.Show("Erro ao carregar a movimentação: " & ex.Message)
         End Try
     End Sub
 
@@ -66,7 +66,7 @@ Public Class LancCreditos
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
             End With
         Catch ex As Exception
-
+            MessageBox.Show("Erro ao carregar os créditos: " & ex.Message)
         End Try
     End Sub
 
@@ -120,6 +120,7 @@ Public Class LancCreditos
                     Me.cmbForma.Items.Add(mdados("codigo") & "  " & mdados("forma"))
                 End If
             End While
+            mdados.Close()
             ' This needs at least one active form of type "V"; with an empty list this assignment
             ' raises and Load stops here.
             Me.cmbForma.SelectedIndex = 0
@@ -212,8 +213,9 @@ Public Class LancCreditos
                             wcredbco = CStr(mcreditos("banco"))
                             wdsporc = CStr(mcreditos("disporc"))
                         End If
+                        mcreditos.Close()
                     End With
-                    ' Any exception while parsing or writing is ignored, and processing moves to
+                    ' Any exception while parsing or writing is shown, and processing moves to
                     ' the next row.
                     Try
                         Dim x As Integer = 0
@@ -309,6 +311,7 @@ Public Class LancCreditos
                             c = c + 1
                         Loop
                     Catch ex As Exception
+                        MessageBox.Show("Erro ao gerar os créditos da linha " & CStr(wdados + 1) & ": " & ex.Message)
                     End Try
                     wdados = wdados + 1
                     wEspereUmpouco = wEspereUmpouco + 1
