@@ -157,9 +157,10 @@ Public Class ListaProdutos
                 cmbEmpresa.Items.Add(rsUni("cod_fil") & "   " & rsUni("nomefantasia"))
             End If
         End While
+        rsUni.Close()
         ' Setting SelectedIndex raises SelectedValueChanged. The grid reload and the duplicate
         ' scan run here, before the supplier list has any items.
-        cmbEmpresa.SelectedIndex = 0
+        If cmbEmpresa.Items.Count > 0 Then cmbEmpresa.SelectedIndex = 0
 
         Dim rsFor As SqlDataReader
         Dim oFornec As New clnFornecedor
@@ -173,6 +174,7 @@ Public Class ListaProdutos
         Catch ex
 
         End Try
+        rsFor.Close()
 
         ' This raises the supplier handler with both combos now selected. The reload on the next
         ' lines then runs once more.
@@ -254,6 +256,16 @@ Public Class ListaProdutos
             wDados = wDados + 1
         End While
     End Sub
+    Private Sub m_PrintDocument_BeginPrint(sender As Object, e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wDados = 0
+        paginaAtual = 1
+    End Sub
+
+    Private Sub m_PrintDocument2_BeginPrint(sender As Object, e As PrintEventArgs) Handles m_PrintDocument2.BeginPrint
+        wDados = 0
+        paginaAtual = 1
+    End Sub
+
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
         'Variaveis de Posição
         Dim aReimp As String
@@ -376,7 +388,9 @@ Public Class ListaProdutos
         ' missing or unreadable, the page prints without it.
         Try
             'logotipo da empresa
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\logo.jpg"), 30, 20, 100, 80)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20, 100, 80)
+            End Using
         Catch ex As Exception
 
         End Try
@@ -440,12 +454,12 @@ Public Class ListaProdutos
         GroupBox2.Visible = True
         Try
             lblBarras.Text = dgv.CurrentRow.Cells(0).Value
-            txtPr1.Text = dgv.CurrentRow.Cells(11).Value
-            txtPr2.Text = dgv.CurrentRow.Cells(12).Value
-            txtPr3.Text = dgv.CurrentRow.Cells(13).Value
-            txtPrF1.Text = dgv.CurrentRow.Cells(14).Value
-            txtPrF2.Text = dgv.CurrentRow.Cells(15).Value
-            txtPrF3.Text = dgv.CurrentRow.Cells(16).Value
+            txtPr1.Text = Convert.ToString(dgv.CurrentRow.Cells(11).Value)
+            txtPr2.Text = Convert.ToString(dgv.CurrentRow.Cells(12).Value)
+            txtPr3.Text = Convert.ToString(dgv.CurrentRow.Cells(13).Value)
+            txtPrF1.Text = Convert.ToString(dgv.CurrentRow.Cells(14).Value)
+            txtPrF2.Text = Convert.ToString(dgv.CurrentRow.Cells(15).Value)
+            txtPrF3.Text = Convert.ToString(dgv.CurrentRow.Cells(16).Value)
         Catch ex As Exception
             lblBarras.Text = 0
         End Try
@@ -476,11 +490,12 @@ Public Class ListaProdutos
         End With
 
         ' Store and franchise prices are saved independently, each only when its box is checked.
-        ' If a save fails, it is dropped without a message.
+        ' If a save fails, a message is shown.
         If CBLoja.Checked = True Then
             Try
                 oProd.MudaPLojas(Trim(lblBarras.Text))
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Preços Lojas")
             End Try
         End If
 
@@ -488,6 +503,7 @@ Public Class ListaProdutos
             Try
                 oProd.MudaPFranq(Trim(lblBarras.Text))
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Preços Franquias")
             End Try
         End If
 
@@ -636,7 +652,9 @@ Public Class ListaProdutos
 
         Try
             'logotipo da empresa
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\logo.jpg"), 30, 20, 100, 80)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20, 100, 80)
+            End Using
         Catch ex As Exception
 
         End Try
