@@ -86,6 +86,7 @@ Public Class MMensa
             ' gives "12 ", which trims to "12".
             cmbSetor.Items.Add(tFiliais("cod_fil") & "   " & tFiliais("nomefantasia"))
         End While
+        tFiliais.Close()
         ' At least one branch must have been listed, because setting index 0 on an empty list
         ' throws.
         cmbSetor.SelectedIndex = 0
@@ -132,11 +133,13 @@ Public Class MMensa
                     .Origem = 0
                     .Controle = ""
                 End With
-                ' Whether or not Gravar throws, the box is cleared and both grids reload.
+                ' If Gravar throws, the error is shown and the text is kept; otherwise the box is cleared and both grids reload.
                 Try
                     oMenssa.Gravar()
                 Catch ex As Exception
-
+                    MessageBox.Show("Não foi possível gravar a mensagem: " & ex.Message)
+                    txtMensagem.Focus()
+                    Exit Sub
                 End Try
 
                 txtMensagem.Clear()
@@ -163,6 +166,7 @@ Public Class MMensa
                 Label2.Text = CStr(tLeitura("usuleu")) & " leu em " & CStr(tLeitura("dataleu"))
                 TextBox1.Text = tLeitura("mensagem")
             End If
+            tLeitura.Close()
         End If
     End Sub
 
