@@ -50,6 +50,8 @@ Public Class MapProjVendas
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             End With
         Catch ex As Exception
+            dgv.DataSource = Nothing
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -78,12 +80,13 @@ Public Class MapProjVendas
         Do While dr.Read
             Me.cmbEmpresa.Items.Add(dr("cod_fil") & "   " & dr("nomefantasia"))
         Loop
+        dr.Close()
         Me.cmbEmpresa.SelectedIndex = 0
     End Sub
 
     Private Sub btnGerar_Click(sender As Object, e As EventArgs) Handles btnGerar.Click
-        ' CarregaGrid swallows its own errors, so on failure the loop runs over whatever rows the
-        ' grid already holds.
+        ' CarregaGrid reports its own errors and clears the grid, so on failure the loop has no
+        ' rows to process.
         CarregaGrid()
         wdados = 0
         Do While wdados <= dgv.RowCount - 1
