@@ -29,7 +29,7 @@ Public Class MapaVendas
 
     ''' <summary>
     ''' Binds the grid for the selected branch and dates and formats its columns. Any exception is
-    ''' swallowed, so callers go on to total whatever the grid still holds.
+    ''' shown in a message, and callers then go on to total whatever the grid still holds.
     ''' </summary>
     Private Sub CarregaGrid()
         Try
@@ -52,14 +52,14 @@ Public Class MapaVendas
 
             ' The first three characters of the combo text are the branch code. The "    Geral"
             ' entry yields three blanks. Text shorter than three characters makes Substring throw,
-            ' and the empty Catch then leaves the grid bound to its previous data.
+            ' and the Catch then shows the error and leaves the grid bound to its previous data.
             dgv1.DataSource = cln.LstVendas(cmbEmpresa.Text.Substring(0, 3)).Tables(0)
 
             dgv1.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
 
 
             ' These column names must exist in the returned table. A missing name throws, and the
-            ' empty Catch skips all the width and alignment settings below it.
+            ' Catch skips all the width and alignment settings below it.
             dgv1.Columns("codigo").Width = 40
             dgv1.Columns("descricao").Width = 100
             dgv1.Columns("Vendas").Width = 60
@@ -113,6 +113,7 @@ Public Class MapaVendas
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -146,6 +147,7 @@ Public Class MapaVendas
                 cmbEmpresa.Items.Add(CR.Item("cod_fil") & "   " & CR.Item("nomefantasia"))
             End If
         End While
+        CR.Close()
         ' Setting SelectedIndex raises SelectedValueChanged, which already loads the grid and
         ' totals once before the calls below repeat them. With no item in the list, for example a
         ' restricted user whose branch is not "A", this assignment throws.
@@ -249,6 +251,7 @@ Public Class MapaVendas
 
             End If
         End If
+        CR2.Close()
 
         lblValorCusto.Text = Format(Convert.ToDouble(lblValorCusto.Text), "##,##0.00")
         lblValorVenda.Text = Format(Convert.ToDouble(lblValorVenda.Text), "##,##0.00")
@@ -345,6 +348,7 @@ Public Class MapaVendas
 
         lblDifValor.Text = Format(Convert.ToDouble(lblDifValor.Text), "##,##0.00")
         lblDifPer.Text = Format(Convert.ToDouble(lblDifPer.Text), "##0.00")
+        CR2.Close()
 
     End Sub
 
@@ -437,6 +441,7 @@ Public Class MapaVendas
 
         lblDifValor.Text = Format(Convert.ToDouble(lblDifValor.Text), "##,##0.00")
         lblDifPer.Text = Format(Convert.ToDouble(lblDifPer.Text), "##0.00")
+        CR2.Close()
     End Sub
 
     ''' <summary>
@@ -517,6 +522,7 @@ Public Class MapaVendas
 
             End If
         End If
+        CR.Close()
         lblValorCusto.Text = Format(Convert.ToDouble(lblValorCusto.Text), "##,##0.00")
         lblValorVenda.Text = Format(Convert.ToDouble(lblValorVenda.Text), "##,##0.00")
 
@@ -542,8 +548,8 @@ Public Class MapaVendas
     End Sub
 
     ''' <summary>
-    ''' Draws the whole report on one page. HasMorePages is always False, so nothing continues onto
-    ''' a following page and rows below margemInferior are not moved elsewhere.
+    ''' Draws the report page by page. Rows that would pass margemInferior, and the totals when they
+    ''' do not fit, continue on the following page.
     ''' </summary>
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles m_PrintDocument.PrintPage
 
@@ -555,6 +561,7 @@ Public Class MapaVendas
         Dim posY As Single = 0
         Dim cabecalho As Integer = 0
         Dim qtdeRefSemDescricao As Integer = 0
+        Dim maisPaginas As Boolean = False
 
         'desenha margens e cabeçalho do documento
         margemEsquerda = e.MarginBounds.Left
@@ -593,8 +600,8 @@ Public Class MapaVendas
         e.Graphics.DrawString("Periodo.:", fonte4, Brushes.Brown, margemEsquerda + 510, 65, New StringFormat())
         e.Graphics.DrawString(dtpIni.Text & " / " & dtpFin.Text, fonte4, Brushes.Brown, margemEsquerda + 570, 65, New StringFormat())
 
-        ' Reset because the same cursor was left at RowCount by the last totals loop.
-        wDados = 0
+        ' Reset on the first page because the same cursor was left at RowCount by the last totals loop.
+        If paginaAtual = 1 Then wDados = 0
 
         e.Graphics.DrawString("Familias", fonte4, Brushes.Black, margemEsquerda + 10, 95, New StringFormat())
         e.Graphics.DrawString("Vendas", fonte4, Brushes.Black, margemEsquerda + 170, 95, New StringFormat())
@@ -611,6 +618,10 @@ Public Class MapaVendas
         posY = 120
         While wDados <= dgv1.RowCount - 1
 
+            If posY + 30 > margemInferior Then
+                maisPaginas = True
+                Exit While
+            End If
             posX = 0
             e.Graphics.DrawString(dgv1.Rows(wDados).Cells(0).Value & " - " & dgv1.Rows(wDados).Cells(1).Value, fonte3, Brushes.Black, margemEsquerda + 10, posY, New StringFormat())
             e.Graphics.DrawString(FormatNumber(dgv1.Rows(wDados).Cells(2).Value, 0), fonte3, Brushes.Black, New RectangleF(margemEsquerda + 150, posY, 60, fonte4.Height), alinhamento)
@@ -630,34 +641,41 @@ Public Class MapaVendas
             posY += 10
             wDados += 1
         End While
-        e.Graphics.DrawString("Totais --> ", fonte, Brushes.Black, margemEsquerda + 20, posY, New StringFormat())
+        ' The totals and the summary line below take 60 units.
+        If Not maisPaginas AndAlso posY + 60 > margemInferior Then
+            maisPaginas = True
+        End If
+        If Not maisPaginas Then
+            e.Graphics.DrawString("Totais --> ", fonte, Brushes.Black, margemEsquerda + 20, posY, New StringFormat())
 
 
-        ' The totals reuse the label text already formatted on screen, so the printout matches the
-        ' screen figures.
-        e.Graphics.DrawString(lblVendas.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 150, posY, 60, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblDefeitos.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 200, posY, 60, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblEntradas.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 250, posY, 60, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblRecebimento.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 300, posY, 60, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblTransfer.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 350, posY, 60, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblSaldo.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 410, posY, 60, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblVCusto.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 470, posY, 80, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblVVendas.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 550, posY, 80, fonte4.Height), alinhamento)
-        e.Graphics.DrawString(lblEstoque.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 630, posY, 70, fonte4.Height), alinhamento)
-        posY += 20
-        e.Graphics.DrawLine(LPen, margemEsquerda, posY, margemDireita, posY)
+            ' The totals reuse the label text already formatted on screen, so the printout matches the
+            ' screen figures.
+            e.Graphics.DrawString(lblVendas.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 150, posY, 60, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblDefeitos.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 200, posY, 60, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblEntradas.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 250, posY, 60, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblRecebimento.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 300, posY, 60, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblTransfer.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 350, posY, 60, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblSaldo.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 410, posY, 60, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblVCusto.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 470, posY, 80, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblVVendas.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 550, posY, 80, fonte4.Height), alinhamento)
+            e.Graphics.DrawString(lblEstoque.Text, fonte3, Brushes.Black, New RectangleF(margemEsquerda + 630, posY, 70, fonte4.Height), alinhamento)
+            posY += 20
+            e.Graphics.DrawLine(LPen, margemEsquerda, posY, margemDireita, posY)
+        End If
 
         Try
             ' The logo is read from the startup folder. A missing or unreadable file is ignored
             ' and the page prints without it.
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath + "\logo.jpg"), 30, 20, 100, 60)
+            Using logo As Image = Image.FromFile(Application.StartupPath + "\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20, 100, 60)
+            End Using
         Catch ex As Exception
 
         End Try
 
-        ' The loop only ends once wDados passes the last row, so this is always true here and the
-        ' summary line is always printed.
-        If wDados > dgv1.RowCount - 1 Then
+        ' The summary line is printed on the last page only, after every row and the totals.
+        If wDados > dgv1.RowCount - 1 AndAlso Not maisPaginas Then
             posY += 20
 
             ' Re-parses the formatted label text with CDbl in the current culture before
@@ -677,8 +695,13 @@ Public Class MapaVendas
         e.Graphics.DrawString("Pg : " & paginaAtual, fonte3, Brushes.Black, margemDireita - 50, margemInferior, New StringFormat())
         paginaAtual += 1
 
-        e.HasMorePages = False
+        e.HasMorePages = maisPaginas
 
+    End Sub
+
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wDados = 0
+        paginaAtual = 1
     End Sub
 
     ''' <summary>
