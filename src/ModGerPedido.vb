@@ -11,11 +11,15 @@ Public Class ModGerPedido
         Me.Close()
     End Sub
 
+    Private Sub mskCNPJ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mskCNPJ.TextChanged
+        wTtCNPJ = "0"
+    End Sub
+
     Private Sub btnCriar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCriar.Click
 
         ' Items starting with "0" are the "0   Tabela Vazia" entries added when loading fails, so
         ' no order is created from them.
-        If wTtCNPJ = "1" And cmbProdutos.Text.Substring(0, 1) <> "0" Then
+        If wTtCNPJ = "1" AndAlso cmbProdutos.Text <> "" AndAlso cmbProdutos.Text.Substring(0, 1) <> "0" Then
             Dim MsgOpcao As Integer
             MsgOpcao = MessageBox.Show("Deseja Realmente Criar um novo Pedido?", "Criar Pedido", MessageBoxButtons.YesNo)
             If MsgOpcao = vbYes Then
@@ -39,7 +43,8 @@ Public Class ModGerPedido
                     ' saved on the order line.
                     wSqlVerPed.AtuNumeracaoCompra("")
                 Catch ex As Exception
-
+                    MessageBox.Show("Acesso negado..")
+                    Exit Sub
                 End Try
 
                 Dim lnpedido As New ClnProduto
@@ -71,6 +76,8 @@ Public Class ModGerPedido
                 Try
                     lnpedido.GravCopiaPedido()
                 Catch ex As Exception
+                    MessageBox.Show("Não foi possível gravar o pedido.", "Atenção")
+                    Exit Sub
                 End Try
 
                 Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
@@ -84,6 +91,7 @@ Public Class ModGerPedido
     End Sub
 
     Private Sub btnPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPesquisar.Click
+        wTtCNPJ = "0"
 
         Try
             Dim wSqlFranq As New ClnFiliais
@@ -142,6 +150,8 @@ Public Class ModGerPedido
         Catch ex As Exception
 
         End Try
+
+        cmbProdutos.Items.Clear()
 
         Try
             Dim wSqlProduto As New ClnProduto
