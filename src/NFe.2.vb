@@ -66,6 +66,7 @@ Partial Public Class NFe
             dgvTransportadora.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Atenção")
         End Try
     End Sub
 
@@ -123,10 +124,13 @@ Partial Public Class NFe
                 cmbEmpresa.Items().Add(Filial("cod_fil") & "   " & Filial("nomefantasia"))
             End If
         End While
+        Filial.Close()
         ' With unrestricted access, index 0 is the "    Geral" entry. With restricted access, it
         ' is the first active branch. If the restricted query returns no active branch, the list
-        ' is empty and this line throws.
-        cmbEmpresa.SelectedIndex = 0
+        ' is empty and no item is selected.
+        If cmbEmpresa.Items.Count > 0 Then
+            cmbEmpresa.SelectedIndex = 0
+        End If
 
         Dim Vendas = New ClnVendas
         Dim RsVisualiza As SqlClient.SqlDataReader
@@ -139,6 +143,7 @@ Partial Public Class NFe
                 lblCondNFe.Text = RsVisualiza("modonfe")
 
             End If
+            RsVisualiza.Close()
         Catch ex As Exception
             MessageBox.Show("Acesso negado..")
 
@@ -157,6 +162,7 @@ Partial Public Class NFe
                 txtNumNota.Text = RsNFe("NumNotaE") + 1
 
             End If
+            RsNFe.Close()
         Catch ex As Exception
             MessageBox.Show("Acesso negado..")
         End Try
@@ -183,6 +189,7 @@ Partial Public Class NFe
             txtNFeCMu.Text = RsCidade("codcidade")
             wTestaCNPJ = "1"
         End While
+        RsCidade.Close()
 
         If wTestaCNPJ = "0" Then
             Try
@@ -209,6 +216,7 @@ Partial Public Class NFe
                     ' still run on a form that is closing.
                     Me.Close()
                 End If
+                RsCNPJ.Close()
             Catch ex As Exception
 
             End Try
