@@ -51,6 +51,7 @@ Partial Public Class NFe
             If RegEmp.Read Then
                 lblCondNFe.Text = RegEmp.Item("modonfe")
             End If
+            RegEmp.Close()
         Catch ex As Exception
         End Try
 
@@ -86,6 +87,7 @@ Partial Public Class NFe
             lblAliqCOFINS.Text = dadodFilial.Item("AliqCOFINS")
 
         End If
+        dadodFilial.Close()
         wdados = 0
         lblCalcPIS.Text = (0.00)
         lblCalcCOFINS.Text = (0.00)
@@ -151,7 +153,6 @@ Partial Public Class NFe
                 ' The local copy is written first and must succeed. The copy under Envio is
                 ' written inside a Try below, so a failure there is ignored.
                 Dim xmlarq2 As StreamWriter = New StreamWriter(Application.StartupPath & "\" & txtChvNFe.Text.Replace(" ", "") & "-" & cmbSeqCCe.Text & "-env-cce.txt")
-                Dim xmlarq5 As StreamWriter = New StreamWriter(Login.wLocalNFe & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Envio\" & txtChvNFe.Text.Replace(" ", "") & "-" & cmbSeqCCe.Text & "-env-cce.txt")
                 ' Month, day and hour are not zero-padded, so the length of this lot id varies
                 ' with the date.
                 alterados_Str = alterados_Str & "idLote|00" + Trim(CStr(DateTime.Now.Month)) + Trim(CStr(DateTime.Now.Day)) + Trim(CStr(DateTime.Now.Hour)) + vbCrLf
@@ -182,17 +183,18 @@ Partial Public Class NFe
 
 
                 Try
+                    Dim xmlarq5 As StreamWriter = New StreamWriter(Login.wLocalNFe & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Envio\" & txtChvNFe.Text.Replace(" ", "") & "-" & cmbSeqCCe.Text & "-env-cce.txt")
                     xmlarq5.Write(alterados_Str)
                     xmlarq5.Close()
                 Catch ex As Exception
                 End Try
 
-                MessageBox.Show(txtChavNFe.Text, "Carta de Correção Gerada", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(txtChvNFe.Text, "Carta de Correção Gerada", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Dim ObjGrav As ClnLogin = New ClnLogin
                 With ObjGrav
                     .Usuario = Login.UsernameTextBox.Text
-                    .Ocorrencia = ("CC de NFe " & txtChavNFe.Text)
+                    .Ocorrencia = ("CC de NFe " & txtChvNFe.Text)
                 End With
                 Try
                     ObjGrav.GravOcorrencia()
@@ -203,6 +205,7 @@ Partial Public Class NFe
                 Dim VenId1 As ClnVendas = New ClnVendas()
                 Dim RegVenId1 As SqlClient.SqlDataReader
                 RegVenId1 = VenId1.VerifiEmp("")
+                RegVenId1.Close()
 
                 ' Every item row in the grid gets the same key-and-sequence reference. A failure
                 ' on one row shows a message and the loop moves on.
@@ -244,7 +247,7 @@ Partial Public Class NFe
 
     Private Sub btnEnvXMLPDF_Click(sender As Object, e As EventArgs) Handles btnEnvXMLPDF.Click
         If Login.wEmpreNFe = "S" Then
-            If CStr(dgvItens.CurrentRow.Cells(11).Value).Length > 3 Then
+            If dgvItens.CurrentRow IsNot Nothing AndAlso CStr(dgvItens.CurrentRow.Cells(11).Value).Length > 3 Then
                 Dim mail As New MailMessage
                 Try
                     Dim wAssunto As String
@@ -283,6 +286,7 @@ Partial Public Class NFe
                     Me.ToolStripStatusLabel1.Text = "Falhou...."
                     MessageBox.Show("Email Inválido ou Falha na Conexão com Internet...")
                 End Try
+                mail.Dispose()
                 Me.ToolStripStatusLabel1.Text = ("....")
             Else
                 Me.ToolStripStatusLabel1.Text = ("....")
@@ -293,7 +297,7 @@ Partial Public Class NFe
 
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If CStr(dgvItens.CurrentRow.Cells(11).Value).Length > 3 Then
+        If dgvItens.CurrentRow IsNot Nothing AndAlso CStr(dgvItens.CurrentRow.Cells(11).Value).Length > 3 Then
             'Gerando Arquivos de NFe Autorizadas
             If Not File.Exists(Login.wLocalNFeXML & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Enviado\Autorizados\20" & CStr(Me.dgvItens.CurrentRow.Cells(11).Value).Substring(5, 2) & CStr(Me.dgvItens.CurrentRow.Cells(11).Value).Substring(7, 2) & "\" & Me.dgvItens.CurrentRow.Cells(11).Value & "-procNFe.xml") Then
                 Label35.ForeColor = Color.Black
