@@ -14,29 +14,33 @@ Partial Public Class NFe
 
             Dim Cln_Vendas As New ClnVendas
             dr = Cln_Vendas.BuscaTransportadora(identificador)
+            Try
 
-            ' If no carrier matches, the fields keep their previous values.
-            If dr.Read = True Then
-                ' A null column cannot convert to text; it jumps to the clearing branch, wiping
-                ' fields already set.
-                txtIETransp.Text = dr.Item("ie")
+                ' If no carrier matches, the fields keep their previous values.
+                If dr.Read = True Then
+                    ' A null column cannot convert to text; it jumps to the clearing branch, wiping
+                    ' fields already set.
+                    txtIETransp.Text = dr.Item("ie")
 
-                txtRazaoTransp.Text = dr.Item("razao")
+                    txtRazaoTransp.Text = dr.Item("razao")
 
-                txtEndTransp.Text = dr.Item("endereco")
+                    txtEndTransp.Text = dr.Item("endereco")
 
-                txtBairTransp.Text = dr.Item("bairro")
+                    txtBairTransp.Text = dr.Item("bairro")
 
-                txtCidTransp.Text = dr.Item("cidade")
+                    txtCidTransp.Text = dr.Item("cidade")
 
-                txtUFTransp.Text = dr.Item("estado")
+                    txtUFTransp.Text = dr.Item("estado")
 
-                txtCEPTransp.Text = dr.Item("cep")
+                    txtCEPTransp.Text = dr.Item("cep")
 
-                mskCNPJTransp.Text = dr.Item("cnpj")
+                    mskCNPJTransp.Text = dr.Item("cnpj")
 
 
-            End If
+                End If
+            Finally
+                dr.Close()
+            End Try
 
         Catch ex As Exception
 
