@@ -38,17 +38,10 @@ Partial Public Class NFe
                     wDadosNota = 0.0
 
                     Dim wProdNfe, wNomArq As String
+                    Dim wTotICMS As Double = 0
                     wNomArq = ""
                     wProdNfe = ""
 
-                    ' The access key is built here and again for the Id, cDV and status bar. All
-                    ' four expressions must stay identical, or the file name, Id and check digit
-                    ' will disagree. The base has 43 digits: 35, yy, MM, 14 CNPJ digits, 55001, a
-                    ' 9-digit note number, 1, and an 8-digit order number. For example, note "123"
-                    ' pads to "000000123". A note longer than 9 characters, or an order longer
-                    ' than 8, makes Substring throw. The target folder is wLocalNFeVali\<CNPJ
-                    ' digits>\Validar and must already exist.
-                    Dim wArq As IO.StreamWriter = New IO.StreamWriter(Login.wLocalNFeVali & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Validar\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & "-nfe.xml")
 
                     wProdNfe = wProdNfe & "<?xml version='1.0' encoding='UTF-8' ?>" & vbNewLine
                     wProdNfe = wProdNfe & "<NFe xmlns='http://www.portalfiscal.inf.br/nfe'>" & vbNewLine
@@ -160,7 +153,11 @@ Partial Public Class NFe
                         wProdNfe = wProdNfe & "      <dest />" & vbNewLine
                     Else
                         wProdNfe = wProdNfe & "      <dest>" & vbNewLine
-                        wProdNfe = wProdNfe & "         <CNPJ>" & mskCliCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbNewLine
+                        If mskCliCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "").Length = 11 Then
+                            wProdNfe = wProdNfe & "         <CPF>" & mskCliCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CPF>" & vbNewLine
+                        Else
+                            wProdNfe = wProdNfe & "         <CNPJ>" & mskCliCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbNewLine
+                        End If
                         ' In this environment, the recipient name is replaced by the fixed test
                         ' text.
                         If lblCondNFe.Text = "2 - Homologação" Then
@@ -296,6 +293,7 @@ Partial Public Class NFe
                                 wProdNfe = wProdNfe & "                  <vBC>" & Format(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value, "##,##0.00").Replace(".", "").Replace(",", ".") & "</vBC>" & vbNewLine
                                 wProdNfe = wProdNfe & "                  <pICMS>" & Format(dgvItens.Rows(wdados).Cells(8).Value, "####0.00").Replace(",", ".") & "</pICMS>" & vbNewLine
                                 wProdNfe = wProdNfe & "                  <vICMS>" & Format(dgvItens.Rows(wdados).Cells(19).Value, "####0.00").Replace(",", ".") & "</vICMS>" & vbNewLine
+                                wTotICMS = wTotICMS + CDbl(dgvItens.Rows(wdados).Cells(19).Value)
                                 wProdNfe = wProdNfe & "               </ICMSSN900>" & vbNewLine
                             Else
                                 wProdNfe = wProdNfe & "               <ICMSSN102>" & vbNewLine
@@ -358,6 +356,7 @@ Partial Public Class NFe
                     ' The ICMS base total takes txtTotal only in the same return-with-ICMS case.
                     If cmbNatOper.Text = "Devolução de Mercadorias" And chkICM.Checked = True Then
                         wProdNfe = wProdNfe & "            <vBC>" & txtTotal.Text.Replace(".", "").Replace(",", ".") & "</vBC>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <vICMS>" & Format(wTotICMS, "####0.00").Replace(",", ".") & "</vICMS>" & vbNewLine
                     Else
                         wProdNfe = wProdNfe & "            <vBC>0.00</vBC>" & vbNewLine
                         wProdNfe = wProdNfe & "            <vICMS>0.00</vICMS>" & vbNewLine
@@ -394,17 +393,17 @@ Partial Public Class NFe
                     ' digits.
                     If mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "").Length > 3 Then
                         wProdNfe = wProdNfe & "            <CNPJ>" & mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xNome>" & txtRazaoTransp.Text & "</xNome>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xNome>" & txtRazaoTransp.Text.Replace("&", "e") & "</xNome>" & vbNewLine
                         wProdNfe = wProdNfe & "            <IE>" & txtIETransp.Text.Replace(".", "").Replace(" ", "") & "</IE>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xEnder>" & Trim(txtEndTransp.Text) & "</xEnder>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xMun>" & Trim(txtCidTransp.Text) & "</xMun>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xEnder>" & Trim(txtEndTransp.Text.Replace("&", "e")) & "</xEnder>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xMun>" & Trim(txtCidTransp.Text.Replace("&", "e")) & "</xMun>" & vbNewLine
                     End If
                     ' The UF is written as SP in every case.
                     wProdNfe = wProdNfe & "            <UF>SP</UF>" & vbNewLine
                     wProdNfe = wProdNfe & "         </transporta>" & vbNewLine
-                    ' This is a late-bound numeric comparison, so txtPeso must hold a number. Net
+                    ' The volume is written only when txtPeso holds a positive number. Net
                     ' and gross weight are both taken from it.
-                    If txtPeso.Text > 0 Then
+                    If IsNumeric(txtPeso.Text) AndAlso txtPeso.Text > 0 Then
                         wProdNfe = wProdNfe & "         <vol>" & vbNewLine
                         wProdNfe = wProdNfe & "            <qVol>" & txtVolumes.Text & "</qVol>" & vbNewLine
                         wProdNfe = wProdNfe & "            <esp>VOLUME</esp>" & vbNewLine
@@ -435,8 +434,13 @@ Partial Public Class NFe
                     End If
                     wProdNfe = wProdNfe & "         </detPag>" & vbNewLine
                     wProdNfe = wProdNfe & "      </pag>" & vbNewLine
-                    ' When wCSRT is longer than 10 characters, infRespTec is written instead of
-                    ' infAdic, and txtNFeObs and txtComplemento are then left out.
+                    ' infAdic is always written. When wCSRT is longer than 10 characters,
+                    ' infRespTec follows it.
+                    wProdNfe = wProdNfe & "      <infAdic>" & vbNewLine
+                    ' Ampersands become "e" and apostrophes are dropped, the same as for other
+                    ' free text.
+                    wProdNfe = wProdNfe & "         <infCpl>" & Trim(txtNFeObs.Text.Replace("&", "e").Replace("'", "") & " " & Trim(txtComplemento.Text.Replace("&", "e").Replace("'", ""))) & "</infCpl>" & vbNewLine
+                    wProdNfe = wProdNfe & "      </infAdic>" & vbNewLine
                     If Login.wCSRT.Length > 10 Then
                         wProdNfe = wProdNfe & "      <infRespTec>" & vbNewLine
                         wProdNfe = wProdNfe & "         <CNPJ>12345678000195</CNPJ>" & vbNewLine
@@ -445,12 +449,6 @@ Partial Public Class NFe
                         wProdNfe = wProdNfe & "         <fone>11900000000</fone>" & vbNewLine
                         wProdNfe = wProdNfe & "         <hashCSRT>" & Login.wCSRT & "</hashCSRT>" & vbNewLine
                         wProdNfe = wProdNfe & "      </infRespTec>" & vbNewLine
-                    Else
-                        wProdNfe = wProdNfe & "      <infAdic>" & vbNewLine
-                        ' Ampersands become "e" and apostrophes are dropped, the same as for other
-                        ' free text.
-                        wProdNfe = wProdNfe & "         <infCpl>" & Trim(txtNFeObs.Text.Replace("&", "e").Replace("'", "") & " " & Trim(txtComplemento.Text.Replace("&", "e").Replace("'", ""))) & "</infCpl>" & vbNewLine
-                        wProdNfe = wProdNfe & "      </infAdic>" & vbNewLine
                     End If
                     wProdNfe = wProdNfe & "   </infNFe>" & vbNewLine
                     wProdNfe = wProdNfe & "</NFe>" & vbNewLine
@@ -459,6 +457,14 @@ Partial Public Class NFe
                     ' text before it is added.
                     wProdNfe = Replace(wProdNfe, "'", """")
 
+                    ' The access key is built here and again for the Id, cDV and status bar. All
+                    ' four expressions must stay identical, or the file name, Id and check digit
+                    ' will disagree. The base has 43 digits: 35, yy, MM, 14 CNPJ digits, 55001, a
+                    ' 9-digit note number, 1, and an 8-digit order number. For example, note "123"
+                    ' pads to "000000123". A note longer than 9 characters, or an order longer
+                    ' than 8, makes Substring throw. The target folder is wLocalNFeVali\<CNPJ
+                    ' digits>\Validar and must already exist.
+                    Dim wArq As IO.StreamWriter = New IO.StreamWriter(Login.wLocalNFeVali & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Validar\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & "-nfe.xml")
                     wArq.Write(wProdNfe)
                     wArq.Close()
                     ' The status bar shows "NFe" plus the key, matching the file name written
