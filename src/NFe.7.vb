@@ -33,7 +33,7 @@ Partial Public Class NFe
 
         If dgvItens.RowCount > 0 Then
             Dim msg = "Informe o Codigo NCM: "
-            Dim titulo As String = dgvItens.CurrentRow.Cells(6).Value
+            Dim titulo As String = Convert.ToString(dgvItens.CurrentRow.Cells(6).Value)
             Dim txtPadro As String
             Dim resp
             Try
@@ -57,7 +57,7 @@ Partial Public Class NFe
     Private Sub btnUltEvent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUltEvent.Click
 
         If Login.wEmpreNFe = "S" Then
-            If txtUltEvento.Text.Length > 30 Then
+            If txtUltEvento.Text.Length > 46 Then
                 Dim arq As StreamWriter
                 ' Passing False overwrites any earlier ENT.Txt.
                 arq = New StreamWriter(Login.wLocalACBr & "\ENT.Txt", False)
@@ -85,6 +85,9 @@ Partial Public Class NFe
             Dim txtPadro As String = dgvItens.CurrentRow.Cells(12).Value
             Dim srtNumNFe As String
             Dim resp = InputBox(msg, titulo, txtPadro, 200, 200)
+            If resp = "" Then
+                Exit Sub
+            End If
             Try
                 srtNumNFe = resp
             Catch ex As Exception
@@ -109,7 +112,7 @@ Partial Public Class NFe
 
     Private Sub btnConSefaz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConSefaz.Click
 
-        If txtChavNFe.Text.Length > 40 Then
+        If txtChavNFe.Text.Length > 46 Then
             Process.Start("http://www.nfe.fazenda.gov.br/portal/consultaRecaptcha.aspx?tipoConteudo=XbSeqxE8pl8=&tipoConsulta=completa&nfe=" & txtChavNFe.Text.Substring(3, 44) & "&")
         End If
 
