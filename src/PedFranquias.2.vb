@@ -184,6 +184,7 @@ Partial Public Class PedFranquias
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             End With
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
@@ -217,6 +218,7 @@ Partial Public Class PedFranquias
             End If
         End While
 
+        ClientReader.Close()
         cmbFranquia.SelectedIndex = 0
 
         txtQtd.Text = 0
@@ -268,6 +270,7 @@ Partial Public Class PedFranquias
                 ' sequence would be truncated in both places.
                 cmbProdutos.Items.Add((CStr(clientreader1("Sequencia")) & "      ").Substring(0, 6) & clientreader1("Descricao"))
             End While
+            clientreader1.Close()
         Catch ex As Exception
             ' The placeholder keeps the combo non-empty, so selecting index 0 can succeed.
             cmbProdutos.Items.Add("0   Tabela Vazia")
@@ -296,6 +299,7 @@ Partial Public Class PedFranquias
             While clientreader2.Read()
                 lblIPFranquia.Text = clientreader2("endereco")
             End While
+            clientreader2.Close()
         Catch ex As Exception
 
         End Try
@@ -313,6 +317,7 @@ Partial Public Class PedFranquias
                 txtValor.Text = clientreader3("Valor")
                 txtFator.Text = clientreader3("fator")
             End While
+            clientreader3.Close()
 
         Catch ex As Exception
             lblProduto.Text = "0"
@@ -343,6 +348,7 @@ Partial Public Class PedFranquias
             While clientreader.Read()
                 lblIPFranquia.Text = clientreader("endereco")
             End While
+            clientreader.Close()
         End If
         '---------------------  Carrega Combo Produtos Comprados do Fornecedor ----------------------------------------------------------------
         Dim clientreader3 As SqlDataReader
@@ -358,6 +364,8 @@ Partial Public Class PedFranquias
             End While
         Catch ex As Exception
             cmbProdutos.Items.Add("0   Tabela Vazia")
+        Finally
+            If clientreader3 IsNot Nothing Then clientreader3.Close()
         End Try
         Try
             cmbProdutos.SelectedIndex = 0
