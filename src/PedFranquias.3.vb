@@ -18,6 +18,7 @@ Partial Public Class PedFranquias
         lblTPComi.Text = 0.0
         lblTRComi.Text = 0.0
         lblTDComi.Text = 0.0
+        lblTDif.Text = 0.0
         Do While wdados <= dgv.RowCount - 1
             ' The running total is kept in the label text and converted back to a number on each
             ' addition. Currency formatting waits until after the loop so each step adds to plain
@@ -52,10 +53,12 @@ Partial Public Class PedFranquias
 
             Dim lerinf As SqlClient.SqlDataReader
             lerinf = Vendas.BuscaIPFranquia(dgv.CurrentRow.Cells(2).Value)
+            lblIPFranquia.Text = ""
             ' If several rows come back, the last address wins.
             Do While lerinf.Read()
                 lblIPFranquia.Text = lerinf("endereco")
             Loop
+            lerinf.Close()
         End If
         cmbProdutos.Items.Clear()
         Try
@@ -69,6 +72,7 @@ Partial Public Class PedFranquias
                 cmbProdutos.Items.Add((CStr(ler("Sequencia")) + "      ").Substring(0, 6) & ler("Descricao"))
 
             Loop
+            ler.Close()
         Catch ex As Exception
             ' Any failure, including having no current order, leaves this single placeholder item.
             cmbProdutos.Items.Add("0   Tabela Vazia")
@@ -93,6 +97,7 @@ Partial Public Class PedFranquias
         lblTPComi.Text = 0.0
         lblTRComi.Text = 0.0
         lblTDComi.Text = 0.0
+        lblTDif.Text = 0.0
         Do While wdados <= dgv.RowCount - 1
             lblTPrev.Text += dgv.Rows(wdados).Cells(5).Value
             lblTReceb.Text += dgv.Rows(wdados).Cells(4).Value
@@ -121,9 +126,11 @@ Partial Public Class PedFranquias
 
             Dim lerinf As SqlClient.SqlDataReader
             lerinf = Vendas.BuscaIPFranquia(dgv.CurrentRow.Cells(2).Value)
+            lblIPFranquia.Text = ""
             Do While lerinf.Read()
                 lblIPFranquia.Text = lerinf("endereco")
             Loop
+            lerinf.Close()
         End If
         cmbProdutos.Items.Clear()
         Try
@@ -135,6 +142,7 @@ Partial Public Class PedFranquias
                 cmbProdutos.Items.Add((CStr(ler("Sequencia")) + "      ").Substring(0, 6) & ler("Descricao"))
 
             Loop
+            ler.Close()
         Catch ex As Exception
             cmbProdutos.Items.Add("0   Tabela Vazia")
         End Try
@@ -171,11 +179,12 @@ Partial Public Class PedFranquias
                         .Sequencia = Keys
                         .DescontoV = Valor
                     End With
-                    ' Failures are swallowed, and the item grid is only reloaded when the update
+                    ' Failures are reported, and the item grid is only reloaded when the update
                     ' succeeds.
                     rede.CorrigeFatPro()
                     CarregaGrid2()
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Atenção")
                 End Try
             End If
 
@@ -212,10 +221,10 @@ Partial Public Class PedFranquias
     ''' Changes an item's quantity in the store database and then in the head office database.
     ''' </summary>
     Private Sub btnAjuste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjuste.Click
-        ' And evaluates every operand, so dgv must have a current row here. Adjusting needs item
-        ' rows, a store address longer than 5 characters, status "A" in cell 9 and no "*" in cell
-        ' 12.
-        If dgv2.RowCount > 0 And lblIPFranquia.Text.Length > 5 And dgv.CurrentRow.Cells(9).Value = "A" And dgv.CurrentRow.Cells(12).Value <> "*" Then
+        ' AndAlso stops at the first false operand, so dgv is read only when it has a current row.
+        ' Adjusting needs item rows, a store address longer than 5 characters, status "A" in
+        ' cell 9 and no "*" in cell 12.
+        If dgv2.RowCount > 0 AndAlso lblIPFranquia.Text.Length > 5 AndAlso dgv.CurrentRow IsNot Nothing AndAlso dgv.CurrentRow.Cells(9).Value = "A" AndAlso dgv.CurrentRow.Cells(12).Value <> "*" Then
             ' Quantity can only change while the received quantity in cell 4 is zero or less, that
             ' is, before goods arrive.
             If dgv2.CurrentRow.Cells(4).Value <= 0 Then
@@ -229,11 +238,11 @@ Partial Public Class PedFranquias
                 Dim caption As String = Descricao
                 Fator = InputBox(msg, caption, Valor, 200, 200)
                 Try
-                    ' Cancel or empty input fails here and is skipped below. Other non-numeric
-                    ' text becomes 0 and, being non-empty, still goes on to the update.
+                    ' Cancel, empty or other non-numeric input fails here and is skipped below.
                     Valor = CDbl(Fator)
                 Catch ex As Exception
                     Valor = 0
+                    Fator = ""
                 End Try
                 If dgv2.CurrentRow.Cells(4).Value <= 0 Then
                     If Fator <> "" Then
@@ -252,14 +261,14 @@ Partial Public Class PedFranquias
                             End With
                             TSSL.Text = "Tentando realizar uma conexão com a Base da Franquia...Aguarde!!"
                             ' Login.wcxbanco is a shared connection string, so it is pointed at
-                            ' the store's DB_Frente first. A failure there is swallowed, and the
-                            ' head office update still runs.
+                            ' the store's DB_Frente first. A failure there is reported, and the
+                            ' head office update still runs ("Atualizar" sends the items again).
                             Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<password>"
 
                             Try
                                 rede.AlterarQtdFranquia()
                             Catch ex As Exception
-
+                                MessageBox.Show("Quantidade não alterada na Franquia: " & ex.Message, "Atenção")
                             End Try
 
 
@@ -277,11 +286,15 @@ Partial Public Class PedFranquias
                             TSSL.Text = "...."
 
                         Catch ex As Exception
+                            TSSL.Text = "...."
+                            MessageBox.Show(ex.Message, "Atenção")
                         End Try
                     End If
                 Else
                     MessageBox.Show("Este Item ja Registrou Entrada.", "Não será possível Ajustar a Qtd.")
                 End If
+            Else
+                MessageBox.Show("Este Item ja Registrou Entrada.", "Não será possível Ajustar a Qtd.")
             End If
 
         Else
