@@ -7,7 +7,7 @@ Partial Public Class PedFranquias
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' Items can only be added while cells 11, 14 and 15 are blank, cell 9 is "A" and a
         ' supplier code is loaded. Any other row gets the "Pedido já Separado" message.
-        If Trim(dgv.CurrentRow.Cells(11).Value) = "" And dgv.CurrentRow.Cells(9).Value = "A" And Trim(dgv.CurrentRow.Cells(14).Value) = "" And Trim(dgv.CurrentRow.Cells(15).Value) = "" And lblCodFor.Text.Length > 0 Then
+        If dgv.CurrentRow IsNot Nothing AndAlso Trim(dgv.CurrentRow.Cells(11).Value) = "" And dgv.CurrentRow.Cells(9).Value = "A" And Trim(dgv.CurrentRow.Cells(14).Value) = "" And Trim(dgv.CurrentRow.Cells(15).Value) = "" And lblCodFor.Text.Length > 0 Then
 
             Dim resp As String
             resp = MessageBox.Show("Confirma a inclusão de Itens no Pedido: " & lblPedido.Text, "Inclusão de Itens", MessageBoxButtons.YesNo)
@@ -88,6 +88,7 @@ Partial Public Class PedFranquias
                         'Gravando os Itens comprados sem Nota para o Pedido 
                         Try
                             RdRPedidoFornecedor = PesquisaProduto.PesqPedCompra(lblPedido.Text)
+                            RdRPedidoFornecedor.Close()
                         Catch emsg As Exception
 
                         End Try
@@ -111,11 +112,12 @@ Partial Public Class PedFranquias
                         Try
                             PesquisaProduto.GravCopiaPedido()
                         Catch emsg As Exception
-
+                            MessageBox.Show("Pedido não Registrado na Base Central: " & emsg.Message, "Atenção")
                         End Try
                         Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
 
                     End While
+                    RdRItensProduto.Close()
                 End If
             End If
 
@@ -201,6 +203,7 @@ Partial Public Class PedFranquias
     ''' marks the order separated with TpLan "*"; otherwise the mark is cleared with TpLan "".
     ''' </summary>
     Private Sub btnNPedido_Click(sender As System.Object, e As System.EventArgs) Handles btnSePedido.Click
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If dgv.CurrentRow.Cells(9).Value = "A" Then
             Dim resp As String
             Dim CarregaVendas As ClnVendas = New ClnVendas
@@ -247,7 +250,7 @@ Partial Public Class PedFranquias
     ''' </summary>
     Private Sub btnCancItem_Click(sender As System.Object, e As System.EventArgs) Handles btnCancItem.Click
         Dim reps As String
-        If dgv2.CurrentRow.Cells(4).Value <= 0 And dgv.CurrentRow.Cells(9).Value = "A" And dgv.CurrentRow.Cells(12).Value <> "*" Then
+        If dgv2.CurrentRow IsNot Nothing AndAlso dgv.CurrentRow IsNot Nothing AndAlso dgv2.CurrentRow.Cells(4).Value <= 0 And dgv.CurrentRow.Cells(9).Value = "A" And dgv.CurrentRow.Cells(12).Value <> "*" Then
             reps = MessageBox.Show("Confirma o Cancelamento do Item?" & vbCrLf & vbCrLf & _
                                    "Caso este pedido tem mais itens com o mesmo código, todos serão cancelado", "Cancelamento de Itens", MessageBoxButtons.YesNo)
             If reps = vbYes Then
@@ -261,13 +264,13 @@ Partial Public Class PedFranquias
                         .Sequencia = Me.dgv2.CurrentRow.Cells(0).Value
                     End With
                     TSSL.Text = "Tentando realizar uma conexão com a Base da Franquia...Aguarde!!"
-                    ' The franchise delete runs first, and its failure is swallowed. The central
+                    ' The franchise delete runs first, and its failure is reported. The central
                     ' delete still runs afterwards.
                     Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<password>"
                     Try
                         Vendas.ExcluirQtdFranquia()
                     Catch emsg As Exception
-
+                        MessageBox.Show("Item não cancelado na Franquia: " & emsg.Message, "Atenção")
                     End Try
                     TSSL.Text = "Atualizando Base Local...Aguarde!!"
                     ' Connection is switched back to the central DB_Adm before the central delete
@@ -278,7 +281,8 @@ Partial Public Class PedFranquias
                     CarregaGrid2()
                     TSSL.Text = "...."
                 Catch emsg As Exception
-
+                    TSSL.Text = "...."
+                    MessageBox.Show("Cancelamento não concluído na Base Central: " & emsg.Message, "Cancelamento de Itens")
                 End Try
             End If
 
@@ -329,6 +333,7 @@ Partial Public Class PedFranquias
                 txtFator.Text = PesquiPedFor.Item("fator")
                 txtDescricaoPro.Text = PesquiPedFor.Item("Descricao")
             End While
+            PesquiPedFor.Close()
         Catch emsg As Exception
             lblProduto.Text = "0"
         End Try
