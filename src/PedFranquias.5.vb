@@ -59,7 +59,6 @@ Partial Public Class PedFranquias
         LinesPerPage = e.MarginBounds.Height / fontFilial.GetHeight(e.Graphics) - 10
         YPosition = TopMargin + (LinesPerPageAux * fontFilial.GetHeight(e.Graphics))
         LinesPerPageAux = LinesPerPageAux + 1
-        wdados = 0
         Do While LinesPerPageAux < LinesPerPage AndAlso wdados <= dgv.RowCount - 1
 
             PaintPrintY = PaintPrintY + 1
@@ -97,7 +96,9 @@ Partial Public Class PedFranquias
         Try
             ' The logo is drawn last, to the left of the heading. A missing or unreadable file is
             ' ignored and the page prints without it.
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\logo.jpg"), 30, 20, 120, 70)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20, 120, 70)
+            End Using
         Catch ex As Exception
 
         End Try
@@ -116,6 +117,16 @@ Partial Public Class PedFranquias
         Else
             e.HasMorePages = True
         End If
+        penCorOval.Dispose()
+        fontCabec.Dispose()
+        font16narita.Dispose()
+        fontDados12.Dispose()
+        fontDados.Dispose()
+        fontFilial.Dispose()
+    End Sub
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wdados = 0
+        paginaAtual = 1
     End Sub
     Private Sub cmbFranquia_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFranquia.SelectedIndexChanged
         Dim reader As SqlDataReader
@@ -129,6 +140,7 @@ Partial Public Class PedFranquias
         lblTPComi.Text = 0
         lblTRComi.Text = 0
         lblTDComi.Text = 0
+        lblTDif.Text = 0
         ' The labels hold the running sums between iterations, which is why each is set to 0
         ' first. The differences are recomputed on every row, so after the loop they hold the
         ' totals, e.g. expected 150 and received 100 gives 50.
@@ -195,6 +207,7 @@ Partial Public Class PedFranquias
     End Sub
     Private Sub btnAtualiza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAtualiza.Click
         ' Only orders whose status column holds "A" are sent to the franchise.
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If dgv.CurrentRow.Cells(9).Value = "A" Then
             TSSL.Text = "Tentando realizar uma conexão com a Base da Franquia...Aguarde!!"
             Dim Prod As ClnProduto
@@ -261,13 +274,13 @@ Partial Public Class PedFranquias
                         Try
                             Prod.GraComp()
                         Catch ex As Exception
-
+                            FlagPediRecebida = "F"
                         End Try
                         wdados = wdados + 1
 
                     Loop
                 Catch ex As Exception
-
+                    FlagPediRecebida = "F"
                 End Try
             Else
                 MessageBox.Show("Não será possível realizar a Atualização pois este Pedido já esta sendo recebido ou já foi recebido pelo Franqueado", "Atenção")
@@ -302,6 +315,8 @@ Partial Public Class PedFranquias
             TSSL.Text = "..."
             If FlagPediRecebida = "S" Then
                 MessageBox.Show("Processo Realizado", "Ok")
+            ElseIf FlagPediRecebida = "F" Then
+                MessageBox.Show("Nem todos os itens do pedido foram gravados na Base da Franquia", "Atenção")
             End If
 
         End If
