@@ -148,7 +148,9 @@ Partial Public Class PedFranquias
 
         ' rodape
         Try
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\logo.jpg"), 30, 20, 120, 70)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20, 120, 70)
+            End Using
         Catch ex As Exception
         End Try
 
@@ -167,17 +169,29 @@ Partial Public Class PedFranquias
             e.HasMorePages = True
         End If
 
+        pen.Dispose()
+        fonttitulo.Dispose()
+        fontsubtitulo.Dispose()
+        fontsubtituloc.Dispose()
+        fonttexto.Dispose()
+        fonttextoc.Dispose()
+
     End Sub
 
     Private Sub btnEnvPed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnvPed.Click
 
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If dgv.CurrentRow.Cells(9).Value = "A" Then
             Dim Title, Prompt, Zopa2 As String
             Dim nzopa As Object
 
             Title = "Email do Cliente"
             Prompt = "Confirme o email do Cliente"
-            nzopa = InputBox(Title, Prompt, Zopa2, 350, 250)
+            ' The address offered is the franchise's own, from its record.
+            Dim rEmail As SqlClient.SqlDataReader = New ClnVendas().BuscaIPFranquia(dgv.CurrentRow.Cells(2).Value)
+            If rEmail.Read() Then Zopa2 = rEmail("email").ToString
+            rEmail.Close()
+            nzopa = InputBox(Prompt, Title, Zopa2, 350, 250)
             If nzopa <> "" Then
                 Dim sEnvia, sAssunto, sMensagem, sMensagemA, sCopia, sSerSMTP As String
                 Dim NEmp, nEmailS, nSenha As String
@@ -245,7 +259,7 @@ Partial Public Class PedFranquias
                 End Try
 
                 Try
-                    mail.Bcc.Add("<" & nEmailF.Substring(nEmailF.IndexOf(",") + 1, nEmailF.Length - nEmailF.IndexOf(",") - 1) & ">")
+                    If nEmailF.IndexOf(",") >= 0 Then mail.Bcc.Add("<" & nEmailF.Substring(nEmailF.IndexOf(",") + 1, nEmailF.Length - nEmailF.IndexOf(",") - 1) & ">")
                 Catch ex As Exception
                 End Try
                 mail.Priority = MailPriority.Normal
@@ -271,6 +285,9 @@ Partial Public Class PedFranquias
                 Catch ex As Exception
                     MessageBox.Show("Não Enviado", "Opa")
                 End Try
+                mail.Dispose()
+                enviar.Dispose()
+                servidor.Dispose()
             Else
                 MessageBox.Show("Não Enviado", "Opa")
                 Exit Sub
