@@ -5,9 +5,9 @@ Partial Public Class PedFranquias
 
     Private Sub btnCusto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCusto.Click
         ' Cost changes are allowed only for an order with status "A" in column 9 and a franchise
-        ' address longer than 5 characters. "And" evaluates all three conditions even when the
-        ' first is False.
-        If dgv2.RowCount > 0 And lblIPFranquia.Text.Length > 5 And dgv.CurrentRow.Cells(9).Value = "A" Then
+        ' address longer than 5 characters. "AndAlso" stops at the first condition that is
+        ' False.
+        If dgv2.RowCount > 0 AndAlso lblIPFranquia.Text.Length > 5 AndAlso dgv.CurrentRow.Cells(9).Value = "A" Then
             ' Items that already have a delivered quantity (column 4) keep their cost.
             If dgv2.CurrentRow.Cells(4).Value <= 0 Then        'QTD ENTREGUE <=0
                 Dim wSeq As String = dgv2.CurrentRow.Cells(0).Value
@@ -18,11 +18,13 @@ Partial Public Class PedFranquias
                 Dim wresp = InputBox(welem, wdescr, wdef, 200, 200)
                 Try
                     ' Input is parsed with the current culture. A non-numeric, non-empty answer
-                    ' becomes 0 and is still saved as cost 0. Cancel or an empty answer returns ""
+                    ' is reported and skips the update. Cancel or an empty answer returns ""
                     ' and skips the update.
                     wdef = CDbl(wresp)
                 Catch ex As Exception
+                    If wresp <> "" Then MessageBox.Show("Valor inválido.", "Atenção")
                     wdef = 0
+                    wresp = ""
                 End Try
                 ' The delivered quantity is checked again once the prompt has closed.
                 If dgv2.CurrentRow.Cells(4).Value <= 0 Then        'QTD ENTREGUE ainda <=0
@@ -62,6 +64,8 @@ Partial Public Class PedFranquias
                             CarregaGrid2()
                             TSSL.Text = "...."
                         Catch ex As Exception
+                            TSSL.Text = "...."
+                            MessageBox.Show("Não foi possível atualizar o custo: " & ex.Message, "Atenção")
                         End Try
                     End If
                 Else
@@ -103,6 +107,10 @@ Partial Public Class PedFranquias
     Private Sub btnConfRec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfRec.Click
         Dim ws As New ClnVendas
         Dim resp As Integer
+        If dgv.CurrentRow Is Nothing Then
+            MessageBox.Show("Verifique se o Pedido esta Selecionado", "Atenção")
+            Exit Sub
+        End If
         ' An empty column 17 means the order is not marked paid. PedidoPago sets the mark with
         ' TpLan "P" and clears it with "".
         If Trim(dgv.CurrentRow.Cells(17).Value) = "" Then
@@ -136,6 +144,10 @@ Partial Public Class PedFranquias
     Private Sub btnAnexar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnexar.Click
         Dim ws As New ClnVendas
         Dim resp As Integer
+        If dgv.CurrentRow Is Nothing Then
+            MessageBox.Show("Verifique se o Pedido esta Selecionado", "Atenção")
+            Exit Sub
+        End If
         ' Column 14 holds the attached-document mark. TpLan "D" sets it and "" clears it.
         If Trim(dgv.CurrentRow.Cells(14).Value) = "" Then
             resp = MessageBox.Show("Confirma Documento Anexado?", "Atenção", MessageBoxButtons.YesNo)
@@ -177,7 +189,9 @@ Partial Public Class PedFranquias
             Try
                 wdef = CDbl(wresp)
             Catch ex As Exception
+                If wresp <> "" Then MessageBox.Show("Valor inválido.", "Atenção")
                 wdef = 0
+                wresp = ""
             End Try
             If wresp <> "" Then
                 ' Same culture conversion as the franchise cost: "1.234,50" is stored as "1234.5".
@@ -196,6 +210,8 @@ Partial Public Class PedFranquias
                     CarregaGrid2()
                     TSSL.Text = "...."
                 Catch ex As Exception
+                    TSSL.Text = "...."
+                    MessageBox.Show("Não foi possível atualizar o custo: " & ex.Message, "Atenção")
                 End Try
             End If
         Else
@@ -272,6 +288,8 @@ Partial Public Class PedFranquias
                     CarregaGrid2()
                     TSSL.Text = "...."
                 Catch ex As Exception
+                    TSSL.Text = "...."
+                    MessageBox.Show("Não foi possível atualizar a referência: " & ex.Message, "Atenção")
                 End Try
             End If
         Else
@@ -282,6 +300,10 @@ Partial Public Class PedFranquias
     Private Sub btnImpPedido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImpPedido.Click
         Dim ws As New ClnVendas
         Dim resp As Integer
+        If dgv.CurrentRow Is Nothing Then
+            MessageBox.Show("Verifique se o Pedido esta Selecionado", "Atenção")
+            Exit Sub
+        End If
         ' Column 10 holds the printed mark. TpLan "I" sets it and "" clears it.
         If Trim(dgv.CurrentRow.Cells(10).Value) = "" Then
             resp = MessageBox.Show("Confirma a Impressão do Pedido?", "Atenção", MessageBoxButtons.YesNo)
@@ -313,6 +335,10 @@ Partial Public Class PedFranquias
     Private Sub btnDespPedido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDespPedido.Click
         Dim ws As New ClnVendas
         Dim resp As Integer
+        If dgv.CurrentRow Is Nothing Then
+            MessageBox.Show("Verifique se o Pedido esta Selecionado", "Atenção")
+            Exit Sub
+        End If
         ' Column 16 holds the dispatch mark. TpLan "S" sets it and "" clears it.
         If Trim(dgv.CurrentRow.Cells(16).Value) = "" Then
             resp = MessageBox.Show("Confirma Despacho do Pedido?", "Atenção", MessageBoxButtons.YesNo)
