@@ -42,6 +42,7 @@ Partial Public Class PedFranquias
             lblTPedido.Text = dgv.RowCount
             lblTPrev.Text = 0.0#
             lblTReceb.Text = 0.0#
+            lblTDif.Text = 0.0#
             lblTPComi.Text = 0.0#
             lblTRComi.Text = 0.0#
             lblTDComi.Text = 0.0#
@@ -78,6 +79,7 @@ Partial Public Class PedFranquias
                     ' example, "12" becomes "12    " followed by the description.
                     cmbProdutos.Items.Add((CStr(xdvp4("Sequencia")) & "      ").Substring(0, 6) & xdvp4("Descricao"))
                 Loop
+                xdvp4.Close()
             Catch ex As Exception
                 ' The placeholder keeps the combo non-empty so an index can be selected.
                 cmbProdutos.Items.Add("0   Tabela Vazia")
@@ -93,6 +95,9 @@ Partial Public Class PedFranquias
             Catch ex As Exception
 
             End Try
+            lblPedido.Text = ""
+            lblCodFor.Text = ""
+            lblIPFranquia.Text = ""
             Try
                 lblPedido.Text = dgv.CurrentRow.Cells(0).Value
                 lblCodFor.Text = dgv.CurrentRow.Cells(18).Value
@@ -103,6 +108,7 @@ Partial Public Class PedFranquias
                     ' When several rows return, the last address wins.
                     lblIPFranquia.Text = xdvp6!endereco
                 Loop
+                xdvp6.Close()
 
             Catch ex As Exception
             End Try
@@ -117,11 +123,13 @@ Partial Public Class PedFranquias
                     txtValor.Text = xdvp2!Valor
                     txtFator.Text = xdvp2!fator
                 Loop
+                xdvp2.Close()
             Catch ex As Exception
                 lblProduto.Text = "0"
             End Try
 
         End If
+        xdvp.Close()
 
     End Sub
 
@@ -131,7 +139,7 @@ Partial Public Class PedFranquias
         ' All four conditions are checked together: the second grid must have rows, the franchise
         ' address must be longer than five characters, cell 9 must be "A" (active) and cell 12
         ' must be "*" (prepared).
-        If dgv2.RowCount > 0 And lblIPFranquia.Text.Length > 5 And dgv.CurrentRow.Cells(9).Value = "A" And dgv.CurrentRow.Cells(12).Value = "*" Then
+        If dgv2.RowCount > 0 AndAlso lblIPFranquia.Text.Length > 5 AndAlso dgv.CurrentRow IsNot Nothing AndAlso dgv.CurrentRow.Cells(9).Value = "A" AndAlso dgv.CurrentRow.Cells(12).Value = "*" Then
             'registra a coleta
             If dgv2.CurrentRow.Cells(4).Value <= 0 Then
                 ' The pickup number is asked only when cell 4 of the second grid's current row is
@@ -171,7 +179,7 @@ Partial Public Class PedFranquias
 
 
         ' Only active orders not yet marked "*" in cell 12 may change.
-        If dgv.CurrentRow.Cells(9).Value = "A" And dgv.CurrentRow.Cells(12).Value <> "*" Then 'Se o Pedido está Depositado Marca Com * Tp_Lan
+        If dgv.CurrentRow IsNot Nothing AndAlso dgv.CurrentRow.Cells(9).Value = "A" And dgv.CurrentRow.Cells(12).Value <> "*" Then 'Se o Pedido está Depositado Marca Com * Tp_Lan
 
             Dim wfabric As New ClnVendas
             ' A blank cell 11 marks the order as prepared with "*". Otherwise the confirmation
