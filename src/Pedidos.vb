@@ -117,6 +117,7 @@ Public Class Pedidos
                 Me.cmbFranquia.Items.Add((freader("cnpj") & "                 ").ToString.Substring(0, 18) & " - " & freader("nome"))
             End If
         End While
+        freader.Close()
         ' Selecting index 0 changes the text and raises cmbFranquia_TextChanged, which reloads the
         ' grid.
         Me.cmbFranquia.SelectedIndex = 0
