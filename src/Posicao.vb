@@ -17,7 +17,12 @@ Public Class Posicao
             dgvPosicao.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
 
         Catch ex As Exception
-
+            Dim timerAtivo As Boolean = Timer1.Enabled
+            Timer1.Enabled = False
+            ' Back to DB_Adm before the box, since other forms keep running while it is open.
+            Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+            MessageBox.Show(ex.Message, "Posicao", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Timer1.Enabled = timerAtivo
         End Try
     End Sub
 
