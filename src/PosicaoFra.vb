@@ -81,6 +81,7 @@ Public Class PosicaoFra
 
 
         Catch ex As Exception
+            dgvMapa.DataSource = Nothing
             dgvMapa.Visible = False
             dgvCaixa.Visible = False
             lblVestCusto.Text = 0
@@ -117,7 +118,7 @@ Public Class PosicaoFra
             End With
 
         Catch ex As Exception
-
+            dgvCaixa.DataSource = Nothing
         End Try
     End Sub
 
@@ -181,6 +182,7 @@ Public Class PosicaoFra
                 wIpFranq = lrs.Item("endereco")
             End If
         End While
+        lrs.Close()
         ' Selecting index 0 raises SelectedValueChanged, which replaces wIpFranq with the address
         ' of that store. If no store is active, this line throws.
         cmbLojas.SelectedIndex = 0
@@ -207,6 +209,7 @@ Public Class PosicaoFra
                 lblStatusRec.Text = lrs1.Item("LibRecAvu")
 
             End If
+            lrs1.Close()
         Catch ex As Exception
             lblStatusBal.Text = "Não foi possível Acesso.."
         End Try
@@ -288,6 +291,8 @@ Public Class PosicaoFra
         lblVendas.Text = 0
         lblEstoque.Text = 0
         lblTotCx.Text = 0
+        btnAltBal.Enabled = False
+        btnAltRec.Enabled = False
         lblStatusBal.Text = "..."
         lblStatusRec.Text = "..."
     End Sub
@@ -295,13 +300,18 @@ Public Class PosicaoFra
     Private Sub cmbLojas_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLojas.SelectedValueChanged
         Dim liststoque As New ClnFiliais
         Dim lrs1 As SqlClient.SqlDataReader
-        ' The store is keyed by the first two characters of the item text, trimmed, so "7   X"
+        btnAltBal.Enabled = False
+        btnAltRec.Enabled = False
+        lblStatusBal.Text = "..."
+        lblStatusRec.Text = "..."
+        ' The store is keyed by the item text up to its first space, trimmed, so "7   X"
         ' gives "7". Item text must keep the sequence number first.
-        lrs1 = liststoque.ListarUsuFra(Trim(cmbLojas.Text.Substring(0, 2)))
+        lrs1 = liststoque.ListarUsuFra(Trim(cmbLojas.Text.Trim().Split(" "c)(0)))
         If lrs1.Read Then
             wIpFranq = lrs1.Item("endereco")
             
         End If
+        lrs1.Close()
 
     End Sub
 
@@ -309,40 +319,48 @@ Public Class PosicaoFra
         btnAltBal.Enabled = False
         Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<senha>"
         Dim venda As New ClnVendas
+        Dim erro As String = ""
         ' This writes the opposite of the status shown at the last refresh. The button stays
         ' disabled until the next successful refresh re-enables it and reads the new value.
         If lblStatusBal.Text = "Liberado" Then
             Try
                 venda.AtuaSitBal("N")
             Catch ex As Exception
+                erro = ex.Message
             End Try
         Else
             Try
                 venda.AtuaSitBal("S")
             Catch ex As Exception
+                erro = ex.Message
             End Try
         End If
-        ' This runs whether or not the update failed, since failures are swallowed, so the admin
-        ' connection is always restored.
+        ' This runs whether or not the update failed, since failures are caught, so the admin
+        ' connection is always restored before a failure is shown.
         Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<senha>"
+        If erro <> "" Then MsgBox(erro)
     End Sub
 
     Private Sub btnAltRec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAltRec.Click
         btnAltRec.Enabled = False
         Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<senha>"
         Dim venda As New ClnVendas
+        Dim erro As String = ""
         If lblStatusRec.Text = "Liberado" Then
             Try
                 venda.AtuaSitRec("N")
             Catch ex As Exception
+                erro = ex.Message
             End Try
         Else
             Try
                 venda.AtuaSitRec("S")
             Catch ex As Exception
+                erro = ex.Message
             End Try
         End If
         Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<senha>"
+        If erro <> "" Then MsgBox(erro)
 
     End Sub
 
