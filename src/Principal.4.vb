@@ -256,21 +256,24 @@ Partial Public Class Principal
 
     Private Sub EnvioDeArquivosPeltebexUpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnvioDeArquivosPeltebexUpToolStripMenuItem.Click
         Dim Mail As New MailMessage()
+        Dim SmtpMail As SmtpClient = Nothing
         Dim MsgLogin As String
         ' DateTime.Now is joined as text, so the date uses the current culture's format.
         MsgLogin = "Arquivos enviados em: " & DateTime.Now & vbCrLf & "Transmitidos por: " & Login.UsernameTextBox.Text & vbCrLf & "-----------------------------------------"
         Try
             ' The file dialog opens here, inside the Try, before any mail field is set. On cancel
-            ' the path is the literal "Cancelado", not a file, and any failure in this block ends
-            ' in the single connection message below.
-            Mail.Attachments.Add(New Attachment(PegarPathArqBackup()))
+            ' the path is the literal "Cancelado" and nothing is sent; any other failure in this
+            ' block ends in the single connection message below.
+            Dim wPath As String = PegarPathArqBackup()
+            If wPath = "Cancelado" Then Exit Sub
+            Mail.Attachments.Add(New Attachment(wPath))
             Mail.From = New MailAddress(Login.wwwtxtEmail)
             ' There is no To recipient; the sender's own address in Bcc is the only one the
             ' message goes to.
             Mail.Bcc.Add(Login.wwwtxtEmail)
             Mail.Subject = "Envio de Arquivos"
             Mail.Body = MsgLogin
-            Dim SmtpMail As SmtpClient = New SmtpClient(Login.wwwSerSMTP)
+            SmtpMail = New SmtpClient(Login.wwwSerSMTP)
             ' The credential uses the result of Login.Crypt, not the stored value of
             ' wwwSenhaEmail.
             SmtpMail.Credentials = New System.Net.NetworkCredential(Login.wwwtxtEmail, Login.Crypt(Login.wwwSenhaEmail))
@@ -285,6 +288,9 @@ Partial Public Class Principal
             MessageBox.Show("Arquivo Enviado com sucesso")
         Catch ex As Exception
             MessageBox.Show("Email Inválido ou Falha na Conexão com Internet...")
+        Finally
+            Mail.Dispose()
+            If SmtpMail IsNot Nothing Then SmtpMail.Dispose()
         End Try
     End Sub
 
@@ -312,8 +318,8 @@ Partial Public Class Principal
     Private Sub CompactarDadosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CompactarDadosToolStripMenuItem.Click
         Dim wCompact As Integer
         Dim ClVend As ClnVendas
-        ' Any exception from CompactaVen ends in the empty Catch, so the user sees neither an
-        ' error nor "..Ok..".
+        ' Any exception from CompactaVen ends in the Catch, which shows the error message
+        ' instead of "..Ok..".
         Try
             ' MessageBox.Show returns a DialogResult; CStr turns the enum into its number, so a
             ' Yes answer arrives here as 6 and No as 7. The title shows the cutoff date: run on
@@ -329,7 +335,7 @@ Partial Public Class Principal
                 MessageBox.Show("..Ok..", "Concluido..")
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "* Compactação de Dados")
         End Try
     End Sub
 
