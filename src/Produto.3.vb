@@ -16,8 +16,8 @@ Partial Public Class Produto
                 .DataIni = dtpData1.Text
                 .DataFin = dtpData2.Text
             End With
-            ' Needs a selected product row; without one, or if a named column below is absent from
-            ' the result, the exception is swallowed and the remaining formatting is skipped.
+            ' Needs a selected product row; without one the grid is cleared, and if a named column
+            ' below is absent from the result, the error is reported and the formatting is skipped.
             dgvELojas.DataSource = objcls.Lista2(dgv.CurrentRow.Cells(0).Value).Tables(0)
             dgvELojas.AlternatingRowsDefaultCellStyle().BackColor = Color.LightGray
             dgvELojas.Columns("Unidade").Width = 100
@@ -52,6 +52,8 @@ Partial Public Class Produto
 
 
         Catch ex As Exception
+            dgvELojas.DataSource = Nothing
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar estoque por loja: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -126,6 +128,8 @@ Partial Public Class Produto
             End With
 
         Catch ex As Exception
+            dgvDetLoja.DataSource = Nothing
+            If dgv.CurrentRow IsNot Nothing AndAlso dgvELojas.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar estoque por grade: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -211,6 +215,8 @@ Partial Public Class Produto
             End With
 
         Catch ex As Exception
+            dgvVenda.DataSource = Nothing
+            If dgv.CurrentRow IsNot Nothing AndAlso dgvELojas.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar vendas: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -285,6 +291,8 @@ Partial Public Class Produto
             End With
 
         Catch ex As Exception
+            dgvCompra.DataSource = Nothing
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar pedidos de compra: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -310,6 +318,8 @@ Partial Public Class Produto
             End With
 
         Catch ex As Exception
+            dgvAtribPro.DataSource = Nothing
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar atributos: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
