@@ -7,6 +7,7 @@ Partial Public Class Produto
         Dim dtr1, dtr3 As SqlDataReader
 
         dtr1 = cFil1.ListarFiliais("")
+        dtr1.Close()
         ' A new record always goes to Gravar with code 0, whatever the field held.
         If V_TipoGravacao = 1 Then txtCodigo.Text = 0
 
@@ -39,6 +40,7 @@ Partial Public Class Produto
                 End If
                 txtCEST.Text = dtr3.Item("cest")
             Loop
+            dtr3.Close()
             If txtCEST.Text = "" Then txtCEST.Text = "0000000"
 
             ' Decimal commas become points before the values are copied into Produto1. For
@@ -122,8 +124,10 @@ Partial Public Class Produto
                 dtr1 = Produto1.PesqProd4(Trim(txtCodiBar.Text))                ' Pesquisa se o Produto já foi Cadastrado
                 ' Perquisar código de Barras
                 If dtr1.Read = True Then
+                    dtr1.Close()
                     MessageBox.Show("Não será possível realizar o Cadastro.", "Cadastro em Duplicidade")
                 Else
+                    dtr1.Close()
                     ' ======================================================================================================================
                     '  Gravando Produto na tabela..
                     wdados = 0
@@ -140,7 +144,9 @@ Partial Public Class Produto
                             End With
                             dtr1 = Produto1.PesqProd3(Trim(cmbCor.Text.Substring(15, 4)))
                             If dtr1.Read = True Then
+                                dtr1.Close()
                             Else
+                                dtr1.Close()
                                 Produto1.GraProUni()                                    ' Gravando na Tabela dos Estoque Produto Unificado.
                             End If
                             wdados = wdados + 1
