@@ -64,6 +64,7 @@ Public Class Solicitacao
         While ler.Read
             cmbOrigem.Items.Add(ler.Item("cod_fil") & "   " & ler.Item("nomefantasia"))
         End While
+        ler.Close()
         ' Selecting the branch raises cmbOrigem_TextChanged, which loads the grid before cmbTipSol
         ' has a value, so this first load goes through ListaRec6. If ListarFiliais returns no
         ' rows, index 0 throws.
@@ -172,6 +173,7 @@ Public Class Solicitacao
                     vPreco2 = "0"
                     vGrade = ""
                 End If
+                lerP1.Close()
                 Dim ler2 As SqlDataReader = clnP1.ListarGrade(vGrade)
 
                 ' If more than one grade row comes back, the last row read supplies the size
@@ -188,6 +190,7 @@ Public Class Solicitacao
                     tamDes09 = ler2.Item("tam09")
                     tamDes10 = ler2.Item("tam10")
                 End While
+                ler2.Close()
 
                 wPosIni(0) = 12
 
@@ -346,9 +349,8 @@ Public Class Solicitacao
                         gravar.Close()
                         If File.Exists(Login.wLocalImp + "\Texto.txt") Then
                             If cmbPorta.Text = "PRN" Then
-                                ' Shell starts the batch file and returns without waiting for it
-                                ' to finish.
-                                Shell("impre.bat")
+                                ' Shell runs the batch file and waits for it to finish.
+                                Shell("impre.bat", AppWinStyle.MinimizedFocus, True)
                             Else
                                 ' For any port other than PRN, the file is copied straight to the
                                 ' device named in cmbPorta, such as LPT1 or COM1.
@@ -421,6 +423,7 @@ Public Class Solicitacao
                 vGrade = ""
             End If
 
+            lerP1.Close()
             Dim ler As SqlDataReader = clnP1.ListarGrade(vGrade)
             While ler.Read
                 tamDes01 = ler.Item("tam01")
@@ -434,6 +437,7 @@ Public Class Solicitacao
                 tamDes09 = ler.Item("tam09")
                 tamDes10 = ler.Item("tam10")
             End While
+            ler.Close()
 
             wPosIni(0) = 12
             For I = 0 To 9 'Muda de Registro Tamanho
@@ -566,7 +570,7 @@ Public Class Solicitacao
 
                     If File.Exists(Login.wLocalImp + "\Texto.txt") Then
                         If cmbPorta.Text = "PRN" Then
-                            Shell("impre.bat")
+                            Shell("impre.bat", AppWinStyle.MinimizedFocus, True)
                         Else
                             File.Copy(Login.wLocalImp + "\Texto.txt", Trim(cmbPorta.Text), True)
                         End If
