@@ -29,8 +29,8 @@ Public Class TransfLoja
         Try
             Dim xCli As ClnVendas
             xCli = New ClnVendas
-            ' The date goes to ListaTLoj as dd/MM/yyyy text. Any error in this method is
-            ' swallowed, so the grid keeps its previous contents.
+            ' The date goes to ListaTLoj as dd/MM/yyyy text. Any error in this method clears
+            ' the grid and shows a message.
             Me.dgv2.DataSource = xCli.ListaTLoj(Trim(Format(Me.dtpData.Value, "dd/MM/yyyy"))).Tables(0)
             Me.dgv2.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
             Me.dgv2.Columns("pedido").Width = 70
@@ -52,6 +52,8 @@ Public Class TransfLoja
             Me.dgv2.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
 
         Catch ex As Exception
+            Me.dgv2.DataSource = Nothing
+            MessageBox.Show("Ocorreu um erro ao carregar as transferencias.")
         End Try
     End Sub
     Private Sub CarregaGrid3()
@@ -205,6 +207,7 @@ Public Class TransfLoja
         btnEstorno.Enabled = False
         btnConfGeral.Enabled = False
         Dim resp As Integer
+        If dgv2.CurrentRow Is Nothing Then Exit Sub
         ' Origin, destination and order number are read once, before the loop. Every dgv4 row is
         ' written under the same transfer.
         Dim xOrige As String = Trim(dgv2.CurrentRow.Cells(6).Value)
@@ -284,6 +287,7 @@ Public Class TransfLoja
                 MessageBox.Show("Transferencia realizada com sucesso.", "Ok", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 CarregaGrid2()
                 CarregaGrid3()
+                CarregaGrid4()
                 wDados = 0
                 While wDados <= (dgv2.RowCount - 1)
                     If CStr(dgv2.Rows(wDados).Cells(5).Value) = "R" Then
@@ -338,6 +342,10 @@ Public Class TransfLoja
             End If
         End If
     End Sub
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As System.Object, ByVal e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wDados = 0
+        paginaAtual = 1
+    End Sub
     Private Sub m_PrintDocument_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
         Dim linhasPagina As Single = 0
         Dim yPos As Single = 0
@@ -391,7 +399,9 @@ Public Class TransfLoja
         Try
             ' The logo is read from the program folder. If the file is missing or unreadable it is
             ' left out silently.
-            e.Graphics.DrawImage(Bitmap.FromFile(Application.StartupPath & "\logo.jpg"), 30, 20, 100, 60)
+            Using logo As Image = Bitmap.FromFile(Application.StartupPath & "\logo.jpg")
+                e.Graphics.DrawImage(logo, 30, 20, 100, 60)
+            End Using
         Catch ex As Exception
 
         End Try
@@ -410,6 +420,12 @@ Public Class TransfLoja
         Else
             e.HasMorePages = True
         End If
+        myPen.Dispose()
+        myFontCab.Dispose()
+        myFontI2o.Dispose()
+        myFont.Dispose()
+        myFont1.Dispose()
+        myFont2.Dispose()
     End Sub
 
     Private Sub btnRecusa_Click(sender As System.Object, e As System.EventArgs) Handles btnRecusa.Click
@@ -452,6 +468,7 @@ Public Class TransfLoja
         btnConfGeral.Enabled = False
         btnEstorno.Enabled = False
         Dim resp As Integer
+        If dgv2.CurrentRow Is Nothing Then Exit Sub
         Dim xOrige As String = Trim(dgv2.CurrentRow.Cells(6).Value)
         Dim xDesti As String = Trim(dgv2.CurrentRow.Cells(7).Value)
         Dim xNumpedido As String = Trim(dgv2.CurrentRow.Cells(0).Value)
