@@ -18,7 +18,7 @@ Public Class Transferencia
             Dim dt = New ClnProduto
             ' The first three characters of the combo text are the branch code, because items are
             ' built as cod_fil followed by spaces and the name. With empty text, Substring throws
-            ' and the Catch leaves the grid unchanged.
+            ' and the Catch clears the grid.
             dt.Filial = Me.cmbOrigem.Text.Substring(0, 3)
             dgv.DataSource = dt.Lista4(Trim(txtReferencia.Text)).Tables(0)
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
@@ -52,7 +52,7 @@ Public Class Transferencia
             dgv.Columns(13).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
 
         Catch ex As Exception
-
+            dgv.DataSource = Nothing
         End Try
     End Sub
     Private Sub CarregaGrid4()
@@ -163,6 +163,7 @@ Public Class Transferencia
             Me.cmbOrigem.Items.Add(dr_cd.Item("cod_fil") & "   " & dr_cd.Item("nomefantasia"))
             Me.cmbDestino.Items.Add(dr_cd.Item("cod_fil") & "   " & dr_cd.Item("nomefantasia"))
         End While
+        dr_cd.Close()
 
         ' At least one branch must be returned, or setting index 0 throws. No Catch covers this.
         ' Both combos start on the same branch, so confirming is refused until one of them is
@@ -211,6 +212,7 @@ Public Class Transferencia
                 wGrade = dr_cdp.Item("grade")
             End If
 
+            dr_cdp.Close()
             dr_cdp = Dt1.PesqGra(Trim(wGrade))
             If dr_cdp.Read() Then
                 lblGra01.Text = dr_cdp.Item("Tam01")
@@ -237,6 +239,7 @@ Public Class Transferencia
                 lblGr09.Text = dr_cdp.Item("Tam09")
                 lblGr10.Text = dr_cdp.Item("Tam10")
             End If
+            dr_cdp.Close()
 
             Call CarregaGrid()
             Call CarregaGrid2()
@@ -306,6 +309,7 @@ Public Class Transferencia
                             Else
                                 cProduto.GraProUni3()
                             End If
+                            dr_cdForige.Close()
                         End If
                         'Atualiza Tabela de Produtos
                         Dim dr_pesqB As SqlClient.SqlDataReader = cProduto.PesqProd5(Trim(dgv.Rows(wDados).Cells(0).Value))
@@ -314,6 +318,7 @@ Public Class Transferencia
                         Else
                             cProduto.GraProUni()
                         End If
+                        dr_pesqB.Close()
 
                         wDados = wDados + 1
                     End While
@@ -357,6 +362,10 @@ Public Class Transferencia
     ''' instead.
     ''' </summary>
     Private Sub btnRomaneio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRomaneio.Click
+        If dgv2.CurrentRow Is Nothing Then
+            MessageBox.Show("Selecione uma transferência.")
+            Exit Sub
+        End If
         Dim confirm As Integer = MessageBox.Show("Deseja Realizar a Impressão? ", "Emissão de Romaneio de Transferencia", MessageBoxButtons.YesNo)
         If confirm = DialogResult.Yes Then
             ' Both paths reset the page cursor and the page counter before PrintPage runs.
@@ -375,6 +384,11 @@ Public Class Transferencia
             PrintPreviewDialog1.Document = m_PrintDocument
             PrintPreviewDialog1.ShowDialog()
         End If
+    End Sub
+
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wDados = 0
+        paginaAtual = 1
     End Sub
 
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
@@ -438,6 +452,7 @@ Public Class Transferencia
             Else
                 e.Graphics.DrawString("ITEM NÃO CADASTRADO...", m_FontTitleCli, Brushes.Black, xLeft + 220, yPos, New StringFormat())
             End If
+            dr_cd.Close()
 
 
             wLinhasTot = wLinhasTot + 1
@@ -452,7 +467,9 @@ Public Class Transferencia
         ' The logo is optional. It is drawn only when fotos\logo.jpg exists under the startup
         ' folder.
         If System.IO.File.Exists(Application.StartupPath & "\fotos\" & "logo.jpg") Then
-            e.Graphics.DrawImage(Image.FromFile(Application.StartupPath & "\fotos\" & "logo.jpg"), 20, 10)
+            Using logo As Image = Image.FromFile(Application.StartupPath & "\fotos\" & "logo.jpg")
+                e.Graphics.DrawImage(logo, 20, 10)
+            End Using
         End If
 
         e.Graphics.DrawLine(caneta, xLeft, yBottom, xRight, yBottom)
@@ -468,6 +485,13 @@ Public Class Transferencia
         Else
             e.HasMorePages = True
         End If
+
+        caneta.Dispose()
+        m_FontRodapes.Dispose()
+        m_FontTitle.Dispose()
+        m_FontCorpo.Dispose()
+        m_FontTitleCli.Dispose()
+        m_FontLinha.Dispose()
 
     End Sub
 
