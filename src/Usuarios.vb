@@ -56,7 +56,9 @@ Public Class Usuarios
         ' Any row returned means the login already exists, so the form closes instead of saving a
         ' duplicate.
         rd = clu.PesquisaUsuario(TextBox1.Text)
-        If rd.Read = True Then
+        Dim existe As Boolean = rd.Read
+        rd.Close()
+        If existe = True Then
             MessageBox.Show("Usuário Cadastrado..")
             Me.Close()
         Else
@@ -98,6 +100,7 @@ Public Class Usuarios
             cmbEst.Items.Add(rd.Item("cod_fil") & "   " & rd.Item("nomefantasia"))
 
         End While
+        rd.Close()
 
         ' The delete, change-level, reset and change-unit buttons are shown only to level 7 and
         ' above.
@@ -167,6 +170,7 @@ Public Class Usuarios
         Dim Aces As String = dgv.CurrentRow.Cells(4).Value
         Dim nome As String = dgv.CurrentRow.Cells(0).Value
         AltAcesso = InputBox(Prompt, nome, Aces, 200, 200)
+        If CStr(AltAcesso) = "" Then Exit Sub
 
         ' The new level's first character is checked against the operator's level before anything
         ' is saved.
@@ -190,7 +194,7 @@ Public Class Usuarios
                     End With
                     cln.AlterarAce()
                 Catch ex As Exception
-
+                    MessageBox.Show("Ocorreu um erro ao alterar o acesso: " & ex.Message)
                 End Try
             Else
                 MessageBox.Show("Você não esta no Nivel para excluir este Usuário..")
@@ -220,7 +224,7 @@ Public Class Usuarios
                 End With
                 cln.AtuSen()
             Catch ex As Exception
-
+                MessageBox.Show("Ocorreu um erro ao alterar a senha: " & ex.Message)
             End Try
 
         Else
@@ -238,8 +242,9 @@ Public Class Usuarios
         Dim nome As String = dgv.CurrentRow.Cells(0).Value
 
         AltUni = InputBox(msg, nome, Aces, 200, 200)
+        If CStr(AltUni) = "" Then Exit Sub
 
-        If AltUni > Login.wAcesso Then
+        If Val(Login.wAcesso) <= Val(CStr(dgv.CurrentRow.Cells(4).Value)) Then
             MessageBox.Show("Acesso maior que sua permissão..")
         Else
 
@@ -251,7 +256,7 @@ Public Class Usuarios
                 End With
                 cln.AltUnd()
             Catch ex As Exception
-
+                MessageBox.Show("Ocorreu um erro ao alterar a unidade: " & ex.Message)
             End Try
         End If
 
