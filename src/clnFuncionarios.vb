@@ -1075,7 +1075,7 @@ Public Class clnFuncionarios
     ''' </summary>
     Function ListaBcoHor(ByRef strDescricao As String) As DataSet
         Dim sql As New Text.StringBuilder
-        sql.Append(" select BcoHoras.Data, right('0'+ltrim(str(horent,2,2)),2)+':'+right('0'+ltrim(str(minent,2,2)),2) as Entrada, right('0'+ltrim(str(horient,2,2)),2)+':'+right('0'+ltrim(str(minient,2,2)),2) +' as '+right('0'+ltrim(str(HorISai,2,2)),2) +':'+right('0'+ltrim(str(MinISai,2,2)),2) as Intervalo, right('0'+ltrim(str(horsai,2,2)),2)+':'+right('0'+ltrim(str(minsai,2,2)),2) as Saida, convert(decimal(10,2),(((convert(decimal(10,2),(horsai - horent)) * 60) + convert(decimal(10,2),(minsai + minent)))/60)-8) as Dif, Classificacao,BcoHoras.Estatus as St ")
+        sql.Append(" select BcoHoras.Data, right('0'+ltrim(str(horent,2,2)),2)+':'+right('0'+ltrim(str(minent,2,2)),2) as Entrada, right('0'+ltrim(str(horient,2,2)),2)+':'+right('0'+ltrim(str(minient,2,2)),2) +' as '+right('0'+ltrim(str(HorISai,2,2)),2) +':'+right('0'+ltrim(str(MinISai,2,2)),2) as Intervalo, right('0'+ltrim(str(horsai,2,2)),2)+':'+right('0'+ltrim(str(minsai,2,2)),2) as Saida, convert(decimal(10,2),(((convert(decimal(10,2),(horsai - horent)) * 60) + convert(decimal(10,2),(minsai - minent)))/60)-8) as Dif, Classificacao,BcoHoras.Estatus as St ")
         sql.Append(" FROM Bcohoras ")
         sql.Append(" WHERE codigo = '" & SqlTexto(Trim(strDescricao)) & "' and estatus = 'A' and data >= '" & SqlTexto(_dataini) & "' and data <= '" & SqlTexto(_datafin) & "'  order by Data")
         Dim obj As New ClConBanco
