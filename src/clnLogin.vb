@@ -297,7 +297,7 @@ Public Class ClnLogin
         sql.Append(", Ocorrencia ")
         sql.Append(" ) ")
         sql.Append(" VALUES ( ")
-        sql.Append(" '" & DateTime.Now & "' ")
+        sql.Append(" '" & DateTime.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
         sql.Append(", '" & Aspas(Me._Usuario) & "'")
         sql.Append(", '" & Aspas(Me._Ocorrencia) & "' ")
         sql.Append(" ); ")
