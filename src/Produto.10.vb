@@ -194,6 +194,7 @@ Partial Public Class Produto
 
 
                 Loop
+                drg.Close()
 
                 drf = clnprod.ListarFami(Grupo)
                 Do While drf.Read = True
@@ -202,27 +203,31 @@ Partial Public Class Produto
                     ' back with Substring(15, 2) and Substring(15, 4), so all four combos must
                     ' keep this layout. For example, "CAMISA" becomes "CAMISA" plus 9 spaces, then
                     ' the code.
-                    cmbFamilia.Text = (drf("descricao") & "              ").ToString.Substring(0, 15) & drf("codigo") & "    "
+                    cmbFamilia.Text = (drf("descricao") & "               ").ToString.Substring(0, 15) & drf("codigo") & "    "
                 Loop
+                drf.Close()
 
                 Dim clnfor As New clnFornecedor
                 drf = clnfor.PesqFornec(Fornecedor)
                 Do While drf.Read = True
                     cmbFornecedor.Text = (drf("nomefantasia") & "               ").ToString.Substring(0, 15) & drf("cod_aux") & "    "
                 Loop
+                drf.Close()
 
                 Dim clncor As New ClnCor
                 drf = clncor.ListarCor(strCor)
                 Do While drf.Read = True
-                    cmbCor.Text = (drf("descricao") & "              ").ToString.Substring(0, 15) & drf("codigo") & "    "
+                    cmbCor.Text = (drf("descricao") & "               ").ToString.Substring(0, 15) & drf("codigo") & "    "
                 Loop
+                drf.Close()
 
                 Dim clngrupo As New ClnGrupos
 
                 drf = clngrupo.ListarGru(strTipo)
                 Do While drf.Read = True
-                    cmbGrupo.Text = (drf("descricao") & "              ").ToString.Substring(0, 15) & drf("codigo") & "    "
+                    cmbGrupo.Text = (drf("descricao") & "               ").ToString.Substring(0, 15) & drf("codigo") & "    "
                 Loop
+                drf.Close()
 
             Else
                 ' When the product is not found, only code and description are cleared and the
@@ -230,6 +235,7 @@ Partial Public Class Produto
                 txtCodigo.Clear()
                 txtDescricao.Clear()
             End If
+            dr.Close()
             ' The buttons are enabled whether or not the product was found. They are not enabled
             ' if an exception occurred earlier.
             btnExcluir.Enabled() = True
@@ -303,6 +309,7 @@ Partial Public Class Produto
                 lblIndNCM.Text = IndNcm("impost2")
             End If
         Loop
+        IndNcm.Close()
 
     End Sub
 
@@ -395,6 +402,7 @@ Partial Public Class Produto
 
                     End If
                 Else
+                    ImageAUsar.Dispose()
                     MessageBox.Show("A imagem selecionada esta muito grande", "Reduzir Tamanho da Imagem")
                 End If
 
