@@ -63,10 +63,11 @@ Partial Public Class Produto
         Dim wPromocao As String
         Dim wTipo As String
 
-        ' Every error from here on, such as no current row or a field that cannot be converted, is
-        ' swallowed; the form keeps whatever was filled so far and the buttons at the end stay as
-        ' they were.
+        ' With no current row (a search that finds nothing) nothing is loaded. Any other error, such
+        ' as a field that cannot be converted, is shown in a message; the form keeps whatever was
+        ' filled so far and the buttons at the end stay as they were.
         Try
+            If Me.dgv.CurrentRow Is Nothing Then Exit Try
             wsequen = Me.dgv.CurrentRow.Cells(0).Value
             Dim cln As New ClnProduto
             With cln
@@ -142,6 +143,7 @@ Partial Public Class Produto
 
 
 
+                ds.Close()
                 Dim dsg As SqlDataReader = cln.ListarGrade(wGrade)
                 ' Each row overwrites the previous one, so if ListarGrade returns several rows,
                 ' the last one is shown.
@@ -165,14 +167,16 @@ Partial Public Class Produto
                     lblT11.Text = lblTam01.Text : lblT12.Text = lblTam02.Text : lblT13.Text = lblTam03.Text : lblT14.Text = lblTam04.Text : lblT15.Text = lblTam05.Text : lblT16.Text = lblTam06.Text : lblT17.Text = lblTam07.Text : lblT18.Text = lblTam08.Text : lblT19.Text = lblTam09.Text : lblT20.Text = lblTam10.Text
                     lblC01.Text = lblTam01.Text : lblC02.Text = lblTam02.Text : lblC03.Text = lblTam03.Text : lblC04.Text = lblTam04.Text : lblC05.Text = lblTam05.Text : lblC06.Text = lblTam06.Text : lblC07.Text = lblTam07.Text : lblC08.Text = lblTam08.Text : lblC09.Text = lblTam09.Text : lblC10.Text = lblTam10.Text
                 Loop
+                dsg.Close()
 
                 Dim dsf As SqlDataReader = cln.ListarFami(wGrupo)
                 Do While dsf.Read
-                    ' Pads the description with 14 spaces and keeps 15 characters so the code
+                    ' Pads the description with 15 spaces and keeps 15 characters so the code
                     ' starts at position 16. For example, "Camisa" becomes "Camisa" plus 9 spaces,
                     ' then the code.
-                    cmbFamilia.Text = (dsf("descricao") & "              ").ToString.Substring(0, 15) & dsf("codigo") & "    "
+                    cmbFamilia.Text = (dsf("descricao") & "               ").ToString.Substring(0, 15) & dsf("codigo") & "    "
                 Loop
+                dsf.Close()
 
                 Dim cln2 As New clnFornecedor
 
@@ -182,20 +186,23 @@ Partial Public Class Produto
                 Do While dsForn.Read
                     cmbFornecedor.Text = (dsForn("nomefantasia") & "               ").ToString.Substring(0, 15) & dsForn("cod_aux") & "    "
                 Loop
+                dsForn.Close()
 
                 Dim cln3 As New ClnCor
                 Dim dsCor As SqlDataReader = cln3.ListarCor(wCor)
                 Do While dsCor.Read
-                    cmbCor.Text = (dsCor("descricao") & "              ").ToString.Substring(0, 15) & dsCor("codigo") & "    "
+                    cmbCor.Text = (dsCor("descricao") & "               ").ToString.Substring(0, 15) & dsCor("codigo") & "    "
                 Loop
+                dsCor.Close()
 
                 Dim cln4 As New ClnGrupos
                 ' The group combo is looked up by the product's tipo field, while the family combo
                 ' uses the grupo field.
                 Dim dsGru As SqlDataReader = cln4.ListarGru(wTipo)
                 Do While dsGru.Read
-                    cmbGrupo.Text = (dsGru("descricao") & "              ").ToString.Substring(0, 15) & dsGru("codigo") & "    "
+                    cmbGrupo.Text = (dsGru("descricao") & "               ").ToString.Substring(0, 15) & dsGru("codigo") & "    "
                 Loop
+                dsGru.Close()
 
 
             Else
@@ -203,6 +210,7 @@ Partial Public Class Produto
                 ' fields keep the previous product's values.
                 txtCodigo.Clear()
                 txtDescricao.Clear()
+                ds.Close()
 
             End If
             ' Runs whether or not a product row was found, since it sits after the If.
@@ -211,7 +219,7 @@ Partial Public Class Produto
             btnNovo.Enabled = True
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
