@@ -126,6 +126,7 @@ Partial Public Class Produto
                 Else
                     cmbQualificacao.Text = "Normal"
                 End If
+                reg.Close()
 
                 ' If the lookup returns several rows, the last one wins. Setting cmbGrade.Text
                 ' also raises cmbGrade_TextChanged, which fills the same size labels again.
@@ -175,15 +176,16 @@ Partial Public Class Produto
                     lblC09.Text = lblTam09.Text
                     lblC10.Text = lblTam10.Text
                 End While
+                reg1.Close()
 
                 reg2 = prods.ListarFami(wGrupo)
                 While reg2.Read()
-                    ' The description is padded with 14 spaces and cut to 15 characters, so the
+                    ' The description is padded with 15 spaces and cut to 15 characters, so the
                     ' code always starts at column 15. For example, "Azul" becomes "Azul" plus 11
-                    ' spaces, then the code. The description needs at least one character, or the
-                    ' padded text is only 14 long and Substring(0, 15) throws.
-                    cmbFamilia.Text = (reg2("descricao") & "              ").ToString.Substring(0, 15) & reg2("codigo") & "    "
+                    ' spaces, then the code. An empty description becomes 15 spaces.
+                    cmbFamilia.Text = (reg2("descricao") & "               ").ToString.Substring(0, 15) & reg2("codigo") & "    "
                 End While
+                reg2.Close()
 
                 Dim forns As New clnFornecedor
                 reg3 = forns.PesqFornec(wForn)
@@ -194,22 +196,33 @@ Partial Public Class Produto
                 Dim cors As New ClnCor
                 reg4 = cors.ListarCor(wCor)
                 While reg4.Read()
-                    cmbCor.Text = (reg4("descricao") & "              ").ToString.Substring(0, 15) & reg4("codigo") & "    "
+                    cmbCor.Text = (reg4("descricao") & "               ").ToString.Substring(0, 15) & reg4("codigo") & "    "
                 End While
+                reg4.Close()
 
                 Dim grups As New ClnGrupos
                 reg5 = grups.ListarGru(wTipo)
                 While reg5.Read()
-                    cmbGrupo.Text = (reg5("descricao") & "              ").ToString.Substring(0, 15) & reg5("codigo") & "    "
+                    cmbGrupo.Text = (reg5("descricao") & "               ").ToString.Substring(0, 15) & reg5("codigo") & "    "
                 End While
+                reg5.Close()
             Else
                 txtCodigo.Clear()
                 txtDescricao.Clear()
+                reg.Close()
             End If
             btnExcluir.Enabled = True
             btnAlterar.Enabled = True
             btnNovo.Enabled = True
         Catch ex As Exception
+
+        Finally
+            If reg IsNot Nothing Then reg.Close()
+            If reg1 IsNot Nothing Then reg1.Close()
+            If reg2 IsNot Nothing Then reg2.Close()
+            If reg3 IsNot Nothing Then reg3.Close()
+            If reg4 IsNot Nothing Then reg4.Close()
+            If reg5 IsNot Nothing Then reg5.Close()
 
         End Try
 
@@ -217,7 +230,8 @@ Partial Public Class Produto
 
     ''' <summary>
     ''' Locks the form to colour selection and searches for the first colour code, 01 to 30, that
-    ''' has no product with this barcode. That code is left in txtDigCor.
+    ''' has no product with this barcode. That code is left in txtDigCor. When all thirty are taken,
+    ''' a message is shown and the form is reset as by Cancelar.
     ''' </summary>
     Private Sub btnDuplicar_Click(sender As System.Object, e As System.EventArgs) Handles btnDuplicar.Click
         btnAlterar.Enabled = False
@@ -232,6 +246,7 @@ Partial Public Class Produto
 
         Dim prods As ClnProduto
         Dim reg As SqlDataReader
+        Dim wLivre As Boolean = False
         For I = 1 To 30 Step 1
             prods = New ClnProduto
             If I = 1 Then
@@ -330,9 +345,16 @@ Partial Public Class Produto
             If reg.Read Then
 
             Else
+                wLivre = True
                 I = 30
             End If
+            reg.Close()
         Next
+        If Not wLivre Then
+            MessageBox.Show("Todas as cores deste código de barras já estão cadastradas.", "Duplicar")
+            btnCancelar_Click(sender, e)
+            Exit Sub
+        End If
         V_TipoGravacao = 1
 
     End Sub
@@ -361,9 +383,10 @@ Partial Public Class Produto
         reg3 = cors.ListarCores("")
         While reg3.Read()
             ' Uses the same 15-column layout as the combo text set when a product is loaded, so
-            ' each item reads as description then code. Each description must be non-empty.
-            cmbCor.Items.Add((reg3("descricao") & "              ").ToString.Substring(0, 15) & reg3("codigo") & "    ")
+            ' each item reads as description then code.
+            cmbCor.Items.Add((reg3("descricao") & "               ").ToString.Substring(0, 15) & reg3("codigo") & "    ")
         End While
+        reg3.Close()
         ' SelectedIndex = 0 throws on an empty list, so colours, grades and suppliers each need at
         ' least one row for the form to load. Only the group combo further down is guarded.
         cmbCor.SelectedIndex = 0
@@ -372,8 +395,9 @@ Partial Public Class Produto
         Dim pros As New ClnProduto
         reg = pros.PesqFamilias("")
         While reg.Read()
-            cmbFamilia.Items.Add((reg("descricao") & "              ").ToString.Substring(0, 15) & reg("codigo") & "    ")
+            cmbFamilia.Items.Add((reg("descricao") & "               ").ToString.Substring(0, 15) & reg("codigo") & "    ")
         End While
+        reg.Close()
 
         reg1 = pros.RelaGrade("")
         While reg1.Read()
@@ -381,6 +405,7 @@ Partial Public Class Produto
             ' reads the code back from the first three characters.
             cmbGrade.Items.Add(reg1("codigo") & "   " & reg1("sequencia") & "    ")
         End While
+        reg1.Close()
         cmbGrade.SelectedIndex = 0
 
         Dim forns As New clnFornecedor
@@ -388,14 +413,16 @@ Partial Public Class Produto
         While reg2.Read()
             cmbFornecedor.Items.Add((reg2("nomefantasia") & "               ").ToString.Substring(0, 15) & reg2("cod_for") & "    ")
         End While
+        reg2.Close()
         cmbFornecedor.SelectedIndex = 0
         cmbQualificacao.SelectedIndex = 0
 
         Dim grups As New ClnGrupos
         reg4 = grups.ListarGrupo("")
         While reg4.Read()
-            cmbGrupo.Items.Add((reg4("descricao") & "              ").ToString.Substring(0, 15) & reg4("codigo") & "    ")
+            cmbGrupo.Items.Add((reg4("descricao") & "               ").ToString.Substring(0, 15) & reg4("codigo") & "    ")
         End While
+        reg4.Close()
         Try
             cmbGrupo.SelectedIndex = 0
         Catch ex As Exception
@@ -434,12 +461,12 @@ Partial Public Class Produto
 
     ''' <summary>
     ''' Takes the grade code as the first three characters, trimmed. For example, "7   2    " gives
-    ''' "7". Text shorter than three characters makes Substring throw, and nothing here catches it.
+    ''' "7". Text shorter than three characters is used whole.
     ''' </summary>
     Private Sub cmbGrade_TextChanged(sender As System.Object, e As System.EventArgs) Handles cmbGrade.SelectedIndexChanged
         Dim prods As New ClnProduto
         Dim reg1 As SqlDataReader
-        reg1 = prods.ListarGrade(Trim(cmbGrade.Text.Substring(0, 3)))
+        reg1 = prods.ListarGrade(Trim(Strings.Left(cmbGrade.Text, 3)))
         While reg1.Read()
             ' Fills the same three label sets as the load in btnCancelar_Click. If several rows
             ' are returned, the last row wins.
@@ -486,6 +513,7 @@ Partial Public Class Produto
             lblC09.Text = lblTam09.Text
             lblC10.Text = lblTam10.Text
         End While
+        reg1.Close()
     End Sub
 
 End Class
