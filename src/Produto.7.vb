@@ -8,13 +8,13 @@ Partial Public Class Produto
     ''' enabled only when every step succeeds.
     ''' </summary>
     Private Sub dgv_Click(sender As Object, e As EventArgs)
+        Dim rex, rf, rg, rh, ri As SqlClient.SqlDataReader
         Try
 
             Dim wglainda, wgraade, wforne, wcorr, wgrupa As String
 
             Dim nestatus, wageia As String
 
-            Dim rex, rf, rg, rh, ri As SqlClient.SqlDataReader
             Dim prod As ClnProduto
             Dim bb As ClnCor
             Dim cama As String
@@ -144,34 +144,39 @@ Partial Public Class Produto
                     lblC10.Text = lblTam10.Text
 
                 End While
+                rf.Close()
 
                 rg = prod.ListarFami(wglainda)
                 While rg.Read
-                    ' Pads with 14 spaces and cuts to 15 characters, so the code always starts in
+                    ' Pads with 15 spaces and cuts to 15 characters, so the code always starts in
                     ' column 16. For example, "Camisa" becomes "Camisa" plus 9 spaces, then the
                     ' code. Longer descriptions are cut to 15. The supplier, colour and group
                     ' lines use the same layout.
-                    cmbFamilia.Text = (rg.Item("descricao") & "              ").ToString.Substring(0, 15) & rg.Item("codigo") & "    "
+                    cmbFamilia.Text = (rg.Item("descricao") & "               ").ToString.Substring(0, 15) & rg.Item("codigo") & "    "
                 End While
+                rg.Close()
                 Dim hx As New clnFornecedor
                 rh = hx.PesqFornec(wforne)
                 While rh.Read
                     cmbFornecedor.Text = (rh.Item("nomefantasia") & "               ").ToString.Substring(0, 15) & rh.Item("cod_aux") & "    "
                 End While
+                rh.Close()
 
                 bb = New ClnCor
                 ri = bb.ListarCor(wcorr)
 
                 While ri.Read
-                    cmbCor.Text = (ri.Item("descricao") & "              ").ToString.Substring(0, 15) & ri.Item("codigo") & "    "
+                    cmbCor.Text = (ri.Item("descricao") & "               ").ToString.Substring(0, 15) & ri.Item("codigo") & "    "
                 End While
+                ri.Close()
                 Dim dd As ClnGrupos
                 dd = New ClnGrupos
                 ' rex is reused here for the group lookup because the product reader is no longer
                 ' needed.
+                rex.Close()
                 rex = dd.ListarGru(wgrupa)
                 While rex.Read
-                    cmbGrupo.Text = (rex.Item("descricao") & "              ").ToString.Substring(0, 15) & rex.Item("codigo") & "    "
+                    cmbGrupo.Text = (rex.Item("descricao") & "               ").ToString.Substring(0, 15) & rex.Item("codigo") & "    "
                 End While
 
             Else
@@ -180,6 +185,7 @@ Partial Public Class Produto
                 txtCodigo.Clear()
                 txtDescricao.Clear()
             End If
+            rex.Close()
             ' The grids reload whether or not the product was found.
             CarregaGrid2()
 
@@ -207,6 +213,12 @@ Partial Public Class Produto
             btnNovo.Enabled = True
         Catch ex As Exception
 
+        Finally
+            If rex IsNot Nothing Then rex.Close()
+            If rf IsNot Nothing Then rf.Close()
+            If rg IsNot Nothing Then rg.Close()
+            If rh IsNot Nothing Then rh.Close()
+            If ri IsNot Nothing Then ri.Close()
         End Try
     End Sub
 
