@@ -122,7 +122,9 @@ Partial Public Class Produto
                     Dim ms As New MemoryStream(deb)
                     ' GDI+ reads from the stream for as long as the Image lives, so the
                     ' MemoryStream is left open here.
+                    Dim oldFoto As Image = picFoto.Image
                     picFoto.Image = Image.FromStream(ms)
+                    If oldFoto IsNot Nothing Then oldFoto.Dispose()
                 Catch ex As Exception
 
                     picFoto.Image = My.Resources.icon_perguntas
@@ -212,15 +214,16 @@ Partial Public Class Produto
                     lblC10.Text = lblTam10.Text
 
                 Loop
+                dsGrade.Close()
 
                 Dim dsfami As SqlDataReader = Vsql.ListarFami(wGrupo)
                 Do While dsfami.Read
-                    ' Padding with 14 spaces and cutting to 15 characters gives a fixed-width
+                    ' Padding with 15 spaces and cutting to 15 characters gives a fixed-width
                     ' description column ahead of the code. For example, "Azul" becomes "Azul"
-                    ' plus 11 spaces. An empty description gives only 14 characters, so Substring
-                    ' throws.
-                    cmbFamilia.Text = (dsfami("descricao") & "              ").ToString.Substring(0, 15) & dsfami("codigo") & "    "
+                    ' plus 11 spaces. An empty description gives 15 spaces.
+                    cmbFamilia.Text = (dsfami("descricao") & "               ").ToString.Substring(0, 15) & dsfami("codigo") & "    "
                 Loop
+                dsfami.Close()
 
 
                 Dim clnFor As New clnFornecedor
@@ -228,25 +231,29 @@ Partial Public Class Produto
                 Do While dsFornec.Read
                     cmbFornecedor.Text = (dsFornec("nomefantasia") & "               ").ToString.Substring(0, 15) & dsFornec("cod_aux") & "    "
                 Loop
+                dsFornec.Close()
 
                 Dim clnCor As New ClnCor
                 Dim dsCor As SqlDataReader = clnCor.ListarCor(wcor)
                 Do While dsCor.Read
-                    cmbCor.Text = (dsCor("descricao") & "              ").ToString.Substring(0, 15) & dsCor("codigo") & "    "
+                    cmbCor.Text = (dsCor("descricao") & "               ").ToString.Substring(0, 15) & dsCor("codigo") & "    "
                 Loop
+                dsCor.Close()
 
                 Dim clnGru As New ClnGrupos
                 ' The group lookup is keyed by the product's "tipo" value, and the family lookup
                 ' above is keyed by its "grupo" value.
                 Dim dsGru As SqlDataReader = clnGru.ListarGru(wTpProduto)
                 Do While dsGru.Read
-                    cmbGrupo.Text = (dsGru("descricao") & "              ").ToString.Substring(0, 15) & dsGru("codigo") & "    "
+                    cmbGrupo.Text = (dsGru("descricao") & "               ").ToString.Substring(0, 15) & dsGru("codigo") & "    "
                 Loop
+                dsGru.Close()
 
             Else
                 txtCodigo.Clear()
                 txtDescricao.Clear()
             End If
+            ds.Close()
 
 
 
