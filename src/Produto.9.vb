@@ -168,16 +168,17 @@ Partial Public Class Produto
                     lblC10.Text = lblTam10.Text
 
                 End While
+                wGrade.Close()
 
                 'Carrega Familia
                 Dim wFamilia As SqlDataReader = cProduto.ListarFami(tfamilia)
                 While wFamilia.Read
-                    ' The description is padded with 14 spaces and cut to 15 characters, so the
+                    ' The description is padded with 15 spaces and cut to 15 characters, so the
                     ' code always starts at column 16. For example, "Blue" becomes "Blue" plus 11
-                    ' spaces followed by the code. An empty description is only 14 characters
-                    ' long, so Substring throws and the outer Catch ends the handler.
-                    cmbFamilia.Text = (wFamilia.Item("descricao") & "              ").ToString.Substring(0, 15) & wFamilia.Item("codigo") & "    "
+                    ' spaces followed by the code. An empty description becomes 15 spaces.
+                    cmbFamilia.Text = (wFamilia.Item("descricao") & "               ").ToString.Substring(0, 15) & wFamilia.Item("codigo") & "    "
                 End While
+                wFamilia.Close()
 
                 'Carrega Fornecedor
                 Dim cFornec As New clnFornecedor
@@ -185,25 +186,29 @@ Partial Public Class Produto
                 While wFornecedor.Read
                     cmbFornecedor.Text = (wFornecedor.Item("nomefantasia") & "               ").ToString.Substring(0, 15) & wFornecedor.Item("cod_aux") & "    "
                 End While
+                wFornecedor.Close()
 
                 'Carrega Cor
                 Dim cCor As New ClnCor
                 Dim wCor As SqlDataReader = cCor.ListarCor(tcor)
                 While wCor.Read
-                    cmbCor.Text = (wCor.Item("descricao") & "              ").ToString.Substring(0, 15) & wCor.Item("codigo") & "    "
+                    cmbCor.Text = (wCor.Item("descricao") & "               ").ToString.Substring(0, 15) & wCor.Item("codigo") & "    "
                 End While
+                wCor.Close()
 
                 'Carrega Grupo
                 Dim cGrupo As New ClnGrupos
                 Dim wGrupo As SqlDataReader = cGrupo.ListarGru(tproduto_s)
                 While wGrupo.Read
-                    cmbGrupo.Text = (wGrupo.Item("descricao") & "              ").ToString.Substring(0, 15) & wGrupo.Item("codigo") & "    "
+                    cmbGrupo.Text = (wGrupo.Item("descricao") & "               ").ToString.Substring(0, 15) & wGrupo.Item("codigo") & "    "
                 End While
+                wGrupo.Close()
 
             Else
                 txtCodigo.Clear()
                 txtDescricao.Clear()
             End If
+            Wprod2.Close()
             ' The buttons are enabled only when nothing above threw.
             btnExcluir.Enabled = True
             btnAlterar.Enabled = True
