@@ -320,7 +320,7 @@ Public Class ClnBancos
         strSQL.Append(", '' ")
         ' Date.Now becomes text in the current culture's date format, so the server has to accept
         ' that format.
-        strSQL.Append(", '" & Date.Now & "' ")
+        strSQL.Append(", '" & Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
         strSQL.Append(", '" & Aspas(_Unidade) & "' ")
         strSQL.Append(" ); ")
 
@@ -365,7 +365,7 @@ Public Class ClnBancos
         strSQL.Append(", '" & Aspas(_banco) & "' ")
         strSQL.Append(", '" & Aspas(_Fator) & "' ")
         strSQL.Append(", '" & Aspas(_Usuario) & "' ")
-        strSQL.Append(", '" & Date.Now & "' ")
+        strSQL.Append(", '" & Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
         strSQL.Append(", '" & Aspas(_Unidade) & "' ")
         strSQL.Append(" ); ")
 

@@ -443,8 +443,11 @@ Partial Public Class Cupom
                 xmldepois += "         </detPag>" & vbCrLf
                 xmldepois += "      </pag>" & vbCrLf
 
-                ' With a CSRT hash longer than 10 characters, infRespTec is written instead of
-                ' infAdic. The observation and complement text are then left out of the XML.
+                ' infAdic is always written. With a CSRT hash longer than 10 characters, infRespTec
+                ' follows it.
+                xmldepois += "      <infAdic>" & vbCrLf
+                xmldepois += "         <infCpl>" & Trim(txtNFeObs.Text.Replace("&", "e").Replace("'", "") & " " & Trim(txtComplemento.Text.Replace("&", "e").Replace("'", ""))) & "</infCpl>" & vbCrLf
+                xmldepois += "      </infAdic>" & vbCrLf
                 If Login.wCSRT.Length > 10 Then
                     'Utilizaremos infRespTec
                     xmldepois += "      <infRespTec>" & vbCrLf
@@ -454,10 +457,6 @@ Partial Public Class Cupom
                     xmldepois += "         <fone>11900000000</fone>" & vbCrLf
                     xmldepois += "         <hashCSRT>" & Login.wCSRT & "</hashCSRT>" & vbCrLf
                     xmldepois += "      </infRespTec>" & vbCrLf
-                Else
-                    xmldepois += "      <infAdic>" & vbCrLf
-                    xmldepois += "         <infCpl>" & Trim(txtNFeObs.Text.Replace("&", "e").Replace("'", "") & " " & Trim(txtComplemento.Text.Replace("&", "e").Replace("'", ""))) & "</infCpl>" & vbCrLf
-                    xmldepois += "      </infAdic>" & vbCrLf
                 End If
                 xmldepois += "   </infNFe>" & vbCrLf
                 xmldepois += "</NFe>" & vbCrLf

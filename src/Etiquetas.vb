@@ -557,10 +557,10 @@ Public Class Etiquetas
                         End If
                         If System.IO.File.Exists(Login.wLocalImp & "\Texto.txt") Then
                             ' PRN hands the job to impre.bat, found from the working directory.
-                            ' Shell returns without waiting for it. Every other choice copies the
+                            ' Shell waits for it to finish. Every other choice copies the
                             ' file to the path named by the port text, such as "LPT1".
                             If cmbPorta.Text = "PRN" Then
-                                Shell("impre.bat", AppWinStyle.MinimizedFocus)
+                                Shell("impre.bat", AppWinStyle.MinimizedFocus, True)
                             Else
                                 System.IO.File.Copy(Login.wLocalImp & "\Texto.txt", Trim(Me.cmbPorta.Text), True)
                             End If

@@ -442,6 +442,7 @@ Partial Public Class Filiais
             End If
 
         Catch ex As Exception
+            txtCodigo.Text = ""
             If dgv.CurrentRow IsNot Nothing Then MessageBox.Show(ex.Message)
         Finally
             If dr IsNot Nothing Then dr.Close()

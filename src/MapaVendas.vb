@@ -150,7 +150,8 @@ Public Class MapaVendas
         CR.Close()
         ' Setting SelectedIndex raises SelectedValueChanged, which already loads the grid and
         ' totals once before the calls below repeat them. With no item in the list, for example a
-        ' restricted user whose branch is not "A", this assignment throws.
+        ' restricted user whose branch is not "A", the form stays empty.
+        If cmbEmpresa.Items.Count = 0 Then Exit Sub
         cmbEmpresa.SelectedIndex = 0
 
 

@@ -477,18 +477,18 @@ Partial Public Class NFe
                     ' UF is always written, and it was required above.
                     If mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "").Length > 3 Then
                         Wxml = Wxml & "            <CNPJ>" & mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbCrLf
-                        Wxml = Wxml & "            <xNome>" & Trim(txtRazaoTransp.Text) & "</xNome>" & vbCrLf
+                        Wxml = Wxml & "            <xNome>" & Trim(txtRazaoTransp.Text.Replace("&", "e")) & "</xNome>" & vbCrLf
                         Wxml = Wxml & "            <IE>" & txtIETransp.Text.Replace(".", "").Replace(" ", "") & "</IE>" & vbCrLf
-                        Wxml = Wxml & "            <xEnder>" & Trim(txtEndTransp.Text) & "</xEnder>" & vbCrLf
-                        Wxml = Wxml & "            <xMun>" & Trim(txtCidTransp.Text) & "</xMun>" & vbCrLf
+                        Wxml = Wxml & "            <xEnder>" & Trim(txtEndTransp.Text.Replace("&", "e")) & "</xEnder>" & vbCrLf
+                        Wxml = Wxml & "            <xMun>" & Trim(txtCidTransp.Text.Replace("&", "e")) & "</xMun>" & vbCrLf
                     End If
 
                     Wxml = Wxml & "            <UF>" & Trim(txtUFTransp.Text) & "</UF>" & vbCrLf
                     Wxml = Wxml & "         </transporta>" & vbCrLf
 
                     ' The volume block appears only for a positive weight. Net and gross weight
-                    ' are both the same entered value, and an empty weight box makes CDbl throw.
-                    If CDbl(txtPeso.Text) > 0 Then
+                    ' are both the same entered value.
+                    If IsNumeric(txtPeso.Text) AndAlso CDbl(txtPeso.Text) > 0 Then
                         Wxml = Wxml & "         <vol>" & vbCrLf
                         Wxml = Wxml & "            <qVol>" & txtVolumes.Text & "</qVol>" & vbCrLf
                         Wxml = Wxml & "            <esp>VOLUME</esp>" & vbCrLf
@@ -522,9 +522,11 @@ Partial Public Class NFe
                     Wxml = Wxml & "         </detPag>" & vbCrLf
                     Wxml = Wxml & "      </pag>" & vbCrLf
 
-                    ' When a CSRT is configured, the technical-responsible block is written
-                    ' instead of infAdic. In that case the observation and complement text are not
-                    ' included.
+                    ' infAdic is always written. When a CSRT is configured, the technical-responsible
+                    ' block follows it.
+                    Wxml = Wxml & "      <infAdic>" & vbCrLf
+                    Wxml = Wxml & "         <infCpl>" & Trim(txtNFeObs.Text.Replace("&", "e").Replace("'", "") & " " & Trim(txtComplemento.Text.Replace("&", "e").Replace("'", ""))) & "</infCpl>" & vbCrLf
+                    Wxml = Wxml & "      </infAdic>" & vbCrLf
                     If My.Forms.Login.wCSRT.Length > 10 Then
                         Wxml = Wxml & "      <infRespTec>" & vbCrLf
                         Wxml = Wxml & "         <CNPJ>12345678000190</CNPJ>" & vbCrLf
@@ -533,11 +535,6 @@ Partial Public Class NFe
                         Wxml = Wxml & "         <fone>11900000000</fone>" & vbCrLf
                         Wxml = Wxml & "         <hashCSRT>" & My.Forms.Login.wCSRT & "</hashCSRT>" & vbCrLf
                         Wxml = Wxml & "      </infRespTec>" & vbCrLf
-                    Else
-                        Wxml = Wxml & "      <infAdic>" & vbCrLf
-                        Wxml = Wxml & "         <infCpl>" & Trim(txtNFeObs.Text.Replace("&", "e").Replace("'", "") & " " & Trim(txtComplemento.Text.Replace("&", "e").Replace("'", ""))) & "</infCpl>" & vbCrLf
-
-                        Wxml = Wxml & "      </infAdic>" & vbCrLf
                     End If
 
                     Wxml = Wxml & "   </infNFe>" & vbCrLf

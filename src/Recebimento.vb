@@ -37,6 +37,7 @@ Public Class Recebimento
             Me.dgv2.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter
 
         Catch ex As Exception
+            Me.dgv2.DataSource = Nothing
         End Try
     End Sub
     Private Sub CarregaGrid3()
@@ -179,6 +180,7 @@ Public Class Recebimento
         btnEstorno.Enabled = False
         btnConfGeral.Enabled = False
         Dim resp As Integer
+        If dgv2.CurrentRow Is Nothing Then Exit Sub
         Dim xDesti As String = Trim(dgv2.CurrentRow.Cells(5).Value)
         Dim xNumpedido As String = Trim(dgv2.CurrentRow.Cells(0).Value)
 
@@ -363,6 +365,7 @@ Public Class Recebimento
         btnConfGeral.Enabled = False
         btnEstorno.Enabled = False
         Dim resp As Integer
+        If dgv2.CurrentRow Is Nothing Then Exit Sub
         Dim xDesti As String = Trim(dgv2.CurrentRow.Cells(5).Value)
         Dim xNumpedido As String = Trim(dgv2.CurrentRow.Cells(0).Value)
         Try

@@ -532,7 +532,7 @@ Public Class clnClientes
         ' Every new client gets unidade '0' and credito 0, whatever Unidade and Credito hold.
         ' atualizacao receives the current time.
         strSQL.Append(", '0' ")
-        strSQL.Append(", '" & Date.Now & "' ")
+        strSQL.Append(", '" & Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
         strSQL.Append(", 0 ")
         strSQL.Append(", '" & Aspas(_TipoCadastro) & "' ")
         strSQL.Append(", '" & Aspas(_codcidade) & "' ")
