@@ -49,6 +49,7 @@ Public Class CadastrosTestes
         f.txtCidade.Text = "CAMPINAS"
         f.txtICMS.Text = "102" : f.txtPIS.Text = "49" : f.txtCOFINS.Text = "99"
         f.txtNumNFe.Text = "0"
+        f.cmbEstado.Text = "RJ"
         f.btnGravar.PerformClick()
 
         Dim t = Consulta("select cod_fil, cidade, estatus, icms, pis, cofins from filiais where razao = @r", New SqlParameter("@r", nome))
@@ -69,6 +70,7 @@ Public Class CadastrosTestes
         f.btnGravar.PerformClick()
         Assert.Equal("SANTOS", Consulta("select cidade from filiais where razao = @r", New SqlParameter("@r", nome)).Rows(0)(0).ToString)
         Assert.Equal("99", Consulta("select cofins from filiais where razao = @r", New SqlParameter("@r", nome)).Rows(0)(0).ToString)
+        Assert.Equal("RJ", Consulta("select estado from filiais where razao = @r", New SqlParameter("@r", nome)).Rows(0)(0).ToString)
 
         Sessao.Responder(DialogResult.Yes)
         f.btnExcluir.PerformClick()
@@ -98,6 +100,21 @@ Public Class CadastrosTestes
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal("11222333000181", t.Rows(0)("cnpj").ToString)
         Assert.Equal("(11)33334444", t.Rows(0)("fax").ToString)
+
+        ' a supplier with empty columns, clicked after this one, keeps none of this one's fields; a click on
+        ' the tabs with no supplier listed shows nothing
+        Dim outro = "FORNB " & Unico()
+        Call New ClConBanco().ExecutaComando("insert into fornecedor (razao, nomefantasia, estatus) values (@r, @r, 'A')", New SqlParameter("@r", outro))
+        f.txtNomes.Text = "FANT " & nome
+        Sessao.Clicar(f.dgv)
+        Assert.Contains("3333", f.mskFax.Text)
+        f.txtNomes.Text = outro
+        Sessao.Clicar(f.dgv)
+        Assert.Equal(outro, f.txtNome.Text)
+        Assert.DoesNotContain("3333", f.mskFax.Text)
+        f.txtNomes.Text = "NENHUM " & nome
+        Sessao.Clicar(f.TabControl1)
+        Assert.DoesNotContain(Sessao.Mensagens, Function(m) m.Contains("Object reference"))
     End Sub
 
     Private Shared Function NovaFormaVenda(ByVal forma As String, ByVal banco As String) As String
@@ -302,6 +319,21 @@ Public Class CadastrosTestes
                                        f.btnGravar.PerformClick()
                                    End Sub)
         p.UsuáriosToolStripMenuItem.PerformClick()
+        ' its unit changed to 12 in the InputBox; a cancelled InputBox then keeps it
+        Sessao.AoAbrir("Usuarios", Sub(fm)
+                                       Dim f = DirectCast(fm, Usuarios)
+                                       For Each resposta In {"12", ""}
+                                           f.dgv.CurrentCell = f.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = nome).Cells(0)
+                                           Dim texto = resposta
+                                           Sessao.AoAbrir("", Sub(i)
+                                                                  i.Controls.OfType(Of TextBox).First.Text = texto
+                                                                  DirectCast(If(texto = "", i.CancelButton, i.AcceptButton), Button).PerformClick()
+                                                              End Sub)
+                                           f.Button1.PerformClick()
+                                       Next
+                                   End Sub)
+        p.UsuáriosToolStripMenuItem.PerformClick()
+        Assert.Equal("12", Consulta("select unidade from usuarios where login = @l", New SqlParameter("@l", nome)).Rows(0)(0).ToString)
         Sessao.Sair()
 
         Dim p2 = Sessao.Entrar(nome, "abc123")

@@ -248,7 +248,11 @@ Public Class ComprasTestes
         Ao("PedFranquias", Sub(f)
                                Ao("ModGerPedido", Sub(m)
                                                       Dim mg = DirectCast(m, ModGerPedido)
+                                                      ' a registered CNPJ searched, then changed to another one
+                                                      mg.mskCNPJ.Text = "99000111000133"
+                                                      mg.btnPesquisar.PerformClick()
                                                       mg.mskCNPJ.Text = "12312312000199"
+                                                      mg.btnCriar.PerformClick()
                                                       mg.btnPesquisar.PerformClick()
                                                       mg.btnCriar.PerformClick()
                                                   End Sub)
@@ -289,13 +293,17 @@ Public Class ComprasTestes
                                pf.Button1.PerformClick()
                                itens = pf.dgv2.RowCount
                                pf.btnAtualiza.PerformClick()
-                               ' Ajustar Qtd: 3 -> 5, typed in the InputBox (a plain form without a name)
-                               pf.dgv2.CurrentCell = pf.dgv2.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "77300001").Cells(0)
-                               Sessao.AoAbrir("", Sub(i)
-                                                      i.Controls.OfType(Of TextBox).First.Text = "5"
-                                                      DirectCast(i.AcceptButton, Button).PerformClick()
-                                                  End Sub)
-                               pf.btnAjuste.PerformClick()
+                               ' Ajustar Qtd: 3 -> 5, typed in the InputBox (a plain form without a name); then a quantity that
+                               ' is not a number, which changes nothing
+                               For Each qtd In {"5", "abc"}
+                                   pf.dgv2.CurrentCell = pf.dgv2.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "77300001").Cells(0)
+                                   Dim texto = qtd
+                                   Sessao.AoAbrir("", Sub(i)
+                                                          i.Controls.OfType(Of TextBox).First.Text = texto
+                                                          DirectCast(i.AcceptButton, Button).PerformClick()
+                                                      End Sub)
+                                   pf.btnAjuste.PerformClick()
+                               Next
                            End Sub)
         p.PedidoDeCompraDeFranquiasToolStripMenuItem.PerformClick()
         Assert.True(Falha Is Nothing, Falha)

@@ -27,8 +27,12 @@ Public Class NFeTestes
         Dim p = Sessao.Entrar()
         Sql("update Empresa set modonfe = @m", "@m", "1 - Produção")
         Dim pedido = CriaPedido("")
-        Dim chave = "", autorizada = "", pdf = "", emitindo = False, fechado = False, antes As List(Of String) = Nothing
+        Dim chave = "", autorizada = "", pdf = "", emitindo = False, fechado = False, antes As List(Of String) = Nothing, numero = ""
         AbreNFe(p, pedido, Sub(n)
+                               ' the NF-e number prompt cancelled records no number
+                               Sessao.AoAbrir("", Sub(i) DirectCast(i.CancelButton, Button).PerformClick())
+                               n.btnInfNNfe.PerformClick()
+                               numero = Sql("select isnull(SeqNFe, -1) from PedidoFranquia where pedido = @p", "@p", pedido).ToString
                                EscolheEmitente(n.cmbEmpresa)
                                n.dgvTransportadora.CurrentCell = n.dgvTransportadora.Rows(0).Cells(0)
                                Sessao.Clicar(n.dgvTransportadora)
@@ -59,6 +63,8 @@ Public Class NFeTestes
         Assert.Matches("<COFINSOutr>\s*<CST>99</CST>", xml)
         Assert.Contains("<xNome>FRANQUIA DE TESTE NFE LTDA</xNome>", xml)
         Assert.Equal(chave, Sql("select NFe from PedidoFranquia where pedido = @p", "@p", pedido))
+        Assert.Equal("-1", numero)
+        Assert.DoesNotContain("Operação não realizada", Sessao.Mensagens)
         ' Enviar NF-e: the XML and the DANFE PDF mailed to the franchise
         Assert.Contains("Arquivo Enviado com sucesso", Sessao.Mensagens)
         Dim mensagem = Directory.GetDirectories(Environment.GetEnvironmentVariable("WELDAVEX_EMAIL")).Single(Function(d) File.Exists(Path.Combine(d, chave & "-procNFe.xml")))
