@@ -8,7 +8,7 @@ Public Class AtribPro
         lblProduto.Text = Produto.txtCodiBar.Text & "  " & Produto.txtDescricao.Text
         Try
             Dim p As New ClnProduto
-            ' Itens de cmbFamilia: descrição em 15 colunas + código da família (Produto.6.vb).
+            ' Itens de cmbFamilia: descrição em 15 colunas + código da família (Produto.CancelarDuplicar.vb).
             dgvAtributo.DataSource = p.ListAtrFam(Trim(Produto.cmbFamilia.Text.Substring(15, 4))).Tables(0)
             dgvAtributo.AlternatingRowsDefaultCellStyle.BackColor = Drawing.Color.Silver
             dgvAtributo.Columns("Seq").Width = 40

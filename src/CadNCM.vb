@@ -65,7 +65,7 @@ Public Class CadNCM
     End Sub
 
     Private Sub btnGravar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGravar.Click
-        ' Produto só aceita NCM de 8 caracteres (Produto.4.vb).
+        ' Produto só aceita NCM de 8 caracteres (Produto.Gravar.vb).
         If Trim(txtNCM.Text).Length < 8 Then
             MessageBox.Show("Código NCM Errado..", "Verifique o Campo NCM")
             txtNCM.Focus()

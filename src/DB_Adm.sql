@@ -1251,7 +1251,7 @@ GO
 -- ----------------------------------------------------------------------------
 -- Views
 -- ----------------------------------------------------------------------------
--- vPrevVendas: items sold per year / month / store (ClnVendas.4 sums qtd by
+-- vPrevVendas: items sold per year / month / store (ClnVendas.PrLstVen sums qtd by
 -- LEFT(codbarras,8), mes, ano and loja).
 CREATE VIEW vPrevVendas AS
 SELECT CONVERT(varchar(4), YEAR(cadvenda.data)) AS ano,
@@ -1263,7 +1263,7 @@ FROM cadvenda
 GO
 
 -- vwprodppreco: store stock of each product with its selling price
--- (ClnVendas.10 groups the stock by price).
+-- (ClnVendas.ListaGPreco groups the stock by price).
 CREATE VIEW vwprodppreco AS
 SELECT produtos.venda AS Valor,
        ProdLoja.barras AS Barras,

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Parte 2 de ClnProduto: estoque por loja (ProdLoja) nas entradas, transferências, baixas,
+''' ClnProduto: estoque por loja (ProdLoja) nas entradas, transferências, baixas,
 ''' balanço e defeitos; movimentos (Movimento, OutMov); pedidos das franquias (PedidoFranquia na
 ''' central, PedidoCompra na base da franquia) e produtos dos fornecedores (ProdutoFor).
 ''' Os campos _Nome ficam em ClnProduto.vb.

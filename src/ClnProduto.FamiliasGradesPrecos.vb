@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Parte 3 de ClnProduto: famílias e seus atributos (Familias, AtribFam), grades (Grades),
+''' ClnProduto: famílias e seus atributos (Familias, AtribFam), grades (Grades),
 ''' códigos de barras auxiliares (AuxBarras), atualização de preços (Produtos) e correção da
 ''' tabela de estoque por loja (ProdLoja). Os campos _Nome ficam em ClnProduto.vb.
 ''' </summary>
