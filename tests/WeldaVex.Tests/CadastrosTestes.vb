@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports WeldaVex
 
 ''' <summary>
-''' Issue 9: the general registry screens (Lojas, Fornecedores, Clientes, Transportadoras, Forma
+''' The general registry screens (Lojas, Fornecedores, Clientes, Transportadoras, Forma
 ''' de Pagamento, Franquias, Usuários, Alterar Senha, Vencimento de Contratos) run from Principal's
 ''' menu on data each test makes.
 ''' </summary>

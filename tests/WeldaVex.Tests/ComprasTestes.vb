@@ -5,7 +5,7 @@ Imports System.Threading
 Imports WeldaVex
 
 ''' <summary>
-''' Purchases and franchise jobs (issue 11): purchase orders (Compra, AltProd), the orders report
+''' Purchases and franchise jobs: purchase orders (Compra, AltProd), the orders report
 ''' (Pedidos), franchise orders (PedFranquias, ModGerPedido), the franchise closing (FechaFranq,
 ''' FechaFranqEst) and the sales projection (MapProjVendas), run from Principal's menu.
 ''' </summary>

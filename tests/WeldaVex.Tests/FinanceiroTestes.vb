@@ -42,7 +42,7 @@ Public Class FinanceiroTestes
         Return CStr(Consulta("select codigo from bancos where banco = @b", New SqlParameter("@b", nome)).Rows(0)(0))
     End Function
 
-    ''' <summary>A sales payment form, as FormaPgto (issue 9) would write it (credit days in a 39-character mask); returns its code.</summary>
+    ''' <summary>A sales payment form, as FormaPgto would write it (credit days in a 39-character mask); returns its code.</summary>
     Private Shared Function NovaForma(ByVal nome As String, ByVal banco As String, ByVal credito As String) As String
         Call New ClConBanco().ExecutaComando("insert into formapgto (forma, descricao, tipoforma, estatus, credito, taxa, banco, disporc, somafec, gercred, opccupom) values (@f, 'CARTAO', 'V', 'A', @c, 2, @b, 'S', 'S', 'N', '03')",
             New SqlParameter("@f", nome), New SqlParameter("@c", credito.PadRight(39)), New SqlParameter("@b", banco))

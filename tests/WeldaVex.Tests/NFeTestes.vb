@@ -5,7 +5,7 @@ Imports System.Threading
 Imports WeldaVex
 
 ''' <summary>
-''' NF-e, e-mail and printing (issue 14), against the stand-ins tests/run starts: UniNFe and
+''' NF-e, e-mail and printing, against the stand-ins tests/run starts: UniNFe and
 ''' ACBrMonitor (reading the settings file Sessao writes), the SMTP server (WELDAVEX_EMAIL) and the
 ''' CUPS-PDF default printer (PDFs in ~/PDF).
 ''' </summary>

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports WeldaVex
 
 ''' <summary>
-''' Sales maps and statistics (issue 12). The sales tables (vendas, cadvenda, caixa, contasfun,
+''' Sales maps and statistics. The sales tables (vendas, cadvenda, caixa, contasfun,
 ''' det_venda) are written by the stores' point-of-sale program, which is not part of this project:
 ''' each test inserts its own sales rows as that program would, in a period and family of its own,
 ''' then runs the job from Principal's menu.
