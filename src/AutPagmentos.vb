@@ -189,9 +189,9 @@ Public Class AutPagmentos
             ' The dialog caption is the value in column 2 of the current row.
             Dim Resposta As Integer = MessageBox.Show("Deseja Autorizar Este Pagamento? ", dgvProposta.CurrentRow.Cells(2).Value, MessageBoxButtons.YesNo)
 
-            ' 6 is the value of DialogResult.Yes. Any other answer skips the update but still
+            ' Any other answer skips the update but still
             ' reloads the grid.
-            If Resposta = 6 Then
+            If Resposta = DialogResult.Yes Then
 
                 Dim ObjDoc As New ClnDocumentos
 
@@ -266,7 +266,7 @@ Public Class AutPagmentos
 
             Dim Resposta As Integer = MessageBox.Show("Deseja Desautorizar Este Pagamento? ", dgvProposta.CurrentRow.Cells(2).Value, MessageBoxButtons.YesNo)
 
-            If Resposta = 6 Then
+            If Resposta = DialogResult.Yes Then
 
                 Dim ObjDoc As New ClnDocumentos
 

@@ -363,8 +363,7 @@ Public Class Balanco
         If Trim(cmbOrigem.Text.Substring(0, 3)) <> "" Then
 
             Dim w As Integer = MessageBox.Show("Confirma Atualização de Balanco?: ", "* * Balanço * *", MessageBoxButtons.YesNo)
-            ' 6 is DialogResult.Yes.
-            If w = 6 Then
+            If w = DialogResult.Yes Then
 
                 ' The button is disabled before the update and nothing in this form enables it
                 ' again. A second click cannot repeat the zero-and-write pass while the form is
@@ -770,7 +769,7 @@ Public Class Balanco
         wTot = 0
         wTotp = 0
         Dim w As Integer = MessageBox.Show("Deseja Realizar a Impressão? ", "Emissão de Resumo de Balanço", MessageBoxButtons.YesNo)
-        If w = 6 Then
+        If w = DialogResult.Yes Then
 
             ' PrintPage continues from wDados and never rewinds it, so the cursor is reset before
             ' each job.
@@ -1136,7 +1135,7 @@ Public Class Balanco
         wTotCus = 0
 
         Dim w As Integer = MessageBox.Show("Deseja Realizar a Impressão? ", "Emissão de Relatório Detalhado", MessageBoxButtons.YesNo)
-        If w = 6 Then
+        If w = DialogResult.Yes Then
 
             wDados = 0
 

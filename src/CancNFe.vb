@@ -30,7 +30,7 @@ Public Class CancNFe
             Exit Sub
         End If
         Dim a As Integer = CStr(MessageBox.Show("Deseja realmente Inutilizar a Numeração " & txtNumIni.Text & " a " & txtNumFin.Text & "? ", "Inutilização de NF-e", MessageBoxButtons.YesNo))
-        If a = 6 Then
+        If a = DialogResult.Yes Then
             Dim wId As String = "35" & txtAno.Text & wCNPJ & "55" & "001" & Format(CLng(txtNumIni.Text), "000000000") & Format(CLng(txtNumFin.Text), "000000000")
             Dim alterados_Str As String = ""
             alterados_Str = alterados_Str & "tpAmb|" & NFe.lblCondNFe.Text.Substring(0, 1) & vbCrLf

@@ -35,7 +35,7 @@ Public Class CancelarNFe
                 Exit Sub
             End If
             Dim a As Integer = CStr(MessageBox.Show("Deseja realmente Cancelar esta NF-e? ", "Cancelamento de NF-e", MessageBoxButtons.YesNo))
-            If a = 6 Then
+            If a = DialogResult.Yes Then
                 Dim alterados_Str As String = ""
 
                 Dim xmlarq2 As StreamWriter = New StreamWriter(Application.StartupPath & "\" & txtChave.Text & "-01-env-canc.txt")

@@ -179,9 +179,9 @@ Partial Public Class Compra
     Private Sub btnImpPEnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImpPEnt.Click
         Dim resposta As Int32
         resposta = MessageBox.Show("Confirma Impressão do Pedido? " & txtPedido.Text, "Representante: " & txtRepresenta.Text, MessageBoxButtons.YesNo)
-        ' 6 is the value of DialogResult.Yes. Yes prints straight to the printer, and any other
+        ' Yes prints straight to the printer, and any other
         ' answer opens the preview instead. Both paths show page setup first.
-        If resposta = 6 Then
+        If resposta = vbYes Then
             wdados = 0
 
             ' A new PrintDocument is made for every run. Because the field is WithEvents,

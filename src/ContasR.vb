@@ -167,8 +167,8 @@ Public Class ContasR
         Dim Msg As Integer
         Try
             Msg = CStr(MessageBox.Show("Deseja excluir o registro? " & dgvCr.CurrentRow.Cells(0).Value, dgvCr.CurrentRow.Cells(3).Value, MessageBoxButtons.YesNo))
-            ' CStr on a DialogResult yields its number, and 6 is DialogResult.Yes.
-            If Msg = 6 Then
+            ' CStr on a DialogResult yields its number.
+            If Msg = DialogResult.Yes Then
                 Dim objContas As New ClnContas
                 ' Cell 7 is the key passed both to ExcluirCr and to PesqContasR.
                 objContas.ExcluirCr(dgvCr.CurrentRow.Cells(7).Value)
@@ -325,7 +325,7 @@ Public Class ContasR
                     Dim Msg As Integer
                     Try
                         Msg = CStr(MessageBox.Show("A Diferença ficará em aberto? " & dgvCr.CurrentRow.Cells(2).Value, txtValRec.Text, MessageBoxButtons.YesNo))
-                        If Msg = 6 Then
+                        If Msg = DialogResult.Yes Then
                             Dim wRec As String
                             ' The Double difference is turned into text in the current culture,
                             ' then the same two Replace calls give Val-style text. For example
@@ -420,10 +420,10 @@ Public Class ContasR
         Else
             Msg = CStr(MessageBox.Show("Deseja Imprimir? ", "Contas a Receber", MessageBoxButtons.YesNo))
         End If
-        If Msg = 6 Then
+        If Msg = DialogResult.Yes Then
             Dim Msg2 As Integer
             Msg2 = CStr(MessageBox.Show("Emitir em Impressora Matricial? ", "Impressora", MessageBoxButtons.YesNo))
-            If Msg2 = 6 Then
+            If Msg2 = DialogResult.Yes Then
                 Dim saveDialog As New SaveFileDialog
                 Dim s1 As String = ""
                 ' The matrix report is written to Texto.txt under Login.wLocalImp and then sent by

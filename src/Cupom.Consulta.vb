@@ -111,8 +111,8 @@ Partial Public Class Cupom
         paginaAtual = 1
         Dim wResult As Integer
         wResult = MessageBox.Show("Deseja Imprimir? ", "C O M P R O V A N T E  D E  V E N D A", MessageBoxButtons.YesNo)
-        ' 6 is DialogResult.Yes. Yes sends straight to the printer and No opens the preview.
-        If wResult = 6 Then
+        ' Yes sends straight to the printer and No opens the preview.
+        If wResult = DialogResult.Yes Then
             m_PrintDocument = New PrintDocument
             Me.PrintPreviewDialog1.Text = "Vizualizando Impressão"
 
@@ -239,7 +239,7 @@ Partial Public Class Cupom
         Try
             Dim wResult As Integer
             wResult = MessageBox.Show("Deseja excluir Venda: " & txtDocumento.Text, cmbEmpresa.Text, MessageBoxButtons.YesNo)
-            If wResult = 6 Then
+            If wResult = DialogResult.Yes Then
                 Dim RCaixa As ClnVendas
                 RCaixa = New ClnVendas
                 With RCaixa

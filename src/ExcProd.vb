@@ -16,9 +16,9 @@ Public Class ExcProd
         Try
             Deletar = MessageBox.Show("Deseja excluir o Barras " & txtBarras.Text, "Atenção", MessageBoxButtons.YesNo)
 
-            ' 6 is the value of DialogResult.Yes, so any other answer skips the deletion and only
+            ' Any other answer skips the deletion and only
             ' resets the screen below.
-            If Deletar = 6 Then
+            If Deletar = DialogResult.Yes Then
                 Dim clsProd As New ClnProduto
                 'Deleta da tabela Pro_Loja os produtos com este barras
                 clsProd.ExcPro_Loja(txtBarras.Text)

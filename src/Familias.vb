@@ -236,8 +236,7 @@ Public Class Familias
             ' use the same key.
             Dim vSeq As String = lblSeq.Text
             Dim RetDialog As Integer = MessageBox.Show("Deseja excluir o registro? " & lblSeq.Text, txtFamilia.Text, MessageBoxButtons.YesNo)
-            ' 6 is the value of DialogResult.Yes.
-            If RetDialog = 6 Then
+            If RetDialog = DialogResult.Yes Then
                 Dim p As New ClnProduto
                 p.ExcluirFam(vSeq)
                 ' The audit text reads the code and name from the text boxes, so they must still
@@ -431,8 +430,8 @@ Public Class Familias
         Try
             Dim vSeq As String = dgvAtributo.CurrentRow.Cells(0).Value
             Dim RetDialog As Integer = MessageBox.Show("Deseja excluir o Atributo? ", dgvAtributo.CurrentRow.Cells(1).Value, MessageBoxButtons.YesNo)
-            ' 6 is DialogResult.Yes. Column 0 holds the attribute sequence and column 1 its name.
-            If RetDialog = 6 Then
+            ' Column 0 holds the attribute sequence and column 1 its name.
+            If RetDialog = DialogResult.Yes Then
                 Dim p As New ClnProduto
                 p.ExcAtriFamilia(vSeq)
                 MessageBox.Show("Atributo Excluído com sucesso", vSeq, MessageBoxButtons.OK, MessageBoxIcon.Information)

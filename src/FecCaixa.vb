@@ -885,8 +885,7 @@ Public Class FecCaixa
             If dgv5.Rows.Count > 0 Then
                 Try
                     Dim resposta As Integer = MessageBox.Show("Deseja excluir o registro? " & CStr(dgv5.CurrentRow.Cells(4).Value), dgv5.CurrentRow.Cells(0).Value, MessageBoxButtons.YesNo)
-                    ' 6 is DialogResult.Yes.
-                    If resposta = 6 Then
+                    If resposta = vbYes Then
                         Dim aln As New ClnVendas
 
                         aln.ExcluirDespesas(dgv5.CurrentRow.Cells(4).Value)

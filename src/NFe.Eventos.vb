@@ -145,8 +145,7 @@ Partial Public Class NFe
     Private Sub btnCC_Click(sender As Object, e As EventArgs) Handles btnCC.Click
         If txtChvNFe.Text.Length = 47 And Login.wEmpreNFe = "S" Then
             Dim a As Integer = CStr(MessageBox.Show("Deseja realmente Emitir a Carta de Correção? ", "Carta de Correção de NF-e", MessageBoxButtons.YesNo))
-            ' 6 is DialogResult.Yes.
-            If a = 6 Then
+            If a = DialogResult.Yes Then
                 'CC
                 Dim alterados_Str As String = ""
 

@@ -115,8 +115,7 @@ Partial Public Class PedFranquias
         ' TpLan "P" and clears it with "".
         If Trim(dgv.CurrentRow.Cells(17).Value) = "" Then
             resp = MessageBox.Show("Confirma Pagamento do Pedido?", "Atenção", MessageBoxButtons.YesNo)
-            ' 6 is DialogResult.Yes.
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = "P"
                     .Sequencia = dgv.CurrentRow.Cells(0).Value
@@ -127,7 +126,7 @@ Partial Public Class PedFranquias
             End If
         Else
             resp = MessageBox.Show("Cancelar Pagamento de Pedido?", "Atenção", MessageBoxButtons.YesNo)
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = ""
                     .Sequencia = dgv.CurrentRow.Cells(0).Value
@@ -151,7 +150,7 @@ Partial Public Class PedFranquias
         ' Column 14 holds the attached-document mark. TpLan "D" sets it and "" clears it.
         If Trim(dgv.CurrentRow.Cells(14).Value) = "" Then
             resp = MessageBox.Show("Confirma Documento Anexado?", "Atenção", MessageBoxButtons.YesNo)
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = "D"
                     .Sequencia = dgv.CurrentRow.Cells(0).Value
@@ -162,7 +161,7 @@ Partial Public Class PedFranquias
             End If
         Else
             resp = MessageBox.Show("Cancelar Anexo de Documento?", "Atenção", MessageBoxButtons.YesNo)
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = ""
                     .Sequencia = dgv.CurrentRow.Cells(0).Value
@@ -307,7 +306,7 @@ Partial Public Class PedFranquias
         ' Column 10 holds the printed mark. TpLan "I" sets it and "" clears it.
         If Trim(dgv.CurrentRow.Cells(10).Value) = "" Then
             resp = MessageBox.Show("Confirma a Impressão do Pedido?", "Atenção", MessageBoxButtons.YesNo)
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = "I"
                     .Sequencia = dgv.CurrentRow.Cells(0).Value
@@ -318,7 +317,7 @@ Partial Public Class PedFranquias
             End If
         Else
             resp = MessageBox.Show("Cancelar Impressão de Pedido?", "Atenção", MessageBoxButtons.YesNo)
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = ""
                     .Sequencia = dgv.CurrentRow.Cells(0).Value
@@ -342,7 +341,7 @@ Partial Public Class PedFranquias
         ' Column 16 holds the dispatch mark. TpLan "S" sets it and "" clears it.
         If Trim(dgv.CurrentRow.Cells(16).Value) = "" Then
             resp = MessageBox.Show("Confirma Despacho do Pedido?", "Atenção", MessageBoxButtons.YesNo)
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = "S"
                     .Sequencia = dgv.CurrentRow.Cells(0).Value
@@ -353,7 +352,7 @@ Partial Public Class PedFranquias
             End If
         Else
             resp = MessageBox.Show("Cancelar Despacho de Pedido?", "Atenção", MessageBoxButtons.YesNo)
-            If resp = 6 Then
+            If resp = vbYes Then
                 With ws
                     .TpLan = ""
                     .Sequencia = dgv.CurrentRow.Cells(0).Value

@@ -407,10 +407,10 @@ Public Class PlanCta
         wdados = 0
         paginaAtual = 1
         Dim ret As Integer
-        ' CStr of the DialogResult gives its number, and Yes is 6. Yes sends the job straight to
+        ' CStr of the DialogResult gives its number. Yes sends the job straight to
         ' the printer after page setup; No opens page setup and then the preview.
         ret = CStr(MessageBox.Show("Deseja Realmente Imprimir? ", "Plano de Contas", MessageBoxButtons.YesNo))
-        If ret = 6 Then
+        If ret = DialogResult.Yes Then
             Me.m_PrintDocument = New PrintDocument
             PrintPreviewDialog1.Text = "Vizualizando Impressão"
             m_PrintDocument.PrinterSettings.DefaultPageSettings.Landscape = False
@@ -939,7 +939,7 @@ Public Class PlanCta
         paginaAtual = 1
         Dim ret As Integer
         ret = CStr(MessageBox.Show("Deseja Realmente Imprimir? ", "Plano de Contas (Unidade)", MessageBoxButtons.YesNo))
-        If ret = 6 Then
+        If ret = DialogResult.Yes Then
             Me.m_PrintDocument2 = New PrintDocument
             PrintPreviewDialog1.Text = "Vizualizando Impressão"
             m_PrintDocument2.PrinterSettings.DefaultPageSettings.Landscape = False

@@ -325,8 +325,8 @@ Partial Public Class Principal
             ' Yes answer arrives here as 6 and No as 7. The title shows the cutoff date: run on
             ' 20/05, it reads 05/04, 45 days back.
             wCompact = CInt(CStr(MessageBox.Show("Confirma Compactação de Dados? ", "* Compactação de Dados Até : " & Trim(Format(DateTime.Now.AddDays(-45), "dd/MM/yyyy")), MessageBoxButtons.YesNo)))
-            ' Only 6 (DialogResult.Yes) compacts; any other answer leaves the data untouched.
-            If wCompact = 6 Then
+            ' Only Yes compacts; any other answer leaves the data untouched.
+            If wCompact = DialogResult.Yes Then
                 ClVend = New ClnVendas
                 ' The cutoff is taken again from DateTime.Now after the user answers, so if the
                 ' dialog stays open past midnight the date sent is one day later than the title

@@ -326,8 +326,7 @@ Partial Public Class Produto
             Atributo = dgvAtribPro.CurrentRow.Cells(0).Value
             psave = MessageBox.Show("Deseja excluir o Atributo? ", txtCodiBar.Text, MessageBoxButtons.YesNo)
 
-            ' 6 is the value of DialogResult.Yes.
-            If psave = 6 Then
+            If psave = DialogResult.Yes Then
                 Dim clnprod As New ClnProduto
                 clnprod.ExcAtriProduto(Atributo)
                 MessageBox.Show("Atributo Excluído com sucesso", Atributo, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -127,8 +127,7 @@ Public Class Usuarios
                 Dim RpV As Integer
                 Try
                     RpV = MessageBox.Show("Deseja excluir o registro? " & dgv.CurrentRow.Cells(2).Value, dgv.CurrentRow.Cells(0).Value, MessageBoxButtons.YesNo)
-                    ' 6 is the value of DialogResult.Yes.
-                    If RpV = 6 Then
+                    If RpV = DialogResult.Yes Then
                         Dim clv As New ClnLogin
                         clv.Excluir(dgv.CurrentRow.Cells(2).Value)
                         ' Each deletion writes a ClnAcerto record naming the deleted login, its

@@ -20,8 +20,8 @@ Public Class ZeraEstoque
         Dim resultado As Integer
 
         resultado = CInt(CStr(MessageBox.Show("Deseja Realmente Zerar o Estoque da unidade: " & Me.cmbEmpresa.Text, "< * Zerar Estoque * >", MessageBoxButtons.YesNo)))
-        ' 6 is the value of DialogResult.Yes, so only a Yes answer continues.
-        If resultado = 6.0 Then
+        ' Only a Yes answer continues.
+        If resultado = DialogResult.Yes Then
             Dim Produto As New ClnProduto
             ' The branch code is the first three characters of the item text, as in the other
             ' forms; Trim drops the padding after a shorter code.

@@ -550,7 +550,7 @@ Public Class TdsConnection
                     Dim ticks As Long = 0
                     For i = tl - 1 To 0 Step -1 : ticks = (ticks << 8) Or m(p + i) : Next
                     Dim time = TimeSpan.FromTicks(ticks * CLng(Math.Pow(10, 7 - scale)))
-                    Dim dt = New DateTime(1900, 1, 1)
+                    Dim dt = DateText.Base
                     If t <> &H29 Then
                         Dim q = p + tl
                         dt = New DateTime(1, 1, 1).AddDays(m(q) Or (CInt(m(q + 1)) << 8) Or (CInt(m(q + 2)) << 16))
