@@ -8,7 +8,7 @@ Partial Public Class Compra
           sender As Object,
           e As System.Windows.Forms.KeyPressEventArgs)
         Me.txtReferencia.BackColor = Color.Lime
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             cmbCor.BackColor = Color.Pink
             cmbCor.Focus()
@@ -30,7 +30,7 @@ Partial Public Class Compra
         Me.txtNota.BackColor = Color.White
         ' Marking Enter as handled stops the keystroke from reaching the combo. The pink colour
         ' marks the next field to fill.
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtReferencia.BackColor = Color.Pink
             txtReferencia.Focus()
@@ -92,7 +92,7 @@ Partial Public Class Compra
            e As System.Windows.Forms.KeyPressEventArgs) Handles cmbCor.KeyPress
 
         Me.txtReferencia.BackColor = Color.White
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtQtd.BackColor = Color.Pink
             txtQtd.Focus()
@@ -103,56 +103,56 @@ Partial Public Class Compra
     ''' Enter moves through the size boxes in order. The last box hands focus to txtObservacao.
     ''' </summary>
     Private Sub txtTam01_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam01.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtTam02.Focus()
         End If
     End Sub
 
     Private Sub txtTam02_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam02.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtTam03.Focus()
         End If
     End Sub
 
     Private Sub txtTam03_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam03.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtTam04.Focus()
         End If
     End Sub
 
     Private Sub txtTam05_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam05.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtTam06.Focus()
         End If
     End Sub
 
     Private Sub txtTam07_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam07.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtTam08.Focus()
         End If
     End Sub
 
     Private Sub txtTam08_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam08.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtTam09.Focus()
         End If
     End Sub
 
     Private Sub txtTam09_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam09.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtTam10.Focus()
         End If
     End Sub
 
     Private Sub txtTam10_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTam10.KeyPress
-        If (e.KeyChar = CChar(ChrW(Keys.Enter))) Then
+        If (e.KeyChar = ChrW(Keys.Enter)) Then
             e.Handled = True
             txtObservacao.Focus()
         End If

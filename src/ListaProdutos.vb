@@ -323,7 +323,7 @@ Public Class ListaProdutos
 
         ' This gives the number of FonteF lines that fit in the margin height, less 20 lines
         ' reserved for the header area.
-        alturapaper = CSng(e.MarginBounds.Height) / CSng(FonteF.GetHeight(e.Graphics)) - 20.0F
+        alturapaper = CSng(e.MarginBounds.Height) / FonteF.GetHeight(e.Graphics) - 20.0F
         e.Graphics.DrawLine(caneta, left, topSpec, right, topSpec)
         linhas = linhas + 1
         topSpec = 170
@@ -594,7 +594,7 @@ Public Class ListaProdutos
         e.Graphics.DrawString("PçF_2", FonteF, Brushes.Black, left + 560, 160, New StringFormat())
         e.Graphics.DrawString("PçF_3", FonteF, Brushes.Black, left + 620, 160, New StringFormat())
 
-        alturapaper = CSng(e.MarginBounds.Height) / CSng(FonteF.GetHeight(e.Graphics)) - 20.0F
+        alturapaper = CSng(e.MarginBounds.Height) / FonteF.GetHeight(e.Graphics) - 20.0F
         e.Graphics.DrawLine(caneta, left, topSpec, right, topSpec)
         linhas = linhas + 1
         topSpec = 180

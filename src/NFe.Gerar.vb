@@ -570,7 +570,7 @@ Partial Public Class NFe
                         reg.GravarRegFiscal()
                     Catch ex As Exception
                     End Try
-                    lblNFe.Text = "NFe" & CStr(digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text))
+                    lblNFe.Text = "NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text)
 
                     ' Only when tpAmb is "1" does the handler advance numbering, record the
                     ' acerto, fill txtChavNFe and link order lines. In the other environment
@@ -595,7 +595,7 @@ Partial Public Class NFe
 
                         ' Setting the key here makes a later click on this order stop at the
                         ' existing-key check.
-                        Me.txtChavNFe.Text = "NFe" & CStr(digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text))
+                        Me.txtChavNFe.Text = "NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text)
 
 
                         Dim vend1 As New ClnVendas
@@ -608,7 +608,7 @@ Partial Public Class NFe
                             Try
 
                                 With vend1
-                                    .NNFe = "NFe" & CStr(digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text))
+                                    .NNFe = "NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text)
                                     .TipoPedido = cmbNatOper.Text.Substring(0, 1)
                                     .Sequencia = txtNumNota.Text
                                 End With

@@ -366,9 +366,9 @@ Public Class PlanCta
                 ' The stored codes are first characters: Fixo gives F, Débito gives D, and
                 ' "2..Modelo B" gives 2, matching how dgv2_Click reads them back. Each combo needs
                 ' a selection, as Substring(0, 1) throws on empty text.
-                .Tipo = CStr(cmbTipo.Text.Substring(0, 1))
-                .Condicao = CStr(cmbCondicao.Text.Substring(0, 1))
-                .Modelo = CStr(cmbTImp2.Text.Substring(0, 1))
+                .Tipo = cmbTipo.Text.Substring(0, 1)
+                .Condicao = cmbCondicao.Text.Substring(0, 1)
+                .Modelo = cmbTImp2.Text.Substring(0, 1)
                 .Sequencia = txtSeq.Text
             End With
             If V_TipoGravacao = 1 Then

@@ -362,7 +362,7 @@ Partial Public Class Principal
             ' Warns when the program date or Login.wVerSistema is more than three months old, for
             ' example before 15/03 when today is 15/06.
             ToolStripStatusLabel6.Text = "Sistema Pendente de várias Atualizações "
-        ElseIf CDate(Trim(Format(DataAtualizacaoPrograma, "dd/MM/yyyy"))) < CDate(Login.wVerSistema) Then
+        ElseIf CDate(Trim(Format(DataAtualizacaoPrograma, "dd/MM/yyyy"))) < Login.wVerSistema Then
             ' The program is less than three months old but older than the latest version date in
             ' Login.wVerSistema.
             ToolStripStatusLabel6.ForeColor = Color.Indigo
