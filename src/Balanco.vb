@@ -599,19 +599,14 @@ Public Class Balanco
 
                     End With
 
-                    Dim wCorProd As String = "01"
-                    Dim wTamanho As String = ""
                     Dim Dr1 As SqlClient.SqlDataReader = Dao1.PesqProd(wlanc)
 
                     If Dr1.Read Then
                         ' The colour stored in Cor comes from the product record. The scanned
                         ' colour goes only to DigCor.
-                        wCorProd = Dr1("cor")
-                        wTamanho = Dr1("reffor")
-
                         With Dao1
-                            .Cor = wCorProd
-                            .referencia = wTamanho
+                            .Cor = Dr1("cor")
+                            .referencia = Dr1("reffor")
                         End With
 
                         Dim Dr2 As SqlClient.SqlDataReader = Dao1.PesqProd2(wlanc)

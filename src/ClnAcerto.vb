@@ -68,11 +68,9 @@ Public Class ClnAcerto
         ' Only rows whose entrega is exactly '/' are listed.
         strSql.Append(" where movimento.data >= @data" + " and entrega = '/'")
         Dim ConsultaDAL As New ClConBanco
-        Dim dados As DataSet
         ' Trim strips surrounding spaces and turns Nothing into an empty string. The ByRef
         ' argument is never changed.
-        dados = ConsultaDAL.RetornaDataSet(strSql.ToString, Parametro("@data", Trim(strDescricao)))
-        Return dados
+        Return ConsultaDAL.RetornaDataSet(strSql.ToString, Parametro("@data", Trim(strDescricao)))
     End Function
     Public Function Lista2(ByRef strDescricao As String) As DataSet
 
@@ -83,9 +81,7 @@ Public Class ClnAcerto
         ' different locations.
         strSql.Append(" where movimento.data >= @data" + " and  movimento.origem <> movimento.destino")
         Dim ConsultaDAL As New ClConBanco
-        Dim dados As DataSet
-        dados = ConsultaDAL.RetornaDataSet(strSql.ToString, Parametro("@data", Trim(strDescricao)))
-        Return dados
+        Return ConsultaDAL.RetornaDataSet(strSql.ToString, Parametro("@data", Trim(strDescricao)))
     End Function
 
     Public Function Lista3(ByRef strDescricao As String) As DataSet
@@ -96,9 +92,7 @@ Public Class ClnAcerto
         strSql.Append(" WHERE cadvenda.data >= @data ")
 
         Dim ConsultaDAL3 As New ClConBanco
-        Dim dados3 As DataSet
-        dados3 = ConsultaDAL3.RetornaDataSet(strSql.ToString, Parametro("@data", Trim(strDescricao)))
-        Return dados3
+        Return ConsultaDAL3.RetornaDataSet(strSql.ToString, Parametro("@data", Trim(strDescricao)))
     End Function
 
     Public Function Lista4(ByRef strDescricao As String) As DataSet
@@ -111,9 +105,7 @@ Public Class ClnAcerto
         strSql.Append(" WHERE data >= @datainicial and data <= @datafinal")
 
         Dim ConsultaDAL4 As New ClConBanco
-        Dim dados4 As DataSet
-        dados4 = ConsultaDAL4.RetornaDataSet(strSql.ToString, Parametro("@datainicial", Trim(strDescricao)), Parametro("@datafinal", Trim(_data)))
-        Return dados4
+        Return ConsultaDAL4.RetornaDataSet(strSql.ToString, Parametro("@datainicial", Trim(strDescricao)), Parametro("@datafinal", Trim(_data)))
     End Function
 
     ''' <summary>

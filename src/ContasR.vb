@@ -443,7 +443,6 @@ Public Class ContasR
                 s1 &= "------------------------------------------" & vbCrLf
                 Do While wdados <= dgvCr.RowCount - 1
                     texto = dgvCr.Rows(wdados).Cells(2).Value
-                    Dim documento As String = dgvCr.Rows(wdados).Cells(3).Value
                     Dim Valor As String
                     If ChkBaixada.Checked = True Then
                         Valor = dgvCr.Rows(wdados).Cells(5).Value
@@ -451,7 +450,7 @@ Public Class ContasR
                         Valor = dgvCr.Rows(wdados).Cells(4).Value
                     End If
                     Dim data As String = dgvCr.Rows(wdados).Cells(1).Value
-                    Dim desc As String = documento
+                    Dim desc As String = dgvCr.Rows(wdados).Cells(3).Value
                     If desc.Length > 20 Then desc = desc.Substring(0, 20)
                     ' A heading line is written whenever cell 2 differs from the previous row.
                     ' Rows that share that value are grouped only if the grid already has them

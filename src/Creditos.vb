@@ -10,12 +10,8 @@ Public Class Creditos
 
         Try
             Dim CadCred As New ClnVendas
-            Dim oCliente As ClnVendas
-            oCliente = CadCred
-            ' oCliente is the same object as CadCred, so the date set here is what ListaCredito
-            ' uses. It is the picker's short-format text.
-            oCliente.Data = dtpData.Text
-            oCliente = Nothing
+            ' The date set here is what ListaCredito uses. It is the picker's short-format text.
+            CadCred.Data = dtpData.Text
 
 
             ' The branch code is the first three characters of the combo text, which Load builds

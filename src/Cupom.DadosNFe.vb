@@ -31,9 +31,8 @@ Partial Public Class Cupom
         ' The first two characters of the combo text are the branch code. Text shorter than two
         ' characters makes Substring throw.
         Dim rst As SqlDataReader = filial.ListarUsuario(Trim(cmbEmpresa.Text.Substring(0, 2)))
-        Dim tem As Boolean = rst.Read
 
-        If tem Then
+        If rst.Read Then
             lblCNPJ.Text = rst("cnpj")
             lblIE.Text = rst("inscest")
             lblIM.Text = rst("inscmun")

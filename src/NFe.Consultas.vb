@@ -83,18 +83,12 @@ Partial Public Class NFe
             Dim msg = "Informe o Numero da NFe: "
             Dim titulo As String = "Registrar Numero de NFe"
             Dim txtPadro As String = dgvItens.CurrentRow.Cells(12).Value
-            Dim srtNumNFe As String
             Dim resp = InputBox(msg, titulo, txtPadro, 200, 200)
             If resp = "" Then
                 Exit Sub
             End If
-            Try
-                srtNumNFe = resp
-            Catch ex As Exception
-                srtNumNFe = 0
-            End Try
 
-            obj.Observacao = srtNumNFe
+            obj.Observacao = resp
             ' The order sequence comes from the PedFranquias grid, not from dgvItens.
             obj.Sequencia = PedFranquias.dgv.CurrentRow.Cells(0).Value
             Try

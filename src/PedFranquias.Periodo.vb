@@ -164,10 +164,9 @@ Partial Public Class PedFranquias
             Valor = dgv2.CurrentRow.Cells(7).Value
 
             Dim msg As String = "Informe o Fator: "
-            Dim caption As String = Descricao
             ' InputBox returns "" both on Cancel and on an empty OK, so either one skips the
             ' update.
-            Fator = InputBox(msg, caption, Valor, 200, 200)
+            Fator = InputBox(msg, Descricao, Valor, 200, 200)
             Valor = Fator
             If Fator <> "" Then
                 'The User Clicks OK
@@ -235,8 +234,7 @@ Partial Public Class PedFranquias
                 Valor = dgv2.CurrentRow.Cells(3).Value
 
                 Dim msg As String = "Informe a Quantidade: "
-                Dim caption As String = Descricao
-                Fator = InputBox(msg, caption, Valor, 200, 200)
+                Fator = InputBox(msg, Descricao, Valor, 200, 200)
                 Try
                     ' Cancel, empty or other non-numeric input fails here and is skipped below.
                     Valor = CDbl(Fator)

@@ -35,8 +35,7 @@ Module Program
         Console.WriteLine($"SQL Server stand-in listening on 127.0.0.1:{port}, data in {Databases.DataFolder}, schema {If(Databases.ScriptPath, "(none)")}")
         Console.Out.Flush()
         While True
-            Dim c = listener.AcceptTcpClient()
-            Dim conn As New TdsConnection(c)
+            Dim conn As New TdsConnection(listener.AcceptTcpClient())
             Dim th As New Thread(AddressOf conn.Run) With {.IsBackground = True}
             th.Start()
         End While

@@ -313,11 +313,6 @@ Public Module SqlFunctions
         Return r
     End Function
 
-    Private Function Nz(f As Func(Of Object)) As Object
-        Dim r = f()
-        Return If(r, DBNull.Value)
-    End Function
-
     Public Sub Register(c As SqliteConnection, dbName As String)
         c.CreateCollation("TSQL", Function(a As String, b As String) CompareText(a, b))
         c.CreateFunction(Of Object, Object, Object)("like", Function(p, v) If(IsNull(p) OrElse IsNull(v), DBNull.Value, CObj(If(LikeMatch(ToStr(p), ToStr(v), Nothing), 1L, 0L))), True)
