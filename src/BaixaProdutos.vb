@@ -286,12 +286,12 @@ Public Class BaixaProdutos
 
         Dim posicaoAtual1 As Single = 0
         Dim quantidadePaginas As Integer = 0
-        Dim quantidadeColunas As Integer = 0
+        Dim quantidadeLinhas As Integer = 0
         Dim linhasPagina As Single = 0
 
         Dim inicioColuna1 As Single
         Dim inicioY As Single
-        Dim InicioX As Single
+        Dim FinalX As Single
         Dim FinalY As Single
         Dim lapisPreto As Pen
         Dim fonte9Normal As Font
@@ -308,7 +308,7 @@ Public Class BaixaProdutos
         inicioColuna1 = e.MarginBounds.Left                 '==> Inicio em X folha
         ' Rows start 70 units below the top margin to leave room for the header drawn above.
         inicioY = e.MarginBounds.Top + 70                   '==> Margen a iniciar
-        InicioX = e.MarginBounds.Right - 10                 '==> Final em X 
+        FinalX = e.MarginBounds.Right - 10                 '==> Final em X 
         FinalY = e.MarginBounds.Bottom - 10                 '==> Final em Y
 
         '-------------------------------------------------
@@ -323,7 +323,7 @@ Public Class BaixaProdutos
         fonte9Normal.Dispose()
         fonte9Normal = New Font("Arial", 8)
         '---------------------------------------------------
-        quantidadeColunas = 0
+        quantidadeLinhas = 0
         wlinhapos = 0
         ' Header text uses fixed page coordinates rather than the margins.
         e.Graphics.DrawString("Relatório de Baixas Realizadas na Matriz", fonteLinha2, Brushes.Black, inicioColuna1 + 80, 35, New System.Drawing.StringFormat())
@@ -331,14 +331,14 @@ Public Class BaixaProdutos
         e.Graphics.DrawString(Login.UsernameTextBox.Text.ToLower, fonte9Normal, Brushes.Blue, inicioColuna1 + 570, 20, New System.Drawing.StringFormat())
         e.Graphics.DrawString(dtpData.Text, fonte9Normal, Brushes.Black, inicioColuna1 + 500, 45, New System.Drawing.StringFormat())
         e.Graphics.DrawString(cmbUnidade.Text, fonte9Normal, Brushes.Black, inicioColuna1 + 600, 45, New System.Drawing.StringFormat())
-        e.Graphics.DrawLine(lapisPreto, inicioColuna1, 110, InicioX, 110)
+        e.Graphics.DrawLine(lapisPreto, inicioColuna1, 110, FinalX, 110)
         '-------------------------------------------------
         linhasPagina = e.MarginBounds.Height / fonte9Normal.GetHeight(e.Graphics) - 4
-        quantidadeColunas = quantidadeColunas + 1
+        quantidadeLinhas = quantidadeLinhas + 1
 
         '   Espaçamento Vertical
 
-        While quantidadeColunas < linhasPagina And wdados <= dgv2.RowCount - 1
+        While quantidadeLinhas < linhasPagina And wdados <= dgv2.RowCount - 1
 
 
             '      Selecionando Fonte
@@ -348,7 +348,7 @@ Public Class BaixaProdutos
 
             ' fonteConsulta and fonte9Normal are both Arial 8 at this point, so this matches the
             ' spacing used for the separator line.
-            posicaoAtual1 = inicioY + (quantidadeColunas * fonteConsulta.GetHeight(e.Graphics))
+            posicaoAtual1 = inicioY + (quantidadeLinhas * fonteConsulta.GetHeight(e.Graphics))
             ' Cells 0, 1, 2 and 6 are read by position, so they depend on the column order
             ' ReLOutMov returns.
             e.Graphics.DrawString(dgv2.Rows(wdados).Cells(0).Value, fonte9Normal, Brushes.Black, inicioColuna1 + 10, posicaoAtual1, New System.Drawing.StringFormat())
@@ -367,9 +367,9 @@ Public Class BaixaProdutos
                 e.Graphics.DrawString(CStr(dgv2.Rows(wdados).Cells(6).Value), fonte9Normal, Brushes.Black, inicioColuna1 + 610, posicaoAtual1, New System.Drawing.StringFormat())
             End If
 
-            quantidadeColunas = quantidadeColunas + 1
-            posicaoAtual1 = inicioY + (quantidadeColunas * fonte9Normal.GetHeight(e.Graphics))
-            e.Graphics.DrawLine(lapisPreto, inicioColuna1, posicaoAtual1, InicioX, posicaoAtual1)
+            quantidadeLinhas = quantidadeLinhas + 1
+            posicaoAtual1 = inicioY + (quantidadeLinhas * fonte9Normal.GetHeight(e.Graphics))
+            e.Graphics.DrawLine(lapisPreto, inicioColuna1, posicaoAtual1, FinalX, posicaoAtual1)
             wdados = wdados + 1
 
         End While
@@ -390,11 +390,11 @@ Public Class BaixaProdutos
         '-------------------------------------------------
         ' Texto informativo e numero da página front
 
-        e.Graphics.DrawLine(lapisPreto, inicioColuna1, FinalY, InicioX, FinalY)
+        e.Graphics.DrawLine(lapisPreto, inicioColuna1, FinalY, FinalX, FinalY)
         e.Graphics.DrawString("Empresa Modelo - suporte@empresa-modelo.example", fonte9Normal, Brushes.Black, inicioColuna1, FinalY, New System.Drawing.StringFormat())
-        quantidadeColunas = quantidadeColunas + fonteConsulta.GetHeight(e.Graphics)
-        quantidadeColunas = quantidadeColunas + 1
-        e.Graphics.DrawString("Pg : " & paginaAtual, fonte9Normal, Brushes.Black, InicioX - 50, FinalY, New System.Drawing.StringFormat())
+        quantidadeLinhas = quantidadeLinhas + fonteConsulta.GetHeight(e.Graphics)
+        quantidadeLinhas = quantidadeLinhas + 1
+        e.Graphics.DrawString("Pg : " & paginaAtual, fonte9Normal, Brushes.Black, FinalX - 50, FinalY, New System.Drawing.StringFormat())
 
         paginaAtual = paginaAtual + 1
 

@@ -838,8 +838,8 @@ Public Class Balanco
         Dim IDaux As Integer = 0
         Dim wTotQtd As Integer = 0
         ' Both counters start at zero on each page, so the TOTAL line covers only the rows printed
-        ' on that page. cusTotal accumulates column 3, the read quantity.
-        Dim cusTotal As Integer = 0
+        ' on that page. wTotLido accumulates column 3, the read quantity.
+        Dim wTotLido As Integer = 0
 
         e.Graphics.DrawString("* RELATÓRIO DE BALANCO *", fntTitulo, System.Drawing.Brushes.Black, esquerdaMargem + 100, 30, New StringFormat)
         e.Graphics.DrawString("Usuario.:", fntFonte2, System.Drawing.Brushes.Blue, esquerdaMargem + 460, 25, New StringFormat)
@@ -884,7 +884,7 @@ Public Class Balanco
             End Try
             Try
                 e.Graphics.DrawString(Format(dgv.Rows(wDados).Cells(3).Value, "#,###,##0"), fntFonte2, Brushes.Black, esquerdaMargem + 400, topoLinha, New StringFormat) ''Lido
-                cusTotal = cusTotal + dgv.Rows(wDados).Cells(3).Value
+                wTotLido = wTotLido + dgv.Rows(wDados).Cells(3).Value
             Catch ex As Exception
                 e.Graphics.DrawString("*", fntFonte2, Brushes.Black, esquerdaMargem + 400, topoLinha, New StringFormat) ''Lido
             End Try
@@ -907,8 +907,8 @@ Public Class Balanco
         topoLinha = topoMargem + linhasProcessadas * fntFonte2.GetHeight(e.Graphics)
         e.Graphics.DrawString("TOTAL", fntFonte1, Brushes.Black, esquerdaMargem + 30, topoLinha, New StringFormat)
         e.Graphics.DrawString(wTotQtd, fntFonte1, Brushes.Black, esquerdaMargem + 280, topoLinha, New StringFormat)
-        e.Graphics.DrawString(cusTotal, fntFonte1, Brushes.Black, esquerdaMargem + 400, topoLinha, New StringFormat)
-        e.Graphics.DrawString(cusTotal - wTotQtd, fntFonte1, Brushes.Black, esquerdaMargem + 520, topoLinha, New StringFormat)
+        e.Graphics.DrawString(wTotLido, fntFonte1, Brushes.Black, esquerdaMargem + 400, topoLinha, New StringFormat)
+        e.Graphics.DrawString(wTotLido - wTotQtd, fntFonte1, Brushes.Black, esquerdaMargem + 520, topoLinha, New StringFormat)
 
         linhasProcessadas = linhasProcessadas + 2
         topoLinha = topoMargem + linhasProcessadas * fntFonte2.GetHeight(e.Graphics)

@@ -16,32 +16,32 @@ Public Class BipaTransp
     End Sub
 
     Private Sub txtProduto_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtProduto.KeyPress
-        Dim Chr1 As String
-        Dim Chr2 As String
-        Dim Chr3 As String
-        Dim Chr4 As String
-        Dim Chr5 As String
-        Dim Chr6 As String
-        Dim Chr7 As String
-        Dim Chr8 As String
-        Dim Chr9 As String
-        Dim Chr10 As String
+        Dim wQtd01 As String
+        Dim wQtd02 As String
+        Dim wQtd03 As String
+        Dim wQtd04 As String
+        Dim wQtd05 As String
+        Dim wQtd06 As String
+        Dim wQtd07 As String
+        Dim wQtd08 As String
+        Dim wQtd09 As String
+        Dim wQtd10 As String
         If e.KeyChar = Convert.ToChar(13) Then
             ' Keeps the Enter key from reaching the text box.
             e.Handled = True
             ' MaxLength caps input at 12, so only full-length codes pass this check.
             If txtProduto.Text.Length = 12 Then
                 '--- codifica os tamanhos
-                Chr1 = 0
-                Chr2 = 0
-                Chr3 = 0
-                Chr4 = 0
-                Chr5 = 0
-                Chr6 = 0
-                Chr7 = 0
-                Chr8 = 0
-                Chr9 = 0
-                Chr10 = 0
+                wQtd01 = 0
+                wQtd02 = 0
+                wQtd03 = 0
+                wQtd04 = 0
+                wQtd05 = 0
+                wQtd06 = 0
+                wQtd07 = 0
+                wQtd08 = 0
+                wQtd09 = 0
+                wQtd10 = 0
                 '--- colocar excecoes na leitura do codigo de barra no manager
                 If txtProduto.Text.Length < 9 Then
                     txtProduto.Text = txtProduto.Text.Substring(0, 8) + "0101"
@@ -53,16 +53,16 @@ Public Class BipaTransp
                 ' Characters 8-9 pick the size, so exactly one of Qtd01 to Qtd10 becomes 1, and a
                 ' size outside 01 to 10 leaves all ten at 0. For 123456780305 the size is 03, so
                 ' Qtd03 = 1, and the color digits are 05.
-                If txtProduto.Text.Substring(8, 2) = "01" Then Chr1 = 1
-                If txtProduto.Text.Substring(8, 2) = "02" Then Chr2 = 1
-                If txtProduto.Text.Substring(8, 2) = "03" Then Chr3 = 1
-                If txtProduto.Text.Substring(8, 2) = "04" Then Chr4 = 1
-                If txtProduto.Text.Substring(8, 2) = "05" Then Chr5 = 1
-                If txtProduto.Text.Substring(8, 2) = "06" Then Chr6 = 1
-                If txtProduto.Text.Substring(8, 2) = "07" Then Chr7 = 1
-                If txtProduto.Text.Substring(8, 2) = "08" Then Chr8 = 1
-                If txtProduto.Text.Substring(8, 2) = "09" Then Chr9 = 1
-                If txtProduto.Text.Substring(8, 2) = "10" Then Chr10 = 1
+                If txtProduto.Text.Substring(8, 2) = "01" Then wQtd01 = 1
+                If txtProduto.Text.Substring(8, 2) = "02" Then wQtd02 = 1
+                If txtProduto.Text.Substring(8, 2) = "03" Then wQtd03 = 1
+                If txtProduto.Text.Substring(8, 2) = "04" Then wQtd04 = 1
+                If txtProduto.Text.Substring(8, 2) = "05" Then wQtd05 = 1
+                If txtProduto.Text.Substring(8, 2) = "06" Then wQtd06 = 1
+                If txtProduto.Text.Substring(8, 2) = "07" Then wQtd07 = 1
+                If txtProduto.Text.Substring(8, 2) = "08" Then wQtd08 = 1
+                If txtProduto.Text.Substring(8, 2) = "09" Then wQtd09 = 1
+                If txtProduto.Text.Substring(8, 2) = "10" Then wQtd10 = 1
 
                 Try
                     '--- declaracao de variaves
@@ -82,16 +82,16 @@ Public Class BipaTransp
                         .CodigoBar = txtProduto.Text.Substring(0, 8)
                         .Cor = txtProduto.Text.Substring(10, 2)
                         .NumPedido = Trim(Transferencia.txtPedido.Text)
-                        .Qtd01 = Chr1
-                        .Qtd02 = Chr2
-                        .Qtd03 = Chr3
-                        .Qtd04 = Chr4
-                        .Qtd05 = Chr5
-                        .Qtd06 = Chr6
-                        .Qtd07 = Chr7
-                        .Qtd08 = Chr8
-                        .Qtd09 = Chr9
-                        .Qtd10 = Chr10
+                        .Qtd01 = wQtd01
+                        .Qtd02 = wQtd02
+                        .Qtd03 = wQtd03
+                        .Qtd04 = wQtd04
+                        .Qtd05 = wQtd05
+                        .Qtd06 = wQtd06
+                        .Qtd07 = wQtd07
+                        .Qtd08 = wQtd08
+                        .Qtd09 = wQtd09
+                        .Qtd10 = wQtd10
                         .Usuario = Login.UsernameTextBox.Text
                         .estatus = "A"
                         .Entrega = "/"

@@ -485,10 +485,10 @@ Partial Public Class Clientes
                     wvlr = Replace(wvlr, ".", "")
                     wvlr = Replace(wvlr, ",", ".")
 
-                    Dim Dacstallto As ClnContas = New ClnContas
+                    Dim dacSaldo As ClnContas = New ClnContas
 
 
-                    With Dacstallto
+                    With dacSaldo
                         .Data = Trim(Format(Date.Now, "dd/MM/yyyy"))
                         ' The sequence, description and document come from the labels filled when
                         ' the partial-payment panel was opened. That is the current row at that
@@ -509,7 +509,7 @@ Partial Public Class Clientes
 
                     End With
 
-                    Dacstallto.GravarCr()
+                    dacSaldo.GravarCr()
 
                 End If
                 TabControl1.SelectedIndex = 0

@@ -417,7 +417,7 @@ Partial Public Class ClnVendas
             _Qtd10 = value
         End Set
     End Property
-    Public Property Maxim_o() As String
+    Public Property Maximo() As String
         Get
             Return _Maximo
         End Get

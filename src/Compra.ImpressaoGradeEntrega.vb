@@ -11,7 +11,7 @@ Partial Public Class Compra
     ''' </summary>
     Private Sub m_PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument2.PrintPage
 
-        Dim pn_lineas, pn_print, pn_topMargin, pn_rigthMargin, pn_leftMargin, pn_bottomMargin As Single
+        Dim pn_lineas, pn_print, pn_topMargin, pn_leftMargin, pn_rightMargin, pn_bottomMargin As Single
         Dim tipoletra As Font
 
         Dim numlinea As Integer = 0
@@ -20,18 +20,18 @@ Partial Public Class Compra
         Dim chamada2 As Integer
         pn_print = 0
         nunlinea2 = 0
-        ' pn_rigthMargin holds the left edge and pn_leftMargin the right edge, and every
+        ' pn_leftMargin holds the left edge and pn_rightMargin the right edge, and every
         ' horizontal rule runs from the first to the second.
-        pn_rigthMargin = e.MarginBounds.Left
+        pn_leftMargin = e.MarginBounds.Left
         pn_topMargin = e.MarginBounds.Top + 100
-        pn_leftMargin = e.MarginBounds.Right
+        pn_rightMargin = e.MarginBounds.Right
         pn_bottomMargin = e.MarginBounds.Bottom
 
         lapizNegro = New Pen(Color.Black, 1)
 
         ' The left edge is then fixed at 20, so every x position below is an offset from 20 rather
         ' than from the printer margin.
-        pn_rigthMargin = 20
+        pn_leftMargin = 20
 
         Dim wCod_fil As String = ""
         Dim wProduto As String = ""
@@ -85,24 +85,24 @@ Partial Public Class Compra
         chamada2 = 0
 
         Dim wSoma1 As String
-        e.Graphics.DrawString("GRADE DE ENTREGA", tipoletra6, Brushes.Black, pn_rigthMargin + 120, 25, New StringFormat)
-        e.Graphics.DrawString("Usuario.:", tipoletra8, Brushes.Blue, pn_rigthMargin + 610, 25, New StringFormat)
-        e.Graphics.DrawString(Login.UsernameTextBox.Text.ToLower, tipoletra8, Brushes.Blue, pn_rigthMargin + 670, 25, New StringFormat)
-        e.Graphics.DrawString(DateTime.Now.ToString, tipoletra8, Brushes.Blue, pn_rigthMargin + 610, 45, New StringFormat)
-        e.Graphics.DrawString("PED. Nº.: " + txtPedido.Text, tipoletra6, Brushes.Black, pn_rigthMargin + 120, 45, New StringFormat)
-        e.Graphics.DrawString("Fornecedor:", tipoletra8, Brushes.Black, pn_rigthMargin, 95, New StringFormat)
-        e.Graphics.DrawString(txtCod_for.Text + " " + txtNome.Text, tipoletra8, Brushes.Black, pn_rigthMargin + 90, 95, New StringFormat)
-        e.Graphics.DrawString("Telefone:", tipoletra8, Brushes.Black, pn_rigthMargin + 400, 95, New StringFormat)
-        e.Graphics.DrawString(mskTelefone.Text, tipoletra8, Brushes.Black, pn_rigthMargin + 460, 95, New StringFormat)
-        e.Graphics.DrawString("Entrega:", tipoletra8, Brushes.Black, pn_rigthMargin + 600, 95, New StringFormat)
-        e.Graphics.DrawString(dtpDatEntrega.Text, tipoletra8, Brushes.Black, pn_rigthMargin + 660, 95, New StringFormat)
-        e.Graphics.DrawString("Representante:", tipoletra8, Brushes.Black, pn_rigthMargin, 125, New StringFormat)
-        e.Graphics.DrawString(txtRepresenta.Text, tipoletra8, Brushes.Black, pn_rigthMargin + 100, 125, New StringFormat)
-        e.Graphics.DrawString("Telefone:", tipoletra8, Brushes.Black, pn_rigthMargin + 400, 125, New StringFormat)
-        e.Graphics.DrawString(mskTelefone.Text, tipoletra8, Brushes.Black, pn_rigthMargin + 460, 125, New StringFormat)
+        e.Graphics.DrawString("GRADE DE ENTREGA", tipoletra6, Brushes.Black, pn_leftMargin + 120, 25, New StringFormat)
+        e.Graphics.DrawString("Usuario.:", tipoletra8, Brushes.Blue, pn_leftMargin + 610, 25, New StringFormat)
+        e.Graphics.DrawString(Login.UsernameTextBox.Text.ToLower, tipoletra8, Brushes.Blue, pn_leftMargin + 670, 25, New StringFormat)
+        e.Graphics.DrawString(DateTime.Now.ToString, tipoletra8, Brushes.Blue, pn_leftMargin + 610, 45, New StringFormat)
+        e.Graphics.DrawString("PED. Nº.: " + txtPedido.Text, tipoletra6, Brushes.Black, pn_leftMargin + 120, 45, New StringFormat)
+        e.Graphics.DrawString("Fornecedor:", tipoletra8, Brushes.Black, pn_leftMargin, 95, New StringFormat)
+        e.Graphics.DrawString(txtCod_for.Text + " " + txtNome.Text, tipoletra8, Brushes.Black, pn_leftMargin + 90, 95, New StringFormat)
+        e.Graphics.DrawString("Telefone:", tipoletra8, Brushes.Black, pn_leftMargin + 400, 95, New StringFormat)
+        e.Graphics.DrawString(mskTelefone.Text, tipoletra8, Brushes.Black, pn_leftMargin + 460, 95, New StringFormat)
+        e.Graphics.DrawString("Entrega:", tipoletra8, Brushes.Black, pn_leftMargin + 600, 95, New StringFormat)
+        e.Graphics.DrawString(dtpDatEntrega.Text, tipoletra8, Brushes.Black, pn_leftMargin + 660, 95, New StringFormat)
+        e.Graphics.DrawString("Representante:", tipoletra8, Brushes.Black, pn_leftMargin, 125, New StringFormat)
+        e.Graphics.DrawString(txtRepresenta.Text, tipoletra8, Brushes.Black, pn_leftMargin + 100, 125, New StringFormat)
+        e.Graphics.DrawString("Telefone:", tipoletra8, Brushes.Black, pn_leftMargin + 400, 125, New StringFormat)
+        e.Graphics.DrawString(mskTelefone.Text, tipoletra8, Brushes.Black, pn_leftMargin + 460, 125, New StringFormat)
 
-        e.Graphics.DrawString("______________________________                          ________________________________", tipoletra8, Brushes.Black, pn_rigthMargin + 50, 175, New StringFormat)
-        e.Graphics.DrawString("         Representante                                                       Resp. pela Compra", tipoletra8, Brushes.Black, pn_rigthMargin + 50, 195, New StringFormat)
+        e.Graphics.DrawString("______________________________                          ________________________________", tipoletra8, Brushes.Black, pn_leftMargin + 50, 175, New StringFormat)
+        e.Graphics.DrawString("         Representante                                                       Resp. pela Compra", tipoletra8, Brushes.Black, pn_leftMargin + 50, 195, New StringFormat)
         pn_print = 220
 
         ' Line budget for the page is the margin height over the Arial 8 line height, less 20.
@@ -169,26 +169,26 @@ Partial Public Class Compra
 
             chamada2 = chamada2 + 1
             pn_print = pn_topMargin + (numlinea * tipoletra8.GetHeight(e.Graphics))
-            e.Graphics.DrawString("Ref.", tipoletra7, Brushes.Black, pn_rigthMargin + 10, pn_print, New StringFormat)
-            e.Graphics.DrawString("Cor", tipoletra7, Brushes.Black, pn_rigthMargin + 70, pn_print, New StringFormat)
-            e.Graphics.DrawString("Tot.", tipoletra7, Brushes.Black, pn_rigthMargin + 140, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam01, tipoletra7, Brushes.Black, pn_rigthMargin + 190, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam02, tipoletra7, Brushes.Black, pn_rigthMargin + 240, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam03, tipoletra7, Brushes.Black, pn_rigthMargin + 290, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam04, tipoletra7, Brushes.Black, pn_rigthMargin + 340, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam05, tipoletra7, Brushes.Black, pn_rigthMargin + 390, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam06, tipoletra7, Brushes.Black, pn_rigthMargin + 440, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam07, tipoletra7, Brushes.Black, pn_rigthMargin + 490, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam08, tipoletra7, Brushes.Black, pn_rigthMargin + 540, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam09, tipoletra7, Brushes.Black, pn_rigthMargin + 590, pn_print, New StringFormat)
-            e.Graphics.DrawString(wtam10, tipoletra7, Brushes.Black, pn_rigthMargin + 640, pn_print, New StringFormat)
+            e.Graphics.DrawString("Ref.", tipoletra7, Brushes.Black, pn_leftMargin + 10, pn_print, New StringFormat)
+            e.Graphics.DrawString("Cor", tipoletra7, Brushes.Black, pn_leftMargin + 70, pn_print, New StringFormat)
+            e.Graphics.DrawString("Tot.", tipoletra7, Brushes.Black, pn_leftMargin + 140, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam01, tipoletra7, Brushes.Black, pn_leftMargin + 190, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam02, tipoletra7, Brushes.Black, pn_leftMargin + 240, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam03, tipoletra7, Brushes.Black, pn_leftMargin + 290, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam04, tipoletra7, Brushes.Black, pn_leftMargin + 340, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam05, tipoletra7, Brushes.Black, pn_leftMargin + 390, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam06, tipoletra7, Brushes.Black, pn_leftMargin + 440, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam07, tipoletra7, Brushes.Black, pn_leftMargin + 490, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam08, tipoletra7, Brushes.Black, pn_leftMargin + 540, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam09, tipoletra7, Brushes.Black, pn_leftMargin + 590, pn_print, New StringFormat)
+            e.Graphics.DrawString(wtam10, tipoletra7, Brushes.Black, pn_leftMargin + 640, pn_print, New StringFormat)
 
-            e.Graphics.DrawString("Unidade", tipoletra7, Brushes.Black, pn_rigthMargin + 670, pn_print, New StringFormat)
+            e.Graphics.DrawString("Unidade", tipoletra7, Brushes.Black, pn_leftMargin + 670, pn_print, New StringFormat)
             ' Every printed row takes two lines of the budget: one for the text and one for the
             ' rule drawn 20 below it.
             numlinea = numlinea + 1
             pn_print = pn_print + 20
-            e.Graphics.DrawLine(lapizNegro, pn_rigthMargin, pn_print, pn_leftMargin, pn_print)
+            e.Graphics.DrawLine(lapizNegro, pn_leftMargin, pn_print, pn_rightMargin, pn_print)
             numlinea = numlinea + 1
 
             chamada2 = chamada2 + 1
@@ -244,7 +244,7 @@ Partial Public Class Compra
                     ' followed by ten spaces.
                     wCod_fil = (CStr(dgvFiliais.Rows(wdados).Cells(0).Value) & "            ").Substring(0, 12)
                     pn_print = pn_topMargin + (numlinea * tipoletra8.GetHeight(e.Graphics))
-                    e.Graphics.DrawString(wCod_fil, tipoletra7, Brushes.Black, pn_rigthMargin + 670, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wCod_fil, tipoletra7, Brushes.Black, pn_leftMargin + 670, pn_print, New StringFormat)
                     chamada2 = chamada2 + 1
 
                     wCodigo = dgvItens.Rows(wdados2).Cells(0).Value
@@ -321,24 +321,24 @@ Partial Public Class Compra
                     End If
                     pn_print = pn_topMargin + (numlinea * tipoletra8.GetHeight(e.Graphics))
 
-                    e.Graphics.DrawString(wProduto, tipoletra7, Brushes.Black, pn_rigthMargin + 10, pn_print, New StringFormat)
-                    e.Graphics.DrawString(Mid(wDescricao, 1, 15), tipoletra7, Brushes.Black, pn_rigthMargin + 70, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wProduto, tipoletra7, Brushes.Black, pn_leftMargin + 10, pn_print, New StringFormat)
+                    e.Graphics.DrawString(Mid(wDescricao, 1, 15), tipoletra7, Brushes.Black, pn_leftMargin + 70, pn_print, New StringFormat)
                     ' The total is taken after any leftovers were added, so it can differ from the
                     ' branch's share of wVarejo.
-                    e.Graphics.DrawString((Val(wTam01F01) + Val(wTam02F01) + Val(wTam01F02) + Val(wTam02F02) + Val(wTam01F03) + Val(wTam02F03) + Val(wTam01F04) + Val(wTam02F04) + Val(wab) + Val(wbc)), tipoletra, Brushes.Black, pn_rigthMargin + 140, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam01F01, tipoletra, Brushes.Black, pn_rigthMargin + 190, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam02F01, tipoletra, Brushes.Black, pn_rigthMargin + 240, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam01F02, tipoletra, Brushes.Black, pn_rigthMargin + 290, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam02F02, tipoletra, Brushes.Black, pn_rigthMargin + 340, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam01F03, tipoletra, Brushes.Black, pn_rigthMargin + 390, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam02F03, tipoletra, Brushes.Black, pn_rigthMargin + 440, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam01F04, tipoletra, Brushes.Black, pn_rigthMargin + 490, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wTam02F04, tipoletra, Brushes.Black, pn_rigthMargin + 540, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wab, tipoletra, Brushes.Black, pn_rigthMargin + 590, pn_print, New StringFormat)
-                    e.Graphics.DrawString(wbc, tipoletra, Brushes.Black, pn_rigthMargin + 640, pn_print, New StringFormat)
+                    e.Graphics.DrawString((Val(wTam01F01) + Val(wTam02F01) + Val(wTam01F02) + Val(wTam02F02) + Val(wTam01F03) + Val(wTam02F03) + Val(wTam01F04) + Val(wTam02F04) + Val(wab) + Val(wbc)), tipoletra, Brushes.Black, pn_leftMargin + 140, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam01F01, tipoletra, Brushes.Black, pn_leftMargin + 190, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam02F01, tipoletra, Brushes.Black, pn_leftMargin + 240, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam01F02, tipoletra, Brushes.Black, pn_leftMargin + 290, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam02F02, tipoletra, Brushes.Black, pn_leftMargin + 340, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam01F03, tipoletra, Brushes.Black, pn_leftMargin + 390, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam02F03, tipoletra, Brushes.Black, pn_leftMargin + 440, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam01F04, tipoletra, Brushes.Black, pn_leftMargin + 490, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wTam02F04, tipoletra, Brushes.Black, pn_leftMargin + 540, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wab, tipoletra, Brushes.Black, pn_leftMargin + 590, pn_print, New StringFormat)
+                    e.Graphics.DrawString(wbc, tipoletra, Brushes.Black, pn_leftMargin + 640, pn_print, New StringFormat)
                     numlinea = numlinea + 1
                     pn_print = pn_print + 20
-                    e.Graphics.DrawLine(lapizNegro, pn_rigthMargin, pn_print, pn_leftMargin, pn_print)
+                    e.Graphics.DrawLine(lapizNegro, pn_leftMargin, pn_print, pn_rightMargin, pn_print)
                     numlinea = numlinea + 1
 
                 End If
@@ -349,14 +349,14 @@ Partial Public Class Compra
             wdados2 = wdados2 + 1
         Loop
         ' The frame runs from the fixed top at 230 down to the last row drawn on this page.
-        e.Graphics.DrawLine(lapizNegro, pn_rigthMargin, 230, pn_rigthMargin, pn_print) 'canto esquerdo
-        e.Graphics.DrawLine(lapizNegro, pn_leftMargin, 230, pn_leftMargin, pn_print) 'canto direito
-        e.Graphics.DrawLine(lapizNegro, pn_rigthMargin, 230, pn_leftMargin, 230)
+        e.Graphics.DrawLine(lapizNegro, pn_leftMargin, 230, pn_leftMargin, pn_print) 'canto esquerdo
+        e.Graphics.DrawLine(lapizNegro, pn_rightMargin, 230, pn_rightMargin, pn_print) 'canto direito
+        e.Graphics.DrawLine(lapizNegro, pn_leftMargin, 230, pn_rightMargin, 230)
         numlinea = numlinea + 1
         pn_print = pn_print + 10
         pn_print = pn_print + 30
-        e.Graphics.DrawLine(lapizNegro, pn_rigthMargin, pn_print, pn_leftMargin, pn_print)
-        e.Graphics.DrawString("Empresa Exemplo Soluções em Informática Ltda. - suporte@exemplo.example", tipoletra7, Brushes.Black, pn_rigthMargin, pn_print, New StringFormat)
+        e.Graphics.DrawLine(lapizNegro, pn_leftMargin, pn_print, pn_rightMargin, pn_print)
+        e.Graphics.DrawString("Empresa Exemplo Soluções em Informática Ltda. - suporte@exemplo.example", tipoletra7, Brushes.Black, pn_leftMargin, pn_print, New StringFormat)
         ' The photo shown is the one for the product on the last branch row printed on this page,
         ' placed at a fixed spot in the header.
         If System.IO.File.Exists(Login.wLocalFPro + "\FotoPro\" & Trim(wProduto) & ".jpg") Then

@@ -215,15 +215,15 @@ Partial Public Class Compra
             clnvendas.GravarCaixa()
             'Gravação das Contas a Pagar
             Dim wfil As String
-            Dim wdias As String
+            Dim wvalorpg As String
             Dim Formas As ClnFormaPgt
             Dim dr As SqlClient.SqlDataReader
             Dim drContas As SqlClient.SqlDataReader
             Dim contas As ClnContas
             Dim ex As Exception
-            Dim wcred As String
+            Dim wdias As String
             wfil = ""
-            wdias = 0
+            wvalorpg = 0
             Formas = New ClnFormaPgt
             dr = Formas.PesqForma(cmbForma.Text.Substring(0, 2))
             If dr.Read Then
@@ -233,18 +233,18 @@ Partial Public Class Compra
                 End Try
             End If
             dr.Close()
-            wcred = 0
+            wdias = 0
             ' When the payment form's gercred is "S", the payable is written with control "A" and
             ' a due date pushed out by the days the user types. Otherwise it is written with "P"
             ' and ValorPg set to each branch's share of the paid value.
             If wfil = "S" Then
                 wfil = "A"
-                wdias = 0
-                Dim mOrigemEmpre As String = "Informe a Qtd. de Dias p/Pagamento.. "
+                wvalorpg = 0
+                Dim mPrompt As String = "Informe a Qtd. de Dias p/Pagamento.. "
                 Dim mTitleJanela As String = "Inclusão em Contas a Pagar"
                 Dim mValorDefault As String = 0
                 Dim mStringRetorno As Object
-                mStringRetorno = InputBox(mOrigemEmpre, mTitleJanela, mValorDefault, 30, 500)
+                mStringRetorno = InputBox(mPrompt, mTitleJanela, mValorDefault, 30, 500)
                 ' An empty or non-numeric answer counts as 0 days, so the due date stays the
                 ' delivery date.
                 If mStringRetorno <> "" Then
@@ -253,10 +253,10 @@ Partial Public Class Compra
                 If IsNumeric(mStringRetorno) Then
                 Else : mStringRetorno = 0
                 End If
-                wcred = mStringRetorno
+                wdias = mStringRetorno
             Else
                 wfil = "P"
-                wdias = wvalor
+                wvalorpg = wvalor
             End If
             Dim wpercente As String
             Dim wvlrconta As String
@@ -287,22 +287,22 @@ Partial Public Class Compra
                 wvlrconta = Val(wvalor) * (Val(wpercente) / 100)
                 wvlrconta = Replace(wvlrconta, ".", "")
                 wvlrconta = Replace(wvlrconta, ",", ".")
-                If wfil = "P" Then wdias = wvlrconta
+                If wfil = "P" Then wvalorpg = wvlrconta
                 ' Branches at 0 percent or below get no payable.
                 If dgvFiliais.Rows(wdados).Cells(4).Value > 0 Then
                     contas = New ClnContas
                     With contas
-                        ' Due and payment dates are the delivery date plus wcred days. With 30
+                        ' Due and payment dates are the delivery date plus wdias days. With 30
                         ' typed, a delivery on the 1st falls due on the 31st.
-                        .Data = Trim(Format(dtpDatEntrega.Value.AddDays(wcred), "dd/MM/yyyy"))
+                        .Data = Trim(Format(dtpDatEntrega.Value.AddDays(wdias), "dd/MM/yyyy"))
                         .Sequencia = 0
                         .Valor = wvlrconta
                         .Descricao = "Compra de Mercadoria (" & Trim(dgvFiliais.Rows(wdados).Cells(0).Value) & ")"
                         .Codigo = Trim(txtCod_for.Text)
                         .Controle = wfil
                         .Obs = ""
-                        .ValorPg = wdias
-                        .DataPg = Trim(Format(dtpDatEntrega.Value.AddDays(wcred), "dd/MM/yyyy"))
+                        .ValorPg = wvalorpg
+                        .DataPg = Trim(Format(dtpDatEntrega.Value.AddDays(wdias), "dd/MM/yyyy"))
                         .Documento = "CPR:" & txtPedido.Text
                         .TipoDoc = "Recibo"
                         .Empresa = Trim(dgvFiliais.Rows(wdados).Cells(3).Value)

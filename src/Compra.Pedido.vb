@@ -81,7 +81,7 @@ Partial Public Class Compra
 
     Private Sub Compra_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim v_Reader As SqlClient.SqlDataReader
-        Dim v_ReaderFilial As SqlClient.SqlDataReader
+        Dim v_ReaderCor As SqlClient.SqlDataReader
         Dim v_ReaderGrade As SqlClient.SqlDataReader
         Dim v_ReaderGrupo As SqlClient.SqlDataReader
         ' Setting txtPedido to 0 is what makes the first Enter in it create a new order.
@@ -120,16 +120,16 @@ Partial Public Class Compra
 
 
         Dim lCor As ClnCor = New ClnCor
-        v_ReaderFilial = lCor.ListarCores("")
+        v_ReaderCor = lCor.ListarCores("")
         Me.cmbCor.Items.Clear()
 
-        While v_ReaderFilial.Read()
+        While v_ReaderCor.Read()
             ' The description is padded to 15 characters so the code always starts at position 15.
             ' For example, "Azul" becomes "Azul" plus 11 spaces plus the code. An empty
             ' description gives 15 spaces.
-            Me.cmbCor.Items.Add((v_ReaderFilial.Item("descricao") & "               ").ToString.Substring(0, 15) & v_ReaderFilial.Item("codigo") & "    ")
+            Me.cmbCor.Items.Add((v_ReaderCor.Item("descricao") & "               ").ToString.Substring(0, 15) & v_ReaderCor.Item("codigo") & "    ")
         End While
-        v_ReaderFilial.Close()
+        v_ReaderCor.Close()
         ' As with the payment and group lists, the Try covers an empty list.
         Try
             Me.cmbCor.SelectedIndex = 0

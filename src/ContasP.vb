@@ -848,7 +848,7 @@ Public Class ContasP
         Dim printerFont3 As Font
         Dim printerFont4 As Font
 
-        Dim wEncoding As String = ""
+        Dim wDataAnt As String = ""
         printerFont = New Font("Arial", 9, FontStyle.Bold)
         printerFont2N = New Font("Verdana", 15, FontStyle.Bold)
         printerFont2 = New Font("Verdana", 12, FontStyle.Bold)
@@ -913,9 +913,9 @@ Public Class ContasP
             ' of lineCount.
             currentPrintHeight = topMargin + lineCount * printerFont4.GetHeight(e.Graphics)
 
-            If vDocto <> wEncoding Then
+            If vDocto <> wDataAnt Then
                 e.Graphics.DrawString(Trim(Format(CDate(vDocto), "dd/MM/yyyy")), printerFont3, Brushes.Black, leftMargin + 10, currentPrintHeight, New StringFormat())
-                wEncoding = vDocto
+                wDataAnt = vDocto
             End If
             e.Graphics.DrawString(vlote, printerFont3, Brushes.Black, leftMargin + 70, currentPrintHeight, New StringFormat())
             e.Graphics.DrawString(vTipo, printerFont3, Brushes.Black, leftMargin + 160, currentPrintHeight, New StringFormat())

@@ -36,7 +36,7 @@ Public Class DetMapVendas
                 .Familia = MapaVendas.dgv1.CurrentRow.Cells(0).Value
                 .Data = MapaVendas.dtpIni.Text
                 .Data2 = MapaVendas.dtpFin.Text
-                .Maxim_o = txtQtdMaxima.Text
+                .Maximo = txtQtdMaxima.Text
             End With
 
             ' Substring throws when cmbEmpresa text is shorter than 3 characters, and the empty
@@ -249,7 +249,7 @@ Public Class DetMapVendas
                 .Familia = MapaVendas.dgv1.CurrentRow.Cells(0).Value
                 .Data = MapaVendas.dtpIni.Text
                 .Data2 = MapaVendas.dtpFin.Text
-                .Maxim_o = txtQtdMaxima.Text
+                .Maximo = txtQtdMaxima.Text
                 ' The attribute filter built in btnApresentarResultado_Click goes into the query
                 ' through this property.
                 .ComaSql = wStringAtrib
@@ -420,7 +420,7 @@ Public Class DetMapVendas
     End Sub
 
     Private Sub DetMapVendas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Must be set before CarregaGrid, which reads it into Maxim_o. MaxLength 5 caps it at
+        ' Must be set before CarregaGrid, which reads it into Maximo. MaxLength 5 caps it at
         ' 99999.
         txtQtdMaxima.Text = "10000"
         Try
@@ -789,7 +789,7 @@ Public Class DetMapVendas
         Dim Venda As String
 
         Dim lLinha As Integer = 0
-        Dim docaoSoma As Integer = 0
+        Dim wTotPecas As Integer = 0
 
         'imprimindo o cabeçalho
 
@@ -831,9 +831,9 @@ Public Class DetMapVendas
                 e.Graphics.DrawString(Descricao, Fonte, Brushes.Black, LeftMargin + 100, CurentY, New StringFormat)
                 e.Graphics.DrawString(Venda, Fonte, Brushes.Black, LeftMargin + 180, CurentY, New StringFormat)
                 e.Graphics.DrawString(dgv.Rows(wdados).Cells(9).Value, Fonte, Brushes.Black, LeftMargin + 620, CurentY, New StringFormat)
-                ' docaoSoma is local, so the footer total covers only the rows printed on this
+                ' wTotPecas is local, so the footer total covers only the rows printed on this
                 ' page, not the whole report.
-                docaoSoma = docaoSoma + dgv.Rows(wdados).Cells(9).Value
+                wTotPecas = wTotPecas + dgv.Rows(wdados).Cells(9).Value
                 PrintCount = PrintCount + 1
                 CurentY = YPosition + (PrintCount * Fonte.GetHeight(e.Graphics))
                 e.Graphics.DrawLine(ObjPen, LeftMargin, CurentY, RightMargin, CurentY)
@@ -854,7 +854,7 @@ Public Class DetMapVendas
                     e.Graphics.DrawString(Descricao, Fonte, Brushes.Black, LeftMargin + 100, CurentY, New StringFormat)
                     e.Graphics.DrawString(Venda, Fonte, Brushes.Black, LeftMargin + 180, CurentY, New StringFormat)
                     e.Graphics.DrawString(dgv.Rows(wdados).Cells(9).Value, Fonte, Brushes.Black, LeftMargin + 620, CurentY, New StringFormat)
-                    docaoSoma = docaoSoma + dgv.Rows(wdados).Cells(9).Value
+                    wTotPecas = wTotPecas + dgv.Rows(wdados).Cells(9).Value
                     PrintCount = PrintCount + 1
                     CurentY = YPosition + (PrintCount * Fonte.GetHeight(e.Graphics))
                     e.Graphics.DrawLine(ObjPen, LeftMargin, CurentY, RightMargin, CurentY)
@@ -870,7 +870,7 @@ Public Class DetMapVendas
         e.Graphics.DrawImage(My.Resources.SU_Logo, 30, 20, 160, 60)
 
         e.Graphics.DrawLine(ObjPen, LeftMargin, EndMargin, RightMargin, EndMargin)
-        e.Graphics.DrawString("Exemplo Sistemas Ltda. -  Total de Peças: " & Str(docaoSoma) & " de um estoque de: " & Label7.Text, Fonte, Brushes.Black, LeftMargin, EndMargin, New StringFormat)
+        e.Graphics.DrawString("Exemplo Sistemas Ltda. -  Total de Peças: " & Str(wTotPecas) & " de um estoque de: " & Label7.Text, Fonte, Brushes.Black, LeftMargin, EndMargin, New StringFormat)
         PrintCount = PrintCount + Fontedt.GetHeight(e.Graphics)
         PrintCount = PrintCount + 1
         e.Graphics.DrawString("Pg : " & paginaAtual, Fonte, Brushes.Black, RightMargin - 50, EndMargin, New StringFormat)
@@ -937,7 +937,7 @@ Public Class DetMapVendas
         Dim Ctrl1 As String
         Dim Ctrl2 As String
         Dim lLinha As Integer = 0
-        Dim docaoSoma As Integer = 0
+        Dim wTotPecas As Integer = 0
 
         'imprimindo o cabeçalho
 
@@ -979,7 +979,7 @@ Public Class DetMapVendas
             e.Graphics.DrawString(Ctrl1 + " / " + Ctrl2, Fonte, Brushes.Black, LeftMargin + 515, CurentY, New StringFormat)
             e.Graphics.DrawString(dgv.Rows(wdados).Cells(6).Value, Fonte, Brushes.Black, LeftMargin + 580, CurentY, New StringFormat)
 
-            docaoSoma = docaoSoma + dgv.Rows(wdados).Cells(9).Value
+            wTotPecas = wTotPecas + dgv.Rows(wdados).Cells(9).Value
             PrintCount = PrintCount + 1
             CurentY = YPosition + (PrintCount * Fonte.GetHeight(e.Graphics))
             e.Graphics.DrawLine(ObjPen, LeftMargin, CurentY, RightMargin, CurentY)
@@ -998,7 +998,7 @@ Public Class DetMapVendas
 
 
         e.Graphics.DrawLine(ObjPen, LeftMargin, EndMargin, RightMargin, EndMargin)
-        e.Graphics.DrawString("Exemplo Sistemas Ltda. -  Total de Peças: " & Str(docaoSoma) & " de um estoque de: " & Label7.Text, Fonte, Brushes.Black, LeftMargin, EndMargin, New StringFormat)
+        e.Graphics.DrawString("Exemplo Sistemas Ltda. -  Total de Peças: " & Str(wTotPecas) & " de um estoque de: " & Label7.Text, Fonte, Brushes.Black, LeftMargin, EndMargin, New StringFormat)
         PrintCount = PrintCount + Fontedt.GetHeight(e.Graphics)
         PrintCount = PrintCount + 1
         e.Graphics.DrawString("Pg : " & paginaAtual, Fonte, Brushes.Black, RightMargin - 50, EndMargin, New StringFormat)

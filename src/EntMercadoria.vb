@@ -304,10 +304,10 @@ Public Class EntMercadoria
     End Sub
 
     Private Sub btnConfirma_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConfirma.Click
-        Dim vConfirmaExclusaoEstoque As String
+        Dim vConfirma As String
         Try
-            vConfirmaExclusaoEstoque = MessageBox.Show("Confirma o Entrada de Mercadoria na Unidade: " & cmbUnidade.Text & "?", "Entrada do Pedido: " & txtDocumento.Text, MessageBoxButtons.YesNo)
-            If vConfirmaExclusaoEstoque = DialogResult.Yes Then
+            vConfirma = MessageBox.Show("Confirma o Entrada de Mercadoria na Unidade: " & cmbUnidade.Text & "?", "Entrada do Pedido: " & txtDocumento.Text, MessageBoxButtons.YesNo)
+            If vConfirma = DialogResult.Yes Then
                 Dim ClnProduto As New ClnProduto
                 Dim drProduto As SqlDataReader
                 wDados = 0
@@ -622,11 +622,11 @@ Public Class EntMercadoria
     End Sub
 
     Private Sub btnConferido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConferido.Click
-        Dim vConfirmaExclusaoEstoque As Double
+        Dim vConfirma As Double
         Try
-            vConfirmaExclusaoEstoque = MessageBox.Show("Confirma Conferência da Nota: " & dgv2.CurrentRow.Cells(0).Value & "?", "C O N F E R Ê N C I A", MessageBoxButtons.YesNo)
+            vConfirma = MessageBox.Show("Confirma Conferência da Nota: " & dgv2.CurrentRow.Cells(0).Value & "?", "C O N F E R Ê N C I A", MessageBoxButtons.YesNo)
 
-            If vConfirmaExclusaoEstoque = DialogResult.Yes Then
+            If vConfirma = DialogResult.Yes Then
                 Dim ClnVendas As New ClnVendas
                 With ClnVendas
                     ' The check is keyed on destination, note number and date taken from the

@@ -709,7 +709,7 @@ Public Class FecCaixa
                     Dim no1 As String = ""
                     Dim n_disp As String = ""
                     Dim n_banco As String = ""
-                    Dim n_forma, n_credito, v_credito, wTaxa As String
+                    Dim semana9, n_credito, v_credito, wTaxa As String
                     Dim semana0, semana1, semana2, semana3, semana4, semana5, semana6, semana7, semana8 As String
                     wTaxa = 0
                     semana0 = 0
@@ -721,7 +721,7 @@ Public Class FecCaixa
                     semana6 = 0
                     semana7 = 0
                     semana8 = 0
-                    n_forma = 0
+                    semana9 = 0
 
 
                     n_credito = dgv6.Rows(wdados).Cells(3).Value
@@ -794,7 +794,7 @@ Public Class FecCaixa
                             itens = itens + 1
                         End If
                         If Trim(no1.Substring(36, 3)).Length > 0 Then
-                            n_forma = no1.Substring(36, 3)
+                            semana9 = no1.Substring(36, 3)
                             itens = itens + 1
                         End If
                         ' Installments are taken in order from semana0 for i = 1 to itens, so the
@@ -823,7 +823,7 @@ Public Class FecCaixa
                                 Case 9
                                     inumer = semana8
                                 Case 10
-                                    inumer = n_forma
+                                    inumer = semana9
 
                             End Select
 

@@ -199,8 +199,8 @@ Partial Public Class Filiais
         ' shared by every PrintPage handler. They are reset here because the handlers advance them.
         wdados = 0
         paginaAtual = 1
-        totalHorarios7x1 = 0
-        totalHorarios12x36 = 0
+        totalRegistrados = 0
+        totalExtras = 0
         ' Yes prints the roster with work hours, No prints m_PrintDocument4, and Cancel prints
         ' nothing. The caption shows the branch code.
         Dim msg As Integer = MessageBox.Show("Deseja Imprimir a Relação com Horário? " & txtRazao.Text, txtCodigo.Text, MessageBoxButtons.YesNoCancel)
@@ -369,10 +369,10 @@ Partial Public Class Filiais
             ' blank.
             If CStr(dgvFunc.Rows(wdados).Cells(3).Value) = "R" Then
                 e.Graphics.DrawString(messageFunc, fontStyleLine, System.Drawing.Brushes.Black, currentX + 660, textoImpress, New StringFormat)
-                totalHorarios7x1 = totalHorarios7x1 + 1
+                totalRegistrados = totalRegistrados + 1
 
             Else
-                totalHorarios12x36 = totalHorarios12x36 + 1
+                totalExtras = totalExtras + 1
 
 
             End If
@@ -423,7 +423,7 @@ Partial Public Class Filiais
 
         e.Graphics.DrawLine(pen, currentX, bottomMargin, rightMargin, bottomMargin)
         ' Str puts a leading space before non-negative numbers, so Str(5) gives "R:  5".
-        e.Graphics.DrawString("Empresa Exemplo Sistemas - suporte@exemplo.example / Totais -> R: " & Str(totalHorarios7x1) & " E: " & Str(totalHorarios12x36), fontStyleLine, System.Drawing.Brushes.Black, currentX, bottomMargin, New StringFormat)
+        e.Graphics.DrawString("Empresa Exemplo Sistemas - suporte@exemplo.example / Totais -> R: " & Str(totalRegistrados) & " E: " & Str(totalExtras), fontStyleLine, System.Drawing.Brushes.Black, currentX, bottomMargin, New StringFormat)
 
         linesPerPage = linesPerPage + fontStyle2.GetHeight(e.Graphics)
 

@@ -63,8 +63,8 @@ Partial Public Class Filiais
     Dim wdados As Integer = 0
     Dim wLinhas As Integer = 0
     Dim wqtd As Integer = 0
-    Dim totalHorarios7x1 As Integer = 0
-    Dim totalHorarios12x36 As Integer = 0
+    Dim totalRegistrados As Integer = 0
+    Dim totalExtras As Integer = 0
     ''' <summary>
     ''' This has no initializer, so it is Nothing until something assigns it.
     ''' </summary>

@@ -173,15 +173,15 @@ Partial Public Class Fornecedor
 
     Private Sub btnAltPro_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAltPro.Click
         If dgvProdutos.RowCount > 0 Then
-            Dim vPrompt, vSeqPro, vValor, vDadoAtu As String
+            Dim vPrompt, vSeqPro, vDescricao, vDadoAtu As String
             Dim vInputBox As Object
             vSeqPro = dgvProdutos.CurrentRow.Cells(3).Value
-            vValor = dgvProdutos.CurrentRow.Cells(0).Value
+            vDescricao = dgvProdutos.CurrentRow.Cells(0).Value
             vDadoAtu = dgvProdutos.CurrentRow.Cells(2).Value
             vPrompt = "Informe o Fator: "
             ' The dialog title is the product description (column 0), and the default answer is
             ' the current factor (column 2).
-            vInputBox = InputBox(vPrompt, vValor, vDadoAtu, 200, 200)
+            vInputBox = InputBox(vPrompt, vDescricao, vDadoAtu, 200, 200)
             vDadoAtu = vInputBox
             ' InputBox returns "" on Cancel, so an empty answer leaves the factor unchanged.
             If vInputBox <> "" Then
@@ -207,14 +207,14 @@ Partial Public Class Fornecedor
 
     Private Sub btnAltValor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAltValor.Click
         If dgvProdutos.RowCount > 0 Then
-            Dim vPrompt, vSeqPro, vValor, vDadoAtu As String
+            Dim vPrompt, vSeqPro, vDescricao, vDadoAtu As String
             Dim vInputBox As Object
             vSeqPro = dgvProdutos.CurrentRow.Cells(3).Value
-            vValor = dgvProdutos.CurrentRow.Cells(0).Value
+            vDescricao = dgvProdutos.CurrentRow.Cells(0).Value
             ' Column 1 holds the current price.
             vDadoAtu = dgvProdutos.CurrentRow.Cells(1).Value
             vPrompt = "Informe o Valor: "
-            vInputBox = InputBox(vPrompt, vValor, vDadoAtu, 200, 200)
+            vInputBox = InputBox(vPrompt, vDescricao, vDadoAtu, 200, 200)
             vDadoAtu = vInputBox
             If vInputBox <> "" Then
                 vDadoAtu = Replace(vDadoAtu, ".", "")
@@ -246,14 +246,14 @@ Partial Public Class Fornecedor
     End Sub
     Private Sub btnAltDesc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAltDesc.Click
         If dgvProdutos.RowCount > 0 Then
-            Dim vPrompt, vSeqPro, vValor, vDadoAtu As String
+            Dim vPrompt, vSeqPro, vDescricao, vDadoAtu As String
             Dim vInputBox As Object
             vSeqPro = dgvProdutos.CurrentRow.Cells(3).Value
-            vValor = dgvProdutos.CurrentRow.Cells(0).Value
+            vDescricao = dgvProdutos.CurrentRow.Cells(0).Value
             ' The description is free text, so it is sent without changing the decimal separators.
             vDadoAtu = dgvProdutos.CurrentRow.Cells(0).Value
             vPrompt = "Informe a Descricao: "
-            vInputBox = InputBox(vPrompt, vValor, vDadoAtu, 200, 200)
+            vInputBox = InputBox(vPrompt, vDescricao, vDadoAtu, 200, 200)
             vDadoAtu = vInputBox
             If vInputBox <> "" Then
                 Try
@@ -282,14 +282,14 @@ Partial Public Class Fornecedor
     End Sub
     Private Sub btnAltCusto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAltCusto.Click
         If dgvProdutos.RowCount > 0 Then
-            Dim vPrompt, vSeqPro, vValor, vDadoAtu As String
+            Dim vPrompt, vSeqPro, vDescricao, vDadoAtu As String
             Dim vInputBox As Object
             vSeqPro = dgvProdutos.CurrentRow.Cells(3).Value
-            vValor = dgvProdutos.CurrentRow.Cells(0).Value
+            vDescricao = dgvProdutos.CurrentRow.Cells(0).Value
             ' Column 5 holds the current cost.
             vDadoAtu = dgvProdutos.CurrentRow.Cells(5).Value
             vPrompt = "Informe o Custo: "
-            vInputBox = InputBox(vPrompt, vValor, vDadoAtu, 200, 200)
+            vInputBox = InputBox(vPrompt, vDescricao, vDadoAtu, 200, 200)
             vDadoAtu = vInputBox
             If vInputBox <> "" Then
                 vDadoAtu = Replace(vDadoAtu, ".", "")

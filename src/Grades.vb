@@ -297,11 +297,11 @@ Public Class Grades
             ' Column index 11 is passed to PesqGrade as the lookup key, so this depends on the
             ' column order ListaGra returns. If there is no current row, the exception is caught
             ' silently and the fields stay as they were.
-            Dim codigo As String = dgv.CurrentRow.Cells(11).Value
+            Dim sequencia As String = dgv.CurrentRow.Cells(11).Value
 
             Dim cln As ClnProduto = New ClnProduto
 
-            dr = cln.PesqGrade(codigo)
+            dr = cln.PesqGrade(sequencia)
 
             If dr.Read() = True Then
                 lblSeq.Text = dr("sequencia")

@@ -182,23 +182,23 @@ Partial Public Class PedFranquias
 
         If dgv.CurrentRow Is Nothing Then Exit Sub
         If dgv.CurrentRow.Cells(9).Value = "A" Then
-            Dim Title, Prompt, Zopa2 As String
-            Dim nzopa As Object
+            Dim Title, Prompt, EmailPadrao As String
+            Dim nEmail As Object
 
             Title = "Email do Cliente"
             Prompt = "Confirme o email do Cliente"
             ' The address offered is the franchise's own, from its record.
             Dim rEmail As SqlClient.SqlDataReader = New ClnVendas().BuscaIPFranquia(dgv.CurrentRow.Cells(2).Value)
-            If rEmail.Read() Then Zopa2 = rEmail("email").ToString
+            If rEmail.Read() Then EmailPadrao = rEmail("email").ToString
             rEmail.Close()
-            nzopa = InputBox(Prompt, Title, Zopa2, 350, 250)
-            If nzopa <> "" Then
+            nEmail = InputBox(Prompt, Title, EmailPadrao, 350, 250)
+            If nEmail <> "" Then
                 Dim sEnvia, sAssunto, sMensagem, sMensagemA, sCopia, sSerSMTP As String
                 Dim NEmp, nEmailS, nSenha As String
                 NEmp = Login.wEmpreNome
                 nEmailS = Login.wwwtxtEmail
                 nSenha = Crypt(Login.wwwSenhaEmail)
-                sEnvia = nzopa
+                sEnvia = nEmail
                 sCopia = ""
                 sMensagemA = ""
                 wdados = 0

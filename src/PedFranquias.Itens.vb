@@ -23,13 +23,13 @@ Partial Public Class PedFranquias
                     Dim PesquisaProduto As ClnProduto = New ClnProduto
                     Dim PesquisaVendas As ClnVendas = New ClnVendas
                     Dim RdRItensProduto, RdRPedidoFornecedor As SqlDataReader
-                    Dim GC, wnro As String
+                    Dim wDescricao, wnro As String
 
                     ' Every row returned for lblProduto runs the whole franchise save and central
                     ' copy once.
                     RdRItensProduto = PesquisaProduto.PesquiSeqProd(lblProduto.Text)
                     While RdRItensProduto.Read()
-                        GC = RdRItensProduto.Item("Descricao")
+                        wDescricao = RdRItensProduto.Item("Descricao")
                         wnro = RdRItensProduto.Item("CodBarras")
 
                         TSSL.Text = "Tentando realizar uma conexão com a Base da Franquia...Aguarde!!"

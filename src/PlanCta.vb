@@ -437,7 +437,7 @@ Public Class PlanCta
 
     ''' <summary>
     ''' Draws one page of the statement for all units and is called once per page. State carried
-    ''' between pages lives in the fields wdados, paginaAtual and the SomCol sums. yyyy is local, so
+    ''' between pages lives in the fields wdados, paginaAtual and the SomCol sums. wGruAnt is local, so
     ''' the group name is printed again on the first row of each page.
     ''' </summary>
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
@@ -465,8 +465,8 @@ Public Class PlanCta
         leftMargin = 40
 
         Dim fil As String = ""
-        Dim xxxx As String = ""
-        Dim yyyy As String = ""
+        Dim wEndereco As String = ""
+        Dim wGruAnt As String = ""
         Dim Cnpj As String = ""
 
 
@@ -477,12 +477,12 @@ Public Class PlanCta
             dr0 = c.VerifiEmp("")
             If dr0.Read Then
                 fil = dr0("razao")
-                xxxx = dr0("endereco")
+                wEndereco = dr0("endereco")
                 Cnpj = dr0("cnpj")
             End If
         Catch ex As Exception
             fil = "Empresa Modelo Sistemas"
-            xxxx = "Fone: 5555-0100"
+            wEndereco = "Fone: 5555-0100"
             Cnpj = "www.empresa-modelo.example"
         End Try
 
@@ -506,7 +506,7 @@ Public Class PlanCta
 
         e.Graphics.DrawString(Cnpj, fnt3, Brushes.Black, leftMargin + 200, 25, New StringFormat)
         e.Graphics.DrawString(fil, fnt, Brushes.Black, leftMargin + 200, 50, New StringFormat)
-        e.Graphics.DrawString(xxxx, fnt, Brushes.Black, leftMargin + 200, 75, New StringFormat)
+        e.Graphics.DrawString(wEndereco, fnt, Brushes.Black, leftMargin + 200, 75, New StringFormat)
         e.Graphics.DrawString("Demonstrativo do Plano de Contas", fnt3, Brushes.Brown, leftMargin + 230, 100, New StringFormat)
         e.Graphics.DrawLine(Pen, leftMargin, 160, rightMargin, 160)
 
@@ -586,10 +586,10 @@ Public Class PlanCta
 
                     ' The group name is printed only when it differs, ignoring case, from the
                     ' group of the previous printed row.
-                    If yyyy.ToLower <> wGru.ToLower Then
+                    If wGruAnt.ToLower <> wGru.ToLower Then
                         e.Graphics.DrawString(wGru.ToLower, fnt4, Brushes.Black, leftMargin + 50, linespos, New StringFormat)
 
-                        yyyy = wGru
+                        wGruAnt = wGru
                     End If
                     e.Graphics.DrawString(wRef.ToLower, fnt4, Brushes.Black, leftMargin + 10, linespos, New StringFormat)
                     e.Graphics.DrawString(wCla.ToLower, fnt4, Brushes.Black, leftMargin + 160, linespos, New StringFormat)
@@ -660,9 +660,9 @@ Public Class PlanCta
                             SomCol13 = SomCol13 + dgv.Rows(wdados).Cells(12).Value
                         End If
                         linespos = topMargin + (count * fnt5.GetHeight(e.Graphics))
-                        If yyyy.ToLower <> wGru.ToLower Then
+                        If wGruAnt.ToLower <> wGru.ToLower Then
                             e.Graphics.DrawString(wGru.ToLower, fnt4, Brushes.Black, leftMargin + 50, linespos, New StringFormat)
-                            yyyy = wGru
+                            wGruAnt = wGru
                         End If
                         e.Graphics.DrawString(wRef.ToLower, fnt4, Brushes.Black, leftMargin + 10, linespos, New StringFormat)
                         e.Graphics.DrawString(wCla.ToLower, fnt4, Brushes.Black, leftMargin + 160, linespos, New StringFormat)
@@ -986,8 +986,8 @@ Public Class PlanCta
         leftMargin = 40
 
         Dim fil As String = ""
-        Dim xxxx As String = ""
-        Dim yyyy As String = ""
+        Dim wEndereco As String = ""
+        Dim wGruAnt As String = ""
         Dim Cnpj As String = ""
 
         Try
@@ -997,12 +997,12 @@ Public Class PlanCta
             dr0 = c.VerifiEmp("")
             If dr0.Read Then
                 fil = dr0("razao")
-                xxxx = dr0("endereco")
+                wEndereco = dr0("endereco")
                 Cnpj = dr0("cnpj")
             End If
         Catch ex As Exception
             fil = "Empresa Modelo Sistemas"
-            xxxx = "Fone: 5555-0100"
+            wEndereco = "Fone: 5555-0100"
             Cnpj = "www.empresa-modelo.example"
         End Try
 
@@ -1024,7 +1024,7 @@ Public Class PlanCta
 
         e.Graphics.DrawString(Cnpj, fnt3, Brushes.Black, leftMargin + 150, 25, New StringFormat)
         e.Graphics.DrawString(fil, fnt, Brushes.Black, leftMargin + 150, 50, New StringFormat)
-        e.Graphics.DrawString(xxxx, fnt, Brushes.Black, leftMargin + 150, 75, New StringFormat)
+        e.Graphics.DrawString(wEndereco, fnt, Brushes.Black, leftMargin + 150, 75, New StringFormat)
         e.Graphics.DrawString("Demonst. do Plano de Contas (" & cmbEmpresa.Text.ToLower & ")", fnt3, Brushes.Brown, leftMargin + 150, 100, New StringFormat)
         e.Graphics.DrawLine(Pen, leftMargin, 160, rightMargin, 160)
 
@@ -1062,10 +1062,10 @@ Public Class PlanCta
                     End If
                     linespos = topMargin + (count * fnt5.GetHeight(e.Graphics))
 
-                    If yyyy.ToLower <> wGru.ToLower Then
+                    If wGruAnt.ToLower <> wGru.ToLower Then
                         e.Graphics.DrawString(wGru.ToLower, fnt4, Brushes.Black, leftMargin + 50, linespos, New StringFormat)
 
-                        yyyy = wGru
+                        wGruAnt = wGru
                     End If
                     e.Graphics.DrawString(wRef.ToLower, fnt4, Brushes.Black, leftMargin + 10, linespos, New StringFormat)
                     e.Graphics.DrawString(wCla.ToLower, fnt4, Brushes.Black, leftMargin + 180, linespos, New StringFormat)
@@ -1092,9 +1092,9 @@ Public Class PlanCta
                             SomCol13 = SomCol13 + dgv.Rows(wdados).Cells(12).Value
                         End If
                         linespos = topMargin + (count * fnt5.GetHeight(e.Graphics))
-                        If yyyy.ToLower <> wGru.ToLower Then
+                        If wGruAnt.ToLower <> wGru.ToLower Then
                             e.Graphics.DrawString(wGru.ToLower, fnt4, Brushes.Black, leftMargin + 50, linespos, New StringFormat)
-                            yyyy = wGru
+                            wGruAnt = wGru
                         End If
                         e.Graphics.DrawString(wRef.ToLower, fnt4, Brushes.Black, leftMargin + 10, linespos, New StringFormat)
                         e.Graphics.DrawString(wCla.ToLower, fnt4, Brushes.Black, leftMargin + 180, linespos, New StringFormat)

@@ -51,7 +51,7 @@ Partial Public Class Produto
 
         Dim wCor As String
         Dim wGrupo As String
-        Dim wDigCor As String
+        Dim wBarras As String
         Dim wForn As String
         Dim wGrade As String
         Dim wEstatus As String
@@ -62,10 +62,10 @@ Partial Public Class Produto
         Try
             ' Cell 0 of the grid holds the value passed to PesqProd4, and cell 1 holds the colour
             ' code set on Cor.
-            wdigCor = dgv.CurrentRow.Cells(0).Value
+            wBarras = dgv.CurrentRow.Cells(0).Value
             prods = New ClnProduto
             prods.Cor = Trim(dgv.CurrentRow.Cells(1).Value)
-            reg = prods.PesqProd4(wDigCor)
+            reg = prods.PesqProd4(wBarras)
             If reg.Read Then
                 txtCodigo.Text = reg.Item("sequencia")
                 txtDescricao.Text = reg.Item("descricao")

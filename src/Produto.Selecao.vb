@@ -11,22 +11,22 @@ Partial Public Class Produto
         Dim rex, rf, rg, rh, ri As SqlClient.SqlDataReader
         Try
 
-            Dim wglainda, wgraade, wforne, wcorr, wgrupa As String
+            Dim wGrupo, wgraade, wforne, wcorr, wgrupa As String
 
-            Dim nestatus, wageia As String
+            Dim nestatus, wPromocao As String
 
             Dim prod As ClnProduto
             Dim bb As ClnCor
-            Dim cama As String
+            Dim wCodBarras As String
             Dim vbytefoto() As Byte
             Dim photo As MemoryStream
             ' Column 0 holds the product key passed to PesqProd4, and column 1 holds the colour.
             ' The colour is trimmed and set on prod before the lookup runs.
-            cama = dgv.CurrentRow.Cells(0).Value
+            wCodBarras = dgv.CurrentRow.Cells(0).Value
             prod = New ClnProduto
             prod.Cor = Trim(dgv.CurrentRow.Cells(1).Value.ToString())
 
-            rex = prod.PesqProd4(cama)
+            rex = prod.PesqProd4(wCodBarras)
 
             If rex.Read = True Then
                 txtCodigo.Text = rex.Item("sequencia")
@@ -49,7 +49,7 @@ Partial Public Class Produto
                 nestatus = rex.Item("estatus")
                 wcorr = rex.Item("cor")
                 wgraade = rex.Item("grade")
-                wglainda = rex.Item("grupo")
+                wGrupo = rex.Item("grupo")
                 wforne = rex.Item("fornecedor")
                 wgrupa = rex.Item("tipo")
                 Label13.Text = rex.Item("atualizacao")
@@ -70,7 +70,7 @@ Partial Public Class Produto
                 Catch ex As Exception
 
                 End Try
-                wageia = rex.Item("Promocao")
+                wPromocao = rex.Item("Promocao")
 
                 ' Only "N" means Nacional; any other value shows Importado. Status and promotion
                 ' work the same way, with a single code for one choice and anything else for the
@@ -86,7 +86,7 @@ Partial Public Class Produto
                     cmbEstatus.Text = "Inativo"
                 End If
 
-                If wageia = "P" Then
+                If wPromocao = "P" Then
                     cmbQualificacao.Text = "Promoção"
                 Else
                     cmbQualificacao.Text = "Normal"
@@ -146,7 +146,7 @@ Partial Public Class Produto
                 End While
                 rf.Close()
 
-                rg = prod.ListarFami(wglainda)
+                rg = prod.ListarFami(wGrupo)
                 While rg.Read
                     ' Pads with 15 spaces and cuts to 15 characters, so the code always starts in
                     ' column 16. For example, "Camisa" becomes "Camisa" plus 9 spaces, then the

@@ -440,13 +440,13 @@ Public Class Transferencia
         Do While (wLinhasTot < linesPerPage AndAlso wDados <= dgv4.RowCount - 1)
             wLinhaImp = 0
             yPos = yTop + (wLinhasTot * m_FontLinha.GetHeight(e.Graphics))
-            Dim descr = Trim(dgv4.Rows(wDados).Cells(5).Value)
+            Dim wBarras = Trim(dgv4.Rows(wDados).Cells(5).Value)
             e.Graphics.DrawString(dgv4.Rows(wDados).Cells(4).Value, m_FontTitleCli, Brushes.Black, xLeft, yPos, New StringFormat())
             e.Graphics.DrawString(dgv4.Rows(wDados).Cells(3).Value, m_FontTitleCli, Brushes.Black, xLeft + 30, yPos, New StringFormat())
             e.Graphics.DrawString(dgv4.Rows(wDados).Cells(5).Value, m_FontTitleCli, Brushes.Black, xLeft + 140, yPos, New StringFormat())
             ' The description is looked up with the value in cell 5. If nothing is found, a
             ' placeholder text is printed instead.
-            Dim dr_cd As SqlClient.SqlDataReader = Dt1.Pesqui(descr)
+            Dim dr_cd As SqlClient.SqlDataReader = Dt1.Pesqui(wBarras)
             If dr_cd.Read() Then
                 e.Graphics.DrawString(dr_cd.Item("descricao"), m_FontTitleCli, Brushes.Black, xLeft + 220, yPos, New StringFormat())
             Else

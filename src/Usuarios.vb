@@ -165,7 +165,7 @@ Public Class Usuarios
     Private Sub btnAlterar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlterar.Click
         Dim Prompt As String = "Informe o Código de Acesso.. "
         Dim AltAcesso As Object
-        Dim Treason As String = dgv.CurrentRow.Cells(2).Value
+        Dim wCodigo As String = dgv.CurrentRow.Cells(2).Value
         Dim Aces As String = dgv.CurrentRow.Cells(4).Value
         Dim nome As String = dgv.CurrentRow.Cells(0).Value
         AltAcesso = InputBox(Prompt, nome, Aces, 200, 200)
@@ -188,7 +188,7 @@ Public Class Usuarios
                     Dim cln As New ClnLogin
                     With cln
                         .Acesso = AltAcesso.Substring(0, 1)
-                        .Codigo = Treason
+                        .Codigo = wCodigo
                         .Unidade = cmbEst.Text.Substring(0, 1)
                     End With
                     cln.AlterarAce()
@@ -206,7 +206,7 @@ Public Class Usuarios
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
         Dim msg As String = "Informe a Nova Senha... "
         Dim AltAcesso As Object
-        Dim Treason As String = dgv.CurrentRow.Cells(2).Value
+        Dim wCodigo As String = dgv.CurrentRow.Cells(2).Value
         Dim Aces As String = ""
         Dim nome As String = dgv.CurrentRow.Cells(0).Value
 
@@ -218,7 +218,7 @@ Public Class Usuarios
             Try
                 Dim cln As New ClnLogin
                 With cln
-                    .Codigo = Treason
+                    .Codigo = wCodigo
                     .Senha = Login.Crypt(AltAcesso)
                 End With
                 cln.AtuSen()
@@ -236,7 +236,7 @@ Public Class Usuarios
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim msg As String = "Informe o Código da Unidade.. "
         Dim AltUni As Object
-        Dim Treason As String = dgv.CurrentRow.Cells(2).Value
+        Dim wCodigo As String = dgv.CurrentRow.Cells(2).Value
         Dim Aces As String = dgv.CurrentRow.Cells(5).Value
         Dim nome As String = dgv.CurrentRow.Cells(0).Value
 
@@ -250,7 +250,7 @@ Public Class Usuarios
             Try
                 Dim cln As New ClnLogin
                 With cln
-                    .Codigo = Treason
+                    .Codigo = wCodigo
                     .Unidade = AltUni
                 End With
                 cln.AltUnd()

@@ -115,11 +115,11 @@ Public Class PessoalTestes
         f.txtNome.Text = nome
         f.txtValor.Text = "4,25"
         f.btnGravar.PerformClick()
-        Dim cod = Consulta("select cod_vt, valor from ValeTransp where nome = @n", New SqlParameter("@n", nome)).Rows(0)
-        Assert.Equal(4.25D, CDec(cod("valor")))
+        Dim vale = Consulta("select cod_vt, valor from ValeTransp where nome = @n", New SqlParameter("@n", nome)).Rows(0)
+        Assert.Equal(4.25D, CDec(vale("valor")))
 
         Dim func = "BETO VALE " & Unico
-        NovoFuncionario(func, Today, Today, Today, cod("cod_vt").ToString)
+        NovoFuncionario(func, Today, Today, Today, vale("cod_vt").ToString)
         Assert.NotNull(Linha(f.dgv, "Nome", nome))
         Sessao.Clicar(f.dgv)
         Assert.Equal(nome, f.txtNome.Text)
