@@ -739,10 +739,10 @@ Public Class ClnCompra
 
         COMANDOSQL.Append(" SELECT rescompra.estatus as St, fornecedor.razao as Fornecedor, familias.descricao as Familia, sum(rescompra.qtd) as qtd, sum(valorpedido) as Valor, rescompra.vencimento, rescompra.cod_for as Fornec, rescompra.cod_fam as Fam")
         COMANDOSQL.Append(" FROM fornecedor, familias, rescompra ")
-        COMANDOSQL.Append(" WHERE year(rescompra.data) = '" + Trim(strDescricao) + "' " + _FilFor + _FilFam + _FilMes + " and rescompra.cod_for = fornecedor.cod_for  and rescompra.cod_fam = familias.sequencia group by rescompra.estatus, fornecedor.razao, familias.descricao, rescompra.vencimento, rescompra.cod_for, rescompra.cod_fam")
+        COMANDOSQL.Append(" WHERE year(rescompra.data) = @ano " + _FilFor + _FilFam + _FilMes + " and rescompra.cod_for = fornecedor.cod_for  and rescompra.cod_fam = familias.sequencia group by rescompra.estatus, fornecedor.razao, familias.descricao, rescompra.vencimento, rescompra.cod_for, rescompra.cod_fam")
 
         oConBanco = New ClConBanco
-        Return oConBanco.RetornaDataSet(COMANDOSQL.ToString)
+        Return oConBanco.RetornaDataSet(COMANDOSQL.ToString, New SqlClient.SqlParameter("@ano", Trim(strDescricao)))
 
     End Function
     Public Function ListaCompras(ByRef strDescricao As String) As DataSet
@@ -762,10 +762,10 @@ Public Class ClnCompra
         Dim COMANDOSQL As Text.StringBuilder = New Text.StringBuilder
         COMANDOSQL.Append(" SELECT  rescompra.estatus as St, fornecedor.razao as Fornecedor, Familias.descricao as Familia, rescompra.mes, rescompra.pedido,  rescompra.qtd, formapgto.forma, rescompra.custo, rescompra.valorpedido, rescompra.vencimento, rescompra.data as Data,  rescompra.sequencia as seq, rescompra.cod_fam, rescompra.cod_for")
         COMANDOSQL.Append(" FROM rescompra, fornecedor, formapgto, familias ")
-        COMANDOSQL.Append(" WHERE year(rescompra.data) = '" + Trim(strDescricao) + "' " + _Pesq + " and rescompra.cod_for = fornecedor.cod_for and rescompra.cod_fam = familias.sequencia and rescompra.formapgto = formapgto.codigo order by st,Pedido desc")
+        COMANDOSQL.Append(" WHERE year(rescompra.data) = @ano " + _Pesq + " and rescompra.cod_for = fornecedor.cod_for and rescompra.cod_fam = familias.sequencia and rescompra.formapgto = formapgto.codigo order by st,Pedido desc")
 
         oConBanco = New ClConBanco
-        Return oConBanco.RetornaDataSet(COMANDOSQL.ToString)
+        Return oConBanco.RetornaDataSet(COMANDOSQL.ToString, New SqlClient.SqlParameter("@ano", Trim(strDescricao)))
 
     End Function
 

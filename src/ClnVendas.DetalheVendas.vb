@@ -73,18 +73,18 @@ Partial Public Class ClnVendas
         Dim strSQL As New StringBuilder
 
         If strDescricao <> "" Then
-            strSQL.Append(" select Produtos.codbarras as Barras, Produtos.Referencia as Ref, produtos.descricao, (produtos.custo * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = " & strDescricao & "),0)) As TotCusto, (produtos.venda * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = " & strDescricao & "),0)) As TotVenda, Produtos.custo, produtos.venda, (Produtos.venda - produtos.custo) as Margem, (1 - (Produtos.custo/iif(produtos.venda=0,1,produtos.venda))) as Per, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = " & strDescricao & "),0) as Estoque, isnull((select SUM(qtd) from CadVenda where LEFT(codbarras,8) = Produtos.codbarras and CadVenda.Data >= '" & _Data & "' and CadVenda.Data <= '" & _Data2 & "' and cadvenda.loja = " & strDescricao & "),0) as Vendas, (select MAX(data) from Movimento where Movimento.codbarras  = Produtos.codbarras  and entrega = '/' and movimento.destino = " & strDescricao & " and Movimento.origem = Movimento.destino ) as Ult_Entrada, produtos.cod_ncm as NCM")
-            strSQL.Append(" from Produtos, Cores  where Produtos .Grupo = '" & _Familia & "' and Produtos .Cor = Cores .codigo ")
+            strSQL.Append(" select Produtos.codbarras as Barras, Produtos.Referencia as Ref, produtos.descricao, (produtos.custo * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = @loja),0)) As TotCusto, (produtos.venda * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = @loja),0)) As TotVenda, Produtos.custo, produtos.venda, (Produtos.venda - produtos.custo) as Margem, (1 - (Produtos.custo/iif(produtos.venda=0,1,produtos.venda))) as Per, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = @loja),0) as Estoque, isnull((select SUM(qtd) from CadVenda where LEFT(codbarras,8) = Produtos.codbarras and CadVenda.Data >= @data and CadVenda.Data <= @data2 and cadvenda.loja = @loja),0) as Vendas, (select MAX(data) from Movimento where Movimento.codbarras  = Produtos.codbarras  and entrega = '/' and movimento.destino = @loja and Movimento.origem = Movimento.destino ) as Ult_Entrada, produtos.cod_ncm as NCM")
+            strSQL.Append(" from Produtos, Cores  where Produtos .Grupo = @familia and Produtos .Cor = Cores .codigo ")
         Else
-            strSQL.Append(" select Produtos.codbarras as Barras, Produtos.Referencia as Ref, produtos.descricao, (produtos.custo * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0)) As TotCusto, (produtos.Venda * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0)) As TotVenda, Produtos.custo, produtos.venda, (Produtos.venda - produtos.custo) as Margem, (1 - (Produtos.custo/iif(produtos.venda=0,1,produtos.venda))) as Per, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0) as Estoque, isnull((select SUM(qtd) from CadVenda where LEFT(codbarras,8) = Produtos.codbarras and CadVenda.Data >= '" & _Data & "' and CadVenda.Data <= '" & _Data2 & "'),0) as Vendas, (select MAX(data) from Movimento where Movimento.codbarras  = Produtos.codbarras  and entrega = '/' and Movimento.origem = Movimento.destino ) as Ult_Entrada, produtos.cod_ncm as NCM")
-            strSQL.Append(" from Produtos, Cores  where Produtos .Grupo = '" & _Familia & "' and Produtos .Cor = Cores .codigo and produtos.venda > 0 ")
+            strSQL.Append(" select Produtos.codbarras as Barras, Produtos.Referencia as Ref, produtos.descricao, (produtos.custo * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0)) As TotCusto, (produtos.Venda * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0)) As TotVenda, Produtos.custo, produtos.venda, (Produtos.venda - produtos.custo) as Margem, (1 - (Produtos.custo/iif(produtos.venda=0,1,produtos.venda))) as Per, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0) as Estoque, isnull((select SUM(qtd) from CadVenda where LEFT(codbarras,8) = Produtos.codbarras and CadVenda.Data >= @data and CadVenda.Data <= @data2),0) as Vendas, (select MAX(data) from Movimento where Movimento.codbarras  = Produtos.codbarras  and entrega = '/' and Movimento.origem = Movimento.destino ) as Ult_Entrada, produtos.cod_ncm as NCM")
+            strSQL.Append(" from Produtos, Cores  where Produtos .Grupo = @familia and Produtos .Cor = Cores .codigo and produtos.venda > 0 ")
         End If
 
         strSQL.Append(" group by Produtos.codbarras, Produtos.Referencia, Produtos.descricao, produtos.custo, produtos.venda, produtos.cod_ncm order by Produtos.codbarras")
 
         objConexao = New ClConBanco
 
-        Return objConexao.RetornaDataSet(strSQL.ToString())
+        Return objConexao.RetornaDataSet(strSQL.ToString(), New SqlParameter("@loja", strDescricao), New SqlParameter("@familia", _Familia), New SqlParameter("@data", _Data), New SqlParameter("@data2", _Data2))
 
     End Function
 
@@ -96,7 +96,7 @@ Partial Public Class ClnVendas
             strSQL.Append(" select Produtos.codbarras as Barras, Produtos.Referencia as Ref, produtos.descricao, Familias.descricao as Familia, Fornecedor.nomefantasia as Fornecedor, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = " & strDescricao & "),0) as Estoque, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10)* (" & _DescontoP & " / 100.0) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = " & strDescricao & "),0) as EstoquePer, produtos.custo, '" & _DescontoP & "%' as Perc, (produtos.custo * (" & _DescontoP & " / 100.0)) as CustoPer , ((produtos.custo * (" & _DescontoP & " / 100.0)) * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras and ProdLoja.Loja = " & strDescricao & "),0)) As TotCusto, produtos.Venda as Pc1, produtos.Venda2 as Pc2, produtos.Venda3 as Pc3, produtos.PcFran1 as PcF1, produtos.PcFran2 as PcF2, produtos.PcFran3 as PcF3")
 
             If _Fornec.Length > 0 Then
-                strSQL.Append(" from Produtos, Fornecedor, Familias  where Produtos.Fornecedor = Fornecedor.cod_aux and Produtos.Fornecedor = " & Trim(_Fornec) & " and Produtos.Grupo = Familias.codigo ")
+                strSQL.Append(" from Produtos, Fornecedor, Familias  where Produtos.Fornecedor = Fornecedor.cod_aux and Produtos.Fornecedor = @fornec and Produtos.Grupo = Familias.codigo ")
             Else
                 strSQL.Append(" from Produtos, Fornecedor, Familias  where Produtos.Fornecedor = Fornecedor.cod_aux and Produtos.Grupo = Familias.codigo ")
             End If
@@ -104,7 +104,7 @@ Partial Public Class ClnVendas
             strSQL.Append(" select Produtos.codbarras as Barras, Produtos.Referencia as Ref, produtos.descricao, Familias.descricao as Familia, Fornecedor.nomefantasia as Fornecedor, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0) as Estoque, isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10)* (" & _DescontoP & " / 100.0) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0) as EstoquePer, produtos.custo, '" & _DescontoP & "%' as Perc, (produtos.custo * (" & _DescontoP & " / 100.0)) as CustoPer , ((produtos.custo * (" & _DescontoP & " / 100.0)) * isnull((select SUM(qtd01+qtd02+qtd03+qtd04+qtd05+qtd06+qtd07+qtd08+qtd09+qtd10) from ProdLoja where ProdLoja.barras = Produtos.codbarras),0)) As TotCusto, produtos.Venda as Pc1, produtos.Venda2 as Pc2, produtos.Venda3 as Pc3, produtos.PcFran1 as PcF1, produtos.PcFran2 as PcF2, produtos.PcFran3 as PcF3")
 
             If _Fornec.Length > 0 Then
-                strSQL.Append(" from Produtos, Fornecedor, Familias  where Produtos.Fornecedor = Fornecedor.cod_aux and Produtos.Fornecedor = " & Trim(_Fornec) & " and Produtos.Grupo = Familias.codigo")
+                strSQL.Append(" from Produtos, Fornecedor, Familias  where Produtos.Fornecedor = Fornecedor.cod_aux and Produtos.Fornecedor = @fornec and Produtos.Grupo = Familias.codigo")
             Else
                 strSQL.Append(" from Produtos, Fornecedor, Familias  where Produtos.Fornecedor = Fornecedor.cod_aux and Produtos.Grupo = Familias.codigo")
             End If
@@ -114,7 +114,7 @@ Partial Public Class ClnVendas
 
         objConexao = New ClConBanco
 
-        Return objConexao.RetornaDataSet(strSQL.ToString())
+        Return objConexao.RetornaDataSet(strSQL.ToString(), New SqlParameter("@fornec", Trim(_Fornec)))
 
     End Function
 

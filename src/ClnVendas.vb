@@ -633,10 +633,10 @@ Partial Public Class ClnVendas
 
         objSql.Append(" select sequencia, dataoper , valor, valorsaida, Usuario, descricao, codigo")
         objSql.Append(" FROM Caixa")
-        objSql.Append(" where Dataoper >= '" & strDescricao & "' and formapgt = 1 and documento = 0 and estatus = 'A'")
+        objSql.Append(" where Dataoper >= @data and formapgt = 1 and documento = 0 and estatus = 'A'")
 
         Dim objConBanco As New ClConBanco()
-        ColDespesasLoj = objConBanco.RetornaDataSet(objSql.ToString)
+        ColDespesasLoj = objConBanco.RetornaDataSet(objSql.ToString, New SqlClient.SqlParameter("@data", strDescricao))
     End Function
     Public Function LColDefeitos(ByRef strDescricao As String) As DataSet
         Dim objSql As New System.Text.StringBuilder()
