@@ -267,7 +267,7 @@ Public Class ClnTranportadoras
         cmd.Append(", fax ")
         cmd.Append(" ) ")
         cmd.Append(" VALUES ( ")
-        cmd.Append(" '" & _Data & "' ")
+        cmd.Append(" '" & _Data.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
         cmd.Append(", '" & Aspas(_nome) & "'")
         cmd.Append(", '" & Aspas(_nome) & "' ")
         cmd.Append(", '" & Aspas(_cnpj) & "' ")

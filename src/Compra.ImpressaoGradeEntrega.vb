@@ -5,9 +5,17 @@ Partial Public Class Compra
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The preview's print button renders the grid again without passing through btnImprimir.
+    ''' </summary>
+    Private Sub m_PrintDocument2_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles m_PrintDocument2.BeginPrint
+        wdados = 0
+        wdados2 = 0
+    End Sub
+
+    ''' <summary>
     ''' Handles one printed page of the delivery grid. The header is redrawn on every page. Item
-    ''' rows continue from wdados2, which this handler advances but never resets, so each page picks
-    ''' up at the first item the previous page did not finish.
+    ''' rows continue from wdados2, which this handler advances (BeginPrint resets it), so each page
+    ''' picks up at the first item the previous page did not finish.
     ''' </summary>
     Private Sub m_PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument2.PrintPage
 

@@ -40,6 +40,11 @@ Partial Public Class Compra
         End If
     End Sub
 
+    ' The preview's print button renders the order again without passing through btnImpPEnt.
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wdados = 0
+    End Sub
+
     Private Sub m_PrintDocument_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
         Dim X, Y, Y1 As Single
         Dim I, PageCount As Integer

@@ -129,6 +129,12 @@ Partial Public Class Cupom
         End If
     End Sub
 
+    ' The preview's print button renders the page again without passing through btnImprimir.
+    Private Sub m_PrintDocument_BeginPrint(sender As Object, e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wdados = 0
+        paginaAtual = 1
+    End Sub
+
     Private Sub m_PrintDocument_PrintPage(sender As Object, e As PrintPageEventArgs) Handles m_PrintDocument.PrintPage
         Dim wTop As Single = 0
         Dim wLeft As Single
@@ -238,7 +244,7 @@ Partial Public Class Cupom
         btnExcluir.Enabled = False
         Try
             Dim wResult As Integer
-            wResult = MessageBox.Show("Deseja excluir Venda: " & txtDocumento.Text, cmbEmpresa.Text, MessageBoxButtons.YesNo)
+            wResult = MessageBox.Show("Deseja excluir Venda: " & lblDoc.Text, cmbEmpresa.Text, MessageBoxButtons.YesNo)
             If wResult = DialogResult.Yes Then
                 Dim RCaixa As ClnVendas
                 RCaixa = New ClnVendas
@@ -247,15 +253,15 @@ Partial Public Class Cupom
                     ' as cod_fil plus three spaces plus the name.
                     .Origem = cmbEmpresa.Text.Substring(0, 3)
                 End With
-                RCaixa.DeleCaixa(txtDocumento.Text)
-                RCaixa.DeleCred(txtDocumento.Text)
-                RCaixa.DeleVend(txtDocumento.Text)
-                RCaixa.DeleFun(txtDocumento.Text)
+                ' The sale shown (lblDoc) is deleted, the one whose items the stock loop reads.
+                RCaixa.DeleCaixa(lblDoc.Text)
+                RCaixa.DeleCred(lblDoc.Text)
+                RCaixa.DeleVend(lblDoc.Text)
+                RCaixa.DeleFun(lblDoc.Text)
                 Dim wDep As String
                 wdados = 0
                 wDep = ""
-                ' The stock loop works on the rows loaded by the last lookup, not on a new query
-                ' for the number now in txtDocumento.
+                ' The stock loop works on the rows loaded by the last lookup.
                 While wdados <= dgvItens.RowCount - 1
                     wDep = dgvItens.Rows(wdados).Cells(0).Value
                     With RCaixa
@@ -281,13 +287,13 @@ Partial Public Class Cupom
                 RAcerto = New ClnAcerto
                 With RAcerto
                     ' Records the deletion with Qtd 0, so the log entry moves no stock by itself.
-                    .Observacao = "Excluido Cupom : " & txtDocumento.Text & " Unidade: " & cmbEmpresa.Text
+                    .Observacao = "Excluido Cupom : " & lblDoc.Text & " Unidade: " & cmbEmpresa.Text
                     .Data = Date.Now
                     .Qtd = 0
                     .Usuario = Login.UsernameTextBox.Text
                 End With
                 RAcerto.Gravar()
-                MessageBox.Show("Venda Excluído com Sucesso", txtDocumento.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                MessageBox.Show("Venda Excluído com Sucesso", lblDoc.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             End If
         Catch ex As Exception
             MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(")

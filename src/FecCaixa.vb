@@ -737,10 +737,9 @@ Public Class FecCaixa
                         Dim flPgt As SqlClient.SqlDataReader
                         flPgt = .PesqForma(dgv6.Rows(wdados).Cells(1).Value)
                         If flPgt.Read Then
-                            ' The seven trailing spaces pad the text so the last field's
-                            ' Substring(36, 3) has room when credito is at least 32 characters
-                            ' long. Shorter text throws, and the row is skipped.
-                            no1 = flPgt("credito") & "       "
+                            ' The trailing spaces give every field up to Substring(36, 3) room,
+                            ' so a short schedule such as "030" reads its missing fields as blank.
+                            no1 = flPgt("credito") & Space(39)
                             wTaxa = flPgt("taxa")
                             n_banco = flPgt("banco")
                             n_disp = flPgt("disporc")
@@ -749,8 +748,8 @@ Public Class FecCaixa
                     End With
 
                     ' An exception anywhere in this block skips the rest of this row, but
-                    ' installments already recorded for it stay. A non-numeric field or text
-                    ' shorter than a field's end can cause this.
+                    ' installments already recorded for it stay. A non-numeric field can cause
+                    ' this; the error is shown with the order it stopped at.
                     Try
                         Dim i, itens, inumer As Integer
                         itens = 0
@@ -853,7 +852,7 @@ Public Class FecCaixa
                         Next
 
                     Catch ex As Exception
-
+                        MessageBox.Show("Créditos não gerados para o pedido " & dgv6.Rows(wdados).Cells(0).Value & ": " & ex.Message, "Créditos do Caixa de :" & dtpIni.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
                     wdados = wdados + 1

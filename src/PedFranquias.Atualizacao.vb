@@ -124,7 +124,7 @@ Partial Public Class PedFranquias
         fontDados.Dispose()
         fontFilial.Dispose()
     End Sub
-    Private Sub m_PrintDocument_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint, m_PrintDocument2.BeginPrint
         wdados = 0
         paginaAtual = 1
     End Sub

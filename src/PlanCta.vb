@@ -149,34 +149,8 @@ Public Class PlanCta
             dgv.Columns(12).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
         Catch ex As Exception
         End Try
-    End Sub
 
-    Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
-        Me.Close()
-    End Sub
-
-    ''' <summary>
-    ''' Order matters. Both grids are loaded first, since the unit headers, the group list and the
-    ''' totals below read dgv and dgv2.
-    ''' </summary>
-    Private Sub PlanCta_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call CarregaGrid()
-        Call CarregaGrid3()
-
-        cmbEmpresa.Items.Clear()
-        Dim dr As SqlClient.SqlDataReader
-        Dim Lt As New ClnFiliais
-        dr = Lt.ListarFiliais("")
-        While dr.Read
-            ' Only units with estatus A are offered. The list must hold at least one, as index 0
-            ' is selected next.
-            If dr("estatus") = "A" Then
-                cmbEmpresa.Items.Add(dr("nomefantasia"))
-            End If
-        End While
-        cmbEmpresa.SelectedIndex = 0
-
-
+        ' Run after every reload: a new DataSource rebuilds the columns with the query's names.
         Dim c As New ClnFiliais
         ' For y from 0 to 9, sets the header of column 2 + y from the unit returned by
         ' ListarUsuario. Names over 8 characters are cut to 8 so they fit the 80-wide columns; a
@@ -197,6 +171,34 @@ Public Class PlanCta
 
             End Try
         Next
+    End Sub
+
+    Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Order matters. Both grids are loaded first, since the group list and the totals below read
+    ''' dgv and dgv2.
+    ''' </summary>
+    Private Sub PlanCta_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Call CarregaGrid()
+        Call CarregaGrid3()
+
+        cmbEmpresa.Items.Clear()
+        Dim dr As SqlClient.SqlDataReader
+        Dim Lt As New ClnFiliais
+        dr = Lt.ListarFiliais("")
+        While dr.Read
+            ' Only units with estatus A are offered. The list must hold at least one, as index 0
+            ' is selected next.
+            If dr("estatus") = "A" Then
+                cmbEmpresa.Items.Add(dr("nomefantasia"))
+            End If
+        End While
+        cmbEmpresa.SelectedIndex = 0
+
+
 
 
         Dim wcmb As New ClnContas
@@ -433,6 +435,25 @@ Public Class PlanCta
             PrintPreviewDialog1.ShowDialog()
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Each render starts from the first row with the sums at zero: the preview's print button
+    ''' renders the document again without passing through btnImprimir.
+    ''' </summary>
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wdados = 0
+        paginaAtual = 1
+        SomCol4 = CStr(0)
+        SomCol5 = CStr(0)
+        SomCol6 = CStr(0)
+        SomCol7 = CStr(0)
+        SomCol8 = CStr(0)
+        SomCol9 = CStr(0)
+        SomCol10 = CStr(0)
+        SomCol11 = CStr(0)
+        SomCol12 = CStr(0)
+        SomCol13 = CStr(0)
     End Sub
 
     ''' <summary>
@@ -958,6 +979,12 @@ Public Class PlanCta
             PageSetupDialog1.ShowDialog()
             PrintPreviewDialog1.ShowDialog()
         End If
+    End Sub
+
+    Private Sub m_PrintDocument2_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles m_PrintDocument2.BeginPrint
+        wdados = 0
+        paginaAtual = 1
+        SomCol4 = CStr(0)
     End Sub
 
     ''' <summary>

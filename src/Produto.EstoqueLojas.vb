@@ -45,8 +45,8 @@ Partial Public Class Produto
 
         Next
 
-        ' Any exception from here on lands in the empty Catch. The rest of the refresh is skipped
-        ' and the three buttons keep their previous state.
+        ' Any exception from here on is shown when a product row is selected. The rest of the
+        ' refresh is skipped and the three buttons keep their previous state.
         Try
             wdados = 0
             lblEntradas.Text = 0
@@ -262,7 +262,7 @@ Partial Public Class Produto
             btnNovo.Enabled = True
 
         Catch ex As Exception
-
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar produto: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

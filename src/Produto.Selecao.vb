@@ -4,8 +4,8 @@ Partial Public Class Produto
 
     ''' <summary>
     ''' Loads the product in the clicked row of dgv into every field, then reloads the stock grids
-    ''' and recomputes the totals. Any exception leaves the form as it stands; the buttons are
-    ''' enabled only when every step succeeds.
+    ''' and recomputes the totals. Any exception is shown (with a row selected) and leaves the
+    ''' form as it stands; the buttons are enabled only when every step succeeds.
     ''' </summary>
     Private Sub dgv_Click(sender As Object, e As EventArgs)
         Dim rex, rf, rg, rh, ri As SqlClient.SqlDataReader
@@ -212,7 +212,7 @@ Partial Public Class Produto
             btnAlterar.Enabled = True
             btnNovo.Enabled = True
         Catch ex As Exception
-
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar produto: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If rex IsNot Nothing Then rex.Close()
             If rf IsNot Nothing Then rf.Close()

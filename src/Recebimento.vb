@@ -277,6 +277,11 @@ Public Class Recebimento
             End If
         End If
     End Sub
+    ' The preview's print button renders the document again without passing through btnImprimir.
+    Private Sub m_PrintDocument_BeginPrint(ByVal sender As System.Object, ByVal e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
+        wDados = 0
+        paginaAtual = 1
+    End Sub
     Private Sub m_PrintDocument_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
         Dim linhasPagina As Single = 0
         Dim yPos As Single = 0

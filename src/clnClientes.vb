@@ -509,10 +509,10 @@ Public Class clnClientes
 
         strSQL.Append(" ) ")
         strSQL.Append(" VALUES ( ")
-        ' _Data does not go through Aspas, because it is a Date. It is written in the current
-        ' culture's format, so the server must accept that format. If never set, _Data holds the
-        ' default Date value.
-        strSQL.Append(" '" & _Data & "' ")
+        ' _Data does not go through Aspas, because it is a Date. It is written as yyyyMMdd, which
+        ' the server reads the same whatever its date order. If never set, _Data holds the default
+        ' Date value.
+        strSQL.Append(" '" & _Data.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
         strSQL.Append(", '" & Aspas(_nome) & "'")
         strSQL.Append(", '" & Aspas(_sexo) & "' ")
         strSQL.Append(", '" & Aspas(_cnpj) & "' ")

@@ -116,16 +116,21 @@ Public Class FinanceiroTestes
         Assert.Equal("DESPESAS " & u, CStr(Consulta("select grupo from CentrodeCusto where referencia = @r", New SqlParameter("@r", ref)).Rows(0)(0)))
         ' paid 40 days back: not in today's sheet, in the one from 60 days back, out again when it ends 50 days back
         Dim planilha As New List(Of Decimal)
+        Dim unidade = "", unidadeDepois = ""
         Sessao.AoAbrir("PlanCta", Sub(f)
                                       Dim c = CType(f, PlanCta)
                                       planilha.Add(CDec(Linha(c.dgv, "Referencia", ref).Cells("1").Value))
+                                      unidade = c.dgv.Columns("1").HeaderText
                                       c.dtpDataIn.Value = Date.Today.AddDays(-60)
                                       planilha.Add(CDec(Linha(c.dgv, "Referencia", ref).Cells("1").Value))
+                                      unidadeDepois = c.dgv.Columns("1").HeaderText
                                       c.dtpDataFi.Value = Date.Today.AddDays(-50)
                                       planilha.Add(CDec(Linha(c.dgv, "Referencia", ref).Cells("1").Value))
                                   End Sub)
         p.PlanoDeContasToolStripMenuItem.PerformClick()
         Assert.Equal({0D, 150D, 0D}, planilha.ToArray)
+        Assert.NotEqual("1", unidade)
+        Assert.Equal(unidade, unidadeDepois)
     End Sub
 
     <Fact>
@@ -206,6 +211,10 @@ Public Class FinanceiroTestes
         Dim u = Unico(), dia = New Date(2025, 3, 11)
         Dim forma = NovaForma("CRED FEC " & u, NovoBanco("BANCO F" & u), "030 060")
         NovoCaixa(forma, 100D, dia, u)
+        ' a schedule stored unpadded, as typed: one instalment in 30 days
+        Dim curta = NovaForma("CRED CURTA " & u, NovoBanco("BANCO C" & u), "030")
+        Call New ClConBanco().ExecutaComando("update formapgto set credito = '030' where codigo = @f", New SqlParameter("@f", curta))
+        NovoCaixa(curta, 50D, dia, CStr(CLng(u) + 1))
         Dim total As String = ""
         Sessao.AoAbrir("FecCaixa", Sub(f)
                                        Dim c = CType(f, FecCaixa)
@@ -220,6 +229,7 @@ Public Class FinanceiroTestes
         Dim cred = Consulta("select valor from creditos where formapgt = @f", New SqlParameter("@f", forma))
         Assert.Equal(2, cred.Rows.Count)
         Assert.Equal(98D, cred.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r("valor"))))
+        Assert.Equal(49D, CDec(Consulta("select sum(valor) from creditos where formapgt = @f", New SqlParameter("@f", curta)).Rows(0)(0)))
     End Sub
 
     <Fact>

@@ -89,7 +89,11 @@ Public Class VendasTestes
         Dim p = Sessao.Entrar()
         Produto(9101, "91010001")
         Venda(910101, #3/10/2019#, "91010001", "01", 3, 150, 0)
-        Dim vendas = "", detalhe = "", fatia As Double = 0, rotulo = "", nome = ""
+        ' 2 defective pieces after the period: the balance at its end has them back, for one store and for all
+        Sql("insert into defeitos (codbarras, controle, data, loja, qtd, referencia) values ('910100010101', 'A', @p0, 1, 2, '91010001')", #4/10/2019#)
+        ' the recent sales table (vendas) still empty
+        Sql("delete from vendas")
+        Dim vendas = "", detalhe = "", fatia As Double = 0, rotulo = "", nome = "", saldoLoja = "", saldoGeral = "", recente = ""
         Sessao.AoAbrir("MapaVendas",
             Sub(f)
                 Dim m = DirectCast(f, MapaVendas)
@@ -98,6 +102,11 @@ Public Class VendasTestes
                 m.dtpFin.Value = #3/31/2019#
                 Dim r = Linha(m.dgv1, 0, 9101)
                 vendas = CStr(r.Cells(2).Value)
+                saldoLoja = CStr(r.Cells("Saldo").Value)
+                m.cmbEmpresa.SelectedIndex = 0
+                saldoGeral = CStr(Linha(m.dgv1, 0, 9101).Cells("Saldo").Value)
+                m.cmbEmpresa.SelectedIndex = 1
+                r = Linha(m.dgv1, 0, 9101)
                 m.dgv1.CurrentCell = r.Cells(0)
                 Sessao.AoAbrir("DetMapVendas",
                     Sub(d)
@@ -120,11 +129,19 @@ Public Class VendasTestes
                 Depois(f, Sub()
                               Sessao.Clicar(m.dgv1, True)
                               Sessao.Clicar(m.PictureBox1, True)
+                              ' this week's map reads vendas: the family with stock is listed
+                              m.dtpIni.Value = Date.Today.AddDays(-5)
+                              m.dtpFin.Value = Date.Today
+                              Dim familia = Linha(m.dgv1, 0, 9101)
+                              If familia IsNot Nothing Then recente = CStr(familia.Cells("Saldo").Value)
                               f.Close()
                           End Sub)
             End Sub)
         Abrir(p.MapaDeVendasMovimentaçãoToolStripMenuItem)
         Assert.Equal(3D, CDec(vendas))
+        Assert.Equal(12D, CDec(saldoLoja))
+        Assert.Equal(12D, CDec(saldoGeral))
+        Assert.Equal(10.0, Val(recente))
         Assert.Equal(3D, CDec(detalhe))
         Assert.Equal("PRODUTO 91010001", nome)
         Assert.Equal(3D, CDec(rotulo.Substring(10)))
@@ -300,6 +317,7 @@ Public Class VendasTestes
         Dim p = Sessao.Entrar()
         Produto(9108, "91080001")
         Venda(910801, #10/10/2019#, "91080001", "01", 2, 100)
+        Venda(910802, #10/10/2019#, "91080001", "01", 1, 50)
         Dim itens = 0, total = ""
         Sessao.AoAbrir("Cupom",
             Sub(f)
@@ -311,6 +329,8 @@ Public Class VendasTestes
                 total = c.lblTot.Text
                 Depois(f, Sub()
                               ' Yes is the first button of the question, the one Sessao presses.
+                              ' Another number typed after showing: the sale shown is the one deleted.
+                              c.txtDocumento.Text = "910802"
                               c.btnExcluir.PerformClick()
                               f.Close()
                           End Sub)
@@ -321,6 +341,7 @@ Public Class VendasTestes
         Assert.Contains("Venda Excluído com Sucesso", Sessao.Mensagens)
         Dim b = New ClConBanco()
         Assert.Equal(0, b.RetornaDataSet("select * from cadvenda where documento = 910801").Tables(0).Rows.Count)
+        Assert.Equal(1, b.RetornaDataSet("select * from cadvenda where documento = 910802").Tables(0).Rows.Count)
         Assert.Equal(0D, CDec(b.RetornaDataSet("select valor from caixa where documento = '910801'").Tables(0).Rows(0)(0)))
         Assert.Equal(11, CInt(b.RetornaDataSet("select qtd01 from prodloja where barras = '91080001'").Tables(0).Rows(0)(0)))
     End Sub
