@@ -42,4 +42,6 @@ if [ ! -f $exe/WeldaVex.cfg ]; then
   printf '%s\n' 01 127.0.0.1,14330 "$PWD/dados/ACBr" "$PWD/dados/FotoPro" "$PWD/dados/Imp" "$PWD/dados/NFe" \
     "$PWD/dados/NFeXML" "$PWD/dados/NFePDF" "$PWD/dados/NFeVali" > $exe/WeldaVex.cfg
 fi
+# line 10, the database login, also for a settings file written before it existed
+[ "$(wc -l < $exe/WeldaVex.cfg)" -ge 10 ] || echo 'user id=sa;pwd=<password>' >> $exe/WeldaVex.cfg
 if [ -n "${DISPLAY:-}" ]; then mono $exe/WeldaVex.exe; else xvfb-run -a mono $exe/WeldaVex.exe; fi

@@ -415,7 +415,7 @@ Partial Public Class ClnProduto
     ''' </summary>
     Private Sub GravaPedidoCompra2(ByVal novo As Boolean)
         Dim franquia = Login.wcxbanco
-        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
         Dim central As New ClConBanco
         Login.wcxbanco = franquia
         Dim seq = central.RetornaDataSet(If(novo, "SELECT IDENT_CURRENT('PedidoFranquia') + 1",

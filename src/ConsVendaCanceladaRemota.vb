@@ -89,11 +89,11 @@ Public Class ConsVendaCanceladaRemota
         ' The shared connection string is pointed at the branch server only for the duration of
         ' CarregaGrid. Any exception there is caught inside it, so the switch back to the admin
         ' database below always runs.
-        Login.wcxbanco = "Data Source=" & Trim(lblIP.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=PASSWORD_PLACEHOLDER"
+        Login.wcxbanco = "Data Source=" & Trim(lblIP.Text) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
 
         CarregaGrid()
 
-        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=PASSWORD_PLACEHOLDER"
+        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
 
 
 

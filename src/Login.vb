@@ -26,6 +26,7 @@ Public Class Login
     Public wLocalNFePDF As String = ""
     Public wLocalNFeVali As String = ""
     Public wcxbanco As String = ""
+    Public wAcessoBanco As String = ""
     Public wChv_Key As String = ""
 
     ' Empresa
@@ -50,9 +51,9 @@ Public Class Login
 
     Private Sub Login_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim linhas(8) As String
+        Dim linhas(9) As String
         Dim arquivo As String = Path.Combine(Application.StartupPath, "WeldaVex.cfg")
-        If File.Exists(arquivo) Then File.ReadAllLines(arquivo).Take(9).ToArray.CopyTo(linhas, 0)
+        If File.Exists(arquivo) Then File.ReadAllLines(arquivo).Take(10).ToArray.CopyTo(linhas, 0)
         wLinha1 = Trim(linhas(0))
         wLinha2 = Trim(linhas(1))
         wLocalACBr = Trim(linhas(2))
@@ -62,7 +63,9 @@ Public Class Login
         wLocalNFeXML = Trim(linhas(6))
         wLocalNFePDF = Trim(linhas(7))
         wLocalNFeVali = Trim(linhas(8))
-        wcxbanco = "Data Source=" & Trim(wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+        ' The database login (line 10, user id and pwd) serves every connection the program builds.
+        wAcessoBanco = Trim(linhas(9))
+        wcxbanco = "Data Source=" & Trim(wLinha2) & ";Initial Catalog=DB_Adm;" & wAcessoBanco
 
         ' Chave gerada para o computador: a que Principal compara com a chave de ativação gravada
         ' em Empresa.chave_key.

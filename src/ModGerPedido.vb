@@ -70,7 +70,7 @@ Public Class ModGerPedido
                     .referencia = ""
                 End With
 
-                Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+                Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
 
                 '------ Gravar dados na tabela para pedido ------
                 Try
@@ -80,7 +80,7 @@ Public Class ModGerPedido
                     Exit Sub
                 End Try
 
-                Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+                Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
                 '------------------------------------------------------------------------------------------
             End If
             Me.Close()

@@ -48,7 +48,7 @@ Partial Public Class PedFranquias
                             ' Login.wcxbanco is set just before each call, so the franchise update
                             ' uses DB_Frente at the franchise address and the central update uses
                             ' DB_Adm at Login.wLinha2. Keep each assignment right before its call.
-                            Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=YOUR_PASSWORD"
+                            Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
                             ' A failure on the franchise database is ignored, so the central cost
                             ' is still updated.
                             Try
@@ -56,7 +56,7 @@ Partial Public Class PedFranquias
                             Catch
                             End Try
                             TSSL.Text = "Atualizando Base Local...Aguarde!!"
-                            Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=YOUR_PASSWORD"
+                            Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
                             ' If the central update fails, control goes to the outer Catch and the
                             ' grids are not reloaded.
                             wclDel.AlterarCustoFranqCentral()
@@ -203,7 +203,7 @@ Partial Public Class PedFranquias
                         .valor = wdef
                     End With
                     TSSL.Text = "Atualizando Base Local...Aguarde!!"
-                    Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=YOUR_PASSWORD"
+                    Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
                     wclDel.AlterarCustoCentral()
                     CarregaGrid()
                     CarregaGrid2()
@@ -282,7 +282,7 @@ Partial Public Class PedFranquias
                         .Refer = wresp
                     End With
                     TSSL.Text = "Atualizando Base Local...Aguarde!!"
-                    Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=YOUR_PASSWORD"
+                    Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
                     wclDel.AlterarReferCentral()
                     CarregaGrid2()
                     TSSL.Text = "...."

@@ -225,7 +225,7 @@ Partial Public Class PedFranquias
             ' The shared connection string is pointed at the franchise's DB_Frente at the address
             ' from lblIPFranquia. It is set back to DB_Adm further down on both outcomes of the
             ' check, before the grid is reloaded from head office.
-            Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<senha>"
+            Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
             Dim FlagPediRecebida As String = "S"
             ' Any row found for this order means the franchise is already receiving it, so nothing
             ' is sent. A failed lookup also gives "N", so an unreachable franchise blocks the send
@@ -286,7 +286,7 @@ Partial Public Class PedFranquias
                 MessageBox.Show("Não será possível realizar a Atualização pois este Pedido já esta sendo recebido ou já foi recebido pelo Franqueado", "Atenção")
             End If
             TSSL.Text = "Atualizando Base Local...Aguarde!!"
-            Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<senha>"
+            Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
             ' Only the items grid is reloaded; the totals below are recomputed from the orders
             ' grid as it stands.
             CarregaGrid2()

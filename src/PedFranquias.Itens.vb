@@ -36,7 +36,7 @@ Partial Public Class PedFranquias
                         ' Login.wcxbanco is swapped around each call. The franchise host
                         ' (DB_Frente) is current for GravarCompra and the central host (DB_Adm)
                         ' for GravCopiaPedido, so these assignments must stay in this order.
-                        Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<password>"
+                        Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
                         wErroMsg = ""
 
 
@@ -108,13 +108,13 @@ Partial Public Class PedFranquias
                         End If
 
                         TSSL.Text = "Atualizando Base Local...Aguarde!!"
-                        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+                        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
                         Try
                             PesquisaProduto.GravCopiaPedido()
                         Catch emsg As Exception
                             MessageBox.Show("Pedido não Registrado na Base Central: " & emsg.Message, "Atenção")
                         End Try
-                        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+                        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
 
                     End While
                     RdRItensProduto.Close()
@@ -266,7 +266,7 @@ Partial Public Class PedFranquias
                     TSSL.Text = "Tentando realizar uma conexão com a Base da Franquia...Aguarde!!"
                     ' The franchise delete runs first, and its failure is reported. The central
                     ' delete still runs afterwards.
-                    Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<password>"
+                    Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
                     Try
                         Vendas.ExcluirQtdFranquia()
                     Catch emsg As Exception
@@ -275,7 +275,7 @@ Partial Public Class PedFranquias
                     TSSL.Text = "Atualizando Base Local...Aguarde!!"
                     ' Connection is switched back to the central DB_Adm before the central delete
                     ' and grid reloads.
-                    Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+                    Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
                     Vendas.ExcluirQtdFranqCentral()
                     CarregaGrid()
                     CarregaGrid2()

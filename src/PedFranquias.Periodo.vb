@@ -261,7 +261,7 @@ Partial Public Class PedFranquias
                             ' Login.wcxbanco is a shared connection string, so it is pointed at
                             ' the store's DB_Frente first. A failure there is reported, and the
                             ' head office update still runs ("Atualizar" sends the items again).
-                            Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<password>"
+                            Login.wcxbanco = "Data Source=" & Trim(lblIPFranquia.Text) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
 
                             Try
                                 rede.AlterarQtdFranquia()
@@ -275,7 +275,7 @@ Partial Public Class PedFranquias
                             ' This switches back to DB_Adm before the central update and the grid
                             ' reloads, so Login.wcxbanco is left pointing at the head office
                             ' afterwards.
-                            Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+                            Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
                             'Alterando...
                             rede.AlterarQtdFranqCentral()
 

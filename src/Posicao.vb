@@ -20,7 +20,7 @@ Public Class Posicao
             Dim timerAtivo As Boolean = Timer1.Enabled
             Timer1.Enabled = False
             ' Back to DB_Adm before the box, since other forms keep running while it is open.
-            Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+            Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
             MessageBox.Show(ex.Message, "Posicao", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Timer1.Enabled = timerAtivo
         End Try
@@ -32,7 +32,7 @@ Public Class Posicao
         ' catches its own errors, the switch back always runs.
         Login.wcxbanco = "workstation id=dbserver.example;packet size=4096;user id=<user>;pwd=<password>;data source=dbserver.example;persist security info=False;initial catalog=Licencas"
         CarregaGrid()
-        Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+        Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
     End Sub
 
     ''' <summary>
@@ -43,7 +43,7 @@ Public Class Posicao
         If AtuRank = 50 Then
             Login.wcxbanco = "workstation id=dbserver.example;packet size=4096;user id=<user>;pwd=<password>;data source=dbserver.example;persist security info=False;initial catalog=Licencas"
             CarregaGrid()
-            Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;user id=sa;pwd=<password>"
+            Login.wcxbanco = "Data Source=" & Login.wLinha2 & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
             AtuRank = 0
         Else
             AtuRank = AtuRank + 1

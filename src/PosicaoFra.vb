@@ -191,7 +191,7 @@ Public Class PosicaoFra
     Private Sub btnAtualizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAtualizar.Click
         ' The shared Login.wcxbanco is pointed at the store's DB_Frente before the three loads and
         ' the status read. It is set back to DB_Adm further down in this handler.
-        Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<senha>"
+        Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
 
         CarregaGrid()
         CarregaGrid2()
@@ -223,7 +223,7 @@ Public Class PosicaoFra
 
         ' The totals below read only the grids already filled, so the admin connection can be
         ' restored before them.
-        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<senha>"
+        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
 
         wdados = 0
         lblVendas.Text = 0
@@ -317,7 +317,7 @@ Public Class PosicaoFra
 
     Private Sub btnAltBal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAltBal.Click
         btnAltBal.Enabled = False
-        Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<senha>"
+        Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
         Dim venda As New ClnVendas
         Dim erro As String = ""
         ' This writes the opposite of the status shown at the last refresh. The button stays
@@ -337,13 +337,13 @@ Public Class PosicaoFra
         End If
         ' This runs whether or not the update failed, since failures are caught, so the admin
         ' connection is always restored before a failure is shown.
-        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<senha>"
+        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
         If erro <> "" Then MsgBox(erro)
     End Sub
 
     Private Sub btnAltRec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAltRec.Click
         btnAltRec.Enabled = False
-        Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;user id=sa;pwd=<senha>"
+        Login.wcxbanco = "Data Source=" & Trim(wIpFranq) & ";Initial Catalog=DB_Frente;" & Login.wAcessoBanco
         Dim venda As New ClnVendas
         Dim erro As String = ""
         If lblStatusRec.Text = "Liberado" Then
@@ -359,7 +359,7 @@ Public Class PosicaoFra
                 erro = ex.Message
             End Try
         End If
-        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;user id=sa;pwd=<senha>"
+        Login.wcxbanco = "Data Source=" & Trim(Login.wLinha2) & ";Initial Catalog=DB_Adm;" & Login.wAcessoBanco
         If erro <> "" Then MsgBox(erro)
 
     End Sub

@@ -65,7 +65,7 @@ Friend Module Sessao
 
     Private Sub Preparar()
         File.WriteAllLines(Path.Combine(Application.StartupPath, "WeldaVex.cfg"), {"01", "127.0.0.1," & Porta(),
-            Pasta("ACBr"), Pasta("FotoPro"), Pasta("Imp"), Pasta("NFe"), Pasta("NFeXML"), Pasta("NFePDF"), Pasta("NFeVali")})
+            Pasta("ACBr"), Pasta("FotoPro"), Pasta("Imp"), Pasta("NFe"), Pasta("NFeXML"), Pasta("NFePDF"), Pasta("NFeVali"), "user id=sa;pwd=<password>"})
         If Relogio Is Nothing Then
             Relogio = New Timer With {.Interval = 50}
             Relogio.Start()
