@@ -390,6 +390,7 @@ Partial Public Class Clientes
         End If
 
         wdados = 0
+        Dim wResto As Double = Val(txtValRec.Text)
 
         Do While wdados <= dgvContasR.RowCount - 1
             If dgvContasR.Rows(wdados).Cells(0).Value = True Then 'se pagou
@@ -413,12 +414,14 @@ Partial Public Class Clientes
 
                 End With
 
-                ' AlterarCr runs only when at most one instalment is ticked. With two or more
-                ' ticked, the loop fills the properties but writes no row.
+                ' With two or more ticked, each instalment keeps its own value and takes what is
+                ' left of the amount received, in grid order; the rest stays for the residual.
                 If CDbl(lblMarcados.Text) > 1 Then
-                Else
-                    dacConta.AlterarCr()
+                    dacConta.Valor = Replace(dgvContasR.Rows(wdados).Cells(4).Value, ",", ".")
+                    dacConta.ValorPg = Replace(Math.Min(wResto, CDbl(dgvContasR.Rows(wdados).Cells(4).Value)), ",", ".")
+                    wResto = wResto - Val(dacConta.ValorPg)
                 End If
+                dacConta.AlterarCr()
 
             End If
             wdados = wdados + 1

@@ -6,9 +6,11 @@ Partial Public Class ClnVendas
     Public Function ListaMpFam(ByRef strDescricao As String) As DataSet
 
         Dim SQL As New StringBuilder
-        SQL.Append(" select  Familias .descricao ,sum(prodloja.qtd01 + prodloja.qtd02 + prodloja.qtd03 + prodloja.qtd04 + prodloja.qtd05 + prodloja.qtd06 + prodloja.qtd07 + prodloja.qtd08 + prodloja.qtd09 + prodloja.qtd10) as Estoque, SUM(cadvenda.qtd) as Venda, Filiais.nomefantasia as Loja")
-        SQL.Append(" from Familias , CadVenda , Filiais , ProdLoja, Produtos")
-        SQL.Append(" where Produtos.codbarras = LEFT(cadvenda.codbarras,8) and Produtos.digcor = right(left(cadvenda.codbarras,12),2) and produtos.codbarras = prodloja.barras and Produtos.Grupo = Familias.codigo and cadvenda.Loja = Filiais .cod_fil and cadvenda.data >= '" & strDescricao & "' and cadvenda.data <= '" & _Data & "' group by Familias .descricao, filiais.nomefantasia")
+        ' The stock is summed apart from the sales rows, as the sales map does, so neither total
+        ' is repeated once per row of the other.
+        SQL.Append(" select  Familias .descricao ,isnull((Select sum(prodloja.qtd01 + prodloja.qtd02 + prodloja.qtd03 + prodloja.qtd04 + prodloja.qtd05 + prodloja.qtd06 + prodloja.qtd07 + prodloja.qtd08 + prodloja.qtd09 + prodloja.qtd10) from prodloja, produtos where prodloja.barras = produtos.codbarras and prodloja.cor = produtos.cor and produtos.grupo = familias.codigo),0) as Estoque, SUM(cadvenda.qtd) as Venda, Filiais.nomefantasia as Loja")
+        SQL.Append(" from Familias , CadVenda , Filiais , Produtos")
+        SQL.Append(" where Produtos.codbarras = LEFT(cadvenda.codbarras,8) and Produtos.digcor = right(left(cadvenda.codbarras,12),2) and Produtos.Grupo = Familias.codigo and cadvenda.Loja = Filiais .cod_fil and cadvenda.data >= '" & strDescricao & "' and cadvenda.data <= '" & _Data & "' group by Familias .descricao, familias.codigo, filiais.nomefantasia")
 
         Dim Bd As New ClConBanco
 

@@ -122,9 +122,9 @@ Partial Public Class Compra
         ' while the budget uses Arial 8.
         numlinea = numlinea + 7
 
-        ' Stops at the line budget or after the last item. The budget is checked only between
-        ' items, so an item with many branches can run past it.
-        Do While (numlinea < pn_lineas) And (wdados2 <= dgvItens.RowCount - 1)
+        ' Stops after the last item, or before an item whose rows (two for its header and two
+        ' per branch) would run past the line budget, unless it is the first on the page.
+        Do While (numlinea = 7 Or numlinea + 2 + 2 * dgvFiliais.RowCount < pn_lineas) And (wdados2 <= dgvItens.RowCount - 1)
             ' Cells 10 to 19 hold the ordered quantity per size. Each branch's allocation is
             ' subtracted from them, so they carry what is still undistributed for this item.
             wAlfa = dgvItens.Rows(wdados2).Cells(10).Value
@@ -380,9 +380,9 @@ Partial Public Class Compra
         numlinea = numlinea + CInt(tipoletra8.GetHeight(e.Graphics))
 
         numlinea = numlinea + 1
-        ' Another page is requested only when this page went past the line budget and items
-        ' remain. After any completed branch loop, wdados equals dgvFiliais.RowCount.
-        If numlinea > pn_lineas And wdados >= dgvFiliais.RowCount And wdados2 <= dgvItens.RowCount - 1 Then
+        ' Another page is requested whenever items remain, as the loop above stops only at the
+        ' budget.
+        If wdados2 <= dgvItens.RowCount - 1 Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False

@@ -43,6 +43,7 @@ Partial Public Class Compra
     ' The preview's print button renders the order again without passing through btnImpPEnt.
     Private Sub m_PrintDocument_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles m_PrintDocument.BeginPrint
         wdados = 0
+        wTotPedido = 0
     End Sub
 
     Private Sub m_PrintDocument_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
@@ -91,7 +92,6 @@ Partial Public Class Compra
         Dim wTam08 As String
         Dim wTam09 As String
         Dim wTam10 As String
-        Dim wTotPedido As Double = 0
         Dim mfoto As String
         '
         wTam01 = ""
@@ -191,8 +191,9 @@ Partial Public Class Compra
         I = I + 7
 
         ' wdados is the next grid row to print and is consumed here, so it must be reset to 0
-        ' before each print job or no items are drawn.
-        While wdados <= Me.dgvItens.RowCount - 1
+        ' before each print job or no items are drawn. A row that would push the total and the
+        ' footer past the bottom margin waits for the next page.
+        While wdados <= Me.dgvItens.RowCount - 1 And Y + 80 < wyFinal
 
             PageCount = PageCount + 1
 
@@ -263,7 +264,10 @@ Partial Public Class Compra
 
         I = I + 1
         Y = Y + 10
-        e.Graphics.DrawString("Total do Pedido:  " + Format(wTotPedido, "c2"), rptFont1, Brushes.Black, X + 600, Y, New StringFormat())
+        ' The total of the whole order goes on its last page.
+        If wdados > Me.dgvItens.RowCount - 1 Then
+            e.Graphics.DrawString("Total do Pedido:  " + Format(wTotPedido, "c2"), rptFont1, Brushes.Black, X + 600, Y, New StringFormat())
+        End If
 
         Y = Y + 30
         e.Graphics.DrawLine(xPen, X, Y, wxFinal, Y)
@@ -284,8 +288,8 @@ Partial Public Class Compra
 
         I = I + CInt(rptFont2.GetHeight(e.Graphics))
         I = I + 1
-        ' The whole order goes on one page, however many rows the grid holds.
-        e.HasMorePages = False
+        ' Rows left over go on another page.
+        e.HasMorePages = wdados <= Me.dgvItens.RowCount - 1
 
     End Sub
 

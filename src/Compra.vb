@@ -63,6 +63,7 @@ Partial Public Class Compra
     ''' </summary>
     Dim wdados As Int32 = 0
     Dim wdados2 As Int32 = 0
+    Dim wTotPedido As Double = 0
     ''' <summary>
     ''' With Option Strict off, the Integer 0 is converted to the String "0", not Nothing. Code
     ''' testing these fields for "" or Nothing will not match until they are reassigned.

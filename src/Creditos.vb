@@ -16,13 +16,13 @@ Public Class Creditos
 
             ' The branch code is the first three characters of the combo text, which Load builds
             ' as "code   name" (e.g. "001   Loja" gives "001"). Text shorter than three characters
-            ' throws, and the Catch below swallows it.
+            ' throws, and the Catch below shows it.
             dgv.DataSource = CadCred.ListaCredito(cmbEmpresa.Text.Substring(0, 3)).Tables(0)
 
             dgv.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
 
             ' These names must match the columns ListaCredito returns. If one is missing, styling
-            ' stops here without any message.
+            ' stops here and the error is shown.
             dgv.Columns("sequencia").Width = 60
             dgv.Columns("forma").Width = 220
             dgv.Columns("credito").Width = 70
@@ -45,7 +45,7 @@ Public Class Creditos
             End With
 
         Catch Err As Exception
-
+            MessageBox.Show(Err.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 

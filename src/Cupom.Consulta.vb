@@ -296,7 +296,7 @@ Partial Public Class Cupom
                 MessageBox.Show("Venda Excluído com Sucesso", lblDoc.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             End If
         Catch ex As Exception
-            MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(")
+            MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(" & vbCrLf & ex.Message)
         End Try
     End Sub
 

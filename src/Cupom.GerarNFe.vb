@@ -41,6 +41,7 @@ Partial Public Class Cupom
                 Dim vTotalBaseICMS As String = 0
                 wTotTrib = 0
                 Dim vTotal As String = 0
+                Dim wTotICMS As Double = 0
                 Dim xmlantes As String = ""
                 Dim xmldepois As String = ""
 
@@ -51,13 +52,6 @@ Partial Public Class Cupom
                 arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & ".xml")
                 arq.Close()
 
-                If wGrava.ExiteConexaoInternet("http://www.google.com") = True Then
-                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & ".xml")
-                Else
-                    ' When the connection check returns False, the file gets the "-env-dpec.xml"
-                    ' suffix instead of plain ".xml".
-                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & "-env-dpec.xml")
-                End If
 
                 xmldepois += "<?xml version='1.0' encoding='UTF-8' ?>" & vbCrLf
                 xmldepois += "<NFe xmlns='http://www.portalfiscal.inf.br/nfe'>" & vbCrLf
@@ -142,16 +136,16 @@ Partial Public Class Cupom
                 '==============EMPRESA=========================
                 xmldepois += "      <emit>" & vbCrLf
                 xmldepois += "         <CNPJ>" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbCrLf
-                xmldepois += "         <xNome>" & Trim(lblRazao.Text) & "</xNome>" & vbCrLf
-                xmldepois += "         <xFant>" & Trim(lblRazao.Text) & "</xFant>" & vbCrLf
+                xmldepois += "         <xNome>" & Security.SecurityElement.Escape(Trim(lblRazao.Text)) & "</xNome>" & vbCrLf
+                xmldepois += "         <xFant>" & Security.SecurityElement.Escape(Trim(lblRazao.Text)) & "</xFant>" & vbCrLf
                 xmldepois += "         <enderEmit>" & vbCrLf
-                xmldepois += "            <xLgr>" & Trim(lblEndereco.Text) & "</xLgr>" & vbCrLf
+                xmldepois += "            <xLgr>" & Security.SecurityElement.Escape(Trim(lblEndereco.Text)) & "</xLgr>" & vbCrLf
 
                 xmldepois += "            <nro>0</nro>" & vbCrLf
                 xmldepois += "            <xCpl>0</xCpl>" & vbCrLf
-                xmldepois += "            <xBairro>" & lblBairro.Text & "</xBairro>" & vbCrLf
+                xmldepois += "            <xBairro>" & Security.SecurityElement.Escape(lblBairro.Text) & "</xBairro>" & vbCrLf
                 xmldepois += "            <cMun>" & txtNFeCMu.Text & "</cMun>" & vbCrLf
-                xmldepois += "            <xMun>" & lblCidade.Text & "</xMun>" & vbCrLf
+                xmldepois += "            <xMun>" & Security.SecurityElement.Escape(lblCidade.Text) & "</xMun>" & vbCrLf
                 xmldepois += "            <UF>SP</UF>" & vbCrLf
                 xmldepois += "            <CEP>" & lblCEP.Text.Replace(" ", "").Replace("-", "") & "</CEP>" & vbCrLf
                 xmldepois += "            <cPais>1058</cPais>" & vbCrLf
@@ -185,15 +179,15 @@ Partial Public Class Cupom
                     Else
                         ' A raw "&" is not allowed in XML text, so it becomes "e", and apostrophes
                         ' are dropped because of the final quote replacement.
-                        xmldepois += "         <xNome>" & Trim(txtNome.Text.Replace("  ", "").Replace("&", "e").Replace("'", "")) & "</xNome>" & vbCrLf
+                        xmldepois += "         <xNome>" & Security.SecurityElement.Escape(Trim(txtNome.Text.Replace("  ", "").Replace("&", "e").Replace("'", ""))) & "</xNome>" & vbCrLf
                     End If
                     xmldepois += "         <enderDest>" & vbCrLf
-                    xmldepois += "            <xLgr>" & Trim(txtNFeEnd.Text.Replace("&", "e").Replace("'", "")) & "</xLgr>" & vbCrLf
+                    xmldepois += "            <xLgr>" & Security.SecurityElement.Escape(Trim(txtNFeEnd.Text.Replace("&", "e").Replace("'", ""))) & "</xLgr>" & vbCrLf
                     xmldepois += "            <nro>0</nro>" & vbCrLf
                     xmldepois += "            <xCpl>0</xCpl>" & vbCrLf
-                    xmldepois += "            <xBairro>" & Trim(txtNFeBai.Text.Replace("  ", "")) & "</xBairro>" & vbCrLf
+                    xmldepois += "            <xBairro>" & Security.SecurityElement.Escape(Trim(txtNFeBai.Text.Replace("  ", ""))) & "</xBairro>" & vbCrLf
                     xmldepois += "            <cMun>" & txtNFeCMu.Text & "</cMun>" & vbCrLf
-                    xmldepois += "            <xMun>" & Trim(txtNFeMun.Text.Replace("  ", "")) & "</xMun>" & vbCrLf
+                    xmldepois += "            <xMun>" & Security.SecurityElement.Escape(Trim(txtNFeMun.Text.Replace("  ", ""))) & "</xMun>" & vbCrLf
                     xmldepois += "            <UF>" & Trim(txtNFeUF.Text.Replace("  ", "")) & "</UF>" & vbCrLf
                     xmldepois += "            <CEP>" & txtNFeCEP.Text.Replace("-", "").Replace(" ", "") & "</CEP>" & vbCrLf
                     xmldepois += "            <cPais>1058</cPais>" & vbCrLf
@@ -297,6 +291,7 @@ Partial Public Class Cupom
                             xmldepois += "                  <vBC>" & Format(dgvItens.Rows(wdados).Cells(5).Value * dgvItens.Rows(wdados).Cells(6).Value, "##,##0.00").Replace(".", "").Replace(",", ".") & "</vBC>" & vbCrLf
                             xmldepois += "                  <pICMS>" & Format(dgvItens.Rows(wdados).Cells(7).Value, "####0.00").Replace(",", ".") & "</pICMS>" & vbCrLf
                             xmldepois += "                  <vICMS>" & Format(dgvItens.Rows(wdados).Cells(2).Value * (dgvItens.Rows(wdados).Cells(7).Value / 100), "####0.00").Replace(",", ".") & "</vICMS>" & vbCrLf
+                            wTotICMS = wTotICMS + Math.Round(CDbl(dgvItens.Rows(wdados).Cells(2).Value * (dgvItens.Rows(wdados).Cells(7).Value / 100)), 2)
                             xmldepois += "               </ICMSSN900>" & vbCrLf
                         Else
                             xmldepois += "               <ICMSSN102>" & vbCrLf
@@ -365,6 +360,7 @@ Partial Public Class Cupom
                 ' Otherwise both base and value are zero.
                 If cmbNatOper.Text = "Devolução de Mercadorias" And chkICM.Checked = True Then
                     xmldepois += "            <vBC>" & lblTot.Text.Replace(".", "").Replace(",", ".") & "</vBC>" & vbCrLf
+                    xmldepois += "            <vICMS>" & Format(wTotICMS, "####0.00").Replace(",", ".") & "</vICMS>" & vbCrLf
                 Else
                     xmldepois += "            <vBC>0.00</vBC>" & vbCrLf
                     xmldepois += "            <vICMS>0.00</vICMS>" & vbCrLf
@@ -401,10 +397,10 @@ Partial Public Class Cupom
                 ' The UF is always SP.
                 If txtCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "").Length > 3 Then
                     xmldepois += "            <CNPJ>" & txtCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbCrLf
-                    xmldepois += "            <xNome>" & Trim(txtNomeTransp.Text) & "</xNome>" & vbCrLf
+                    xmldepois += "            <xNome>" & Security.SecurityElement.Escape(Trim(txtNomeTransp.Text)) & "</xNome>" & vbCrLf
                     xmldepois += "            <IE>" & txtIETransp.Text.Replace(".", "").Replace(" ", "") & "</IE>" & vbCrLf
-                    xmldepois += "            <xEnder>" & Trim(txtEndTransp.Text) & "</xEnder>" & vbCrLf
-                    xmldepois += "            <xMun>" & Trim(txtMunTransp.Text) & "</xMun>" & vbCrLf
+                    xmldepois += "            <xEnder>" & Security.SecurityElement.Escape(Trim(txtEndTransp.Text)) & "</xEnder>" & vbCrLf
+                    xmldepois += "            <xMun>" & Security.SecurityElement.Escape(Trim(txtMunTransp.Text)) & "</xMun>" & vbCrLf
                 End If
                 xmldepois += "            <UF>SP</UF>" & vbCrLf
                 xmldepois += "         </transporta>" & vbCrLf
@@ -465,8 +461,15 @@ Partial Public Class Cupom
                 ' left in a value would turn into a stray quote character.
                 xmldepois = Replace(xmldepois, "'", Chr(34))
 
-                ' The file receives the whole document in one write, after the XML is complete.
-                ' Until then it holds only what the earlier open wrote.
+                ' The file is opened again and receives the whole document in one write, after
+                ' the XML is complete, so a failure while building it leaves no writer open.
+                If wGrava.ExiteConexaoInternet("http://www.google.com") = True Then
+                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & ".xml")
+                Else
+                    ' When the connection check returns False, the file gets the "-env-dpec.xml"
+                    ' suffix instead of plain ".xml".
+                    arq = New System.IO.StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtDocumento.Text.Length) & txtDocumento.Text) & "-env-dpec.xml")
+                End If
                 arq.Write(xmldepois)
                 arq.Close()
 
@@ -483,12 +486,12 @@ Partial Public Class Cupom
                     .Controle = ""
                     .Data = Date.Now
                 End With
-                ' Any exception from saving the fiscal record is discarded. Numbering, logging and
-                ' printing still go ahead.
+                ' A failure saving the fiscal record is shown. The XML is already written, so
+                ' numbering, logging and printing still go ahead and the number is not reused.
                 Try
                     wCnxn.GravarRegFiscal()
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "Registro fiscal não gravado", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 ' The label shows the key without the -env-dpec suffix, whichever file name was
                 ' used.

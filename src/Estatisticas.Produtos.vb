@@ -322,12 +322,23 @@ Partial Public Class Estatisticas
         End Try
 
 
-        ' This path does not reselect the ranking row. The movement and stock figures come from
-        ' whichever ranking row is current, which may belong to another product.
+        ' The product's row in the ranking is selected as the click does, so the movement and
+        ' stock figures are the product's; without one they are left blank.
+        Dim bAchouFor As Boolean = False
+        For wdados = 0 To dgvRankFor.RowCount - 1
+            If Not bAchouFor AndAlso dgvProdutos.CurrentRow IsNot Nothing AndAlso CStr(dgvRankFor.Rows(wdados).Cells(0).Value) = CStr(dgvProdutos.CurrentRow.Cells(9).Value) Then
+                dgvRankFor.CurrentCell() = dgvRankFor(0, wdados)
+                bAchouFor = True
+            End If
+        Next
         Try
             lblMedPec.Text = Format(Convert.ToDouble(dgvProdutos.CurrentRow.Cells(3).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
-            lblMovPcDia.Text = Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(2).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
-            lblEstPara.Text = "Est. para " & Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(3).Value / lblMovPcDia.Text), "##,##0") & " Dias"
+            lblMovPcDia.Text = ""
+            lblEstPara.Text = ""
+            If bAchouFor Then
+                lblMovPcDia.Text = Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(2).Value / (DateDiff(DateInterval.Day, dtpData.Value, dtpData2.Value) + 1)), "##,##0.00")
+                lblEstPara.Text = "Est. para " & Format(Convert.ToDouble(dgvRankFor.CurrentRow.Cells(3).Value / lblMovPcDia.Text), "##,##0") & " Dias"
+            End If
         Catch ex As Exception
             lblMedPec.Text = ""
             lblMovPcDia.Text = ""

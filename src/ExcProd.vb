@@ -20,10 +20,11 @@ Public Class ExcProd
             ' resets the screen below.
             If Deletar = DialogResult.Yes Then
                 Dim clsProd As New ClnProduto
-                'Deleta da tabela Pro_Loja os produtos com este barras
-                clsProd.ExcPro_Loja(txtBarras.Text)
+                ' The product goes first, so a product that cannot be deleted keeps its store rows.
                 'Deleta o produto da tabela produtos
                 clsProd.ExcProduto(txtBarras.Text)
+                'Deleta da tabela Pro_Loja os produtos com este barras
+                clsProd.ExcPro_Loja(txtBarras.Text)
                 'Grava na tabela de Acerto....
                 Dim clsAce As New ClnAcerto
                 With clsAce
@@ -41,7 +42,7 @@ Public Class ExcProd
             End If
 
         Catch ex As Exception
-            MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(")
+            MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(" & vbCrLf & ex.Message)
         End Try
 
         ' This reset runs whether the user answered No, the deletion finished or it failed, so a

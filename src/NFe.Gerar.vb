@@ -56,32 +56,16 @@ Partial Public Class NFe
                     Dim wvImp As String = CStr(0)
                     wTotTrib = CStr(0)
                     Dim wTotVenda As String = CStr(0)
+                    Dim wTotICMS As Double = 0
                     wTotVenda = CStr(0.0)
                     Dim wDetalhe As String
                     wDetalhe = ""
                     Dim Wxml As String
                     Wxml = ""
 
-                    ' Each copy of the key is rebuilt from Date.Now and the current text boxes.
-                    ' Copies agree only if the month and those fields do not change during the
-                    ' handler. The padding Substring throws when txtNumNota is longer than 9
-                    ' characters or txtPedido is longer than 8.
-                    Dim sw As StreamWriter = New StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & ".xml")
-
-                    'Se existe rede local, já copia para o caminho final
-                    Dim sw1 As StreamWriter
-
-                    ' Only the file name suffix depends on the connectivity check. The XML content
-                    ' is identical in both cases.
-                    If vend.ExiteConexaoInternet("http://www.google.com") = True Then
-                        sw1 = New StreamWriter(My.Forms.Login.wLocalNFe & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Envio\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & "-nfe.xml")
-                    Else
-                        sw1 = New StreamWriter(My.Forms.Login.wLocalNFe & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Envio\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & "-env-dpec.xml")
-                    End If
-
                     ' The XML is assembled with single quotes and converted to double quotes once
-                    ' it is complete. Values are concatenated as text with no general XML
-                    ' escaping.
+                    ' it is complete. Names, addresses, districts and cities are XML-escaped; other
+                    ' values are concatenated as text.
                     Wxml = Wxml & "<?xml version='1.0' encoding='UTF-8' ?>" & vbCrLf
                     Wxml = Wxml & "<NFe xmlns='http://www.portalfiscal.inf.br/nfe'>" & vbCrLf
                     ' The Id is "NFe" plus the access key from digito. For nota "1234" and pedido
@@ -171,15 +155,15 @@ Partial Public Class NFe
                     Wxml = Wxml & "      </ide>" & vbCrLf
                     Wxml = Wxml & "      <emit>" & vbCrLf
                     Wxml = Wxml & "         <CNPJ>" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbCrLf
-                    Wxml = Wxml & "         <xNome>" & Trim(lblRazao.Text) & "</xNome>" & vbCrLf
-                    Wxml = Wxml & "         <xFant>" & Trim(lblRazao.Text) & "</xFant>" & vbCrLf
+                    Wxml = Wxml & "         <xNome>" & Security.SecurityElement.Escape(Trim(lblRazao.Text)) & "</xNome>" & vbCrLf
+                    Wxml = Wxml & "         <xFant>" & Security.SecurityElement.Escape(Trim(lblRazao.Text)) & "</xFant>" & vbCrLf
                     Wxml = Wxml & "         <enderEmit>" & vbCrLf
-                    Wxml = Wxml & "            <xLgr>" & Trim(lblEndereco.Text) & "</xLgr>" & vbCrLf
+                    Wxml = Wxml & "            <xLgr>" & Security.SecurityElement.Escape(Trim(lblEndereco.Text)) & "</xLgr>" & vbCrLf
                     Wxml = Wxml & "            <nro>.</nro>" & vbCrLf
                     Wxml = Wxml & "            <xCpl>0</xCpl>" & vbCrLf
-                    Wxml = Wxml & "            <xBairro>" & lblBairro.Text & "</xBairro>" & vbCrLf
+                    Wxml = Wxml & "            <xBairro>" & Security.SecurityElement.Escape(lblBairro.Text) & "</xBairro>" & vbCrLf
                     Wxml = Wxml & "            <cMun>" & lblCodCidade.Text & "</cMun>" & vbCrLf
-                    Wxml = Wxml & "            <xMun>" & lblCidade.Text & "</xMun>" & vbCrLf
+                    Wxml = Wxml & "            <xMun>" & Security.SecurityElement.Escape(lblCidade.Text) & "</xMun>" & vbCrLf
                     Wxml = Wxml & "            <UF>SP</UF>" & vbCrLf
                     Wxml = Wxml & "            <CEP>" & lblCEP.Text.Replace(" ", "").Replace("-", "") & "</CEP>" & vbCrLf
                     Wxml = Wxml & "            <cPais>1058</cPais>" & vbCrLf
@@ -219,16 +203,16 @@ Partial Public Class NFe
                         If lblCondNFe.Text = "2 - Homologação" Then
                             Wxml = Wxml & "         <xNome>NF-E EMITIDA EM AMBIENTE DE HOMOLOGACAO - SEM VALOR FISCAL</xNome>" & vbCrLf
                         Else
-                            Wxml = Wxml & "         <xNome>" & Trim(txtNome.Text.Replace("  ", "").Replace("&", "e").Replace("'", "").Replace("""", "")) & "</xNome>" & vbCrLf
+                            Wxml = Wxml & "         <xNome>" & Security.SecurityElement.Escape(Trim(txtNome.Text.Replace("  ", "").Replace("&", "e").Replace("'", "").Replace("""", ""))) & "</xNome>" & vbCrLf
                         End If
 
                         Wxml = Wxml & "         <enderDest>" & vbCrLf
-                        Wxml = Wxml & "            <xLgr>" & Trim(txtNFeEnd.Text.Replace("&", "e").Replace("'", "").Replace("""", "")) & "</xLgr>" & vbCrLf
+                        Wxml = Wxml & "            <xLgr>" & Security.SecurityElement.Escape(Trim(txtNFeEnd.Text.Replace("&", "e").Replace("'", "").Replace("""", ""))) & "</xLgr>" & vbCrLf
                         Wxml = Wxml & "            <nro>0</nro>" & vbCrLf
                         Wxml = Wxml & "            <xCpl>0</xCpl>" & vbCrLf
-                        Wxml = Wxml & "            <xBairro>" & Trim(txtNFeBai.Text.Replace("  ", "")) & "</xBairro>" & vbCrLf
+                        Wxml = Wxml & "            <xBairro>" & Security.SecurityElement.Escape(Trim(txtNFeBai.Text.Replace("  ", ""))) & "</xBairro>" & vbCrLf
                         Wxml = Wxml & "            <cMun>" & txtNFeCMu.Text & "</cMun>" & vbCrLf
-                        Wxml = Wxml & "            <xMun>" & Trim(txtNFeMun.Text.Replace("  ", "")) & "</xMun>" & vbCrLf
+                        Wxml = Wxml & "            <xMun>" & Security.SecurityElement.Escape(Trim(txtNFeMun.Text.Replace("  ", ""))) & "</xMun>" & vbCrLf
                         Wxml = Wxml & "            <UF>" & Trim(txtNFeUF.Text.Replace("  ", "")) & "</UF>" & vbCrLf
                         Wxml = Wxml & "            <CEP>" & txtNFeCEP.Text.Replace("-", "").Replace(" ", "") & "</CEP>" & vbCrLf
                         Wxml = Wxml & "            <cPais>1058</cPais>" & vbCrLf
@@ -353,7 +337,8 @@ Partial Public Class NFe
                                 'conforme o caso, quando se referirem a mercadorias enquadradas no regime de substituição tributária 
                                 Wxml = Wxml & "                  <vBC>" & Format(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value, "##,##0.00").Replace(".", "").Replace(",", ".") & "</vBC>" & vbCrLf
                                 Wxml = Wxml & "                  <pICMS>" & Format(dgvItens.Rows(wdados).Cells(8).Value, "####0.00").Replace(",", ".") & "</pICMS>" & vbCrLf
-                                Wxml = Wxml & "                  <vICMS>" & Format(dgvItens.Rows(wdados).Cells(19).Value, "####0.00").Replace(",", ".") & "</vICMS>" & vbCrLf
+                                Wxml = Wxml & "                  <vICMS>" & Format(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value * dgvItens.Rows(wdados).Cells(8).Value / 100, "####0.00").Replace(",", ".") & "</vICMS>" & vbCrLf
+                                wTotICMS = wTotICMS + CDbl(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value * dgvItens.Rows(wdados).Cells(8).Value / 100)
                                 Wxml = Wxml & "               </ICMSSN900>" & vbCrLf
                             Else
                                 Wxml = Wxml & "               <ICMSSN102>" & vbCrLf
@@ -431,6 +416,7 @@ Partial Public Class NFe
                     ' sum of item bases.
                     If cmbNatOper.Text = "Devolução de Mercadorias" And chkICM.Checked = True Then
                         Wxml = Wxml & "            <vBC>" & txtTotal.Text.Replace(".", "").Replace(",", ".") & "</vBC>" & vbCrLf
+                        Wxml = Wxml & "            <vICMS>" & Format(wTotICMS, "####0.00").Replace(",", ".") & "</vICMS>" & vbCrLf
                     Else
                         Wxml = Wxml & "            <vBC>0.00</vBC>" & vbCrLf
                         Wxml = Wxml & "            <vICMS>0.00</vICMS>" & vbCrLf
@@ -477,10 +463,10 @@ Partial Public Class NFe
                     ' UF is always written, and it was required above.
                     If mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "").Length > 3 Then
                         Wxml = Wxml & "            <CNPJ>" & mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbCrLf
-                        Wxml = Wxml & "            <xNome>" & Trim(txtRazaoTransp.Text.Replace("&", "e")) & "</xNome>" & vbCrLf
+                        Wxml = Wxml & "            <xNome>" & Security.SecurityElement.Escape(Trim(txtRazaoTransp.Text.Replace("&", "e"))) & "</xNome>" & vbCrLf
                         Wxml = Wxml & "            <IE>" & txtIETransp.Text.Replace(".", "").Replace(" ", "") & "</IE>" & vbCrLf
-                        Wxml = Wxml & "            <xEnder>" & Trim(txtEndTransp.Text.Replace("&", "e")) & "</xEnder>" & vbCrLf
-                        Wxml = Wxml & "            <xMun>" & Trim(txtCidTransp.Text.Replace("&", "e")) & "</xMun>" & vbCrLf
+                        Wxml = Wxml & "            <xEnder>" & Security.SecurityElement.Escape(Trim(txtEndTransp.Text.Replace("&", "e"))) & "</xEnder>" & vbCrLf
+                        Wxml = Wxml & "            <xMun>" & Security.SecurityElement.Escape(Trim(txtCidTransp.Text.Replace("&", "e"))) & "</xMun>" & vbCrLf
                     End If
 
                     Wxml = Wxml & "            <UF>" & Trim(txtUFTransp.Text) & "</UF>" & vbCrLf
@@ -543,8 +529,24 @@ Partial Public Class NFe
                     ' a double quote here. This is why names, addresses and product codes have
                     ' apostrophes stripped before they are inserted.
                     Wxml = Replace(Wxml, "'", Chr(34))
-                    ' Both files are created when their writers are opened above. Content is
-                    ' written only here, once the whole document is built.
+                    ' Each copy of the key is rebuilt from Date.Now and the current text boxes.
+                    ' Copies agree only if the month and those fields do not change during the
+                    ' handler. The padding Substring throws when txtNumNota is longer than 9
+                    ' characters or txtPedido is longer than 8.
+                    Dim sw As StreamWriter = New StreamWriter(Application.StartupPath & "\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & ".xml")
+
+                    'Se existe rede local, já copia para o caminho final
+                    Dim sw1 As StreamWriter
+
+                    ' Only the file name suffix depends on the connectivity check. The XML content
+                    ' is identical in both cases.
+                    If vend.ExiteConexaoInternet("http://www.google.com") = True Then
+                        sw1 = New StreamWriter(My.Forms.Login.wLocalNFe & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Envio\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & "-nfe.xml")
+                    Else
+                        sw1 = New StreamWriter(My.Forms.Login.wLocalNFe & "\" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "\Envio\NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text) & "-env-dpec.xml")
+                    End If
+                    ' Both files are created only here, once the whole document is built, so a failure
+                    ' while building it leaves no empty file open.
                     sw.Write(Wxml)
                     sw.Close()
                     sw1.Write(Wxml)
@@ -564,11 +566,12 @@ Partial Public Class NFe
                         .Controle = ""
                         .Data = Date.Now
                     End With
-                    ' Any failure saving the fiscal record is ignored, and the handler continues
-                    ' to numbering and order links.
+                    ' A failure saving the fiscal record is shown. The XML is already written, so the
+                    ' handler continues to numbering and order links and the number is not reused.
                     Try
                         reg.GravarRegFiscal()
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message, "Registro fiscal não gravado", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     lblNFe.Text = "NFe" & digito("35" & Format(Date.Now, "yy") & Format(Date.Now, "MM") & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "55001" & "000000000".Substring(0, 9 - txtNumNota.Text.Length) & txtNumNota.Text & "1" & "00000000".Substring(0, 8 - txtPedido.Text.Length) & txtPedido.Text)
 

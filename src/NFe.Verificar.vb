@@ -119,15 +119,15 @@ Partial Public Class NFe
                     wProdNfe = wProdNfe & "      </ide>" & vbNewLine
                     wProdNfe = wProdNfe & "      <emit>" & vbNewLine
                     wProdNfe = wProdNfe & "         <CNPJ>" & lblCNPJ.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbNewLine
-                    wProdNfe = wProdNfe & "         <xNome>" & Trim(lblRazao.Text) & "</xNome>" & vbNewLine
-                    wProdNfe = wProdNfe & "         <xFant>" & Trim(lblRazao.Text) & "</xFant>" & vbNewLine
+                    wProdNfe = wProdNfe & "         <xNome>" & Security.SecurityElement.Escape(Trim(lblRazao.Text)) & "</xNome>" & vbNewLine
+                    wProdNfe = wProdNfe & "         <xFant>" & Security.SecurityElement.Escape(Trim(lblRazao.Text)) & "</xFant>" & vbNewLine
                     wProdNfe = wProdNfe & "         <enderEmit>" & vbNewLine
-                    wProdNfe = wProdNfe & "            <xLgr>" & Trim(lblEndereco.Text) & "</xLgr>" & vbNewLine
+                    wProdNfe = wProdNfe & "            <xLgr>" & Security.SecurityElement.Escape(Trim(lblEndereco.Text)) & "</xLgr>" & vbNewLine
                     wProdNfe = wProdNfe & "            <nro>0</nro>" & vbNewLine
                     wProdNfe = wProdNfe & "            <xCpl>0</xCpl>" & vbNewLine
-                    wProdNfe = wProdNfe & "            <xBairro>" & lblBairro.Text & "</xBairro>" & vbNewLine
+                    wProdNfe = wProdNfe & "            <xBairro>" & Security.SecurityElement.Escape(lblBairro.Text) & "</xBairro>" & vbNewLine
                     wProdNfe = wProdNfe & "            <cMun>" & lblCodCidade.Text & "</cMun>" & vbNewLine
-                    wProdNfe = wProdNfe & "            <xMun>" & lblCidade.Text & "</xMun>" & vbNewLine
+                    wProdNfe = wProdNfe & "            <xMun>" & Security.SecurityElement.Escape(lblCidade.Text) & "</xMun>" & vbNewLine
                     wProdNfe = wProdNfe & "            <UF>SP</UF>" & vbNewLine
                     wProdNfe = wProdNfe & "            <CEP>" & lblCEP.Text.Replace(" ", "").Replace("-", "") & "</CEP>" & vbNewLine
                     wProdNfe = wProdNfe & "            <cPais>1058</cPais>" & vbNewLine
@@ -165,15 +165,15 @@ Partial Public Class NFe
                         Else
                             ' Double spaces, ampersands and apostrophes are removed or replaced so
                             ' the text stays valid inside the XML.
-                            wProdNfe = wProdNfe & "         <xNome>" & Trim(txtNome.Text.Replace("  ", "").Replace("&", "e").Replace("'", "")) & "</xNome>" & vbNewLine
+                            wProdNfe = wProdNfe & "         <xNome>" & Security.SecurityElement.Escape(Trim(txtNome.Text.Replace("  ", "").Replace("&", "e").Replace("'", ""))) & "</xNome>" & vbNewLine
                         End If
                         wProdNfe = wProdNfe & "         <enderDest>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xLgr>" & Trim(txtNFeEnd.Text.Replace("&", "e").Replace("'", "")) & "</xLgr>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xLgr>" & Security.SecurityElement.Escape(Trim(txtNFeEnd.Text.Replace("&", "e").Replace("'", ""))) & "</xLgr>" & vbNewLine
                         wProdNfe = wProdNfe & "            <nro>0</nro>" & vbNewLine
                         wProdNfe = wProdNfe & "            <xCpl>0</xCpl>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xBairro>" & Trim(txtNFeBai.Text.Replace("  ", "")) & "</xBairro>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xBairro>" & Security.SecurityElement.Escape(Trim(txtNFeBai.Text.Replace("  ", ""))) & "</xBairro>" & vbNewLine
                         wProdNfe = wProdNfe & "            <cMun>" & txtNFeCMu.Text & "</cMun>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xMun>" & Trim(txtNFeMun.Text.Replace("  ", "")) & "</xMun>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xMun>" & Security.SecurityElement.Escape(Trim(txtNFeMun.Text.Replace("  ", ""))) & "</xMun>" & vbNewLine
                         wProdNfe = wProdNfe & "            <UF>" & Trim(txtNFeUF.Text.Replace("  ", "")) & "</UF>" & vbNewLine
                         wProdNfe = wProdNfe & "            <CEP>" & txtNFeCEP.Text.Replace("-", "").Replace(" ", "") & "</CEP>" & vbNewLine
                         wProdNfe = wProdNfe & "            <cPais>1058</cPais>" & vbNewLine
@@ -283,8 +283,8 @@ Partial Public Class NFe
                             wProdNfe = wProdNfe & "         <imposto>" & vbNewLine
                             wProdNfe = wProdNfe & "            <ICMS>" & vbNewLine
                             ' ICMSSN900 with base, rate and value is used only for returns with
-                            ' chkICM checked and a positive rate in Cells(8). The value comes from
-                            ' Cells(19). All other items use the CSOSN in lblICMS.
+                            ' chkICM checked and a positive rate in Cells(8). The value is the base
+                            ' at that rate. All other items use the CSOSN in lblICMS.
                             If cmbNatOper.Text = "Devolução de Mercadorias" And chkICM.Checked = True And dgvItens.Rows(wdados).Cells(8).Value > 0 Then
                                 wProdNfe = wProdNfe & "               <ICMSSN900>" & vbNewLine
                                 wProdNfe = wProdNfe & "                  <orig>0</orig>" & vbNewLine
@@ -292,8 +292,8 @@ Partial Public Class NFe
                                 wProdNfe = wProdNfe & "                  <modBC>3</modBC>" & vbNewLine
                                 wProdNfe = wProdNfe & "                  <vBC>" & Format(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value, "##,##0.00").Replace(".", "").Replace(",", ".") & "</vBC>" & vbNewLine
                                 wProdNfe = wProdNfe & "                  <pICMS>" & Format(dgvItens.Rows(wdados).Cells(8).Value, "####0.00").Replace(",", ".") & "</pICMS>" & vbNewLine
-                                wProdNfe = wProdNfe & "                  <vICMS>" & Format(dgvItens.Rows(wdados).Cells(19).Value, "####0.00").Replace(",", ".") & "</vICMS>" & vbNewLine
-                                wTotICMS = wTotICMS + CDbl(dgvItens.Rows(wdados).Cells(19).Value)
+                                wProdNfe = wProdNfe & "                  <vICMS>" & Format(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value * dgvItens.Rows(wdados).Cells(8).Value / 100, "####0.00").Replace(",", ".") & "</vICMS>" & vbNewLine
+                                wTotICMS = wTotICMS + CDbl(dgvItens.Rows(wdados).Cells(4).Value * dgvItens.Rows(wdados).Cells(3).Value * dgvItens.Rows(wdados).Cells(8).Value / 100)
                                 wProdNfe = wProdNfe & "               </ICMSSN900>" & vbNewLine
                             Else
                                 wProdNfe = wProdNfe & "               <ICMSSN102>" & vbNewLine
@@ -393,10 +393,10 @@ Partial Public Class NFe
                     ' digits.
                     If mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "").Length > 3 Then
                         wProdNfe = wProdNfe & "            <CNPJ>" & mskCNPJTransp.Text.Replace(".", "").Replace("/", "").Replace("-", "").Replace(" ", "") & "</CNPJ>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xNome>" & txtRazaoTransp.Text.Replace("&", "e") & "</xNome>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xNome>" & Security.SecurityElement.Escape(txtRazaoTransp.Text.Replace("&", "e")) & "</xNome>" & vbNewLine
                         wProdNfe = wProdNfe & "            <IE>" & txtIETransp.Text.Replace(".", "").Replace(" ", "") & "</IE>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xEnder>" & Trim(txtEndTransp.Text.Replace("&", "e")) & "</xEnder>" & vbNewLine
-                        wProdNfe = wProdNfe & "            <xMun>" & Trim(txtCidTransp.Text.Replace("&", "e")) & "</xMun>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xEnder>" & Security.SecurityElement.Escape(Trim(txtEndTransp.Text.Replace("&", "e"))) & "</xEnder>" & vbNewLine
+                        wProdNfe = wProdNfe & "            <xMun>" & Security.SecurityElement.Escape(Trim(txtCidTransp.Text.Replace("&", "e"))) & "</xMun>" & vbNewLine
                     End If
                     ' The UF is written as SP in every case.
                     wProdNfe = wProdNfe & "            <UF>SP</UF>" & vbNewLine

@@ -167,6 +167,7 @@ Public Class PlanCta
                         dgv.Columns(2 + y).HeaderText = CStr(dr3("nomefantasia"))
                     End If
                 End If
+                dr3.Close()
             Catch ex As Exception
 
             End Try
@@ -196,6 +197,7 @@ Public Class PlanCta
                 cmbEmpresa.Items.Add(dr("nomefantasia"))
             End If
         End While
+        dr.Close()
         cmbEmpresa.SelectedIndex = 0
 
 
@@ -211,6 +213,7 @@ Public Class PlanCta
         While dr2.Read
             cmbTDoc.Items.Add(dr2("Grupo"))
         End While
+        dr2.Close()
         Try
             cmbTDoc.SelectedIndex = 0
         Catch ex As Exception
@@ -254,6 +257,7 @@ Public Class PlanCta
                 End If
 
             End If
+            dr4.Close()
         Catch ex As Exception
 
         End Try
@@ -267,10 +271,6 @@ Public Class PlanCta
 
         wdados = 0
         While wdados <= dgv.RowCount - 1
-            ' Cells(12) holds the row total of the nine unit cells 3 to 11, e.g. 100 + 0 + 50 +
-            ' ... + 0 = 150. Here the total is taken before the VENDAS row gets its sales sums, so
-            ' that row's total reflects the query values.
-            dgv.Rows(wdados).Cells(12).Value = dgv.Rows(wdados).Cells(3).Value + dgv.Rows(wdados).Cells(4).Value + dgv.Rows(wdados).Cells(5).Value + dgv.Rows(wdados).Cells(6).Value + dgv.Rows(wdados).Cells(7).Value + dgv.Rows(wdados).Cells(8).Value + dgv.Rows(wdados).Cells(9).Value + dgv.Rows(wdados).Cells(10).Value + dgv.Rows(wdados).Cells(11).Value
             ' The row whose classification is VENDAS, in any case, has its unit cells replaced by
             ' the sales sum per unit. w runs from 1 to 9 and writes Cells(2 + w), that is, cells 3
             ' to 11. When a unit returns no row, its cell keeps the query value.
@@ -281,8 +281,12 @@ Public Class PlanCta
                     If drv.Read Then
                         dgv.Rows(wdados).Cells(2 + w).Value = CStr(drv("total"))
                     End If
+                    drv.Close()
                 Next
             End If
+            ' Cells(12) holds the row total of the nine unit cells 3 to 11, e.g. 100 + 0 + 50 +
+            ' ... + 0 = 150, taken after the VENDAS row got its sales sums, as the date handlers do.
+            dgv.Rows(wdados).Cells(12).Value = dgv.Rows(wdados).Cells(3).Value + dgv.Rows(wdados).Cells(4).Value + dgv.Rows(wdados).Cells(5).Value + dgv.Rows(wdados).Cells(6).Value + dgv.Rows(wdados).Cells(7).Value + dgv.Rows(wdados).Cells(8).Value + dgv.Rows(wdados).Cells(9).Value + dgv.Rows(wdados).Cells(10).Value + dgv.Rows(wdados).Cells(11).Value
             wdados += 1
         End While
 
@@ -348,12 +352,14 @@ Public Class PlanCta
         cmbTipo.Enabled = False
         cmbTDoc.Enabled = False
         cmbTImp2.Enabled = False
-        If cmbTDoc.Text = "" Or txtClassifica.Text = "" Then
+        If Trim(cmbTDoc.Text) = "" Or Trim(txtClassifica.Text) = "" Then
             MessageBox.Show("Existem Campos em Branco")
             txtClassifica.Enabled = True
             txtReferencia.Enabled = True
             cmbCondicao.Enabled = True
             cmbTipo.Enabled = True
+            cmbTDoc.Enabled = True
+            cmbTImp2.Enabled = True
             cmbTDoc.Focus()
             Exit Sub
         Else
@@ -501,6 +507,7 @@ Public Class PlanCta
                 wEndereco = dr0("endereco")
                 Cnpj = dr0("cnpj")
             End If
+            dr0.Close()
         Catch ex As Exception
             fil = "Empresa Modelo Sistemas"
             wEndereco = "Fone: 5555-0100"
@@ -803,6 +810,7 @@ Public Class PlanCta
                     If drv.Read Then
                         dgv.Rows(wdados).Cells(2 + w).Value = CStr(drv("total"))
                     End If
+                    drv.Close()
                 Next
             End If
             wdados += 1
@@ -836,6 +844,7 @@ Public Class PlanCta
                     If drv.Read Then
                         dgv.Rows(wdados).Cells(2 + w).Value = CStr(drv("total"))
                     End If
+                    drv.Close()
                 Next
             End If
             wdados += 1
@@ -853,6 +862,7 @@ Public Class PlanCta
     ''' by its sequence number.
     ''' </summary>
     Private Sub dgv2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgv2.Click
+        If dgv2.CurrentRow Is Nothing Then Exit Sub
 
         txtClassifica.Enabled = False
         txtReferencia.Enabled = False
@@ -895,6 +905,7 @@ Public Class PlanCta
             End If
 
         End If
+        dr2.Close()
 
     End Sub
 
@@ -941,6 +952,7 @@ Public Class PlanCta
                 End If
 
             End If
+            dr2.Close()
         Catch ex As Exception
 
         End Try
@@ -1027,6 +1039,7 @@ Public Class PlanCta
                 wEndereco = dr0("endereco")
                 Cnpj = dr0("cnpj")
             End If
+            dr0.Close()
         Catch ex As Exception
             fil = "Empresa Modelo Sistemas"
             wEndereco = "Fone: 5555-0100"

@@ -37,7 +37,7 @@ Partial Public Class Produto
             dgvVenda.Rows(wdados).Cells(12).Style.BackColor = Color.Gold
         Next
 
-        ' Any exception below is swallowed, which keeps whatever fields were already filled and
+        ' Any exception below is shown, and it keeps whatever fields were already filled and
         ' leaves the three buttons unchanged.
         Try
             ' wdados is a form field shared by all three loops, so it must be reset before this
@@ -215,6 +215,7 @@ Partial Public Class Produto
             btnNovo.Enabled = True
 
         Catch ex As Exception
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar produto: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -5,8 +5,8 @@ Partial Public Class Produto
 
     ''' <summary>
     ''' Reloads the grids and fills the form from the current dgv row. Any exception from the label
-    ''' totals onward is swallowed by the bare Catch. Fields loaded before the exception keep their
-    ''' new values, and fields not yet reached keep the previous product's values.
+    ''' totals onward is shown. Fields loaded before the exception keep their new values, and
+    ''' fields not yet reached keep the previous product's values.
     ''' </summary>
     Private Sub dgv_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgv.KeyUp
 
@@ -242,7 +242,8 @@ Partial Public Class Produto
             btnAlterar.Enabled() = True
             btnNovo.Enabled() = True
 
-        Catch
+        Catch ex As Exception
+            If dgv.CurrentRow IsNot Nothing Then MessageBox.Show("Erro ao carregar produto: " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 

@@ -295,8 +295,8 @@ Public Class Transferencia
                             .Custo = 0
                         End With
                         ' The calls for each row run one at a time. If a later row throws, the
-                        ' earlier rows' writes have already been made and the Catch shows a
-                        ' generic message.
+                        ' earlier rows' writes have already been made and the Catch shows the
+                        ' error.
                         cProduto.GravMov()
                         ' Origin and destination already differ here, because of the check above,
                         ' so this branch always runs.
@@ -334,7 +334,7 @@ Public Class Transferencia
                 End If
 
             Catch ex As Exception
-                MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(")
+                MessageBox.Show("Ocorreu um erro, talvez não foi definido nenhum valor para exclusão(" & vbCrLf & ex.Message)
             End Try
         Else
             MessageBox.Show("Processo não Permitido")

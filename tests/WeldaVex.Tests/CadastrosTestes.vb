@@ -220,6 +220,27 @@ Public Class CadastrosTestes
         Dim recibo = Sessao.Impresso(antes)
         Assert.Contains(nome, recibo)
         Assert.Contains("150,00", recibo)
+
+        ' two instalments ticked, 120 and 80, and 150 received: both are paid from it and 50 stays open
+        For Each valor In {"120", "80"}
+            With New ClnContas
+                .Data = "11/12/2026" : .Codigo = cod : .Valor = valor : .Descricao = "PARCELA " & u : .Controle = "A"
+                .DataPg = "11/12/2026" : .Documento = u.Substring(4) : .TipoDoc = ""
+                .GravarCr()
+            End With
+        Next
+        ClicaLinha(f.dgv, 0, nome)
+        For Each r As DataGridViewRow In f.dgvContasR.Rows
+            r.Cells(0).Value = CDec(r.Cells(4).Value) <> 150D
+        Next
+        f.btnPgtoPar.PerformClick()
+        f.txtValRec.Text = "150"
+        Sessao.Responder(DialogResult.Yes)
+        f.btnConfirma.PerformClick()
+        Dim pagas = Consulta("select valorpgto from contasr where codigo = @c and controle = 'P' and valor in (120, 80)", New SqlParameter("@c", cod))
+        Assert.Equal(2, pagas.Rows.Count)
+        Assert.Equal(150D, pagas.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r(0))))
+        Assert.Equal(1, Consulta("select valor from contasr where codigo = @c and controle = 'A' and valor = 50", New SqlParameter("@c", cod)).Rows.Count)
     End Sub
 
     <Fact>

@@ -69,7 +69,7 @@ Public Class ComprasTestes
         Assert.True(Sessao.PDFs().Count > antes.Count, "order not printed")
         ' reopened by its number in a new window, with its dates and its item; its payments
         ' cancelled and its item deleted there
-        Dim entrega = "", emissao As Date, reaberto = 0, cancelado = ""
+        Dim entrega = "", emissao As Date, reaberto = 0, cancelado = "", longo = ""
         Ao("Compra", Sub(f)
                          Dim c = DirectCast(f, Compra)
                          c.txtPedido.Text = pedido
@@ -77,6 +77,18 @@ Public Class ComprasTestes
                          entrega = c.dtpDatEntrega.Text
                          emissao = c.DtpData.Value.Date
                          reaberto = c.dgvItens.RowCount
+                         ' the item copied at no cost up to 32 lines prints on two pages, the footer on the last
+                         For i = 1 To 5
+                             Sql("insert into det_compra (cod_pro, cor, descontop, descontov, dis01, dis02, dis03, dis04, dis05, dis06, dis07, dis08, dis09, dis10, entrega, estatus, familia, numPedido, observacao, produto, qtd, qtdent, qtdloc, valor) " &
+                                 "select cod_pro, cor, descontop, descontov, dis01, dis02, dis03, dis04, dis05, dis06, dis07, dis08, dis09, dis10, entrega, estatus, familia, numPedido, observacao, produto, qtd, qtdent, qtdloc, 0 from det_compra where numpedido = @p", "@p", pedido)
+                         Next
+                         Tecla(c.txtPedido)
+                         Dim antesLongo = Sessao.PDFs()
+                         Sessao.ConfirmaPagina()
+                         c.btnImpPEnt.PerformClick()
+                         longo = Sessao.Impresso(antesLongo)
+                         Sql("delete from det_compra where numpedido = @p and sequencia > (select min(sequencia) from det_compra where numpedido = @p)", "@p", pedido)
+                         Tecla(c.txtPedido)
                          Sessao.Responder(DialogResult.Yes) : Sessao.Responder(DialogResult.OK)
                          c.btnPgto.PerformClick()
                          cancelado = Sql("select estatus from compra where numpedido = @p", "@p", pedido)
@@ -88,6 +100,9 @@ Public Class ComprasTestes
         Assert.Equal(Date.Today.ToString("dd/MM/yyyy"), entrega)
         Assert.Equal(CDate(Sql("select data from compra where numpedido = @p", "@p", pedido)), emissao)
         Assert.Equal(1, reaberto)
+        Dim paginas = longo.Split(ChrW(12)).Where(Function(pg) pg.Trim <> "").ToList
+        Assert.Equal(2, paginas.Count)
+        Assert.Contains("Exemplo Sistemas", paginas.Last)
         Assert.Equal("O", cancelado)
         Assert.Equal(0, CInt(Sql("select count(*) from ContasP where documento = @d", "@d", "CPR:" & pedido)))
         Assert.Equal(0, CInt(Sql("select count(*) from det_compra where numpedido = @p", "@p", pedido)))

@@ -117,8 +117,16 @@ Public Class FinanceiroTestes
         ' paid 40 days back: not in today's sheet, in the one from 60 days back, out again when it ends 50 days back
         Dim planilha As New List(Of Decimal)
         Dim unidade = "", unidadeDepois = ""
+        ' a VENDAS account takes each unit's sales of the period, and its total adds them up
+        Dim refVendas = "8." & u.Substring(0, 3), vendas As DataGridViewRow = Nothing, totalVendas = 0D, somaVendas = 0D
+        Dim contaVendas As New ClnContas With {.Grupo = "RECEITAS " & u, .Nome = "RECEITAS " & u, .Classifica = "VENDAS", .Referencia = refVendas, .Tipo = "F", .Condicao = "C", .Modelo = "1"}
+        contaVendas.GravarPlanCta()
+        NovoCaixa(NovaForma("VND " & u, banco, "000"), 70, Date.Today, "V" & u)
         Sessao.AoAbrir("PlanCta", Sub(f)
                                       Dim c = CType(f, PlanCta)
+                                      vendas = Linha(c.dgv, "Referencia", refVendas)
+                                      totalVendas = CDec(vendas.Cells("Total Cta").Value)
+                                      somaVendas = Enumerable.Range(1, 9).Sum(Function(i) CDec(vendas.Cells(CStr(i)).Value))
                                       planilha.Add(CDec(Linha(c.dgv, "Referencia", ref).Cells("1").Value))
                                       unidade = c.dgv.Columns("1").HeaderText
                                       c.dtpDataIn.Value = Date.Today.AddDays(-60)
@@ -131,6 +139,8 @@ Public Class FinanceiroTestes
         Assert.Equal({0D, 150D, 0D}, planilha.ToArray)
         Assert.NotEqual("1", unidade)
         Assert.Equal(unidade, unidadeDepois)
+        Assert.True(somaVendas >= 70D)
+        Assert.Equal(somaVendas, totalVendas)
     End Sub
 
     <Fact>
@@ -494,10 +504,15 @@ Public Class FinanceiroTestes
         Dim u = Unico()
         ' a new account in a group the plan already has (the list offers only those)
         NovoPlano("GRUPO " & u, "6." & u.Substring(0, 4), "D")
-        Dim conta As DataGridViewRow = Nothing
+        Dim conta As DataGridViewRow = Nothing, grupoLivre = False
         Sessao.AoAbrir("PlanCta", Sub(f)
                                       Dim c = CType(f, PlanCta)
                                       c.btnIncluir.PerformClick()
+                                      ' saved on the blank first group, it is refused and the group can be picked
+                                      c.cmbTDoc.SelectedIndex = 0
+                                      c.txtClassifica.Text = "CONTA " & u
+                                      c.btnGravar.PerformClick()
+                                      grupoLivre = c.cmbTDoc.Enabled AndAlso c.cmbTImp2.Enabled
                                       c.cmbTDoc.SelectedIndex = c.cmbTDoc.FindStringExact("GRUPO " & u)
                                       c.txtReferencia.Text = "7." & u.Substring(0, 4)
                                       c.txtClassifica.Text = "CONTA " & u
@@ -506,6 +521,8 @@ Public Class FinanceiroTestes
                                       conta = c.dgv2.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(x) CStr(x.FormattedValue) = "CONTA " & u))
                                   End Sub)
         p.PlanoDeContasToolStripMenuItem.PerformClick()
+        Assert.Contains("Existem Campos em Branco", Sessao.Mensagens)
+        Assert.True(grupoLivre)
         Assert.NotNull(conta)
         Assert.Equal(1, Consulta("select sequencia from CentrodeCusto where classificacao = @c", New SqlParameter("@c", "CONTA " & u)).Rows.Count)
     End Sub

@@ -62,6 +62,8 @@ Public Class NFeTestes
         Assert.Contains("<qCom>2.0000</qCom>", xml)
         Assert.Matches("<COFINSOutr>\s*<CST>99</CST>", xml)
         Assert.Contains("<xNome>FRANQUIA DE TESTE NFE LTDA</xNome>", xml)
+        ' the franchise's district with an ampersand is escaped, so the document stays well formed
+        Assert.Equal("JARDIM & FLORES", System.Xml.Linq.XDocument.Parse(xml).Descendants.First(Function(x) x.Name.LocalName = "xBairro" AndAlso x.Parent.Name.LocalName = "enderDest").Value)
         Assert.Equal(chave, Sql("select NFe from PedidoFranquia where pedido = @p", "@p", pedido))
         Assert.Equal("-1", numero)
         Assert.DoesNotContain("Operação não realizada", Sessao.Mensagens)
@@ -72,6 +74,26 @@ Public Class NFeTestes
         Assert.Contains("franquia@weldavex.local", File.ReadAllText(Path.Combine(mensagem, "message.eml")))
         ' the DANFE printed by ACBr on the default printer (cups-pdf names the file after the job)
         Assert.Contains(Sessao.PDFs().Except(antes), Function(f) f.Contains("DANFE_" & chave.Substring(3)))
+
+        ' a return with ICMS at 18%, in homologation: each line and the totals carry the ICMS value
+        Sql("update Empresa set modonfe = @m", "@m", "2 - Homologação")
+        Sql("update produtos set icm = 18 where codbarras = '7890000000017'")
+        Dim devolucao = ""
+        Try
+            AbreNFe(p, CriaPedido(""), Sub(n)
+                                           EscolheEmitente(n.cmbEmpresa)
+                                           n.dgvTransportadora.CurrentCell = n.dgvTransportadora.Rows(0).Cells(0)
+                                           Sessao.Clicar(n.dgvTransportadora)
+                                           n.cmbNatOper.SelectedIndex = 1
+                                           n.chkICM.Checked = True
+                                           n.btnGerar.PerformClick()
+                                           devolucao = File.ReadAllText(Path.Combine(Application.StartupPath, n.lblNFe.Text & ".xml"))
+                                       End Sub)
+        Finally
+            Sql("update produtos set icm = 0 where codbarras = '7890000000017'")
+        End Try
+        Assert.Matches("<pICMS>18.00</pICMS>\s*<vICMS>9.18</vICMS>", devolucao)
+        Assert.Matches("<ICMSTot>\s*<vBC>[\d.]+</vBC>\s*<vICMS>18.36</vICMS>", devolucao)
     End Sub
 
     <Fact>
@@ -228,7 +250,7 @@ Public Class NFeTestes
             Sql("insert into filiais (Data, razao, nomefantasia, cnpj, endereco, bairro, cidade, estado, cep, telefone, inscest, inscmun, estatus, NumNotaE, Pro_Fra, cnae, codcidade, icms, pis, aliqpis, cofins, aliqcofins, percente) " &
                 "values (GETDATE(), 'EMITENTE NFE TESTE LTDA', 'EMITENTE NFE', @c, 'RUA DO TESTE, 10', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '(11) 3333-4444', '110.042.490.114', '', 'A', 0, 'P', '', '3550308', '102', '49', 0, '99', 0, 0)", "@c", CnpjEmitente)
             Sql("insert into cadfranquias (cnpj, estatus, Nome, razao, ie, endereco, endereconf, bairro, cidade, uf, cep, telefone, email, codcidade) " &
-                "values (@c, 'A', 'FRANQUIA NFE', 'FRANQUIA DE TESTE NFE LTDA', '114.814.878.119', 'AV TESTE, 200', 'AV TESTE, 200', 'JARDIM', 'CAMPINAS', 'SP', '13010-000', '(19) 3333-4444', 'franquia@weldavex.local', '3509502')", "@c", CnpjFranquia)
+                "values (@c, 'A', 'FRANQUIA NFE', 'FRANQUIA DE TESTE NFE LTDA', '114.814.878.119', 'AV TESTE, 200', 'AV TESTE, 200', 'JARDIM & FLORES', 'CAMPINAS', 'SP', '13010-000', '(19) 3333-4444', 'franquia@weldavex.local', '3509502')", "@c", CnpjFranquia)
             Sql("insert into Fornecedor (nome, nomefantasia, razao, estatus) values ('FORNECEDOR NFE', 'FORNECEDOR NFE', 'FORNECEDOR NFE LTDA', 'A')")
             Sql("insert into Transportadoras (Razao, NomeFantasia, cnpj, IE, endereco, bairro, cidade, estado, cep, telefone, contato) values ('TRANSPORTADORA NFE LTDA', 'TRANSP NFE', '11.222.333/0001-81', '110042490114', 'RUA DO FRETE, 1', 'CENTRO', 'SAO PAULO', 'SP', '01001-000', '1133334444', 'JOSE')")
             Sql("insert into produtos (codbarras, cor, descricao, cod_ncm, CFOP, icm, estatus) values ('7890000000017', '01', 'CAMISETA NFE', '61091000', '5102', 0, 'A')")

@@ -247,6 +247,9 @@ Public Class VendasTestes
         Dim p = Sessao.Entrar()
         Produto(9106, "91060001")
         Venda(910601, #8/10/2019#, "91060001", "03", 4, 200)
+        ' another supplier's product, sold more, heads the supplier ranking
+        Produto(9112, "91120001")
+        Venda(911201, #8/12/2019#, "91120001", "03", 9, 300)
         ' The product's photo, named after its reference, in the photo folder (Login.wLocalFPro).
         Dim pasta = IO.Path.Combine(Sessao.Pasta("FotoPro"), "FotoPro")
         IO.Directory.CreateDirectory(pasta)
@@ -256,7 +259,7 @@ Public Class VendasTestes
             bmp.Save(IO.Path.Combine(pasta, "91060001.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
             bmp.Save(Sessao.Pasta("FotoPro") & "\FotoPro\91060001.jpg", Drawing.Imaging.ImageFormat.Jpeg)
         End Using
-        Dim vendas = "", foto = False
+        Dim vendas = "", foto = False, movimento = ""
         Sessao.AoAbrir("Estatisticas",
             Sub(f)
                 Dim es = DirectCast(f, Estatisticas)
@@ -267,6 +270,7 @@ Public Class VendasTestes
                 es.txtProduto.Text = "91060001"
                 es.btnPesquisar.PerformClick()
                 vendas = CStr(es.dgvProdutos.CurrentRow.Cells("Vendas").Value)
+                movimento = es.lblMovPcDia.Text
                 Sessao.AoAbrir("FotoProduto",
                     Sub(fp)
                         foto = DirectCast(fp, FotoProduto).PicFoto.Image IsNot Nothing
@@ -279,6 +283,8 @@ Public Class VendasTestes
             End Sub)
         Abrir(p.EstatísticasDeVendasProdutosToolStripMenuItem)
         Assert.Equal(4D, CDec(vendas))
+        ' the movement a day is its own supplier's, 4 pieces over the 31 days
+        Assert.Equal(Format(4 / 31, "##,##0.00"), movimento)
         Assert.True(foto)
     End Sub
 
@@ -356,6 +362,7 @@ Public Class VendasTestes
         ' has a CNPJ of its own and a COFINS code other than its PIS code; NF-e in production.
         Sql("update filiais set inscest = '111.222.333.444', cnpj = '12.345.678/0001-95', cofins = '99' where cod_fil = 1")
         Sql("update Empresa set modonfe = '1 - Produção'")
+        Sql("update produtos set icm = 18 where codbarras = '91110001'")
         Dim chaves As New List(Of String), emitindo = False
         Try
             For Each caso In {"911101:52998224724", "911101:52998224725", "911102:52998224725"}
@@ -367,6 +374,9 @@ Public Class VendasTestes
                         c.btnMostrar.PerformClick()
                         c.txtNome.Text = "CLIENTE DO CUPOM"
                         c.txtNFeEnd.Text = "RUA DO CLIENTE, 10"
+                        c.txtNFeBai.Text = "JARDIM & CIA"
+                        ' the second sale goes back as a return with ICMS
+                        If caso.StartsWith("911102") Then c.cmbNatOper.SelectedIndex = 1 : c.chkICM.Checked = True
                         c.txtNFeMun.Text = "SAO PAULO" : c.txtNFeCMu.Text = "3550308" : c.txtNFeUF.Text = "SP"
                         c.txtNFeCEP.Text = "01001-000"
                         c.mskCliCNPJ.Text = caso.Split(":"c)(1)
@@ -396,6 +406,10 @@ Public Class VendasTestes
         Assert.Contains("<vProd>80.00</vProd>", xml)
         Assert.Contains("<qCom>2.0000</qCom>", xml)
         Assert.Matches("<COFINSOutr>\s*<CST>99</CST>", xml)
+        ' a district with an ampersand is escaped, so the document stays well formed
+        Assert.Equal("JARDIM & CIA", System.Xml.Linq.XDocument.Parse(xml).Descendants.First(Function(x) x.Name.LocalName = "xBairro" AndAlso x.Parent.Name.LocalName = "enderDest").Value)
+        ' the return's totals carry the ICMS of its item, 18% of 30,00
+        Assert.Matches("<vBC>30.00</vBC>\s*<vICMS>5.40</vICMS>\s*<vICMSDeson>", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, chaves(1) & ".xml")))
         ' authorised under the unit's CNPJ
         Assert.True(IO.File.Exists(IO.Path.Combine(Sessao.Pasta("NFeXML"), "12345678000195", "Enviado", "Autorizados", "20" & chaves(0).Substring(5, 4), chaves(0) & "-procNFe.xml")))
         Assert.Equal(2, New ClConBanco().RetornaDataSet("select * from RegFiscal where nome = 'CLIENTE DO CUPOM'").Tables(0).Rows.Count)
