@@ -399,21 +399,8 @@ Public Class PlanCta
     End Sub
 
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
-        ' Sums, row cursor and page number are reset here because PrintPage accumulates them
+        ' Sums, row cursor and page number are reset in BeginPrint, as PrintPage accumulates them
         ' across pages.
-        SomCol4 = CStr(0)
-        SomCol5 = CStr(0)
-        SomCol6 = CStr(0)
-        SomCol7 = CStr(0)
-        SomCol8 = CStr(0)
-        SomCol9 = CStr(0)
-        SomCol10 = CStr(0)
-        SomCol11 = CStr(0)
-        SomCol12 = CStr(0)
-        SomCol13 = CStr(0)
-
-        wdados = 0
-        paginaAtual = 1
         Dim ret As Integer
         ' CStr of the DialogResult gives its number. Yes sends the job straight to
         ' the printer after page setup; No opens page setup and then the preview.
@@ -444,8 +431,8 @@ Public Class PlanCta
     End Sub
 
     ''' <summary>
-    ''' Each render starts from the first row with the sums at zero: the preview's print button
-    ''' renders the document again without passing through btnImprimir.
+    ''' Each render, from btnImprimir or from the preview's print button, starts from the first row
+    ''' with the sums at zero.
     ''' </summary>
     Private Sub m_PrintDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles m_PrintDocument.BeginPrint
         wdados = 0
